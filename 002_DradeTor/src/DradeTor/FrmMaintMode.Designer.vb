@@ -1,0 +1,69 @@
+Namespace DradeTor
+Partial Class FrmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents lblSpectAnalysisChannel3 As System.Windows.Forms.Label
+    Friend WithEvents lblSpectAnalysisChannel2 As System.Windows.Forms.Label
+    Friend WithEvents SpectrumChannel18Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel17Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel15Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel13Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel11Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel10Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel9Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel8Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel5Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel4Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel3Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents SpectrumChannel2Display As DradeTor.SpectrumVolumeDisplay
+    Friend WithEvents btnSpecAnPrint As System.Windows.Forms.Button
+    Friend WithEvents cboxManualNetConfigUpdateCH_to As System.Windows.Forms.ComboBox
+    Friend WithEvents cboxManualNetConfigUpdateCH_from As System.Windows.Forms.ComboBox
+    Friend WithEvents cboxRssiTesterConfigRFChannel As System.Windows.Forms.ComboBox
+    Friend WithEvents cboxManualNetConfigUpdateSelectDevice As System.Windows.Forms.ComboBox
+    Friend WithEvents lblManualNetConfigUpdateSelectDevice As System.Windows.Forms.Label
+    Friend WithEvents cboxRssiTesterSelectDevice As System.Windows.Forms.ComboBox
+    Friend WithEvents lblRssiTesterSelectDevice As System.Windows.Forms.Label
+    Friend WithEvents cboxSpecAnSelectDevice As System.Windows.Forms.ComboBox
+    Friend WithEvents lblSpecAnSelectDevice As System.Windows.Forms.Label
+    Friend WithEvents tabEvralorTabletInfo As System.Windows.Forms.TabPage
+    Friend WithEvents dbpEvralorTabletInfo As DradeTor.DoubleBufferedPanel
+    Friend WithEvents btnTabletInfoGoBack As System.Windows.Forms.Button
+    Friend WithEvents lblTabletInfoTitle As System.Windows.Forms.Label
+    Friend WithEvents txtoskTabletInfoBatteryCutoff As DradeTor.OnScreenKeyboard.TextBoxEx.TextBoxEx
+    Friend WithEvents lblTabletInfoBatteryCutoff As System.Windows.Forms.Label
+    Friend WithEvents txtoskTabletInfoBatteryCharging As DradeTor.OnScreenKeyboard.TextBoxEx.TextBoxEx
+    Friend WithEvents lblTabletInfoBatteryCharging As System.Windows.Forms.Label
+    Friend WithEvents txtoskTabletInfoBatteryConnected As DradeTor.OnScreenKeyboard.TextBoxEx.TextBoxEx
+    Friend WithEvents lblTabletInfoBatteryConnected As System.Windows.Forms.Label
+    Friend WithEvents tlpTabletInfo As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents txtoskTabletInfoInEmergency As DradeTor.OnScreenKeyboard.TextBoxEx.TextBoxEx
+    Friend WithEvents lblTabletInfoInEmergency As System.Windows.Forms.Label
+    Friend WithEvents tlpSettingsTimeoutCounterLimit As System.Windows.Forms.TableLayoutPanel
+    Friend WithEvents Col_EventDateTime As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Col_EventCategory As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Col_EventName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Col_EventSource As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Col_EventDescription As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents btnTestCommTablet As System.Windows.Forms.Button
+    Friend WithEvents picboxOlyTabletRX_LED As System.Windows.Forms.PictureBox
+    Friend WithEvents cboxOlyTabletBuzzerMode As System.Windows.Forms.ComboBox
+    Friend WithEvents cboxOlyTabletLedMode As System.Windows.Forms.ComboBox
+    Friend WithEvents ovlHomeTabletInfo As DradeTor.OverallValueLabel
+    Friend WithEvents txtoskTabletInfoFWversion As DradeTor.OnScreenKeyboard.TextBoxEx.TextBoxEx
+    Friend WithEvents lblTabletInfoFWversion As System.Windows.Forms.Label
+    Friend WithEvents lblLumDetailsFaultSign As System.Windows.Forms.Label
+    Friend WithEvents lblLumDetailsEmergencySign As System.Windows.Forms.Label
+    Friend WithEvents ovlNorwegianLang As DradeTor.OverallValueLabel
+    Friend WithEvents btnSystemTestLampTestCancel As System.Windows.Forms.Button
+    Friend WithEvents ovlSystemTestUIDsSentStatusCount As DradeTor.OverallValueLabel
+    Friend WithEvents ovlSystemTestAllStatusRXcount As DradeTor.OverallValueLabel
+    Friend WithEvents lblSystemTestUIDsSentStatus As System.Windows.Forms.Label
+    Friend WithEvents lbSystemTestUIDsSentStatus As ListBox
+    Friend WithEvents picboxAppLogo As System.Windows.Forms.PictureBox
+    Friend WithEvents pTitleBackground As System.Windows.Forms.Panel
+    Friend WithEvents txtoskTabletInfoBatVoltageDebug As DradeTor.OnScreenKeyboard.TextBoxEx.TextBoxEx
+    Friend WithEvents lblTabletInfoBatteryLevel As System.Windows.Forms.Label
+    Friend WithEvents txtoskTabletInfoBatteryLevel As DradeTor.OnScreenKeyboard.TextBoxEx.TextBoxEx
+End Class
+End Namespace

@@ -2,11 +2,15 @@ Option Strict On
 Option Explicit On
 
 
-Namespace App
-Partial Friend Class PipeApplication
+Namespace My
+Partial Friend Class MyApplication
     Inherits Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
 
 #Region "Utilities"
+
+    Protected Overrides Sub OnCreateMainForm()
+        Me.MainForm = Global.DradeTor.FrmMain
+    End Sub
 
     Public ReadOnly _server As New NamedPipeWrapper4.NamedPipeServer(Of String)(Support.AppStrings.a())
     Public _messageFromServer As String = String.Empty

@@ -1,0 +1,28 @@
+Imports System.Diagnostics
+Imports ClassLibC
+
+Public Class ClassLibCTests
+    Private ReadOnly ownName As String = Process.GetCurrentProcess().ProcessName
+
+    <Fact>
+    Public Sub GetMyCurrentProcess_MatchesPartOfARunningProcessName()
+        Assert.True(StaticFuncs.GetMyCurrentProcess(ownName.Substring(0, ownName.Length - 1)))
+        Assert.False(StaticFuncs.GetMyCurrentProcess(ownName.ToUpperInvariant() & "-none"))
+        Assert.False(StaticFuncs.GetMyCurrentProcess(""))
+        Assert.False(StaticFuncs.GetMyCurrentProcess(Nothing))
+    End Sub
+
+    <Fact>
+    Public Sub GetMyProcessesByName_NeedsTheExactName()
+        Assert.True(StaticFuncs.GetMyProcessesByName(ownName))
+        Assert.False(StaticFuncs.GetMyProcessesByName(ownName.Substring(0, ownName.Length - 1)))
+    End Sub
+
+    <Fact>
+    Public Sub KillMyProcessesByName_EndsTheNamedProcesses()
+        Dim sleeper = Process.Start(New ProcessStartInfo("sleep", "30") With {.UseShellExecute = False})
+        Assert.True(StaticFuncs.KillMyProcessesByName("sleep"))
+        Assert.True(sleeper.WaitForExit(5000))
+        Assert.True(StaticFuncs.KillMyProcessesByName("no-such-process-name"))
+    End Sub
+End Class

@@ -498,7 +498,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub RefreshLuminaireDetailsIfShown(ByVal lumin As WLessLuminaire)
         If tabLumDetails.InvokeRequired Then
-            tabLumDetails.Invoke(New RefreshDetailsDelegate(AddressOf RefreshLuminaireDetailsIfShown), New Object() {lumin})
+            tabLumDetails.Invoke(New UpdateLuminOnlineIfNeededDelegate(AddressOf RefreshLuminaireDetailsIfShown), New Object() {lumin})
 
         Else
             Try

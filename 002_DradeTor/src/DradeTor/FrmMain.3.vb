@@ -155,7 +155,7 @@ Partial Public Class FrmMain
         ' This is also called from the worker, so it marshals to the UI thread before touching
         ' controls.
         If Me.InvokeRequired Then
-            Me.Invoke(New LampTestResetDelegate(AddressOf ResetLampTestState))
+            Me.Invoke(New SimpleActionDelegate(AddressOf ResetLampTestState))
             Return
         End If
 
@@ -587,7 +587,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub StartStartPulseTimerSafe()
         If Me.InvokeRequired Then
-            Me.Invoke(New StartPulseDelegate(AddressOf StartStartPulseTimerSafe))
+            Me.Invoke(New SimpleActionDelegate(AddressOf StartStartPulseTimerSafe))
             Return
         End If
 
@@ -758,7 +758,7 @@ Partial Public Class FrmMain
 
     Private Sub ResetBatteryTestState()
         If Me.InvokeRequired Then
-            Me.Invoke(New BatteryTestResetDelegate(AddressOf ResetBatteryTestState))
+            Me.Invoke(New SimpleActionDelegate(AddressOf ResetBatteryTestState))
             Return
         End If
 

@@ -326,7 +326,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub FinishForcedEmergencyTest()
         If Me.InvokeRequired Then
-            Dim d As New ForcedEmergencyResetInvoker(AddressOf FinishForcedEmergencyTest)
+            Dim d As New SimpleActionDelegate(AddressOf FinishForcedEmergencyTest)
             Me.Invoke(d, New Object() {})
         Else
             tabSystemTest.Tag = Nothing
@@ -377,7 +377,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub RefreshOnUiThread()
         If Me.InvokeRequired Then
-            Dim d As New RefreshInvoker(AddressOf RefreshOnUiThread)
+            Dim d As New SimpleActionDelegate(AddressOf RefreshOnUiThread)
             Me.Invoke(d, New Object() {})
         Else
             StartStartPulseTimer()

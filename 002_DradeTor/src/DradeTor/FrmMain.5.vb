@@ -71,7 +71,7 @@ Partial Public Class FrmMain
         Next
         ' Rows are built only after filtering, in gateway order and then luminaire order.
         For Each lum As WLessLuminaire In returnListLums
-            returnList.Add(lum.CreateDgvRow)
+            returnList.Add(CreateLuminaireRow(lum))
         Next
         Return returnList
     End Function
@@ -375,7 +375,7 @@ Partial Public Class FrmMain
 
     Private Sub FlashInternalCommIndicator()
         If Me.InvokeRequired Then
-            Me.Invoke(New FlashIndicatorDelegate(AddressOf FlashInternalCommIndicator))
+            Me.Invoke(New SimpleActionDelegate(AddressOf FlashInternalCommIndicator))
             Exit Sub
         End If
         txtoskTabletInfoInternalComm.BackColor = Color.LimeGreen
@@ -404,7 +404,7 @@ Partial Public Class FrmMain
             ' CreateGateway adds UI state, so it runs on the UI thread. Detection may be raised on
             ' another thread.
             If Me.InvokeRequired Then
-                Me.Invoke(New NotRegisteredGatewayDetected_Handler_Delegate(AddressOf OnNotRegisteredGatewayDetected), gw_SerialNumber, conn_Type, gw_Alias, gw_ip_add, ver_number)
+                Me.Invoke(New NotRegisteredGatewayDetectedEventHandler(AddressOf OnNotRegisteredGatewayDetected), gw_SerialNumber, conn_Type, gw_Alias, gw_ip_add, ver_number)
             Else
                 ' CUInt throws on text that is not a number or does not fit an unsigned 32-bit
                 ' value. The Catch below reports that as a toast and in the errors log.

@@ -43,7 +43,7 @@ Partial Public Class FrmMain
                 ' Invoke is synchronous, so the reporting thread waits until the handler has run
                 ' on the UI thread. The grid, the label and the gateway lists are therefore only
                 ' touched from the UI thread.
-                Me.Invoke(New NotRegisteredLuminDetected_Handler_Delegate(AddressOf HandleDetectedDevice), cg, ch, ci, cj)
+                Me.Invoke(New NotRegisteredLuminDetectedEventHandler(AddressOf HandleDetectedDevice), cg, ch, ci, cj)
             Else
 
                 ' This check runs before any duplicate test, so a full gateway raises the toast on

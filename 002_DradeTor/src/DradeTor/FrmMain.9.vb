@@ -571,7 +571,7 @@ Handles DGVpoints.RowPostPaint
         ' Status updates can arrive off the UI thread. Invoke marshals the call to the grid's
         ' thread and blocks the caller until it finishes.
         If Me.DGVpoints.InvokeRequired Then
-            Me.DGVpoints.Invoke(New LuminaireRowUpdater(AddressOf UpdateLuminaireRowStatus), genLum)
+            Me.DGVpoints.Invoke(New UpdateLuminOnlineIfNeededDelegate(AddressOf UpdateLuminaireRowStatus), genLum)
             Return
         End If
 

@@ -1,0 +1,150 @@
+// Stand-in for the USB gateway devices that the FTDI driver library FTD2XX_NET (not served here)
+// would report: the devices named by the environment variable DRADETOR_FTDI_DEVICES
+// (serial numbers separated by commas; none when unset), each described "USBF".
+// The seam for a gateway stand-in: QueueReceive feeds bytes the program will read,
+// DataWritten reports what the program sends, Written keeps everything it wrote.
+using System;
+using System.Collections.Generic;
+using System.Linq;
+using System.Threading;
+
+namespace FTD2XX_NET
+{
+    public sealed class StandInDevice
+    {
+        public const string DevicesVariable = "DRADETOR_FTDI_DEVICES";
+
+        private static readonly List<StandInDevice> Known = new List<StandInDevice>();
+
+        private readonly object _lock = new object();
+        private readonly Queue<byte> _received = new Queue<byte>();
+        private readonly List<byte> _written = new List<byte>();
+        private EventWaitHandle _rxEvent;
+
+        /// <summary>Bytes the program wrote while the radio module runs its user code (gateway traffic).</summary>
+        public event Action<StandInDevice, byte[]> DataWritten;
+
+        private StandInDevice(string serialNumber, string comPort)
+        {
+            SerialNumber = serialNumber;
+            ComPort = comPort;
+        }
+
+        public string SerialNumber { get; }
+        public string Description { get { return "USBF"; } }
+        public string ComPort { get; }
+
+        /// <summary>True while the radio module is in configuration mode (after the config line went low, until 'X').</summary>
+        public bool ConfigMode { get; private set; }
+
+        internal int OpenCount { get; set; }
+
+        /// <summary>Every byte the program wrote, in order.</summary>
+        public byte[] Written
+        {
+            get { lock (_lock) return _written.ToArray(); }
+        }
+
+        /// <summary>The devices present now; re-reads the environment variable, keeping known devices.</summary>
+        public static IList<StandInDevice> All
+        {
+            get
+            {
+                string setting = Environment.GetEnvironmentVariable(DevicesVariable) ?? string.Empty;
+                var serials = setting.Split(',').Select(s => s.Trim()).Where(s => s.Length > 0).Distinct().ToList();
+                lock (Known)
+                {
+                    var present = new List<StandInDevice>();
+                    for (int i = 0; i < serials.Count; i++)
+                    {
+                        var device = Known.FirstOrDefault(d => d.SerialNumber == serials[i]);
+                        if (device == null)
+                        {
+                            device = new StandInDevice(serials[i], "COM" + (Known.Count + 3));
+                            Known.Add(device);
+                        }
+                        present.Add(device);
+                    }
+                    return present;
+                }
+            }
+        }
+
+        /// <summary>The present device with this serial number, or null.</summary>
+        public static StandInDevice Find(string serialNumber)
+        {
+            return All.FirstOrDefault(d => d.SerialNumber == serialNumber);
+        }
+
+        /// <summary>Queues bytes that the device sends to the program.</summary>
+        public void QueueReceive(params byte[] data)
+        {
+            EventWaitHandle rxEvent;
+            lock (_lock)
+            {
+                foreach (byte b in data) _received.Enqueue(b);
+                rxEvent = _rxEvent;
+            }
+            if (rxEvent != null && data.Length > 0) rxEvent.Set();
+        }
+
+        internal int Available
+        {
+            get { lock (_lock) return _received.Count; }
+        }
+
+        internal int Read(byte[] buffer, int count)
+        {
+            lock (_lock)
+            {
+                int n = 0;
+                while (n < count && n < buffer.Length && _received.Count > 0) buffer[n++] = _received.Dequeue();
+                return n;
+            }
+        }
+
+        internal void ClearReceived()
+        {
+            lock (_lock) _received.Clear();
+        }
+
+        internal void SetRxEvent(EventWaitHandle handle)
+        {
+            lock (_lock) _rxEvent = handle;
+        }
+
+        internal void Reset()
+        {
+            lock (_lock)
+            {
+                _received.Clear();
+                ConfigMode = false;
+            }
+        }
+
+        /// <summary>
+        /// CBUS bit-bang mode (0x20): the low nibble holds the pin levels. Bit 3 low pulls the
+        /// module's config line: the module restarts in configuration mode and prompts '>'.
+        /// </summary>
+        internal void SetBitMode(byte mask, byte mode)
+        {
+            if (mode != 0x20 || (mask & 0x08) != 0) return;
+            lock (_lock) ConfigMode = true;
+            QueueReceive((byte)'>');
+        }
+
+        /// <summary>In configuration mode a write that starts with 'X' starts the module's user code; other bytes are configuration.</summary>
+        internal void Write(byte[] data)
+        {
+            bool toGateway;
+            lock (_lock)
+            {
+                _written.AddRange(data);
+                toGateway = !ConfigMode;
+                if (ConfigMode && data.Length > 0 && data[0] == (byte)'X') ConfigMode = false;
+            }
+            var handler = DataWritten;
+            if (toGateway && handler != null) handler(this, data);
+        }
+    }
+}

@@ -33,6 +33,7 @@ namespace FTD2XX_NET
         private const uint PurgeRx = 1;
         private const uint EventRxChar = 1;
 
+        // Read into a local before use: the reader threads may meet a Close from the UI thread.
         private StandInDevice _device;
 
         public bool IsOpen
@@ -73,39 +74,42 @@ namespace FTD2XX_NET
 
         public FT_STATUS Close()
         {
-            StandInDevice device = _device;
+            StandInDevice device = Interlocked.Exchange(ref _device, null);
             if (device == null) return FT_STATUS.FT_OTHER_ERROR;
-            _device = null;
             lock (device) device.OpenCount--;
             return FT_STATUS.FT_OK;
         }
 
         public FT_STATUS GetCOMPort(ref string comPortName)
         {
-            if (_device == null) return FT_STATUS.FT_OTHER_ERROR;
-            comPortName = _device.ComPort;
+            StandInDevice device = _device;
+            if (device == null) return FT_STATUS.FT_OTHER_ERROR;
+            comPortName = device.ComPort;
             return FT_STATUS.FT_OK;
         }
 
         public FT_STATUS GetSerialNumber(ref string serialNumber)
         {
-            if (_device == null) return FT_STATUS.FT_OTHER_ERROR;
-            serialNumber = _device.SerialNumber;
+            StandInDevice device = _device;
+            if (device == null) return FT_STATUS.FT_OTHER_ERROR;
+            serialNumber = device.SerialNumber;
             return FT_STATUS.FT_OK;
         }
 
         public FT_STATUS ResetDevice()
         {
-            if (_device == null) return FT_STATUS.FT_OTHER_ERROR;
-            _device.Reset();
+            StandInDevice device = _device;
+            if (device == null) return FT_STATUS.FT_OTHER_ERROR;
+            device.Reset();
             return FT_STATUS.FT_OK;
         }
 
         /// <summary>Bit 1 drops the bytes waiting to be read; nothing waits to be sent.</summary>
         public FT_STATUS Purge(uint purgemask)
         {
-            if (_device == null) return FT_STATUS.FT_OTHER_ERROR;
-            if ((purgemask & PurgeRx) != 0) _device.ClearReceived();
+            StandInDevice device = _device;
+            if (device == null) return FT_STATUS.FT_OTHER_ERROR;
+            if ((purgemask & PurgeRx) != 0) device.ClearReceived();
             return FT_STATUS.FT_OK;
         }
 
@@ -121,23 +125,26 @@ namespace FTD2XX_NET
 
         public FT_STATUS SetBitMode(byte ucMask, byte ucBitMode)
         {
-            if (_device == null) return FT_STATUS.FT_OTHER_ERROR;
-            _device.SetBitMode(ucMask, ucBitMode);
+            StandInDevice device = _device;
+            if (device == null) return FT_STATUS.FT_OTHER_ERROR;
+            device.SetBitMode(ucMask, ucBitMode);
             return FT_STATUS.FT_OK;
         }
 
         /// <summary>The handle is set whenever bytes arrive to be read.</summary>
         public FT_STATUS SetEventNotification(uint eventmask, EventWaitHandle eventhandle)
         {
-            if (_device == null) return FT_STATUS.FT_OTHER_ERROR;
-            _device.SetRxEvent((eventmask & EventRxChar) != 0 ? eventhandle : null);
+            StandInDevice device = _device;
+            if (device == null) return FT_STATUS.FT_OTHER_ERROR;
+            device.SetRxEvent((eventmask & EventRxChar) != 0 ? eventhandle : null);
             return FT_STATUS.FT_OK;
         }
 
         public FT_STATUS GetRxBytesAvailable(ref uint RxQueue)
         {
-            if (_device == null) return FT_STATUS.FT_OTHER_ERROR;
-            RxQueue = (uint)_device.Available;
+            StandInDevice device = _device;
+            if (device == null) return FT_STATUS.FT_OTHER_ERROR;
+            RxQueue = (uint)device.Available;
             return FT_STATUS.FT_OK;
         }
 
@@ -145,19 +152,21 @@ namespace FTD2XX_NET
         public FT_STATUS Read(byte[] dataBuffer, uint numBytesToRead, ref uint numBytesRead)
         {
             numBytesRead = 0;
-            if (_device == null || dataBuffer == null) return FT_STATUS.FT_OTHER_ERROR;
-            numBytesRead = (uint)_device.Read(dataBuffer, (int)numBytesToRead);
+            StandInDevice device = _device;
+            if (device == null || dataBuffer == null) return FT_STATUS.FT_OTHER_ERROR;
+            numBytesRead = (uint)device.Read(dataBuffer, (int)numBytesToRead);
             return FT_STATUS.FT_OK;
         }
 
         public FT_STATUS Write(byte[] dataBuffer, int numBytesToWrite, ref uint numBytesWritten)
         {
             numBytesWritten = 0;
-            if (_device == null || dataBuffer == null || numBytesToWrite < 0 || numBytesToWrite > dataBuffer.Length)
+            StandInDevice device = _device;
+            if (device == null || dataBuffer == null || numBytesToWrite < 0 || numBytesToWrite > dataBuffer.Length)
                 return FT_STATUS.FT_OTHER_ERROR;
             var data = new byte[numBytesToWrite];
             System.Array.Copy(dataBuffer, data, numBytesToWrite);
-            _device.Write(data);
+            device.Write(data);
             numBytesWritten = (uint)numBytesToWrite;
             return FT_STATUS.FT_OK;
         }

@@ -526,7 +526,6 @@ Partial Public Class FrmMain
         ApplyInsertPoint(False)
     End Sub
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer
 
 #End Region
 

@@ -6,7 +6,6 @@ Namespace DradeTor
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal process As IntPtr, ByVal minimumWorkingSetSize As Integer, ByVal maximumWorkingSetSize As Integer) As Integer
 
     ''' <summary>
     ''' Saves the InsertPoint tab. If Tag holds a device, that device is edited in place. Otherwise

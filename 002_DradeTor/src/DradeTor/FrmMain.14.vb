@@ -15,7 +15,6 @@ Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
     'ALLOWS TO REDUCE USED RAM MEMORY
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer
 
     Private Sub OnOpenFileClick(sender As Object, e As EventArgs) Handles ovlFileOpen.Click
 

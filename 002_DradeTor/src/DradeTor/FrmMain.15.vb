@@ -16,7 +16,6 @@ Partial Public Class FrmMain
 #Region "P/INVOKE"
 
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal process As IntPtr, ByVal minimumWorkingSetSize As Integer, ByVal maximumWorkingSetSize As Integer) As Integer
 
 #End Region
 #Region "TAB ALL COMMANDS"

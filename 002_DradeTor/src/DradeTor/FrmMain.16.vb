@@ -16,7 +16,6 @@ Namespace DradeTor
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal process As IntPtr, ByVal minimumWorkingSetSize As Integer, ByVal maximumWorkingSetSize As Integer) As Integer
 
 #Region " ALL COMMANDS "
 

@@ -10,7 +10,6 @@ Namespace DradeTor
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer
 
     Private Function CheckGatewayRegistration(ByVal deviceUID As String, ByVal connType As GatewayConnType) As Boolean
 

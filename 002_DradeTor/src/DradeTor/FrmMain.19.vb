@@ -29,7 +29,6 @@ Partial Public Class FrmMain
   ''' Win32 call taking a process handle and minimum and maximum working-set sizes. The Integer
   ''' parameters limit the sizes to 32-bit values.
   ''' </summary>
-  Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer
 
 #End Region
 

@@ -31,10 +31,8 @@ Partial Public Class FrmMain
 
 #Region "ClassVariables"
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal process As IntPtr, ByVal minimumWorkingSetSize As Integer, ByVal maximumWorkingSetSize As Integer) As Integer
 
 #Region "FTDI module"
-    Const WM_DEVICECHANGE As Integer = &H219
 #End Region
 
 #End Region

@@ -11,8 +11,6 @@ Namespace DradeTor
 Partial Public Class FrmMain
     Inherits Form
 
-    <DllImport("kernel32.dll", EntryPoint:="SetProcessWorkingSetSize", SetLastError:=True, CharSet:=CharSet.Ansi, ExactSpelling:=True)>
-    Private Shared Function SetProcessWorkingSetSize(ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer : End Function
 
     ' Comments: For USB ports
 

@@ -23,7 +23,6 @@ Partial Public Class FrmMain
 #End Region
 
     Private currentpage As Int16 = 1
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer
 
 #Region "Private - Variables"
     Private GeneralFTDI As New FTDI

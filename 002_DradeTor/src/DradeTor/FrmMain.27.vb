@@ -20,7 +20,6 @@ Partial Public Class FrmMain
 
 #End Region
 #Region "Compatibility Functions"
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Int32
 #End Region
 
     ''' <summary>

@@ -8,9 +8,6 @@ Namespace DradeTor
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    <System.Runtime.InteropServices.DllImport("kernel32.dll", EntryPoint:="SetProcessWorkingSetSize", SetLastError:=True, CharSet:=System.Runtime.InteropServices.CharSet.Ansi, ExactSpelling:=True)>
-    Private Shared Function SetProcessWorkingSetSize(ByVal processHandle As IntPtr, ByVal minimumWorkingSetSize As Int32, ByVal maximumWorkingSetSize As Int32) As Int32
-    End Function
 
 #Region " Configuration Forced Emergency"
     Private Sub RequestSystemTest(ByVal current_command As GenDef.Command)

@@ -39,8 +39,6 @@ Partial Public Class FrmMain
     End Enum
 
     Private Delegate Sub TabletStatusDelegate(ByVal status As EvralorTabletManager.EvralorTabletStatus)
-    Private Delegate Sub RefreshActionDelegate()
-    Private Delegate Sub ColorDelegate(ByVal conStatus As Color)
     Private Delegate Sub CompletionDelegate()
     Private Delegate Sub ExtenderDelegate(ByVal extender As Extender)
     Private Delegate Sub AddExtenderInvoker(ByVal gateway As Gateway, ByVal extender As Extender, ByVal online As Boolean)

@@ -26,7 +26,6 @@ Partial Public Class FrmMain
 #Region "Auxiliary Form Procedures"
 
     'To Optimize Memory Usage, Set Working Size to minimum
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" Alias "SetProcessWorkingSetSize" (ByVal p0 As System.IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer
 
 #End Region
 

@@ -56,7 +56,6 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Property SecondsLampStillInForcedEmergency As UInt16
     Private Property SystemForcedEmergencyTaskCancellationToken As CancellationTokenSource
-    Private Property SystemShutdownOnTabletCutOffWorker As BackgroundWorker
 
     Private ReadOnly Property RX_pulse_Locked As Image
         Get
@@ -510,7 +509,6 @@ Partial Public Class FrmMain
         SaveMemory()
     End Sub
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal size As Integer, ByVal size2 As Integer) As Integer
 
     Public Function SaveMemory() As Integer
         ' Passing -1 for both sizes asks Windows to trim the process working set. A nonzero result

@@ -55,7 +55,7 @@ Namespace App
         
         Friend Shared ReadOnly Property AppConfigFileExt() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.b(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.AppConfigFileExtKey(), resourceCulture)
             End Get
         End Property
         
@@ -67,7 +67,7 @@ Namespace App
         
         Friend Shared ReadOnly Property AppEventsFileExt() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.c(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.AppEventsFileExtKey(), resourceCulture)
             End Get
         End Property
         
@@ -79,7 +79,7 @@ Namespace App
         
         Friend Shared ReadOnly Property AppFilesDir() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.d(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.AppFilesDirKey(), resourceCulture)
             End Get
         End Property
         
@@ -91,7 +91,7 @@ Namespace App
         
         Friend Shared ReadOnly Property AppName() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.e(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.AppNameKey(), resourceCulture)
             End Get
         End Property
         
@@ -103,7 +103,7 @@ Namespace App
         
         Friend Shared ReadOnly Property AppPersistentStatusFilesFilter() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.f(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.AppPersistentStatusFilesFilterKey(), resourceCulture)
             End Get
         End Property
         
@@ -115,7 +115,7 @@ Namespace App
         
         Friend Shared ReadOnly Property DefaultAdminPassword() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.g(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.DefaultAdminPasswordKey(), resourceCulture)
             End Get
         End Property
         
@@ -127,7 +127,7 @@ Namespace App
         
         Friend Shared ReadOnly Property Extender_Model_Name() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.h(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.Extender_Model_NameKey(), resourceCulture)
             End Get
         End Property
         
@@ -139,7 +139,7 @@ Namespace App
         
         Friend Shared ReadOnly Property IP_Wlan_Gateway_Model_Name() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.i(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.IP_Wlan_Gateway_Model_NameKey(), resourceCulture)
             End Get
         End Property
         
@@ -151,7 +151,7 @@ Namespace App
         
         Friend Shared ReadOnly Property USB_Gateway_Model_Name() As String
             Get
-                Return ResourceManager.GetString(Support.AppStrings.j(), resourceCulture)
+                Return ResourceManager.GetString(Support.AppStrings.USB_Gateway_Model_NameKey(), resourceCulture)
             End Get
         End Property
     End Class

@@ -301,7 +301,7 @@ Partial Module EventTextMapper
             Dim DGVrow As New DataGridViewRow
             DGVrow.CreateCells(FrmMain.DGVgateways)
             DGVrow.Cells.Item(FrmMain.Col_GatewayName.Index).Value = i.Name
-            If i.ConnType = GenDef.Protocol.FTDI Then
+            If i.ConnType = GenDef.GatewayConnType.FTDI Then
                 DGVrow.Cells.Item(FrmMain.Col_GatewayIPSerial.Index).Value = i.FTDI_Serial
             Else
                 DGVrow.Cells.Item(FrmMain.Col_GatewayIPSerial.Index).Value = i.IP
@@ -340,7 +340,7 @@ Partial Module EventTextMapper
                 Dim newModel As New LuminaireModel
                 ' Find returns Nothing when no model has this name; the device then keeps the
                 ' Model it already had. The New instance is always overwritten.
-                newModel = LumModels.Find(Function(lm) lm.Name = itm.ModelName)
+                newModel = LumModels.Find(Function(lm) lm.Code = itm.Model?.Code)
                 If Not newModel Is Nothing Then
                     itm.Model = newModel
                 End If
@@ -355,7 +355,7 @@ Partial Module EventTextMapper
                 itm.ResetDebounceCounters()
 
                 Dim newModel As New ExtenderModel
-                newModel = ExtenderModels.Find(Function(em) em.Name = itm.ModelName)
+                newModel = ExtenderModels.Find(Function(em) em.Code = itm.Model?.Code)
                 If Not newModel Is Nothing Then
                     itm.Model = newModel
                 End If
@@ -368,7 +368,7 @@ Partial Module EventTextMapper
                 itm.EventsCounter = 0
 
                 Dim newModel As New WirelessIOModel
-                newModel = WirelessIOModels.Find(Function(em) em.Name = itm.ModelName)
+                newModel = WirelessIOModels.Find(Function(em) em.Code = itm.Model?.Code)
 
                 If Not newModel Is Nothing Then
                     itm.Model = newModel

@@ -41,6 +41,27 @@ Public Class EvralorTabletManager
         End Set
     End Property
 
+    ''' <summary>
+    ''' Buzzer modes of the maintenance tab, in the low nibble (GenDef.TabletBuzzerMode).
+    ''' </summary>
+    Public Enum OlyTabletBuzzerMode2 As Byte
+        OFF = GenDef.TabletBuzzerMode.BuzzerOff
+        BEEP = GenDef.TabletBuzzerMode.Beep1PerSec
+        BEEP_R = GenDef.TabletBuzzerMode.Beep3PerSec
+        BEEP_F = GenDef.TabletBuzzerMode.Beep5PerSec
+        BUZZ = GenDef.TabletBuzzerMode.BeepContinuous
+    End Enum
+
+    ''' <summary>
+    ''' LED modes of the maintenance tab, in the high nibble (GenDef.TabletLedMode).
+    ''' </summary>
+    Public Enum OlyTabletLedMode2 As Byte
+        OFF = GenDef.TabletLedMode.LedOff
+        GRN = GenDef.TabletLedMode.LedOn
+        ORG = GenDef.TabletLedMode.LedBlinkFast
+        R = GenDef.TabletLedMode.LedBlinkSlow
+    End Enum
+
     Private Const _BAT_VOLTAGE_UBOUND As Double = 6.25
     Private Const _BAT_VOLTAGE_LBOUND As Double = 5.5
 

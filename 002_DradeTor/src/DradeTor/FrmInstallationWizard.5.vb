@@ -328,7 +328,7 @@ Partial Public Class frmInstallationWizard
 
             ' Over LAN the gateway restarts and drops the TCP connection. The worker waits 20 s
             ' plus 5 s in total before asking for a status report.
-            If NewConfigUpdateGW.ConnType = [ConnTypeEnum].LAN Then
+            If NewConfigUpdateGW.ConnType = GenDef.GatewayConnType.IP Then
 
                 'After the GW restarts itself, it will close the current TCP connection with GFX, and the LAN connection between GFX and GW
                 'will be restarted...
@@ -390,7 +390,7 @@ Partial Public Class frmInstallationWizard
             Loop
 
 
-            If NewConfigUpdateGW.ConnType = [ConnTypeEnum].LAN Then
+            If NewConfigUpdateGW.ConnType = GenDef.GatewayConnType.IP Then
                 'Ask GW for a status report
                 'While the GW reference in memory will remain the same, what will change is...
                 ' the i/o Lan module ip, tcp_port, dns server ip, gateway ip...

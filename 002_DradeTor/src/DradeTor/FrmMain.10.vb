@@ -435,7 +435,7 @@ Partial Public Class FrmMain
         Dim lumin As WLessLuminaire = TryCast(DGVLumDetails.Tag, WLessLuminaire)
         If lumin IsNot Nothing Then
             SendCommand(btnLumDetailsRequestStatusCmd,
-                        GenDef.Command.CMD_REQUEST_STATUS, lumin.Address.ToString(Address_format), SetAllModulesAddress,
+                        GenDef.Command._REQUEST_STATUS, lumin.Address.ToString(Address_format), SetAllModulesAddress,
                         True, GenDef.ModuleCommand._DO_NOTHING,
                         0, 0, 0UI, 0UI, 0UI, 0)
         End If
@@ -558,7 +558,7 @@ Partial Public Class FrmMain
     Private Sub ApplyFloorPlanLayoutForUserLevel()
         ' hide container of buttons if not ADMIN
 
-        If MasterPanel1.UserLevel = UserLevels.Level_2_Admin Then
+        If MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin Then
             dbpFloorPlansAdminToolsContainer.Visible = True
             dbpFloorPlansContainer.Location = New Point(15, 138)
             dbpFloorPlansContainer.Size = New Size(830, 355)

@@ -874,7 +874,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ConfigureGatewayListView()
-        If EventTextMapper.MasterPanel1.UserLevel = GenDef.UserLevel.Admin Then
+        If EventTextMapper.MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin Then
             Me.dbpGatewaysAdminTools.Visible = True
             ' Admin tools take the top of the tab. The list starts at y 138 and ends at 493,
             ' compared with 11 and 483 without them.

@@ -82,7 +82,7 @@ Partial Public Class FrmMain
                                     If connType = GatewayConnType.USB Then
                                         ' String comparisons with = in this file follow Option
                                         ' Compare Text, so the port or IP match ignores case.
-                                        TmpGw = MasterPanel1.Gateways.Find(Function(p1) p1.UsbSerialPort = comPortOrIP)
+                                        TmpGw = MasterPanel1.Gateways.Find(Function(p1) p1.FTDI_Serial = comPortOrIP)
                                     Else
                                         TmpGw = MasterPanel1.Gateways.Find(Function(p2) p2.IP = comPortOrIP)
                                     End If
@@ -239,7 +239,7 @@ Partial Public Class FrmMain
                                 Dim TmpGw As Gateway
                                 IncrementStatusCount()
                                 If connType = GatewayConnType.USB Then
-                                    TmpGw = MasterPanel1.Gateways.Find(Function(p) p.UsbSerialPort = comPortOrIP)
+                                    TmpGw = MasterPanel1.Gateways.Find(Function(p) p.FTDI_Serial = comPortOrIP)
                                 Else
                                     TmpGw = MasterPanel1.Gateways.Find(Function(p) p.IP = comPortOrIP)
                                 End If
@@ -356,7 +356,7 @@ Partial Public Class FrmMain
                                 Dim TmpGw As Gateway
                                 IncrementStatusCount()
                                 If connType = GatewayConnType.USB Then
-                                    TmpGw = MasterPanel1.Gateways.Find(Function(p) p.UsbSerialPort = comPortOrIP)
+                                    TmpGw = MasterPanel1.Gateways.Find(Function(p) p.FTDI_Serial = comPortOrIP)
                                 Else
                                     TmpGw = MasterPanel1.Gateways.Find(Function(p) p.IP = comPortOrIP)
                                 End If

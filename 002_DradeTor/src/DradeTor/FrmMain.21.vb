@@ -131,7 +131,7 @@ Partial Public Class FrmMain
                         Dim toastMsg = lightMsg.PadLeft(16 + lightMsg.Length, " ")
 
                         ' Under Option Compare Text, string comparisons in this file ignore case.
-                        Dim index = EventTextMapper.MasterPanel1.Gateways.FindIndex(Function(c) c.ID = strSerial)
+                        Dim index = EventTextMapper.MasterPanel1.Gateways.FindIndex(Function(c) c.FTDI_Serial = strSerial)
 
                         If index > -1 Then
                             ' Resetting TimeoutCounter marks the gateway as heard from.
@@ -281,7 +281,7 @@ Partial Public Class FrmMain
                         Dim ToasterMessage = Messages.LOG_RECEIVED & OriginalMessage
                         ToasterMessage = ToasterMessage.PadLeft(16 + ToasterMessage.Length, " ")
 
-                        Dim index = EventTextMapper.MasterPanel1.Gateways.FindIndex(Function(c) c.ID = strSerial)
+                        Dim index = EventTextMapper.MasterPanel1.Gateways.FindIndex(Function(c) c.FTDI_Serial = strSerial)
                         If index > -1 Then
 
                             EventTextMapper.MasterPanel1.Gateways.Item(index).TimeoutCounter = 0
@@ -329,7 +329,7 @@ Partial Public Class FrmMain
     Sub InitializeFaultsView()
 
         ' Only power users see the register buttons.
-        If EventTextMapper.MasterPanel1.UserLevel = UserLevelType.Power_User Then
+        If EventTextMapper.MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin Then
             btnAllFaultsRegisterGateway.Visible = True
             btnAllFaultsRegisterLuminaire.Visible = True
 
@@ -442,33 +442,33 @@ Partial Public Class FrmMain
                 If lum.Status IsNot Nothing Then
 
                     If lum.Status.Lamp_Fault Then
-                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.LAMP_FAULT, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.LAMP_FAULT_, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                     If lum.Status.Charger_Fault Then
-                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.CHARGER_FAULT, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.CHARGER, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                     If lum.Status.Battery_Capacity_Fault Then
-                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.BATTERY_CAPACITY_FAULT, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.BATTERY_CAPACITY_, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                     If lum.Status.BATTERY_FAULT Then
-                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.BATTERY_FAULT, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.BATTERY, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                     If lum.Status.SPI_Comm_Error Then
-                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.SPI_COMM_ERROR, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.LUMINARY_COMMUNICATION_WITH_ADAPTOR, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                     If lum.Status.Has_Wrong_Luminaire_Type Then
-                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.WRONG_LUMINAIRE_TYPE, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.WRONG_LUMINARY, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                     ' A low RSSI counts only if ReportLowRssiAsFault allows it, and is judged
                     ' against LowRssiLimit.
                     If lum.Status.IsRssiLevelLow(EventTextMapper.MasterPanel1.Settings.ReportLowRssiAsFault, EventTextMapper.MasterPanel1.Settings.LowRssiLimit) Then
-                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.LOW_RSSI_LEVEL, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(lum.Address, lum.Name, GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.LOW_RSSI, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                 End If
@@ -492,11 +492,11 @@ Partial Public Class FrmMain
                 If ext.Status IsNot Nothing Then
 
                     If ext.Status.SPI_Comm_Error Then
-                        faults.Add(New Fault(ext.Address, ext.Name, GenDef.eventSource.SOURCE_EXTENDER, GenDef.eventDescription.SPI_COMM_ERROR, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(ext.Address, ext.Name, GenDef.eventSource.SOURCE_EXTENDER, GenDef.eventDescription.LUMINARY_COMMUNICATION_WITH_ADAPTOR, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                     If ext.Status.IsRssiLevelLow(EventTextMapper.MasterPanel1.Settings.ReportLowRssiAsFault, EventTextMapper.MasterPanel1.Settings.LowRssiLimit) Then
-                        faults.Add(New Fault(ext.Address, ext.Name, GenDef.eventSource.SOURCE_EXTENDER, GenDef.eventDescription.LOW_RSSI_LEVEL, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                        faults.Add(New Fault(ext.Address, ext.Name, GenDef.eventSource.SOURCE_EXTENDER, GenDef.eventDescription.LOW_RSSI, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                     End If
 
                 End If
@@ -518,7 +518,7 @@ Partial Public Class FrmMain
                 End If
 
                 If wio.Status IsNot Nothing AndAlso wio.Status.IsRssiLevelLow(EventTextMapper.MasterPanel1.Settings.ReportLowRssiAsFault, EventTextMapper.MasterPanel1.Settings.LowRssiLimit) Then
-                    faults.Add(New Fault(wio.Address, wio.Name, GenDef.eventSource.SOURCE_WIRELESS_IO, GenDef.eventDescription.LOW_RSSI_LEVEL, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
+                    faults.Add(New Fault(wio.Address, wio.Name, GenDef.eventSource.SOURCE_WIRELESS_IO, GenDef.eventDescription.LOW_RSSI, gw.Uid.ToString(Messages.UID_HEX_FORMAT).ToUpper()))
                 End If
 
             Next
@@ -656,7 +656,7 @@ Partial Public Class FrmMain
             If registeredGateways.Count <= 0 Then
 
                 tmrPerformScheduledTests.Stop()
-                RequestSystemTest(GenDef.Command.CMD_ILLUMINATION_MANUAL_FUNCTIONAL_TEST_REMOTE)
+                RequestSystemTest(GenDef.Command._START_LAMP_TEST)
 
             Else
                 AddSourcedEvent(GenDef.eventCategoryType.INFO, Messages.LOG_SYSTEM, Messages.LOG_SYSTEM, GenDef.eventSource.SOURCE_SYSTEM, GenDef.eventDescription.LAMP_TEST_POSTPONED_DUE_TO_BATTERY_TEST_RUNNING)
@@ -678,7 +678,7 @@ Partial Public Class FrmMain
                                     ' The schedule timer is stopped before the test request, and
                                     ' nothing in this method starts it again.
                                     tmrPerformScheduledTests.Stop()
-                                    RequestSystemTest(GenDef.Command.CMD_BATTERY_CAPACITY_MANUAL_FUNCTIONAL_TEST_REMOTE)
+                                    RequestSystemTest(GenDef.Command._START_BATTERY_TEST)
 
                                 End If
                             End If
@@ -697,7 +697,7 @@ Partial Public Class FrmMain
 
                                 If tabSystemTest.Tag = Nothing Then
                                     tmrPerformScheduledTests.Stop()
-                                    RequestSystemTest(GenDef.Command.CMD_BATTERY_CAPACITY_MANUAL_FUNCTIONAL_TEST_REMOTE)
+                                    RequestSystemTest(GenDef.Command._START_BATTERY_TEST)
 
                                 End If
                             End If

@@ -111,7 +111,7 @@ Partial Public Class FrmMain
                                     ' never addressed singly.
                                     If luminaire.Registered AndAlso luminaire.Status IsNot Nothing AndAlso (Not luminaire.Status.Battery_Test_Running And Not luminaire.Status.Lamp_Test_Running) Then
                                         If State.ActiveCommand = GenDef.Command._START_LAMP_TEST Then
-                                            State.Owner.SendCommand(State.Owner.ovlAllCommandsStartLampTest, GenDef.Command._START_LIGHT_TEST, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
+                                            State.Owner.SendCommand(State.Owner.ovlAllCommandsStartLampTest, GenDef.Command._START_LAMP_TEST, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
                                             App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCd & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
 
@@ -252,7 +252,7 @@ Partial Public Class FrmMain
                                     ' The stop phase inverts the filter, so only fixtures still
                                     ' running a test get a stop command.
                                     If luminaire.Registered AndAlso luminaire.Status IsNot Nothing AndAlso (luminaire.Status.Battery_Test_Running Or luminaire.Status.Lamp_Test_Running) Then
-                                        State.Owner.SendCommand(State.Owner.ovlAllCommandsStopTest, GenDef.Command._STOP_LIGHT_TEST, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
+                                        State.Owner.SendCommand(State.Owner.ovlAllCommandsStopTest, GenDef.Command._STOP_TEST, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
                                         App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCg & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
 

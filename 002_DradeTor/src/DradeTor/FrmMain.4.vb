@@ -422,7 +422,7 @@ Partial Public Class FrmMain
             If parentGway.ConnType = GenDef.GatewayConnType.IP Then
                 actionText = String.Format(MultiLanguage.InterfaceText.FormTextGatewayIPConnected, EventTextMapper.editGatewayTitleText, parentGway.Name, parentGway.IP, parentGway.Get_RT_status_Current_SID.ToString(MultiLanguage.InterfaceText.IntegerNumberFormat), parentGway.Get_RT_status_Current_RFChannel)
                 txtoskInsertGatewayIP.Text = parentGway.IP
-            ElseIf parentGway.ConnType = GenDef.GatewayConnType.FT Then
+            ElseIf parentGway.ConnType = GenDef.GatewayConnType.FTDI Then
                 actionText = String.Format(MultiLanguage.InterfaceText.FormTextGatewayFTConnected, EventTextMapper.editGatewayTitleText, parentGway.Name, parentGway.FTDI_Serial, parentGway.Get_RT_status_Current_SID.ToString(MultiLanguage.InterfaceText.IntegerNumberFormat), parentGway.Get_RT_status_Current_RFChannel)
                 txtoskInsertGatewayFTSerialNumber.Text = parentGway.FTDI_Serial
             End If
@@ -490,7 +490,7 @@ Partial Public Class FrmMain
             ' The parent is the first gateway whose list holds a luminaire with the same UID.
             Dim parentGway As Gateway = Nothing
             For Each gway In MasterPanel1.Gateways
-                If gway.WLessLuminairies.Find(Function(possibleLum) possibleLum.UID = newLum.UID) IsNot Nothing Then
+                If gway.WLessLuminairies.Find(Function(possibleLum) possibleLum.Address = newLum.Address) IsNot Nothing Then
                     parentGway = gway
                     Exit For
                 End If
@@ -555,7 +555,7 @@ Partial Public Class FrmMain
 
             Dim parentGway As Gateway = Nothing
             For Each gway In MasterPanel1.Gateways
-                If gway.Extenders.Find(Function(possibleExtender) possibleExtender.UID = newXtend.UID) IsNot Nothing Then
+                If gway.Extenders.Find(Function(possibleExtender) possibleExtender.Address = newXtend.Address) IsNot Nothing Then
                     parentGway = gway
                     Exit For
                 End If
@@ -611,7 +611,7 @@ Partial Public Class FrmMain
 
             Dim parentGway As Gateway = Nothing
             For Each gway In MasterPanel1.Gateways
-                If gway.WirelessIOs.Find(Function(possibleExtender) possibleExtender.UID = newWirelessIO.UID) IsNot Nothing Then
+                If gway.WirelessIOs.Find(Function(possibleExtender) possibleExtender.Address = newWirelessIO.Address) IsNot Nothing Then
                     parentGway = gway
                     Exit For
                 End If

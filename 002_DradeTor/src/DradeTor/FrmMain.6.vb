@@ -97,7 +97,7 @@ Partial Public Class FrmMain
                             tmpExtender.Registered = True
                             ' Find returns Nothing if no model has this product code. The grid
                             ' cell below reads Model with ?. so the row is still added.
-                            tmpExtender.Model = EventTextMapper.ExtenderModels.Find(Function(gt) gt.Product_Code = "M41RF22A")
+                            tmpExtender.Model = EventTextMapper.ExtenderModels.Find(Function(gt) gt.Code = "M41RF22A")
                             AddExtenderToGateway(cg, tmpExtender, False)
 
                             Dim newRow As New DataGridViewRow()
@@ -292,12 +292,12 @@ Partial Public Class FrmMain
                             tmpExtender.Address = ch
                             tmpExtender.Name = ch.ToString(JustValuesAddressFormat)
                             tmpExtender.Registered = False
-                            tmpExtender.Model = EventTextMapper.ExtenderModels.Find(Function(gt) gt.Product_Code = "M41RF22A")
+                            tmpExtender.Model = EventTextMapper.ExtenderModels.Find(Function(gt) gt.Code = "M41RF22A")
 
                             Dim newDev_ext_model As New ExtenderModel
                             ' The default extender model replaces the fixed one only when a model
                             ' with that product code exists. Otherwise the fixed one stays.
-                            newDev_ext_model = EventTextMapper.ExtenderModels.Find(Function(ex) ex.Product_Code = c_DEFAULT_NEW_EXTENDER)
+                            newDev_ext_model = EventTextMapper.ExtenderModels.Find(Function(ex) ex.Code = c_DEFAULT_NEW_EXTENDER)
                             If newDev_ext_model IsNot Nothing Then
                                 tmpExtender.Model = newDev_ext_model
                             End If

@@ -321,7 +321,7 @@ Namespace DradeTor
         Private Sub UpdateHomeOverviewVisibility()
             ' Only full access shows the file actions and other options; every other level hides
             ' both.
-            If MasterPanel1.UserLevel = MasterPanel.UserLevels.FullAccess Then
+            If MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin Then
                 ovlHomeShowFileActionsTab.Visible = True
                 ovlHomeOtherOptions.Visible = True
 

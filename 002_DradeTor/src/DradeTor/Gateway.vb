@@ -17,6 +17,24 @@ Namespace DradeTor
     <JsonConfigAttrib(), JsonPersistenceAttrib()> Public Property Sid() As UInteger = 1
     <JsonConfigAttrib()> Public Property Uid() As UInteger
     <JsonConfigAttrib()> Public Property Registered() As Boolean
+    ''' <summary>
+    ''' A gateway marked deleted is dropped when the project file is loaded.
+    ''' </summary>
+    <JsonConfigAttrib()> Public Property Deleted() As Boolean
+    ''' <summary>
+    ''' The IP of a gateway that needs none (USB).
+    ''' </summary>
+    Public Const Not_Needed As String = ""
+    ''' <summary>
+    ''' The identity the receive paths look a gateway up by: the IP for a network gateway, the
+    ''' FTDI serial number otherwise, right-aligned in 15 characters.
+    ''' </summary>
+    Public ReadOnly Property DeviceSerialNumber() As String
+        Get
+            If ConnType = GenDef.GatewayConnType.IP Then Return If(IP, "").PadLeft(15, " "c)
+            Return If(FTDI_Serial, "").PadLeft(15, " "c)
+        End Get
+    End Property
 
     <JsonConfigAttrib(), JsonPersistenceAttrib()> Public Property RFChannel() As UInteger = 13
     <JsonConfigAttrib()> Public Property Model() As GatewayModel

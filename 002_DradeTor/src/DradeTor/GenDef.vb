@@ -26,6 +26,10 @@ Public Module GenDef
         _FORCED_EMERGENCY = &H31
         _CLOSE_LAMP = &H40
         _INIHIBIT_LUMINARY = &H81
+        ' Node commands of the program's own numbering: update the network settings now (with a
+        ' ModuleCommand), and set the blink mode of a Wireless IO (the IOCommand argument).
+        _UPDATE_NOW = &H41
+        _SET_BLINK_MODE = &H42
     End Enum
 
     ' Light state
@@ -210,6 +214,9 @@ Public Module GenDef
     Public Enum GatewayConnType
         FTDI
         IP
+        ' Other names of the FTDI (USB) connection.
+        USB = FTDI
+        SERIAL_FTD2XX = FTDI
     End Enum
 
     Public Enum GatewayStatus

@@ -140,6 +140,12 @@ Public Class Extender
         Return NewExtender
     End Function
     ''' <summary>
+    ''' Predicate for List.RemoveAll/Find: True for an extender with the same address.
+    ''' </summary>
+    Public Function SameAddress(other As Extender) As Boolean
+        Return other IsNot Nothing AndAlso other.Address = Address
+    End Function
+    ''' <summary>
     ''' Only the SPI debounce counter is reset. High_Events_to_Status_Percentage_Debounce keeps its
     ''' value.
     ''' </summary>

@@ -70,6 +70,13 @@ Public Class WirelessIO
         Return zone
     End Function
 
+    ''' <summary>
+    ''' Predicate for List.RemoveAll/Find: True for a module with the same address.
+    ''' </summary>
+    Public Function SameAddress(other As WirelessIO) As Boolean
+        Return other IsNot Nothing AndAlso other.Address = Address
+    End Function
+
     Public Property High_Events_to_Status_Percentage_Debounce As Integer
 
     <JsonPersistenceAttrib>

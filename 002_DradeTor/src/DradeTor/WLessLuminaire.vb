@@ -64,15 +64,6 @@ Public Class WLessLuminaire
     <JsonConfigAttrib>
     Public Property Model As LuminaireModel
 
-    ''' <summary>
-    ''' The catalogue key of Model. After a load the model is looked up again by this name.
-    ''' </summary>
-    Public ReadOnly Property ModelName As String
-        Get
-            Return Model?.Code
-        End Get
-    End Property
-
     <JsonConfigAttrib>
     Public Property Registered As Boolean
 

@@ -84,15 +84,15 @@ Partial Public Class frmInstallationWizard
         ' Each UID is looked for in luminaires, then extenders, then wireless IOs, and the first
         ' match is registered. A UID found in none of them is skipped without a message.
         For Each d_uid As UInt32 In Devices_Uid 'register devices
-            Dim wless_nodes = tagGateway.WLessLuminairies.Find(Function(p) p.Uid = d_uid)
+            Dim wless_nodes = tagGateway.WLessLuminairies.Find(Function(p) p.Address = d_uid)
             If wless_nodes IsNot Nothing Then
                 wless_nodes.Registered = True
             Else
-                Dim ext As Extender = tagGateway.Extenders.Find(Function(p) p.Uid = d_uid)
+                Dim ext As Extender = tagGateway.Extenders.Find(Function(p) p.Address = d_uid)
                 If ext IsNot Nothing Then
                     ext.Registered = True
                 Else
-                    Dim io As WirelessIO = tagGateway.WirelessIOs.Find(Function(p) p.Uid = d_uid)
+                    Dim io As WirelessIO = tagGateway.WirelessIOs.Find(Function(p) p.Address = d_uid)
                     If io IsNot Nothing Then
                         io.Registered = True
                     End If

@@ -469,7 +469,7 @@ Partial Public Class frmInstallationWizard
 
             ' Only for network-connected gateways: wait 20 s, then send the register request to
             ' the gateway.
-            If NewConfigUpdateGW.ConnType = GenDef.ConnectivityType._NETWORK Then  'Network connection-> GW extra register
+            If NewConfigUpdateGW.ConnType = GenDef.GatewayConnType.IP Then  'Network connection-> GW extra register
                 Threading.Thread.Sleep(20000)
                 My.Forms.FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, NewConfigUpdateGW, CBool(False),
                                        Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), CBool(True), CBool(False),
@@ -561,7 +561,7 @@ Partial Public Class frmInstallationWizard
             Loop
 
             ' Runs whether the gateway wait ended by a match or by running out of retries.
-            If NewConfigUpdateGW.ConnType = GenDef.ConnectivityType._NETWORK Then  'Network connection-> GW extra register
+            If NewConfigUpdateGW.ConnType = GenDef.GatewayConnType.IP Then  'Network connection-> GW extra register
                 Threading.Thread.Sleep(20000)
                 My.Forms.FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, NewConfigUpdateGW, CBool(False),
                                        Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), CBool(True), CBool(True),

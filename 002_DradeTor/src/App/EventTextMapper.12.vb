@@ -126,29 +126,29 @@ Partial Module EventTextMapper
 
     Public Function ToStandardLabel(ByVal ShortName As String) As String
         Select Case ShortName
-            Case Support.AppStrings.jQ()
+            Case Support.AppStrings.ModelCode1()
                 Return Support.AppStrings.PC()
-            Case Support.AppStrings.jq()
+            Case Support.AppStrings.ModelCode2()
                 Return Support.AppStrings.PD()
             Case Support.AppStrings.jR()
                 Return Support.AppStrings.PE()
-            Case Support.AppStrings.jr()
+            Case Support.AppStrings.ModelCode4()
                 Return Support.AppStrings.PF()
-            Case Support.AppStrings.jS()
+            Case Support.AppStrings.ModelCode5()
                 Return Support.AppStrings.PG()
-            Case Support.AppStrings.js()
+            Case Support.AppStrings.ModelCode6()
                 Return Support.AppStrings.PH()
             Case Support.AppStrings.jT()
                 Return Support.AppStrings.Pi()
-            Case Support.AppStrings.jt()
+            Case Support.AppStrings.ModelCode8()
                 Return Support.AppStrings.PJ()
             Case Support.AppStrings.jU()
                 Return Support.AppStrings.PI()
-            Case Support.AppStrings.ju()
+            Case Support.AppStrings.ModelCode10()
                 Return Support.AppStrings.PK()
             Case Support.AppStrings.jV()
                 Return Support.AppStrings.PL()
-            Case Support.AppStrings.jv()
+            Case Support.AppStrings.ModelCode12()
                 Return Support.AppStrings.PM()
             Case Support.AppStrings.Pn()
                 Return Support.AppStrings.PN()
@@ -169,29 +169,29 @@ Partial Module EventTextMapper
     ''' </summary>
     Public Function ToStandardLabelBasic(ByVal ShortName As String) As String
         Select Case ShortName
-            Case Support.AppStrings.jQ()
+            Case Support.AppStrings.ModelCode1()
                 Return Support.AppStrings.PC()
-            Case Support.AppStrings.jq()
+            Case Support.AppStrings.ModelCode2()
                 Return Support.AppStrings.PD()
             Case Support.AppStrings.jR()
                 Return Support.AppStrings.PE()
-            Case Support.AppStrings.jr()
+            Case Support.AppStrings.ModelCode4()
                 Return Support.AppStrings.PF()
-            Case Support.AppStrings.jS()
+            Case Support.AppStrings.ModelCode5()
                 Return Support.AppStrings.PG()
-            Case Support.AppStrings.js()
+            Case Support.AppStrings.ModelCode6()
                 Return Support.AppStrings.PH()
             Case Support.AppStrings.jT()
                 Return Support.AppStrings.Pi()
-            Case Support.AppStrings.jt()
+            Case Support.AppStrings.ModelCode8()
                 Return Support.AppStrings.PJ()
             Case Support.AppStrings.jU()
                 Return Support.AppStrings.PI()
-            Case Support.AppStrings.ju()
+            Case Support.AppStrings.ModelCode10()
                 Return Support.AppStrings.PK()
             Case Support.AppStrings.jV()
                 Return Support.AppStrings.PL()
-            Case Support.AppStrings.jv()
+            Case Support.AppStrings.ModelCode12()
                 Return Support.AppStrings.PM()
 
             Case Else
@@ -263,7 +263,7 @@ Partial Module EventTextMapper
     End Sub
 
     Public Function BuildAppVersionString() As String
-        Return Support.AppStrings.Pr() & My.Application.Info.Version.Major & Support.AppStrings.ni() & My.Application.Info.Version.Minor & My.Application.Info.Version.Build & Support.AppStrings.ni() & My.Application.Info.Version.Revision
+        Return Support.AppStrings.VersionPrefix() & My.Application.Info.Version.Major & Support.AppStrings.ni() & My.Application.Info.Version.Minor & My.Application.Info.Version.Build & Support.AppStrings.ni() & My.Application.Info.Version.Revision
     End Function
 
 #Region "File Handling "

@@ -19,7 +19,7 @@ Partial Module EventTextMapper
             ' The language setting changes before any text is touched. If a later step throws, the
             ' setting already says the new language while part of the interface still shows the
             ' old texts.
-            SettingsModule.Settings.Language = Support.AppStrings.Ld()
+            SettingsModule.Settings.Language = Support.AppStrings.LanguageOption2()
             My.Forms.FrmMain.picboxLanguageSettingFlag.BackgroundImage = LocalizedImages.Greece_38
             ' These are module variables, not controls, so they change nothing on screen by
             ' themselves. They take effect only where other code reads them after this point.
@@ -884,7 +884,7 @@ Partial Module EventTextMapper
             ' Only the exception message is shown to the user. The log entry also gets the stack
             ' trace, separated by the text from Support.AppStrings.Jn.
             My.Forms.FrmMain.ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(Support.AppStrings.JN(), ex.Message & Support.AppStrings.Jn() & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(Support.AppStrings.JN(), ex.Message & Support.AppStrings.ErrorLogSeparator() & ex.StackTrace)
         End Try
     End Sub
 

@@ -21,7 +21,7 @@ Partial Module EventTextMapper
             ' The language setting and the flag change before any text does. If a later step
             ' throws, the setting still reports the new language while some texts stay in the old
             ' one.
-            SettingsModule.Settings.Language = AppStrings.Le()
+            SettingsModule.Settings.Language = AppStrings.LanguageOption4()
             My.Forms.FrmMain.picboxLanguageSettingFlag.BackgroundImage = LocalizedImages.Sweden_38
             ' Only the fields assigned in this method change. Any message field not listed here
             ' keeps the text of the previously selected language.

@@ -348,11 +348,11 @@ Partial Module EventTextMapper
         Select Case lang
             Case AppStrings.LD()
                 Return GetEventDescriptionText(evType)
-            Case AppStrings.Ld()
+            Case AppStrings.LanguageOption2()
                 Return GetEventText2(evType)
             Case AppStrings.LE()
                 Return GetEventText(evType)
-            Case AppStrings.Le()
+            Case AppStrings.LanguageOption4()
                 Return GetEventText(evType)
             Case Else
                 ' An unrecognised language returns a formatted message instead of throwing, so
@@ -499,11 +499,11 @@ Partial Module EventTextMapper
         Select Case lang
             Case AppStrings.LD()
                 Return GetCategoryTextPrimary(evType)
-            Case AppStrings.Ld()
+            Case AppStrings.LanguageOption2()
                 Return GetCategoryTextSecondary(evType)
             Case AppStrings.LE()
                 Return GetCategoryTextTertiary(evType)
-            Case AppStrings.Le()
+            Case AppStrings.LanguageOption4()
                 Return GetCategoryTextDefault(evType)
             ' lang fills placeholder {0} of this format string. A higher index in the format
             ' string would make String.Format throw FormatException.
@@ -568,11 +568,11 @@ Partial Module EventTextMapper
         Select Case lang
             Case AppStrings.LD()
                 Return GetGatewayStatusTextPrimary(evType)
-            Case AppStrings.Ld()
+            Case AppStrings.LanguageOption2()
                 Return GetGatewayStatusTextSecondary(evType)
             Case AppStrings.LE()
                 Return GetGatewayStatusTextTertiary(evType)
-            Case AppStrings.Le()
+            Case AppStrings.LanguageOption4()
                 Return GetGatewayStatusTextTertiary(evType)
             Case Else
                 ' lang fills placeholder {0}. A higher index in the format string would make
@@ -645,11 +645,11 @@ Partial Module EventTextMapper
         Select Case lang
             Case AppStrings.LD()
                 Return GetPointTypeTextPrimary(evType)
-            Case AppStrings.Ld()
+            Case AppStrings.LanguageOption2()
                 Return GetPointTypeTextSecondary(evType)
             Case AppStrings.LE()
                 Return GetPointTypeTextTertiary(evType)
-            Case AppStrings.Le()
+            Case AppStrings.LanguageOption4()
                 Return GetPointTypeTextDefault(evType)
             Case Else
                 ' lang fills placeholder {0}. A higher index in the format string would make

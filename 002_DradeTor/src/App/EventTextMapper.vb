@@ -33,9 +33,9 @@ Partial Module EventTextMapper
     ''' These three are built once, when the module is first initialized. They keep whatever
     ''' GenDef._AppName and the AppStrings calls returned at that moment.
     ''' </summary>
-    Public testMailBody As String = Support.AppStrings.oG() & GenDef._AppName & Support.AppStrings.og()
+    Public testMailBody As String = Support.AppStrings.oG() & GenDef._AppName & Support.AppStrings.TestMailBodySuffix()
     Public testMailSubject As String = GenDef._AppName & Support.AppStrings.oH()
-    Public testMailSent As String = Support.AppStrings.oh()
+    Public testMailSent As String = Support.AppStrings.TestMailSentMessage()
 
     ''' <summary>
     ''' All text fields from here on stay Nothing until they are assigned. VB's &amp; treats Nothing
@@ -514,7 +514,7 @@ Partial Module EventTextMapper
             Return 0
         Catch ex As Exception
             FrmMain.ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(Support.AppStrings.JN(), ex.Message & Support.AppStrings.Jn() & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(Support.AppStrings.JN(), ex.Message & Support.AppStrings.ErrorLogSeparator() & ex.StackTrace)
         End Try
     End Function
 

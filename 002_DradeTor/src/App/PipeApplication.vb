@@ -12,7 +12,7 @@ Partial Friend Class MyApplication
         Me.MainForm = Global.DradeTor.FrmMain
     End Sub
 
-    Public ReadOnly _server As New NamedPipeWrapper4.NamedPipeServer(Of String)(Support.AppStrings.a())
+    Public ReadOnly _server As New NamedPipeWrapper4.NamedPipeServer(Of String)(Support.AppStrings.NamedPipeName())
     Public _messageFromServer As String = String.Empty
     Public tmr_NamedPipeCommunication As New System.Timers.Timer()
     Public talkToIxneriaLoader As Boolean = True

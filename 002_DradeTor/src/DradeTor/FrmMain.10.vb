@@ -130,7 +130,7 @@ Partial Public Class FrmMain
                         row.Cells(Col_Type.Index).Value = GetPointTypeTextByLanguage(GenDef.PointType.Luminaire, SettingsModule.Settings.Language)
                         row.Cells(Col_Luminaire.Index).Value = ToLocalizedLabel(ToStandardLabel(lumin.Model?.Code))
                         ' If Model is Nothing, only the suffix is shown.
-                        row.Cells(Col_Duration.Index).Value = lumin.Model?.Duration & Support.AppStrings.JS()
+                        row.Cells(Col_Duration.Index).Value = lumin.Model?.Duration & Support.AppStrings.MinutesSuffix()
                         ' If Model is Nothing, the nullable result falls to NoLabel.
                         row.Cells(Col_Maintained.Index).Value = If(lumin.Model?.IsMaintained, yes, NoLabel)
                         row.Cells(Col_Notes.Index).Value = lumin.Notes

@@ -18,7 +18,7 @@ Partial Public Class FrmMain
 
             If elapsedMs >= TestDurationMs Then
                 'STOP TEST
-                State.Owner.lblSystemTestCountdown.Text = StartTime.ToString(Support.AppStrings.aCB)
+                State.Owner.lblSystemTestCountdown.Text = StartTime.ToString(Support.AppStrings.Qg)
                 ElapsedTimer.Stop()
                 PollTimer.Enabled = False
 
@@ -87,7 +87,7 @@ Partial Public Class FrmMain
                         If State.ActiveCommand = GenDef.Command._START_LAMP_TEST Then
                             State.Owner.SendCommand(State.Owner.ovlAllCommandsStartLampTest, GenDef.Command._START_LAMP_TEST, Support.AppStrings.KR, Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
-                            App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCc & elapsedMs.ToString)
+                            App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.LampTestBroadcastSentLog & elapsedMs.ToString)
 
                         ElseIf State.ActiveCommand = GenDef.Command._START_BATTERY_TEST Then
                             State.Owner.SendCommand(State.Owner.ovlAllCommandsStartBatTest, GenDef.Command._START_BATTERY_TEST, Support.AppStrings.KR, Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
@@ -113,12 +113,12 @@ Partial Public Class FrmMain
                                         If State.ActiveCommand = GenDef.Command._START_LAMP_TEST Then
                                             State.Owner.SendCommand(State.Owner.ovlAllCommandsStartLampTest, GenDef.Command._START_LIGHT_TEST, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
-                                            App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCd & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
+                                            App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.LampTestSentToLuminaireLog & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
 
                                         ElseIf State.ActiveCommand = GenDef.Command._START_BATTERY_TEST Then
                                             State.Owner.SendCommand(State.Owner.ovlAllCommandsStartBatTest, GenDef.Command._START_BATTERY_TEST, Support.AppStrings.KR, Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
-                                            App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCe & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
+                                            App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.BatteryTestSentToLuminaireLog & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
                                         End If
 
                                         LampTestStartCount += 1
@@ -182,7 +182,7 @@ Partial Public Class FrmMain
                                     If luminaire.Registered AndAlso luminaire.Status IsNot Nothing AndAlso (Not luminaire.Status.Battery_Test_Running And Not luminaire.Status.Lamp_Test_Running) Then
                                         State.Owner.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
-                                        App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCf & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
+                                        App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.StatusRequestSentToLuminaireLog & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
                                     End If
                                 Next
                             End If
@@ -198,7 +198,7 @@ Partial Public Class FrmMain
                 ' All lamps have reported, so the run ends early instead of waiting out the test
                 ' duration.
                 If App.EventTextMapper.MasterPanel1.LuminairesCount = App.EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount Then
-                    State.Owner.lblSystemTestCountdown.Text = StartTime.ToString(Support.AppStrings.aCB)
+                    State.Owner.lblSystemTestCountdown.Text = StartTime.ToString(Support.AppStrings.Qg)
 
                     State.Owner.AddSystemEvent(GenDef.eventCategoryType.NORMAL_EVENT, Support.AppStrings.JN, GenDef.eventSource.SOURCE_SYSTEM, GenDef.eventDescription.STOP_TEST_RESULT_OK)
                     App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCb)
@@ -254,7 +254,7 @@ Partial Public Class FrmMain
                                     If luminaire.Registered AndAlso luminaire.Status IsNot Nothing AndAlso (luminaire.Status.Battery_Test_Running Or luminaire.Status.Lamp_Test_Running) Then
                                         State.Owner.SendCommand(State.Owner.ovlAllCommandsStopTest, GenDef.Command._STOP_LIGHT_TEST, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
-                                        App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCg & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
+                                        App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.StopTestSentToLuminaireLog & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
 
                                         LampTestStopCount += 1
                                         State.Owner.lblLampTestTxStopTestCounterValue.Text = LampTestStopCount
@@ -286,7 +286,7 @@ Partial Public Class FrmMain
                                     If luminaire.Registered AndAlso luminaire.Status IsNot Nothing AndAlso (luminaire.Status.Battery_Test_Running Or luminaire.Status.Lamp_Test_Running) Then
                                         State.Owner.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
-                                        App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCf & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
+                                        App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.StatusRequestSentToLuminaireLog & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
                                     End If
                                 Next
                             End If

@@ -39,7 +39,7 @@ Partial Class frmChangeAdminPass
         '
         'lblChangeAdminPassTitle
         '
-        Me.lblChangeAdminPassTitle.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 22.0!)
+        Me.lblChangeAdminPassTitle.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 22.0!)
         Me.lblChangeAdminPassTitle.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblChangeAdminPassTitle.Location = New System.Drawing.Point(12, 34)
         Me.lblChangeAdminPassTitle.Name = Global.Support.AppStrings.kt()
@@ -52,7 +52,7 @@ Partial Class frmChangeAdminPass
         '
         Me.btnChangeAdminPassClose.Image = CType(Global.App.LocalizedImages.Close_Window_48, System.Drawing.Image)
         Me.btnChangeAdminPassClose.Location = New System.Drawing.Point(378, 1)
-        Me.btnChangeAdminPassClose.Name = Global.Support.AppStrings.ku()
+        Me.btnChangeAdminPassClose.Name = Global.Support.AppStrings.btnChangeAdminPassClose_Name()
         Me.btnChangeAdminPassClose.Size = New System.Drawing.Size(30, 30)
         Me.btnChangeAdminPassClose.TabIndex = 52
         Me.btnChangeAdminPassClose.UseVisualStyleBackColor = True
@@ -77,10 +77,10 @@ Partial Class frmChangeAdminPass
         Me.lblNewPass.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblNewPass.AutoSize = True
-        Me.lblNewPass.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.lblNewPass.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.lblNewPass.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblNewPass.Location = New System.Drawing.Point(119, 173)
-        Me.lblNewPass.Name = Global.Support.AppStrings.kv()
+        Me.lblNewPass.Name = Global.Support.AppStrings.lblNewPass_Name()
         Me.lblNewPass.Size = New System.Drawing.Size(141, 24)
         Me.lblNewPass.TabIndex = 164
         Me.lblNewPass.Text = Global.Support.AppStrings.kW()
@@ -90,10 +90,10 @@ Partial Class frmChangeAdminPass
         Me.lblCurrentPass.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblCurrentPass.AutoSize = True
-        Me.lblCurrentPass.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.lblCurrentPass.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.lblCurrentPass.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblCurrentPass.Location = New System.Drawing.Point(116, 101)
-        Me.lblCurrentPass.Name = Global.Support.AppStrings.kw()
+        Me.lblCurrentPass.Name = Global.Support.AppStrings.lblCurrentPass_Name()
         Me.lblCurrentPass.Size = New System.Drawing.Size(164, 24)
         Me.lblCurrentPass.TabIndex = 163
         Me.lblCurrentPass.Text = Global.Support.AppStrings.kX()
@@ -108,7 +108,7 @@ Partial Class frmChangeAdminPass
         Me.chkNewPassReveal.FlatAppearance.CheckedBackColor = System.Drawing.Color.Crimson
         Me.chkNewPassReveal.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.chkNewPassReveal.Location = New System.Drawing.Point(382, 194)
-        Me.chkNewPassReveal.Name = Global.Support.AppStrings.kx()
+        Me.chkNewPassReveal.Name = Global.Support.AppStrings.chkNewPassReveal_Name()
         Me.chkNewPassReveal.Size = New System.Drawing.Size(40, 32)
         Me.chkNewPassReveal.TabIndex = 165
         Me.chkNewPassReveal.UseVisualStyleBackColor = False
@@ -117,9 +117,9 @@ Partial Class frmChangeAdminPass
         '
         Me.btnChangeAdminPassSave.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnChangeAdminPassSave.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.btnChangeAdminPassSave.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.btnChangeAdminPassSave.Location = New System.Drawing.Point(52, 324)
-        Me.btnChangeAdminPassSave.Name = Global.Support.AppStrings.kY()
+        Me.btnChangeAdminPassSave.Name = Global.Support.AppStrings.btnChangeAdminPassSave_Name()
         Me.btnChangeAdminPassSave.Size = New System.Drawing.Size(372, 55)
         Me.btnChangeAdminPassSave.TabIndex = 3
         Me.btnChangeAdminPassSave.Text = Global.Support.AppStrings.ky()
@@ -145,27 +145,27 @@ Partial Class frmChangeAdminPass
         Me.lblNewPass2.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblNewPass2.AutoSize = True
-        Me.lblNewPass2.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.lblNewPass2.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.lblNewPass2.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblNewPass2.Location = New System.Drawing.Point(119, 244)
-        Me.lblNewPass2.Name = Global.Support.AppStrings.kz()
+        Me.lblNewPass2.Name = Global.Support.AppStrings.lblNewPass2_Name()
         Me.lblNewPass2.Size = New System.Drawing.Size(176, 24)
         Me.lblNewPass2.TabIndex = 167
         Me.lblNewPass2.Text = Global.Support.AppStrings.LA()
         '
         'txtoskNewPass2
         '
-        Me.txtoskNewPass2.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.txtoskNewPass2.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.txtoskNewPass2.Location = New System.Drawing.Point(62, 268)
         Me.txtoskNewPass2.MaxLength = 16
-        Me.txtoskNewPass2.Name = Global.Support.AppStrings.La()
+        Me.txtoskNewPass2.Name = Global.Support.AppStrings.txtoskNewPass2_Name()
         Me.txtoskNewPass2.PasswordChar = "•"c
         Me.txtoskNewPass2.Size = New System.Drawing.Size(300, 29)
         Me.txtoskNewPass2.TabIndex = 2
         '
         'txtoskNewPass
         '
-        Me.txtoskNewPass.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.txtoskNewPass.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.txtoskNewPass.Location = New System.Drawing.Point(62, 197)
         Me.txtoskNewPass.MaxLength = 16
         Me.txtoskNewPass.Name = Global.Support.AppStrings.LB()
@@ -175,10 +175,10 @@ Partial Class frmChangeAdminPass
         '
         'txtoskCurrentPass
         '
-        Me.txtoskCurrentPass.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.txtoskCurrentPass.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.txtoskCurrentPass.Location = New System.Drawing.Point(62, 126)
         Me.txtoskCurrentPass.MaxLength = 16
-        Me.txtoskCurrentPass.Name = Global.Support.AppStrings.Lb()
+        Me.txtoskCurrentPass.Name = Global.Support.AppStrings.txtoskCurrentPass_Name()
         Me.txtoskCurrentPass.PasswordChar = "•"c
         Me.txtoskCurrentPass.Size = New System.Drawing.Size(300, 29)
         Me.txtoskCurrentPass.TabIndex = 0
@@ -205,11 +205,11 @@ Partial Class frmChangeAdminPass
         Me.ForeColor = System.Drawing.SystemColors.ControlText
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.MaximizeBox = False
-        Me.Name = Global.Support.AppStrings.LC()
+        Me.Name = Global.Support.AppStrings.frmChangeAdminPass_Name()
         Me.ShowIcon = False
         Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
-        Me.Text = Global.Support.AppStrings.LC()
+        Me.Text = Global.Support.AppStrings.frmChangeAdminPass_Name()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 

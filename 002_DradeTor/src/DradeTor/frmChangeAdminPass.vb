@@ -165,9 +165,9 @@ Public Class frmChangeAdminPass
         'set language based upon the language selection
         Select Case Global.App.SettingsModule.Settings.Language
             Case Global.Support.AppStrings.LD() : LanguageEnglish()
-            Case Global.Support.AppStrings.Ld() : LanguageGreek()
+            Case Global.Support.AppStrings.LanguageOption2() : LanguageGreek()
             Case Global.Support.AppStrings.LE() : LanguageNorwegian()
-            Case Global.Support.AppStrings.Le() : LanguageSwedish()
+            Case Global.Support.AppStrings.LanguageOption4() : LanguageSwedish()
         End Select
     End Sub
 

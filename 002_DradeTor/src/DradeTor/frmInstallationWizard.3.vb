@@ -121,7 +121,7 @@ Partial Public Class frmInstallationWizard
         dgvInstallWizardRunningTargetGway.Rows.Add(gwRow)
         Dim remaining_devices_num As Integer = tagGateway.Get_Wless_nodes_info(True).Count
         ' The count is put on both sides, so the display starts with every device still remaining.
-        lblRemainingDevicesRatio.Text = remaining_devices_num & AppStrings.kF() & remaining_devices_num
+        lblRemainingDevicesRatio.Text = remaining_devices_num & AppStrings.RatioSeparator() & remaining_devices_num
         ' This only starts the background worker and returns. The result shows up later in
         ' OnConfigUpdateCompleted, which then switches to step 6.
         StartWlessNetworkConfigChangeProcess_NEW(tagGateway, new_channel, netmaster_sid, netmaster_nid)
@@ -161,7 +161,7 @@ Partial Public Class frmInstallationWizard
         If e.Cancelled Then
             LogWriter1.NetConfigUpdate_Log(AppStrings.MX())
         Else
-            LogWriter1.NetConfigUpdate_Log(AppStrings.Mx())
+            LogWriter1.NetConfigUpdate_Log(AppStrings.ConfigUpdateCompletedLog())
 
         End If
         ' Disposed here because every start creates its own worker.

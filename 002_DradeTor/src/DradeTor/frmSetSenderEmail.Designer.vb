@@ -39,10 +39,10 @@ Partial Class frmSetSenderEmail
         '
         'lblSenderEmailSettingTitle
         '
-        Me.lblSenderEmailSettingTitle.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 22.0!)
+        Me.lblSenderEmailSettingTitle.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 22.0!)
         Me.lblSenderEmailSettingTitle.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblSenderEmailSettingTitle.Location = New System.Drawing.Point(69, 10)
-        Me.lblSenderEmailSettingTitle.Name = Global.Support.AppStrings.nQ()
+        Me.lblSenderEmailSettingTitle.Name = Global.Support.AppStrings.lblSenderEmailSettingTitle_Name()
         Me.lblSenderEmailSettingTitle.Size = New System.Drawing.Size(522, 41)
         Me.lblSenderEmailSettingTitle.TabIndex = 53
         Me.lblSenderEmailSettingTitle.Text = Global.Support.AppStrings.nq()
@@ -52,7 +52,7 @@ Partial Class frmSetSenderEmail
         '
         Me.btnSenderEmailSettingSave.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
             Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.btnSenderEmailSettingSave.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.btnSenderEmailSettingSave.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.btnSenderEmailSettingSave.Location = New System.Drawing.Point(175, 264)
         Me.btnSenderEmailSettingSave.Name = Global.Support.AppStrings.nR()
         Me.btnSenderEmailSettingSave.Size = New System.Drawing.Size(310, 55)
@@ -65,10 +65,10 @@ Partial Class frmSetSenderEmail
         Me.lblSenderEmail.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSenderEmail.AutoSize = True
-        Me.lblSenderEmail.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.lblSenderEmail.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.lblSenderEmail.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblSenderEmail.Location = New System.Drawing.Point(112, 76)
-        Me.lblSenderEmail.Name = Global.Support.AppStrings.nr()
+        Me.lblSenderEmail.Name = Global.Support.AppStrings.lblSenderEmail_Name()
         Me.lblSenderEmail.Size = New System.Drawing.Size(129, 24)
         Me.lblSenderEmail.TabIndex = 156
         Me.lblSenderEmail.Text = Global.Support.AppStrings.nS()
@@ -78,10 +78,10 @@ Partial Class frmSetSenderEmail
         Me.lblSenderMailServerSmtpPort.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSenderMailServerSmtpPort.AutoSize = True
-        Me.lblSenderMailServerSmtpPort.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.lblSenderMailServerSmtpPort.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.lblSenderMailServerSmtpPort.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblSenderMailServerSmtpPort.Location = New System.Drawing.Point(406, 157)
-        Me.lblSenderMailServerSmtpPort.Name = Global.Support.AppStrings.ns()
+        Me.lblSenderMailServerSmtpPort.Name = Global.Support.AppStrings.lblSenderMailServerSmtpPort_Name()
         Me.lblSenderMailServerSmtpPort.Size = New System.Drawing.Size(203, 24)
         Me.lblSenderMailServerSmtpPort.TabIndex = 159
         Me.lblSenderMailServerSmtpPort.Text = Global.Support.AppStrings.nT()
@@ -91,10 +91,10 @@ Partial Class frmSetSenderEmail
         Me.lblSenderMailServerSmtpHost.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSenderMailServerSmtpHost.AutoSize = True
-        Me.lblSenderMailServerSmtpHost.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.lblSenderMailServerSmtpHost.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.lblSenderMailServerSmtpHost.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblSenderMailServerSmtpHost.Location = New System.Drawing.Point(115, 157)
-        Me.lblSenderMailServerSmtpHost.Name = Global.Support.AppStrings.nt()
+        Me.lblSenderMailServerSmtpHost.Name = Global.Support.AppStrings.lblSenderMailServerSmtpHost_Name()
         Me.lblSenderMailServerSmtpHost.Size = New System.Drawing.Size(209, 24)
         Me.lblSenderMailServerSmtpHost.TabIndex = 158
         Me.lblSenderMailServerSmtpHost.Text = Global.Support.AppStrings.nU()
@@ -104,10 +104,10 @@ Partial Class frmSetSenderEmail
         Me.lblSenderPass.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
             Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.lblSenderPass.AutoSize = True
-        Me.lblSenderPass.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.lblSenderPass.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.lblSenderPass.ForeColor = System.Drawing.Color.WhiteSmoke
         Me.lblSenderPass.Location = New System.Drawing.Point(403, 76)
-        Me.lblSenderPass.Name = Global.Support.AppStrings.nu()
+        Me.lblSenderPass.Name = Global.Support.AppStrings.lblSenderPass_Name()
         Me.lblSenderPass.Size = New System.Drawing.Size(122, 24)
         Me.lblSenderPass.TabIndex = 157
         Me.lblSenderPass.Text = Global.Support.AppStrings.nV()
@@ -131,14 +131,14 @@ Partial Class frmSetSenderEmail
         Me.chkSenderPassReveal.FlatAppearance.CheckedBackColor = System.Drawing.Color.Crimson
         Me.chkSenderPassReveal.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.chkSenderPassReveal.Location = New System.Drawing.Point(531, 99)
-        Me.chkSenderPassReveal.Name = Global.Support.AppStrings.nv()
+        Me.chkSenderPassReveal.Name = Global.Support.AppStrings.chkSenderPassReveal_Name()
         Me.chkSenderPassReveal.Size = New System.Drawing.Size(40, 32)
         Me.chkSenderPassReveal.TabIndex = 5
         Me.chkSenderPassReveal.UseVisualStyleBackColor = False
         '
         'txtoskSenderEmail
         '
-        Me.txtoskSenderEmail.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.txtoskSenderEmail.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.txtoskSenderEmail.Location = New System.Drawing.Point(115, 101)
         Me.txtoskSenderEmail.Name = Global.Support.AppStrings.nW()
         Me.txtoskSenderEmail.Size = New System.Drawing.Size(288, 29)
@@ -146,15 +146,15 @@ Partial Class frmSetSenderEmail
         '
         'txtoskSenderMailServerSmtpHost
         '
-        Me.txtoskSenderMailServerSmtpHost.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.txtoskSenderMailServerSmtpHost.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.txtoskSenderMailServerSmtpHost.Location = New System.Drawing.Point(115, 181)
-        Me.txtoskSenderMailServerSmtpHost.Name = Global.Support.AppStrings.nw()
+        Me.txtoskSenderMailServerSmtpHost.Name = Global.Support.AppStrings.txtoskSenderMailServerSmtpHost_Name()
         Me.txtoskSenderMailServerSmtpHost.Size = New System.Drawing.Size(288, 29)
         Me.txtoskSenderMailServerSmtpHost.TabIndex = 161
         '
         'txtoskSenderMailServerSmtpPort
         '
-        Me.txtoskSenderMailServerSmtpPort.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.txtoskSenderMailServerSmtpPort.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.txtoskSenderMailServerSmtpPort.Location = New System.Drawing.Point(409, 181)
         Me.txtoskSenderMailServerSmtpPort.Name = Global.Support.AppStrings.nX()
         Me.txtoskSenderMailServerSmtpPort.Size = New System.Drawing.Size(100, 29)
@@ -163,9 +163,9 @@ Partial Class frmSetSenderEmail
         'txtoskSenderPass
         '
         Me.txtoskSenderPass.BackColor = System.Drawing.Color.WhiteSmoke
-        Me.txtoskSenderPass.Font = New System.Drawing.Font(Global.Support.AppStrings.kr(), 14.0!)
+        Me.txtoskSenderPass.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.txtoskSenderPass.Location = New System.Drawing.Point(409, 101)
-        Me.txtoskSenderPass.Name = Global.Support.AppStrings.nx()
+        Me.txtoskSenderPass.Name = Global.Support.AppStrings.txtoskSenderPass_Name()
         Me.txtoskSenderPass.PasswordChar = Global.Microsoft.VisualBasic.ChrW(8226)
         Me.txtoskSenderPass.Size = New System.Drawing.Size(100, 29)
         Me.txtoskSenderPass.TabIndex = 163

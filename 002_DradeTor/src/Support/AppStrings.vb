@@ -3,19 +3,19 @@ Namespace Support
     Public Module AppStrings
 
         Public Function A() As String
-            Return ""
+            Return "HEARTBEAT"
         End Function
 
         Public Function About_38Key() As String
             Return "About_38"
         End Function
 
-        Public Function aCB() As String
-            Return ""
+        Public Function aCb() As String
+            Return "System test ended: every luminaire reported the test."
         End Function
 
         Public Function aCC() As String
-            Return ""
+            Return "System test ended: not every luminaire reported the test."
         End Function
 
         Public Function AccessPointsTitleKey() As String
@@ -23,19 +23,19 @@ Namespace Support
         End Function
 
         Public Function aCD() As String
-            Return ""
+            Return "Start battery test broadcast sent, elapsed ms: "
         End Function
 
         Public Function aCE() As String
-            Return ""
+            Return ", elapsed ms: "
         End Function
 
         Public Function aCF() As String
-            Return ""
+            Return "Request status broadcast sent, elapsed ms: "
         End Function
 
         Public Function aCG() As String
-            Return ""
+            Return "Stop test broadcast sent, elapsed ms: "
         End Function
 
         Public Function ActiveNetIfsKey() As String
@@ -79,11 +79,11 @@ Namespace Support
         End Function
 
         Public Function AddressFormat() As String
-            Return ""
+            Return "X8"
         End Function
 
         Public Function AddressHexFormat() As String
-            Return ""
+            Return "X8"
         End Function
 
         Public Function AddressKey() As String
@@ -219,15 +219,15 @@ Namespace Support
         End Function
 
         Public Function AvailableSpaceLabelName() As String
-            Return ""
+            Return "lblDriveAvailableSpace"
         End Function
 
         Public Function AvailableSpaceTitleName() As String
-            Return ""
+            Return "lblDriveAvailableSpaceTitle"
         End Function
 
         Public Function AvailableSpaceTitleText() As String
-            Return ""
+            Return "Available space"
         End Function
 
         Public Function B() As String
@@ -263,15 +263,15 @@ Namespace Support
         End Function
 
         Public Function BatteryCutoffLabelName() As String
-            Return ""
+            Return "lblSettingsHowManyTimesBatCutoffDebounce"
         End Function
 
         Public Function BatteryCutoffLabelText() As String
-            Return ""
+            Return "Battery cut-off debounce (times)"
         End Function
 
         Public Function BatteryCutoffTextBoxName() As String
-            Return ""
+            Return "txtoskTimesBatteryCutoffDebounceLimit"
         End Function
 
         Public Function BatteryFaultKey() As String
@@ -286,12 +286,16 @@ Namespace Support
             Return "batteryTestRunning"
         End Function
 
+        Public Function BatteryTestSentToLuminaireLog() As String
+            Return "Start battery test sent to luminaire "
+        End Function
+
         Public Function BatteryVoltageKey() As String
             Return "batteryVoltage"
         End Function
 
         Public Function BlankPageAddress() As String
-            Return ""
+            Return "about:blank"
         End Function
 
         Public Function Blunt_Bulb_38_Add1Key() As String
@@ -315,15 +319,15 @@ Namespace Support
         End Function
 
         Public Function BrightnessQuery() As String
-            Return ""
+            Return "SELECT * FROM WmiMonitorBrightnessMethods"
         End Function
 
         Public Function BrightnessScopePath() As String
-            Return ""
+            Return "root\WMI"
         End Function
 
         Public Function BrightnessSuffix() As String
-            Return ""
+            Return " %"
         End Function
 
         Public Function BroadcastCmdKey() As String
@@ -350,16 +354,24 @@ Namespace Support
             Return "btncanceltag"
         End Function
 
+        Public Function btnChangeAdminPassClose_Name() As String
+            Return "btnChangeAdminPassClose"
+        End Function
+
+        Public Function btnChangeAdminPassSave_Name() As String
+            Return "btnChangeAdminPassSave"
+        End Function
+
         Public Function BtncontinueKey() As String
             Return "btncontinue"
         End Function
 
         Public Function btnCustomCmdClose_Name() As String
-            Return ""
+            Return "btnCustomCmdClose"
         End Function
 
         Public Function btnCustomCmdSend_Name() As String
-            Return ""
+            Return "btnCustomCmdSend"
         End Function
 
         Public Function BtnResetDefaultsKey() As String
@@ -391,7 +403,7 @@ Namespace Support
         End Function
 
         Public Function CalibriFontName() As String
-            Return ""
+            Return "Microsoft Sans Serif"
         End Function
 
         Public Function Cancel_24Key() As String
@@ -415,7 +427,7 @@ Namespace Support
         End Function
 
         Public Function CapacityTest1Label() As String
-            Return ""
+            Return " (1): "
         End Function
 
         Public Function CapacityTest2DisabledTagKey() As String
@@ -427,7 +439,7 @@ Namespace Support
         End Function
 
         Public Function CapacityTest2Label() As String
-            Return ""
+            Return " (2): "
         End Function
 
         Public Function CatAlarmKey() As String
@@ -550,6 +562,14 @@ Namespace Support
             Return "checkForUpdate"
         End Function
 
+        Public Function chkNewPassReveal_Name() As String
+            Return "chkNewPassReveal"
+        End Function
+
+        Public Function chkSenderPassReveal_Name() As String
+            Return "chkSenderPassReveal"
+        End Function
+
         Public Function client_user512_smallKey() As String
             Return "client_user512_small"
         End Function
@@ -563,11 +583,11 @@ Namespace Support
         End Function
 
         Public Function CloseApplicationCommand() As String
-            Return ""
+            Return "CLOSE_APPLICATION"
         End Function
 
         Public Function CloseButtonName() As String
-            Return ""
+            Return "btnClose"
         End Function
 
         Public Function CloseLamp_48Key() As String
@@ -655,15 +675,15 @@ Namespace Support
         End Function
 
         Public Function CommandSentMessage() As String
-            Return ""
+            Return "0"
         End Function
 
         Public Function CommandSentMessageRaw() As String
-            Return ""
+            Return "FFFFFFFF"
         End Function
 
         Public Function CommandsTitleFormat() As String
-            Return ""
+            Return "{0} {1} ({2})"
         End Function
 
         Public Function CommonActionsTitleKey() As String
@@ -679,15 +699,19 @@ Namespace Support
         End Function
 
         Public Function ConfigFolderSuffix() As String
-            Return ""
+            Return "_Config"
         End Function
 
         Public Function ConfigPacketType() As String
-            Return ""
+            Return "02"
+        End Function
+
+        Public Function ConfigUpdateCompletedLog() As String
+            Return "[CONFIG UPDATE] Network configuration update completed"
         End Function
 
         Public Function ConfigureGatewayUrl() As String
-            Return ""
+            Return "http://"
         End Function
 
         Public Function ConfigureIpGatewayKey() As String
@@ -731,11 +755,11 @@ Namespace Support
         End Function
 
         Public Function CryptErrorMessagePrefix() As String
-            Return ""
+            Return "Encryption error: "
         End Function
 
         Public Function CryptErrorTitle() As String
-            Return ""
+            Return "Encryption error"
         End Function
 
         Public Function CurrentPassKey() As String
@@ -763,7 +787,7 @@ Namespace Support
         End Function
 
         Public Function DataPacketType() As String
-            Return ""
+            Return "10"
         End Function
 
         Public Function DatetagKey() As String
@@ -779,11 +803,11 @@ Namespace Support
         End Function
 
         Public Function DebuggingCheckBoxName() As String
-            Return ""
+            Return "chkSettingsDebuggingFeaturesOn"
         End Function
 
         Public Function DebuggingCheckBoxText() As String
-            Return ""
+            Return "Debugging features"
         End Function
 
         Public Function DefaultAdminPasswordKey() As String
@@ -791,7 +815,7 @@ Namespace Support
         End Function
 
         Public Function DefaultConfigFileName() As String
-            Return ""
+            Return "DefaultConfig"
         End Function
 
         Public Function DefaultExtenderNameKey() As String
@@ -799,7 +823,7 @@ Namespace Support
         End Function
 
         Public Function DefaultFilePath() As String
-            Return ""
+            Return "DefaultConfig.ecf"
         End Function
 
         Public Function DefaultLuminNameKey() As String
@@ -811,7 +835,7 @@ Namespace Support
         End Function
 
         Public Function DefaultText() As String
-            Return ""
+            Return "N/A"
         End Function
 
         Public Function DefaultValuesKey() As String
@@ -839,7 +863,7 @@ Namespace Support
         End Function
 
         Public Function DeleteSignConfirmFormat() As String
-            Return ""
+            Return "{0} {1} {2} {3}?"
         End Function
 
         Public Function DescriptionKey() As String
@@ -967,19 +991,19 @@ Namespace Support
         End Function
 
         Public Function EmergencyDebounceLabelName() As String
-            Return ""
+            Return "lblSettingsHowManyTimesEmergencyDebounce"
         End Function
 
         Public Function EmergencyDebounceLabelText() As String
-            Return ""
+            Return "Emergency debounce (times)"
         End Function
 
         Public Function EmergencyDebouncePanelName() As String
-            Return ""
+            Return "tlpSettingsHowManyTimesEmergencyDebounce"
         End Function
 
         Public Function EmergencyDebounceTextBoxName() As String
-            Return ""
+            Return "txtoskTimesEmergencyDebounceLimit"
         End Function
 
         Public Function EnabledKey() As String
@@ -987,7 +1011,7 @@ Namespace Support
         End Function
 
         Public Function EnglishLanguageName() As String
-            Return ""
+            Return "en"
         End Function
 
         Public Function Error_48Key() As String
@@ -995,23 +1019,23 @@ Namespace Support
         End Function
 
         Public Function ErrorDetailSeparator() As String
-            Return ""
+            Return Environment.NewLine
         End Function
 
         Public Function ErrorDetailsSeparator() As String
-            Return ""
+            Return Environment.NewLine
         End Function
 
         Public Function ErrorLogSeparator() As String
-            Return ""
+            Return Environment.NewLine
         End Function
 
         Public Function ErrorLogSource() As String
-            Return ""
+            Return "Naming file"
         End Function
 
         Public Function ErrorsLogName() As String
-            Return ""
+            Return "Main window"
         End Function
 
         Public Function EvActivatedKey() As String
@@ -1227,11 +1251,11 @@ Namespace Support
         End Function
 
         Public Function EventsReportTitle() As String
-            Return ""
+            Return "Events"
         End Function
 
         Public Function EventsWidthColumn() As String
-            Return ""
+            Return "Col_EventDescription"
         End Function
 
         Public Function EvEppromKey() As String
@@ -1551,7 +1575,7 @@ Namespace Support
         End Function
 
         Public Function ExitMessage() As String
-            Return ""
+            Return "EXIT"
         End Function
 
         Public Function Export_30Key() As String
@@ -1567,27 +1591,27 @@ Namespace Support
         End Function
 
         Public Function ExportButtonName() As String
-            Return ""
+            Return "btnExportFilesToUSB"
         End Function
 
         Public Function ExportButtonText() As String
-            Return ""
+            Return "Export"
         End Function
 
         Public Function ExportCompletedMessage() As String
-            Return ""
+            Return "Export completed."
         End Function
 
         Public Function ExportCompletedResult() As String
-            Return ""
+            Return "Completed"
         End Function
 
         Public Function ExportFailedResult() As String
-            Return ""
+            Return "Failed"
         End Function
 
         Public Function ExportFormName() As String
-            Return ""
+            Return "frmSelectLogfilesToExport"
         End Function
 
         Public Function ExportLogFilesUSBKey() As String
@@ -1599,7 +1623,7 @@ Namespace Support
         End Function
 
         Public Function ExportSuccessMessageFormat() As String
-            Return ""
+            Return "{0} {1}"
         End Function
 
         Public Function ExportToUSBKey() As String
@@ -1663,7 +1687,7 @@ Namespace Support
         End Function
 
         Public Function FaultLuminairesCountLabel() As String
-            Return ""
+            Return "Luminaires with faults: "
         End Function
 
         Public Function FaultNotificationDebounceTitleKey() As String
@@ -1675,7 +1699,7 @@ Namespace Support
         End Function
 
         Public Function FaultyLineFormat() As String
-            Return ""
+            Return "{0} {1}: {2}"
         End Function
 
         Public Function FileKey() As String
@@ -1687,11 +1711,11 @@ Namespace Support
         End Function
 
         Public Function FileNotFoundMessage() As String
-            Return ""
+            Return "The file was not found."
         End Function
 
         Public Function FileNotFoundTitle() As String
-            Return ""
+            Return "File not found"
         End Function
 
         Public Function FileTitleKey() As String
@@ -1747,7 +1771,7 @@ Namespace Support
         End Function
 
         Public Function FontName() As String
-            Return ""
+            Return "Microsoft Sans Serif"
         End Function
 
         Public Function ForcedEmergencyRunningKey() As String
@@ -1762,8 +1786,12 @@ Namespace Support
             Return "frmAddRecipientTitle"
         End Function
 
+        Public Function frmChangeAdminPass_Name() As String
+            Return "frmChangeAdminPass"
+        End Function
+
         Public Function frmCustomCmd_Name() As String
-            Return ""
+            Return "frmCustomCmd"
         End Function
 
         Public Function FrmSetIPTitleKey() As String
@@ -1787,11 +1815,11 @@ Namespace Support
         End Function
 
         Public Function FullScreenCheckBoxName() As String
-            Return ""
+            Return "cboxFullScreen"
         End Function
 
         Public Function FullScreenCheckBoxText() As String
-            Return ""
+            Return "Full screen"
         End Function
 
         Public Function FullscreenKey() As String
@@ -1827,7 +1855,7 @@ Namespace Support
         End Function
 
         Public Function GatewayIpQuestion() As String
-            Return ""
+            Return "Gateway IP address"
         End Function
 
         Public Function GatewayKey() As String
@@ -1843,7 +1871,7 @@ Namespace Support
         End Function
 
         Public Function GatewaysCountLabel() As String
-            Return ""
+            Return "Gateways: "
         End Function
 
         Public Function GatewaysKey() As String
@@ -1859,7 +1887,7 @@ Namespace Support
         End Function
 
         Public Function GatewaysReportTitle() As String
-            Return ""
+            Return "Gateways"
         End Function
 
         Public Function GatewaysStatusTitleKey() As String
@@ -1867,23 +1895,23 @@ Namespace Support
         End Function
 
         Public Function GatewayStatusDetail() As String
-            Return ""
+            Return "03"
         End Function
 
         Public Function GatewayStatusMessageType() As String
-            Return ""
+            Return "GS:"
         End Function
 
         Public Function GatewaysWidthColumn1() As String
-            Return ""
+            Return "Col_GatewayName"
         End Function
 
         Public Function GatewaysWidthColumn2() As String
-            Return ""
+            Return "Col_GatewayIPSerial"
         End Function
 
         Public Function GatewaysWidthColumn3() As String
-            Return ""
+            Return "Col_GatewayModel"
         End Function
 
         Public Function GatewaysWithFaultsKey() As String
@@ -1931,7 +1959,7 @@ Namespace Support
         End Function
 
         Public Function GreekLanguageName() As String
-            Return ""
+            Return "el"
         End Function
 
         Public Function green_circleKey() As String
@@ -1955,19 +1983,19 @@ Namespace Support
         End Function
 
         Public Function HexFormatValue() As String
-            Return ""
+            Return "X8"
         End Function
 
         Public Function HexIdFormat() As String
-            Return ""
+            Return "X8"
         End Function
 
         Public Function HighEventsCheckBoxName() As String
-            Return ""
+            Return "chkManufSettingsHighEventsPercentAsFault"
         End Function
 
         Public Function HighEventsCheckBoxText() As String
-            Return ""
+            Return "Report a high events-to-status ratio as a fault"
         End Function
 
         Public Function Home_48Key() As String
@@ -2055,11 +2083,11 @@ Namespace Support
         End Function
 
         Public Function InhibitLabelName() As String
-            Return ""
+            Return "ovlAllCommandsInihibitLuminairy2"
         End Function
 
         Public Function InhibitValueName() As String
-            Return ""
+            Return "Inhibit luminaires"
         End Function
 
         Public Function InhibitValueText() As String
@@ -2067,15 +2095,15 @@ Namespace Support
         End Function
 
         Public Function InnerTab1Name() As String
-            Return ""
+            Return "tabSettingsInner1"
         End Function
 
         Public Function InnerTab2Name() As String
-            Return ""
+            Return "tabSettingsInner2"
         End Function
 
         Public Function InnerTabControlName() As String
-            Return ""
+            Return "tbcManufSettingsInner"
         End Function
 
         Public Function input_circle_smallKey() As String
@@ -2147,7 +2175,7 @@ Namespace Support
         End Function
 
         Public Function ItemSeparator() As String
-            Return ""
+            Return " - "
         End Function
 
         Public Function IxneriaIsOnEvralorTabletKey() As String
@@ -2163,7 +2191,7 @@ Namespace Support
         End Function
 
         Public Function JN() As String
-            Return ""
+            Return "System"
         End Function
 
         Public Function JO() As String
@@ -2171,31 +2199,31 @@ Namespace Support
         End Function
 
         Public Function JP() As String
-            Return ""
+            Return "X8"
         End Function
 
         Public Function Jq() As String
-            Return ""
+            Return "0"
         End Function
 
         Public Function jR() As String
-            Return ""
+            Return "LUM03"
         End Function
 
-        Public Function JS() As String
-            Return ""
+        Public Function Js() As String
+            Return "X2"
         End Function
 
         Public Function jT() As String
-            Return ""
+            Return "LUM07"
         End Function
 
         Public Function jU() As String
-            Return ""
+            Return "LUM09"
         End Function
 
         Public Function jV() As String
-            Return ""
+            Return "LUM11"
         End Function
 
         Public Function KeyAccessPointsTitle() As String
@@ -2279,7 +2307,7 @@ Namespace Support
         End Function
 
         Public Function KeyAnd() As String
-            Return ""
+            Return "And"
         End Function
 
         Public Function KeyApplyChanges() As String
@@ -4799,7 +4827,7 @@ Namespace Support
         End Function
 
         Public Function KeyTo() As String
-            Return ""
+            Return "To"
         End Function
 
         Public Function KeyToastRXfromNotRegGwayFTDI() As String
@@ -4931,7 +4959,7 @@ Namespace Support
         End Function
 
         Public Function KF() As String
-            Return ""
+            Return "{0} {1} {2}"
         End Function
 
         Public Function knockout_3_4_2Key() As String
@@ -4939,43 +4967,43 @@ Namespace Support
         End Function
 
         Public Function KR() As String
-            Return ""
+            Return "FFFFFFFF"
         End Function
 
         Public Function kt() As String
-            Return ""
+            Return "lblChangeAdminPassTitle"
         End Function
 
         Public Function kU() As String
-            Return ""
+            Return "Change administrator password"
         End Function
 
         Public Function kV() As String
-            Return ""
+            Return "chkCurrentPassReveal"
         End Function
 
         Public Function kW() As String
-            Return ""
+            Return "New password"
         End Function
 
         Public Function kX() As String
-            Return ""
+            Return "Current password"
         End Function
 
-        Public Function kY() As String
-            Return ""
+        Public Function ky() As String
+            Return "Save"
         End Function
 
         Public Function kZ() As String
-            Return ""
+            Return "chkNewPass2Reveal"
         End Function
 
         Public Function LA() As String
-            Return ""
+            Return "Confirm new password"
         End Function
 
         Public Function LabelValueSeparator() As String
-            Return ""
+            Return ": "
         End Function
 
         Public Function LampCurrentKey() As String
@@ -4986,6 +5014,10 @@ Namespace Support
             Return "lampFault"
         End Function
 
+        Public Function LampTestBroadcastSentLog() As String
+            Return "Start lamp test broadcast sent, elapsed ms: "
+        End Function
+
         Public Function LampTestKey() As String
             Return "lampTest"
         End Function
@@ -4994,40 +5026,44 @@ Namespace Support
             Return "lampTestRunning"
         End Function
 
+        Public Function LampTestSentToLuminaireLog() As String
+            Return "Start lamp test sent to luminaire "
+        End Function
+
         Public Function Language_48Key() As String
             Return "Language_48"
         End Function
 
         Public Function LanguageCode2() As String
-            Return ""
+            Return "en"
         End Function
 
         Public Function LanguageCode3() As String
-            Return ""
+            Return "el"
         End Function
 
         Public Function LanguageCode4() As String
-            Return ""
+            Return "no"
         End Function
 
         Public Function LanguageCode5() As String
-            Return ""
+            Return "sv"
         End Function
 
         Public Function LanguageOption1() As String
-            Return ""
+            Return "en"
         End Function
 
         Public Function LanguageOption2() As String
-            Return ""
+            Return "el"
         End Function
 
         Public Function LanguageOption3() As String
-            Return ""
+            Return "no"
         End Function
 
         Public Function LanguageOption4() As String
-            Return ""
+            Return "sv"
         End Function
 
         Public Function LanguagesKey() As String
@@ -5055,11 +5091,15 @@ Namespace Support
         End Function
 
         Public Function LB() As String
-            Return ""
+            Return "txtoskNewPass"
+        End Function
+
+        Public Function lblCurrentPass_Name() As String
+            Return "lblCurrentPass"
         End Function
 
         Public Function lblCustomCmdTitle_Name() As String
-            Return ""
+            Return "lblCustomCmdTitle"
         End Function
 
         Public Function LblInstWizGwaysListTitleRegKey() As String
@@ -5074,6 +5114,34 @@ Namespace Support
             Return "lblInstWizGwaysListWarning"
         End Function
 
+        Public Function lblNewPass2_Name() As String
+            Return "lblNewPass2"
+        End Function
+
+        Public Function lblNewPass_Name() As String
+            Return "lblNewPass"
+        End Function
+
+        Public Function lblSenderEmail_Name() As String
+            Return "lblSenderEmail"
+        End Function
+
+        Public Function lblSenderEmailSettingTitle_Name() As String
+            Return "lblSenderEmailSettingTitle"
+        End Function
+
+        Public Function lblSenderMailServerSmtpHost_Name() As String
+            Return "lblSenderMailServerSmtpHost"
+        End Function
+
+        Public Function lblSenderMailServerSmtpPort_Name() As String
+            Return "lblSenderMailServerSmtpPort"
+        End Function
+
+        Public Function lblSenderPass_Name() As String
+            Return "lblSenderPass"
+        End Function
+
         Public Function LblTechInfoKey() As String
             Return "lblTechInfo"
         End Function
@@ -5082,32 +5150,32 @@ Namespace Support
             Return "lblTechPhone"
         End Function
 
-        Public Function LC() As String
-            Return ""
+        Public Function Lc() As String
+            Return "ABCDEFGHIJKLMNOPQRSTUVWXYZabcdefghijklmnopqrstuvwxyz0123456789"
         End Function
 
         Public Function LD() As String
-            Return ""
+            Return "en"
         End Function
 
         Public Function LE() As String
-            Return ""
+            Return "no"
         End Function
 
         Public Function LegacyModelCode1() As String
-            Return ""
+            Return "LEG01"
         End Function
 
         Public Function LegacyModelCode2() As String
-            Return ""
+            Return "LEG02"
         End Function
 
         Public Function LegacyModelCode3() As String
-            Return ""
+            Return "LEG03"
         End Function
 
         Public Function Lg() As String
-            Return ""
+            Return "btnCustomCmdClose"
         End Function
 
         Public Function lil_newfile_cutKey() As String
@@ -5151,23 +5219,23 @@ Namespace Support
         End Function
 
         Public Function LogCommunicationsCheckBoxName() As String
-            Return ""
+            Return "chkManufSettingsLogCommunications"
         End Function
 
         Public Function LogCommunicationsCheckBoxText() As String
-            Return ""
+            Return "Log communications"
         End Function
 
         Public Function LogFileExtension() As String
-            Return ""
+            Return ".txt"
         End Function
 
         Public Function LogfilesListName() As String
-            Return ""
+            Return "chklbLogfiles"
         End Function
 
         Public Function LoginButtonName() As String
-            Return ""
+            Return "btnManufLogin"
         End Function
 
         Public Function LoginKey() As String
@@ -5175,11 +5243,11 @@ Namespace Support
         End Function
 
         Public Function LoginTabName() As String
-            Return ""
+            Return "tabLogin"
         End Function
 
         Public Function LoginText() As String
-            Return ""
+            Return "Log in"
         End Function
 
         Public Function logo1gr6500fileKey() As String
@@ -5199,15 +5267,15 @@ Namespace Support
         End Function
 
         Public Function LogOutButtonName() As String
-            Return ""
+            Return "BtnLogOut"
         End Function
 
         Public Function LogOutButtonText() As String
-            Return ""
+            Return "Log out"
         End Function
 
         Public Function LogSeparator() As String
-            Return ""
+            Return Environment.NewLine
         End Function
 
         Public Function LogsSizeKey() As String
@@ -5215,15 +5283,15 @@ Namespace Support
         End Function
 
         Public Function LogsSizeLabelName() As String
-            Return ""
+            Return "lblLogsSize"
         End Function
 
         Public Function LogsSizeTitleName() As String
-            Return ""
+            Return "lblLogsSizeTitle"
         End Function
 
         Public Function LogsSizeTitleText() As String
-            Return ""
+            Return "Size of selected files"
         End Function
 
         Public Function LuminaireIdentification48Key() As String
@@ -5243,7 +5311,7 @@ Namespace Support
         End Function
 
         Public Function LuminaireRowFormat() As String
-            Return ""
+            Return "{0} {1}"
         End Function
 
         Public Function Luminaires_EvralorKey() As String
@@ -5251,7 +5319,7 @@ Namespace Support
         End Function
 
         Public Function LuminairesCountLabel() As String
-            Return ""
+            Return "Luminaires: "
         End Function
 
         Public Function LuminairesKey() As String
@@ -5331,7 +5399,7 @@ Namespace Support
         End Function
 
         Public Function MaintainedFalseText() As String
-            Return ""
+            Return "No"
         End Function
 
         Public Function MaintainedKey() As String
@@ -5339,7 +5407,7 @@ Namespace Support
         End Function
 
         Public Function MaintainedTrueText() As String
-            Return ""
+            Return "Yes"
         End Function
 
         Public Function ManualInstallationToolKey() As String
@@ -5351,7 +5419,7 @@ Namespace Support
         End Function
 
         Public Function ManufacturerMenuFormName() As String
-            Return ""
+            Return "FrmManufacturerMenu"
         End Function
 
         Public Function ManufacturerMenuKey() As String
@@ -5363,7 +5431,7 @@ Namespace Support
         End Function
 
         Public Function ManuProdKey() As String
-            Return ""
+            Return "3030"
         End Function
 
         Public Function Marker_20Key() As String
@@ -5371,31 +5439,31 @@ Namespace Support
         End Function
 
         Public Function MaxDevicesLabelName() As String
-            Return ""
+            Return "lblSettingsMaxDevicesPerGateway"
         End Function
 
         Public Function MaxDevicesLabelText() As String
-            Return ""
+            Return "Maximum devices per gateway"
         End Function
 
         Public Function MaxDevicesPanelName() As String
-            Return ""
+            Return "tlpSettingsMaxDevicesPerGateway"
         End Function
 
         Public Function MaxDevicesPerGatewayText() As String
-            Return ""
+            Return "Maximum devices per gateway must be between"
         End Function
 
         Public Function MaxDevicesTextBoxName() As String
-            Return ""
+            Return "txtoskSettingsMaxDevicesPerGateway"
         End Function
 
         Public Function MegabyteUnit() As String
-            Return ""
+            Return " MB"
         End Function
 
         Public Function MenuTabControlName() As String
-            Return ""
+            Return "tbcManufMenu"
         End Function
 
         Public Function MergedFinelineSmallIconBKey() As String
@@ -5414,52 +5482,56 @@ Namespace Support
             Return "minutes"
         End Function
 
+        Public Function MinutesSuffix() As String
+            Return " min"
+        End Function
+
         Public Function ModelCode1() As String
-            Return ""
+            Return "LUM01"
         End Function
 
         Public Function ModelCode10() As String
-            Return ""
+            Return "LUM10"
         End Function
 
         Public Function ModelCode11() As String
-            Return ""
+            Return "LUM11"
         End Function
 
         Public Function ModelCode12() As String
-            Return ""
+            Return "LUM12"
         End Function
 
         Public Function ModelCode2() As String
-            Return ""
+            Return "LUM02"
         End Function
 
         Public Function ModelCode3() As String
-            Return ""
+            Return "LUM03"
         End Function
 
         Public Function ModelCode4() As String
-            Return ""
+            Return "LUM04"
         End Function
 
         Public Function ModelCode5() As String
-            Return ""
+            Return "LUM05"
         End Function
 
         Public Function ModelCode6() As String
-            Return ""
+            Return "LUM06"
         End Function
 
         Public Function ModelCode7() As String
-            Return ""
+            Return "LUM07"
         End Function
 
         Public Function ModelCode8() As String
-            Return ""
+            Return "LUM08"
         End Function
 
         Public Function ModelCode9() As String
-            Return ""
+            Return "LUM09"
         End Function
 
         Public Function ModelKey() As String
@@ -5959,11 +6031,15 @@ Namespace Support
         End Function
 
         Public Function MX() As String
-            Return ""
+            Return "[CONFIG UPDATE] Network configuration update cancelled"
         End Function
 
         Public Function MY() As String
-            Return ""
+            Return "Finished"
+        End Function
+
+        Public Function NamedPipeName() As String
+            Return "DradeTorPipe"
         End Function
 
         Public Function NameKey() As String
@@ -5971,15 +6047,15 @@ Namespace Support
         End Function
 
         Public Function NamingFileFilter() As String
-            Return ""
+            Return "Text files (*.txt)|*.txt"
         End Function
 
         Public Function NamingFileLineFormat() As String
-            Return ""
+            Return "{0};{1}"
         End Function
 
         Public Function NamingFileSeparator() As String
-            Return ""
+            Return ";"
         End Function
 
         Public Function NavigateKey() As String
@@ -5987,51 +6063,51 @@ Namespace Support
         End Function
 
         Public Function NetConfigUpdate_CancelUpdateRequest() As String
-            Return ""
+            Return "[CONFIG UPDATE]  Sendcommand() executed, cancelation, phase1"
         End Function
 
         Public Function NetConfigUpdate_CancelUpdateRequestToWlessNode() As String
-            Return ""
+            Return "[CONFIG UPDATE]  Sendcommand() executed, cancelation, node timeout: "
         End Function
 
         Public Function NetConfigUpdate_ChangeWlessNodesNetParams() As String
-            Return ""
+            Return "[CONFIG UPDATE]________________________NetConfigUpdate_Start___________________________"
         End Function
 
         Public Function NetConfigUpdate_GW_To_RestartWithNewIDRequest() As String
-            Return ""
+            Return "[CONFIG UPDATE]  Sendcommand2Gateway() executed, register to GW, end of transfer"
         End Function
 
         Public Function NetConfigUpdate_GW_UpdateWithNewID() As String
-            Return ""
+            Return "[CONFIG UPDATE]  Sendcommand2Gateway() executed: register to GW, 2nd time"
         End Function
 
         Public Function NetConfigUpdate_GW_WaitingToUpdateWithNewIDRequest() As String
-            Return ""
+            Return "[CONFIG UPDATE]  Sendcommand2Gateway() executed, Update AP not Gateway"
         End Function
 
         Public Function NetConfigUpdate_InitValueNotReceived() As String
-            Return ""
+            Return "00"
         End Function
 
         Public Function NetConfigUpdate_NodeStatusesFooter() As String
-            Return ""
+            Return "[CONFIG UPDATE]________________________________________________________________"
         End Function
 
         Public Function NetConfigUpdate_NodeStatusesHeader() As String
-            Return ""
+            Return "[CONFIG UPDATE] All Node_Luminaires that are not registered to NC are: "
         End Function
 
         Public Function NetConfigUpdate_RequestAllWlessNodesChangeNetParams() As String
-            Return ""
+            Return "[CONFIG UPDATE]  Sendcommand() executed, gateway timeout"
         End Function
 
         Public Function NetConfigUpdate_RequestWaitingWlessNodeChangeNetParams() As String
-            Return ""
+            Return "[CONFIG UPDATE]  Sendcommand() executed, node timeout: "
         End Function
 
         Public Function NetConfigUpdate_Wait_WllessNode_Update_Now_Command() As String
-            Return ""
+            Return "[CONFIG UPDATE]  Sendcommand() executed, update now sent to the wireless nodes"
         End Function
 
         Public Function NetConfigWizardKey() As String
@@ -6087,7 +6163,7 @@ Namespace Support
         End Function
 
         Public Function ni() As String
-            Return ""
+            Return "."
         End Function
 
         Public Function no_network_40Key() As String
@@ -6095,27 +6171,27 @@ Namespace Support
         End Function
 
         Public Function NodeStatus_Address() As String
-            Return ""
+            Return "[CONFIG UPDATE] Lum:"
         End Function
 
         Public Function NodeStatus_LastStatusReceived() As String
-            Return ""
+            Return " "
         End Function
 
         Public Function NodeStatus_RFChannel() As String
-            Return ""
+            Return " Chn "
         End Function
 
         Public Function NodeStatus_SID() As String
-            Return ""
+            Return " SID "
         End Function
 
         Public Function NodeStatusMessageType() As String
-            Return ""
+            Return "NS:"
         End Function
 
         Public Function NodeTypeNotFound() As String
-            Return ""
+            Return "N/A"
         End Function
 
         Public Function NoKey() As String
@@ -6127,7 +6203,7 @@ Namespace Support
         End Function
 
         Public Function NoRecipientsText() As String
-            Return ""
+            Return "No recipients"
         End Function
 
         Public Function Norway_38Key() As String
@@ -6135,7 +6211,7 @@ Namespace Support
         End Function
 
         Public Function NorwegianLanguageName() As String
-            Return ""
+            Return "no"
         End Function
 
         Public Function not_ringing_bell_bwKey() As String
@@ -6143,7 +6219,7 @@ Namespace Support
         End Function
 
         Public Function NotApplicable() As String
-            Return ""
+            Return "N/A"
         End Function
 
         Public Function NotConnectedBatteryKey() As String
@@ -6163,7 +6239,7 @@ Namespace Support
         End Function
 
         Public Function Nothing_string() As String
-            Return ""
+            Return "0"
         End Function
 
         Public Function NotifyEmergencyEventsKey() As String
@@ -6191,47 +6267,47 @@ Namespace Support
         End Function
 
         Public Function NoValueText() As String
-            Return ""
+            Return "-"
         End Function
 
         Public Function NoWifiMessage() As String
-            Return ""
+            Return "No Wi-Fi adapter is available."
         End Function
 
         Public Function NozoneenabledKey() As String
             Return "nozoneenabled"
         End Function
 
-        Public Function nQ() As String
-            Return ""
+        Public Function nq() As String
+            Return "Sender e-mail settings"
         End Function
 
         Public Function nR() As String
-            Return ""
+            Return "btnSenderEmailSettingSave"
         End Function
 
         Public Function nS() As String
-            Return ""
+            Return "Sender e-mail"
         End Function
 
         Public Function nT() As String
-            Return ""
+            Return "SMTP port"
         End Function
 
         Public Function nU() As String
-            Return ""
+            Return "SMTP host"
         End Function
 
         Public Function NullErratic() As String
-            Return ""
+            Return "N/A"
         End Function
 
         Public Function NumberFormatHex() As String
-            Return ""
+            Return "X8"
         End Function
 
         Public Function numFormat() As String
-            Return ""
+            Return "X8"
         End Function
 
         Public Function NumofpagestagKey() As String
@@ -6239,19 +6315,19 @@ Namespace Support
         End Function
 
         Public Function nV() As String
-            Return ""
+            Return "Password"
         End Function
 
         Public Function nW() As String
-            Return ""
+            Return "txtoskSenderEmail"
         End Function
 
         Public Function nX() As String
-            Return ""
+            Return "txtoskSenderMailServerSmtpPort"
         End Function
 
         Public Function nY() As String
-            Return ""
+            Return "frmSetSenderEmail"
         End Function
 
         Public Function OffcommandtagKey() As String
@@ -6263,23 +6339,23 @@ Namespace Support
         End Function
 
         Public Function oG() As String
-            Return ""
+            Return "This is a test e-mail sent by "
         End Function
 
         Public Function oH() As String
-            Return ""
+            Return " test e-mail"
         End Function
 
         Public Function oI() As String
-            Return ""
+            Return Environment.NewLine
         End Function
 
         Public Function oj() As String
-            Return ""
+            Return "Unknown language: {0}"
         End Function
 
         Public Function oK() As String
-            Return ""
+            Return "Unknown language: {0}"
         End Function
 
         Public Function Ok_48Key() As String
@@ -6287,7 +6363,7 @@ Namespace Support
         End Function
 
         Public Function oL() As String
-            Return ""
+            Return "Unknown language: {0}"
         End Function
 
         Public Function OldPassKey() As String
@@ -6315,7 +6391,7 @@ Namespace Support
         End Function
 
         Public Function OtherDevicesCountLabel() As String
-            Return ""
+            Return "Other devices: "
         End Function
 
         Public Function OtherDevicesKey() As String
@@ -6351,11 +6427,11 @@ Namespace Support
         End Function
 
         Public Function Page1Text() As String
-            Return ""
+            Return "Page 1"
         End Function
 
         Public Function Page2Text() As String
-            Return ""
+            Return "Page 2"
         End Function
 
         Public Function passwordchange_cutKey() As String
@@ -6367,35 +6443,35 @@ Namespace Support
         End Function
 
         Public Function PasswordLabelName() As String
-            Return ""
+            Return "lblManufacturerLoginPassTitle"
         End Function
 
         Public Function PasswordLabelText() As String
-            Return ""
+            Return "Password"
         End Function
 
         Public Function PasswordTextBoxName() As String
-            Return ""
+            Return "txtoskManufacturerLoginPassword"
         End Function
 
         Public Function PayloadDetail() As String
-            Return ""
+            Return "01"
         End Function
 
         Public Function Pb() As String
-            Return ""
+            Return "* "
         End Function
 
         Public Function PC() As String
-            Return ""
+            Return "Model 1"
         End Function
 
         Public Function PD() As String
-            Return ""
+            Return "Model 2"
         End Function
 
         Public Function PE() As String
-            Return ""
+            Return "Model 3"
         End Function
 
         Public Function Pending_24Key() As String
@@ -6403,27 +6479,27 @@ Namespace Support
         End Function
 
         Public Function PercentSuffix() As String
-            Return ""
+            Return " %"
         End Function
 
         Public Function PermissionDeniedTitle() As String
-            Return ""
+            Return "Permission denied"
         End Function
 
         Public Function PF() As String
-            Return ""
+            Return "Model 4"
         End Function
 
         Public Function PG() As String
-            Return ""
+            Return "Model 5"
         End Function
 
         Public Function PH() As String
-            Return ""
+            Return "Model 6"
         End Function
 
         Public Function PI() As String
-            Return ""
+            Return "Model 7"
         End Function
 
         Public Function Picture_29Key() As String
@@ -6435,15 +6511,15 @@ Namespace Support
         End Function
 
         Public Function PJ() As String
-            Return ""
+            Return "Model 8"
         End Function
 
         Public Function PK() As String
-            Return ""
+            Return "Model 10"
         End Function
 
         Public Function PL() As String
-            Return ""
+            Return "Model 11"
         End Function
 
         Public Function Plus_22Key() As String
@@ -6455,15 +6531,15 @@ Namespace Support
         End Function
 
         Public Function PM() As String
-            Return ""
+            Return "Model 12"
         End Function
 
         Public Function PN() As String
-            Return ""
+            Return "Model 13"
         End Function
 
         Public Function PO() As String
-            Return ""
+            Return "Model 14"
         End Function
 
         Public Function Point_38Key() As String
@@ -6471,115 +6547,115 @@ Namespace Support
         End Function
 
         Public Function PointsHiddenColumn01() As String
-            Return ""
+            Return "Col_Installed"
         End Function
 
         Public Function PointsHiddenColumn02() As String
-            Return ""
+            Return "Col_Maintained"
         End Function
 
         Public Function PointsHiddenColumn03() As String
-            Return ""
+            Return "Col_FullyCharged"
         End Function
 
         Public Function PointsHiddenColumn04() As String
-            Return ""
+            Return "Col_BatteryTest"
         End Function
 
         Public Function PointsHiddenColumn05() As String
-            Return ""
+            Return "Col_LampTest"
         End Function
 
         Public Function PointsHiddenColumn06() As String
-            Return ""
+            Return "Col_BatteryFault"
         End Function
 
         Public Function PointsHiddenColumn07() As String
-            Return ""
+            Return "Col_NotConnectedBattery"
         End Function
 
         Public Function PointsHiddenColumn08() As String
-            Return ""
+            Return "Col_LampFault"
         End Function
 
         Public Function PointsHiddenColumn09() As String
-            Return ""
+            Return "Col_ChargerFault"
         End Function
 
         Public Function PointsHiddenColumn10() As String
-            Return ""
+            Return "Col_MainsFault"
         End Function
 
         Public Function PointsHiddenColumn11() As String
-            Return ""
+            Return "Col_InForcedEmergency"
         End Function
 
         Public Function PointsHiddenColumn12() As String
-            Return ""
+            Return "Col_Hopcounter"
         End Function
 
         Public Function PointsHiddenColumn13() As String
-            Return ""
+            Return "Col_Rssi"
         End Function
 
         Public Function PointsHiddenColumn14() As String
-            Return ""
+            Return "Col_EventsCounter"
         End Function
 
         Public Function PointsHiddenColumn15() As String
-            Return ""
+            Return "Col_StatusCounter"
         End Function
 
         Public Function PointsHiddenColumn16() As String
-            Return ""
+            Return "Col_LumVersion"
         End Function
 
         Public Function PointsHiddenColumn17() As String
-            Return ""
+            Return "Col_ModVersion"
         End Function
 
         Public Function PointsHiddenColumn18() As String
-            Return ""
+            Return "Col_RC1181version"
         End Function
 
         Public Function PointsHiddenColumn19() As String
-            Return ""
+            Return "Col_DimmingLevel"
         End Function
 
         Public Function PointsHiddenColumn20() As String
-            Return ""
+            Return "Col_LastAutonomy"
         End Function
 
         Public Function PointsHiddenColumn21() As String
-            Return ""
+            Return "Col_LampTestMade"
         End Function
 
         Public Function PointsReportTitle() As String
-            Return ""
+            Return "Luminaires"
         End Function
 
         Public Function PointsWidthColumn1() As String
-            Return ""
+            Return "Col_Address"
         End Function
 
         Public Function PointsWidthColumn2() As String
-            Return ""
+            Return "Col_Name"
         End Function
 
         Public Function PointsWidthColumn3() As String
-            Return ""
+            Return "Col_Notes"
         End Function
 
         Public Function PP() As String
-            Return ""
+            Return "Model 15"
         End Function
 
         Public Function PQ() As String
-            Return ""
+            Return "Model 16"
         End Function
 
         Public Function PR() As String
-            Return ""
+            Return "Unknown model"
         End Function
 
         Public Function preview_smallKey() As String
@@ -6587,7 +6663,7 @@ Namespace Support
         End Function
 
         Public Function PrimaryLanguageCode() As String
-            Return ""
+            Return "el"
         End Function
 
         Public Function Print_38Key() As String
@@ -6619,27 +6695,31 @@ Namespace Support
         End Function
 
         Public Function ProgressBarName() As String
-            Return ""
+            Return "pbarFileCopying"
         End Function
 
         Public Function pY() As String
-            Return ""
+            Return "picboxSystemTestOngoing"
         End Function
 
         Public Function Qg() As String
-            Return ""
+            Return "mm:ss"
         End Function
 
         Public Function QU() As String
-            Return ""
+            Return "{0} {1}"
         End Function
 
         Public Function QuaternaryLanguageCode() As String
-            Return ""
+            Return "sv"
         End Function
 
         Public Function RangeErrorFormat() As String
-            Return ""
+            Return "{0} {1} {2} {3}"
+        End Function
+
+        Public Function RatioSeparator() As String
+            Return "/"
         End Function
 
         Public Function ReceiveKey() As String
@@ -6647,15 +6727,15 @@ Namespace Support
         End Function
 
         Public Function RecentFileMissingPrefix() As String
-            Return ""
+            Return "The last file "
         End Function
 
         Public Function RecentFileMissingSuffix() As String
-            Return ""
+            Return " could not be loaded. A new project is saved at the default path."
         End Function
 
         Public Function RecipientLabel() As String
-            Return ""
+            Return "Recipient "
         End Function
 
         Public Function RecipientsTabTitleKey() As String
@@ -6699,15 +6779,15 @@ Namespace Support
         End Function
 
         Public Function ReportEventsCheckBoxName() As String
-            Return ""
+            Return "chkSettingsReportEventsDeviceRest"
         End Function
 
         Public Function ReportEventsCheckBoxText() As String
-            Return ""
+            Return "Report device reset events"
         End Function
 
         Public Function ReportFontName() As String
-            Return ""
+            Return "Microsoft Sans Serif"
         End Function
 
         Public Function ReportHighEventsToStatusRatioAsFaultKey() As String
@@ -6715,7 +6795,7 @@ Namespace Support
         End Function
 
         Public Function ReportLinePrefix() As String
-            Return ""
+            Return "  "
         End Function
 
         Public Function ReportRssiLowerThanThisValueAsFaultKey() As String
@@ -6779,7 +6859,7 @@ Namespace Support
         End Function
 
         Public Function RQ() As String
-            Return ""
+            Return "{0} {1} ({2})?"
         End Function
 
         Public Function RSSI_Tester_smallKey() As String
@@ -6795,11 +6875,11 @@ Namespace Support
         End Function
 
         Public Function RssiLimitPrefix() As String
-            Return ""
+            Return " ("
         End Function
 
         Public Function RssiLimitSuffix() As String
-            Return ""
+            Return " dBm)"
         End Function
 
         Public Function RssiTest_38Key() As String
@@ -6839,11 +6919,11 @@ Namespace Support
         End Function
 
         Public Function SaveButtonName() As String
-            Return ""
+            Return "btnManufSettingsSave"
         End Function
 
         Public Function SaveButtonText() As String
-            Return ""
+            Return "Save"
         End Function
 
         Public Function SaveFileAsKey() As String
@@ -6887,7 +6967,7 @@ Namespace Support
         End Function
 
         Public Function SecondaryLanguageCode() As String
-            Return ""
+            Return "en"
         End Function
 
         Public Function SecondsKey() As String
@@ -6939,7 +7019,7 @@ Namespace Support
         End Function
 
         Public Function SendCustomCommand() As String
-            Return ""
+            Return "Send custom command"
         End Function
 
         Public Function SenderEmailKey() As String
@@ -6951,7 +7031,7 @@ Namespace Support
         End Function
 
         Public Function SenderMailLabel() As String
-            Return ""
+            Return "Sender e-mail: "
         End Function
 
         Public Function SenderPassKey() As String
@@ -7015,7 +7095,7 @@ Namespace Support
         End Function
 
         Public Function SetBrightnessMethod() As String
-            Return ""
+            Return "WmiSetBrightness"
         End Function
 
         Public Function SetSidRfTitleKey() As String
@@ -7035,19 +7115,19 @@ Namespace Support
         End Function
 
         Public Function SettingsSectionTitle() As String
-            Return ""
+            Return "Settings"
         End Function
 
         Public Function SettingsTabName() As String
-            Return ""
+            Return "tabSettings"
         End Function
 
         Public Function SettingsTabText() As String
-            Return ""
+            Return "Settings"
         End Function
 
         Public Function SettingsViewErrorSource() As String
-            Return ""
+            Return "Settings view"
         End Function
 
         Public Function ShowExtraCommandsKey() As String
@@ -7063,7 +7143,7 @@ Namespace Support
         End Function
 
         Public Function SidFormat() As String
-            Return ""
+            Return "X8"
         End Function
 
         Public Function SignalKey() As String
@@ -7071,7 +7151,7 @@ Namespace Support
         End Function
 
         Public Function SignNotFoundMessage() As String
-            Return ""
+            Return "No luminaire sign is selected."
         End Function
 
         Public Function sleep_26Key() As String
@@ -7302,8 +7382,16 @@ Namespace Support
             Return "status"
         End Function
 
+        Public Function StatusRequestSentToLuminaireLog() As String
+            Return "Request status sent to luminaire "
+        End Function
+
         Public Function StopTest_48Key() As String
             Return "StopTest_48"
+        End Function
+
+        Public Function StopTestSentToLuminaireLog() As String
+            Return "Stop test sent to luminaire "
         End Function
 
         Public Function String1Key() As String
@@ -7311,7 +7399,7 @@ Namespace Support
         End Function
 
         Public Function SubmitCommand() As String
-            Return ""
+            Return "Send"
         End Function
 
         Public Function Subtract_26_in_48pxCanvasKey() As String
@@ -7359,7 +7447,7 @@ Namespace Support
         End Function
 
         Public Function SystemSourceName() As String
-            Return ""
+            Return "System"
         End Function
 
         Public Function TabInfoKey() As String
@@ -7367,7 +7455,7 @@ Namespace Support
         End Function
 
         Public Function TableLayoutPanel1Name() As String
-            Return ""
+            Return "TableLayoutPanel1"
         End Function
 
         Public Function TabletInfoKey() As String
@@ -7375,11 +7463,11 @@ Namespace Support
         End Function
 
         Public Function TabletSourceText() As String
-            Return ""
+            Return "Tablet"
         End Function
 
         Public Function TabNotVisibleMessage() As String
-            Return ""
+            Return "This page is not available."
         End Function
 
         Public Function TabPanelKey() As String
@@ -7407,7 +7495,7 @@ Namespace Support
         End Function
 
         Public Function TechInfoLabel() As String
-            Return ""
+            Return "Technician: "
         End Function
 
         Public Function technician_smallBWKey() As String
@@ -7431,27 +7519,35 @@ Namespace Support
         End Function
 
         Public Function TechTelephoneLabel() As String
-            Return ""
+            Return "Telephone: "
         End Function
 
         Public Function TertiaryLanguageCode() As String
-            Return ""
+            Return "no"
         End Function
 
         Public Function TestDebounceLabelName() As String
-            Return ""
+            Return "lblSettingsHowManyTimesTestDebounce"
         End Function
 
         Public Function TestDebounceLabelText() As String
-            Return ""
+            Return "Test debounce (times)"
         End Function
 
         Public Function TestDebouncePanelName() As String
-            Return ""
+            Return "tlpSettingsHowManyTimesTestDebounce"
         End Function
 
         Public Function TestDebounceTextBoxName() As String
-            Return ""
+            Return "txtoskTimesTestDebounceLimit"
+        End Function
+
+        Public Function TestMailBodySuffix() As String
+            Return "."
+        End Function
+
+        Public Function TestMailSentMessage() As String
+            Return "Test e-mail sent."
         End Function
 
         Public Function TestsKey() As String
@@ -7495,15 +7591,15 @@ Namespace Support
         End Function
 
         Public Function TitleLabelName() As String
-            Return ""
+            Return "lblSelectLogFilesTitle"
         End Function
 
         Public Function TitleLabelText() As String
-            Return ""
+            Return "Select log files to export"
         End Function
 
         Public Function TitleText() As String
-            Return ""
+            Return "Manufacturer menu"
         End Function
 
         Public Function ToastRXfromNotRegGwayFTDIKey() As String
@@ -7530,8 +7626,24 @@ Namespace Support
             Return "twiceAmonth"
         End Function
 
+        Public Function txtoskCurrentPass_Name() As String
+            Return "txtoskCurrentPass"
+        End Function
+
         Public Function txtoskCustomCmdBytes_Name() As String
-            Return ""
+            Return "txtoskCustomCmdBytes"
+        End Function
+
+        Public Function txtoskNewPass2_Name() As String
+            Return "txtoskNewPass2"
+        End Function
+
+        Public Function txtoskSenderMailServerSmtpHost_Name() As String
+            Return "txtoskSenderMailServerSmtpHost"
+        End Function
+
+        Public Function txtoskSenderPass_Name() As String
+            Return "txtoskSenderPass"
         End Function
 
         Public Function TypeKey() As String
@@ -7543,11 +7655,11 @@ Namespace Support
         End Function
 
         Public Function UnknownLanguageFormat() As String
-            Return ""
+            Return "Unknown language: {0}"
         End Function
 
         Public Function UnknownSourceFolder() As String
-            Return ""
+            Return "Export"
         End Function
 
         Public Function UnsetText() As String
@@ -7571,7 +7683,7 @@ Namespace Support
         End Function
 
         Public Function UpdateWirelessParams() As String
-            Return ""
+            Return "Wireless Nodes Init({0}/{1})"
         End Function
 
         Public Function UpdGwayNetConfKey() As String
@@ -7595,15 +7707,15 @@ Namespace Support
         End Function
 
         Public Function UsbDrivesComboName() As String
-            Return ""
+            Return "cboxUSBdrives"
         End Function
 
         Public Function UsbDriveTitleName() As String
-            Return ""
+            Return "lblUSBdriveTitle"
         End Function
 
         Public Function UsbDriveTitleText() As String
-            Return ""
+            Return "USB drive"
         End Function
 
         Public Function user2Key() As String
@@ -7635,19 +7747,23 @@ Namespace Support
         End Function
 
         Public Function ValidatorChars() As String
-            Return ""
+            Return "0123456789ABCDEFabcdef"
         End Function
 
         Public Function VersionDetail() As String
-            Return ""
+            Return "02"
         End Function
 
         Public Function VersionFormat() As String
-            Return ""
+            Return "{0}.{1}"
         End Function
 
         Public Function VersionKey() As String
             Return "version"
+        End Function
+
+        Public Function VersionPrefix() As String
+            Return "v"
         End Function
 
         Public Function Visible_40Key() As String

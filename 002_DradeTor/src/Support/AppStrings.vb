@@ -82,6 +82,7 @@ Namespace Support
             Return "X8"
         End Function
 
+        ' The naming file puts the separator at index 8.
         Public Function AddressHexFormat() As String
             Return "X8"
         End Function
@@ -786,6 +787,7 @@ Namespace Support
             Return "AppEventsFilesFilter"
         End Function
 
+        ' Byte 16 of a packet: the USB reader accepts 0x10 and 0x02.
         Public Function DataPacketType() As String
             Return "10"
         End Function
@@ -1770,6 +1772,7 @@ Namespace Support
             Return "floorPlanTitle"
         End Function
 
+        ' The one font family of the forms.
         Public Function FontName() As String
             Return "Microsoft Sans Serif"
         End Function
@@ -2198,10 +2201,12 @@ Namespace Support
             Return ""
         End Function
 
+        ' Addresses are read back as 8 hex digits.
         Public Function JP() As String
             Return "X8"
         End Function
 
+        ' SendCommand's Optional TimeToSend default.
         Public Function Jq() As String
             Return "0"
         End Function
@@ -2210,6 +2215,7 @@ Namespace Support
             Return "LUM03"
         End Function
 
+        ' Two hex digits a byte.
         Public Function Js() As String
             Return "X2"
         End Function
@@ -2306,6 +2312,7 @@ Namespace Support
             Return "alternateScreens"
         End Function
 
+        ' Swedish designer property [And] (missing from resource_keys.tsv).
         Public Function KeyAnd() As String
             Return "And"
         End Function
@@ -4966,6 +4973,7 @@ Namespace Support
             Return "knockout_3_4_2"
         End Function
 
+        ' SendCommand's Optional Address default: the broadcast address.
         Public Function KR() As String
             Return "FFFFFFFF"
         End Function
@@ -5050,6 +5058,7 @@ Namespace Support
             Return "sv"
         End Function
 
+        ' Settings.Language holds one of the four codes (English, Greek, Norwegian, Swedish).
         Public Function LanguageOption1() As String
             Return "en"
         End Function
@@ -5430,6 +5439,7 @@ Namespace Support
             Return "manufMenuTitle"
         End Function
 
+        ' SendCommand2Gateway's Optional TimeToSend default.
         Public Function ManuProdKey() As String
             Return "3030"
         End Function
@@ -5486,6 +5496,7 @@ Namespace Support
             Return " min"
         End Function
 
+        ' Codes of the luminaire catalogue (LuminaireModel.Code).
         Public Function ModelCode1() As String
             Return "LUM01"
         End Function
@@ -6054,6 +6065,7 @@ Namespace Support
             Return "{0};{1}"
         End Function
 
+        ' ImportNamingFile expects it right after the 8 address digits.
         Public Function NamingFileSeparator() As String
             Return ";"
         End Function
@@ -6086,6 +6098,7 @@ Namespace Support
             Return "[CONFIG UPDATE]  Sendcommand2Gateway() executed, Update AP not Gateway"
         End Function
 
+        ' The status fields it resets are parsed as hex.
         Public Function NetConfigUpdate_InitValueNotReceived() As String
             Return "00"
         End Function
@@ -6170,6 +6183,7 @@ Namespace Support
             Return "no_network_40"
         End Function
 
+        ' Log texts as the older twin (frmInstallationWizard.4) writes them.
         Public Function NodeStatus_Address() As String
             Return "[CONFIG UPDATE] Lum:"
         End Function
@@ -6186,6 +6200,7 @@ Namespace Support
             Return " SID "
         End Function
 
+        ' Three-character payload prefixes.
         Public Function NodeStatusMessageType() As String
             Return "NS:"
         End Function
@@ -6462,6 +6477,7 @@ Namespace Support
             Return "* "
         End Function
 
+        ' Labels ToStandardLabel gives the catalogue codes; ToLocalizedLabel keeps them.
         Public Function PC() As String
             Return "Model 1"
         End Function
@@ -6702,6 +6718,7 @@ Namespace Support
             Return "picboxSystemTestOngoing"
         End Function
 
+        ' Countdown shown as minutes:seconds.
         Public Function Qg() As String
             Return "mm:ss"
         End Function

@@ -328,7 +328,7 @@ Namespace Support
         End Function
 
         Public Function BrightnessSuffix() As String
-            Return " %"
+            Return "%"
         End Function
 
         Public Function BroadcastCmdKey() As String
@@ -6495,7 +6495,7 @@ Namespace Support
         End Function
 
         Public Function PercentSuffix() As String
-            Return " %"
+            Return "%"
         End Function
 
         Public Function PermissionDeniedTitle() As String

@@ -882,7 +882,7 @@ Partial Module EventTextMapper
 
         Catch ex As Exception
             ' Only the exception message is shown to the user. The log entry also gets the stack
-            ' trace, separated by the text from Support.AppStrings.Jn.
+            ' trace, separated by the text from Support.AppStrings.ErrorLogSeparator.
             My.Forms.FrmMain.ShowToast(ex.Message)
             LogWriter1.WriteToErrorsLog(Support.AppStrings.JN(), ex.Message & Support.AppStrings.ErrorLogSeparator() & ex.StackTrace)
         End Try

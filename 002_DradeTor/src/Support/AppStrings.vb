@@ -2314,7 +2314,7 @@ Namespace Support
 
         ' Swedish designer property [And] (missing from resource_keys.tsv).
         Public Function KeyAnd() As String
-            Return "And"
+            Return "AndText"
         End Function
 
         Public Function KeyApplyChanges() As String
@@ -4834,7 +4834,7 @@ Namespace Support
         End Function
 
         Public Function KeyTo() As String
-            Return "To"
+            Return "ToText"
         End Function
 
         Public Function KeyToastRXfromNotRegGwayFTDI() As String

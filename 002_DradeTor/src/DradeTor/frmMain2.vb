@@ -341,6 +341,8 @@ Partial Public Class FrmMain
 
             AddHandler NotRegisteredLuminDetected, AddressOf HandleDetectedDevice
 
+            AddHandler EmailSender1.SendCompleted, AddressOf EmailSender1_SendCompleted
+
             tbcMainTabs.ShowTabs = False
 
             tbcMainTabs.Visible = True

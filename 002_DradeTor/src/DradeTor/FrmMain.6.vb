@@ -57,10 +57,10 @@ Partial Public Class FrmMain
 
                     'See if it is already on the list
                     If autoDetectionDevicesList.FindIndex(Function(ds) As Boolean
-                                                              ' Two addresses are the same device only when idA1,
-                                                              ' idA2, idB, idC and PointType all match. The same
-                                                              ' five-field test is used for every lookup below.
-                                                              Return ds.Address.idA1 = ch.idA1 AndAlso ds.Address.idA2 = ch.idA2 AndAlso ds.Address.idB = ch.idB AndAlso ds.Address.idC = ch.idC AndAlso ds.Address.PointType = ch.PointType
+                                                              ' Two entries are the same device when their
+                                                              ' addresses match. The same test is used for every
+                                                              ' lookup below.
+                                                              Return ds.Address = ch
                                                           End Function) < 0 Then
 
                         'Not found on the list, so add it
@@ -73,7 +73,7 @@ Partial Public Class FrmMain
                                 ' gateway is taken off its old one and then re-created on cg, so
                                 ' it ends up only on cg.
                                 Dim cm As Extender = cl.Extenders.Find(Function(ct) As Boolean
-                                                                           Return ct.Address.idA1 = ch.idA1 AndAlso ct.Address.idA2 = ch.idA2 AndAlso ct.Address.idB = ch.idB AndAlso ct.Address.idC = ch.idC AndAlso ct.Address.PointType = ch.PointType
+                                                                           Return ct.Address = ch
                                                                        End Function)
                                 If cm IsNot Nothing Then
                                     ' The timer is stopped before removal so the removed object no
@@ -145,7 +145,7 @@ Partial Public Class FrmMain
                             'Check if device exists, if yes , remove it so it can be added to the correct gateway again
                             For Each cl In EventTextMapper.MasterPanel1.Gateways
                                 Dim cm As WirelessIO = cl.WirelessIOs.Find(Function(ct) As Boolean
-                                                                               Return ct.Address.idA1 = ch.idA1 AndAlso ct.Address.idA2 = ch.idA2 AndAlso ct.Address.idB = ch.idB AndAlso ct.Address.idC = ch.idC AndAlso ct.Address.PointType = ch.PointType
+                                                                               Return ct.Address = ch
                                                                            End Function)
                                 If cm IsNot Nothing Then
                                     cm.tmrIncrementTimeoutCounter.Stop()
@@ -210,7 +210,7 @@ Partial Public Class FrmMain
                             'Check if device exists, if yes , remove it so it can be added to the correct gateway again
                             For Each cl In EventTextMapper.MasterPanel1.Gateways
                                 Dim cm As WLessLuminaire = cl.WLessLuminairies.Find(Function(ct) As Boolean
-                                                                                        Return ct.Address.idA1 = ch.idA1 AndAlso ct.Address.idA2 = ch.idA2 AndAlso ct.Address.idB = ch.idB AndAlso ct.Address.idC = ch.idC AndAlso ct.Address.PointType = ch.PointType
+                                                                                        Return ct.Address = ch
                                                                                     End Function)
                                 If cm IsNot Nothing Then
                                     cm.tmrIncrementTimeoutCounter.Stop()
@@ -275,7 +275,7 @@ Partial Public Class FrmMain
                         Dim blnExists As Boolean = False
                         For Each cl In EventTextMapper.MasterPanel1.Gateways
                             Dim cm As Integer = cl.Extenders.FindIndex(Function(ct) As Boolean
-                                                                           Return ct.Address.idA1 = ch.idA1 AndAlso ct.Address.idA2 = ch.idA2 AndAlso ct.Address.idB = ch.idB AndAlso ct.Address.idC = ch.idC AndAlso ct.Address.PointType = ch.PointType
+                                                                           Return ct.Address = ch
                                                                        End Function)
                             ' FindIndex returns -1 when nothing matches.
                             If cm > -1 Then
@@ -309,7 +309,7 @@ Partial Public Class FrmMain
                         Dim blnExists As Boolean = False
                         For Each cl In EventTextMapper.MasterPanel1.Gateways
                             Dim cm As Integer = cl.WirelessIOs.FindIndex(Function(ct) As Boolean
-                                                                             Return ct.Address.idA1 = ch.idA1 AndAlso ct.Address.idA2 = ch.idA2 AndAlso ct.Address.idB = ch.idB AndAlso ct.Address.idC = ch.idC AndAlso ct.Address.PointType = ch.PointType
+                                                                             Return ct.Address = ch
                                                                          End Function)
                             If cm > -1 Then
                                 blnExists = True
@@ -343,7 +343,7 @@ Partial Public Class FrmMain
                         Dim blnExists As Boolean = False
                         For Each cl In EventTextMapper.MasterPanel1.Gateways
                             Dim cm As Integer = cl.WLessLuminairies.FindIndex(Function(ct) As Boolean
-                                                                                  Return ct.Address.idA1 = ch.idA1 AndAlso ct.Address.idA2 = ch.idA2 AndAlso ct.Address.idB = ch.idB AndAlso ct.Address.idC = ch.idC AndAlso ct.Address.PointType = ch.PointType
+                                                                                  Return ct.Address = ch
                                                                               End Function)
                             If cm > -1 Then
                                 blnExists = True

@@ -189,7 +189,7 @@ Partial Public Class frmInstallationWizard
                 ' Shows WlessNodesCount minus the indexer result over the total. For example, 40
                 ' nodes with the indexer at 10 shows 30/40.
                 UpdateRemainingDevicesRatio(String.Format("Wireless Nodes Init({0}/{1})",
-                                                   (NewConfigUpdateGW.WlessNodesCount - NewConfigUpdateGW(NewConfigUpdateSID, NewConfigUpdateChannel)),
+                                                   (NewConfigUpdateGW.WlessNodesCount - NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(NewConfigUpdateSID, NewConfigUpdateChannel)),
                                                     NewConfigUpdateGW.WlessNodesCount))
 
 
@@ -206,7 +206,7 @@ Partial Public Class frmInstallationWizard
                     ' The ratio decides between one gateway broadcast and per-node resends. With
                     ' 100 nodes and the indexer at 30, the ratio is 0.30 < 0.80, so the broadcast
                     ' is repeated. At 90 it is 0.90, and only the listed nodes are addressed.
-                    If (NewConfigUpdateGW(NewConfigUpdateSID, NewConfigUpdateChannel) / NewConfigUpdateGW.WlessNodesCount < 0.80) Then
+                    If (NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(NewConfigUpdateSID, NewConfigUpdateChannel) / NewConfigUpdateGW.WlessNodesCount < 0.80) Then
                         My.Forms.FrmMain.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, Convert.ToInt64(GenDef.GatewayAddress).ToString("X8"),
                                        Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), False, GenDef.ModuleCommand._NEW_ID, NewID_Flag, CByte(NewConfigUpdateChannel), NewConfigUpdateSID, &H0UI, &H0UI, 0)
                         LogWriter1.NetConfigUpdate_Log("[CONFIG UPDATE]  Sendcommand() execeuted, gateway timeout")
@@ -339,7 +339,7 @@ Partial Public Class frmInstallationWizard
             Do
                 Threading.Thread.Sleep(1000)
                 ' Done when the indexer with SID 0 and channel 0 returns 0.
-                If NewConfigUpdateGW(0UI, 0UI) = 0 Then
+                If NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(0UI, 0UI) = 0 Then
                     Exit Do
                 ElseIf sw_NetConfigUpdate.ElapsedMilliseconds > Cancel_Maximum_allowed_time Then
                     Exit Do
@@ -347,7 +347,7 @@ Partial Public Class frmInstallationWizard
                     ' Example: with 100 nodes and the indexer at 50, 1 - 0.5 = 0.5 < 0.8, so the
                     ' broadcast is repeated. At 10 the value is 0.9, and only the nodes returned
                     ' below get a CANCEL_UPDATE each.
-                    If (1.0 - NewConfigUpdateGW(0UI, 0UI) / NewConfigUpdateGW.WlessNodesCount) < 0.8 Then
+                    If (1.0 - NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(0UI, 0UI) / NewConfigUpdateGW.WlessNodesCount) < 0.8 Then
 
                         My.Forms.FrmMain.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, Convert.ToInt64(GenDef.GatewayAddress).ToString("X8"),
                        Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), False, GenDef.ModuleCommand._CANCEL_UPDATE, CByte(False), CByte(False), &H0UI, &H0UI, &H0UI, 0)

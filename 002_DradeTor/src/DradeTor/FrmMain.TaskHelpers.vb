@@ -163,7 +163,7 @@ Namespace DradeTor
 
             Friend Sub OnSearchTimerTick(sender As Object, e As EventArgs)
 
-                If Owner.tbcMainTabs.SelectedTab IsNot Owner.tabLuminairesList Then
+                If Owner.IsDisposed OrElse Owner.tbcMainTabs.SelectedTab IsNot Owner.tabLuminairesList Then
 
                     SearchTimer.Stop()
 

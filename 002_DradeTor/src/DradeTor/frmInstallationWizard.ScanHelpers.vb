@@ -37,6 +37,13 @@ Partial Public Class frmInstallationWizard
 
         Friend Sub OnPollTick(sender As Object, e As EventArgs)
 
+            ' The wizard may be closed while the scan runs (Add New closes it at once).
+            If _owner.IsDisposed Then
+                _pollTimer.Stop()
+                _pollTimer.Dispose()
+                Return
+            End If
+
             Dim grid As DataGridView = _owner.dgvInstallWizardGwaysList
 
             For Each gw As Gateway In EventTextMapper.MasterPanel1.Gateways.ToList()
@@ -102,6 +109,12 @@ Partial Public Class frmInstallationWizard
         Public _scanTimer As Timer
 
         Friend Sub OnCountdownTick(sender As Object, e As EventArgs)
+
+            If _owner.IsDisposed Then
+                _scanTimer.Stop()
+                _scanTimer.Dispose()
+                Return
+            End If
 
             If _countdown > 0 Then _countdown -= 1
 

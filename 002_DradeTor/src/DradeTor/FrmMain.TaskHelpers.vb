@@ -107,6 +107,16 @@ Namespace DradeTor
 
                 Dim Owner As FrmMain = TaskContext.Owner
 
+                If Owner.IsDisposed Then
+
+                    ForcedEmergencyTimer.Stop()
+
+                    ForcedEmergencyTimer.Dispose()
+
+                    Return
+
+                End If
+
                 If Owner.SystemForcedEmergencyTask Is Nothing OrElse Owner.SystemForcedEmergencyTask.IsCompleted Then
 
                     ForcedEmergencyTimer.Stop()

@@ -363,9 +363,9 @@ Partial Public Class FrmMain
 
                     End If
 
-                    ' If a declared size runs past the end of the text, the tail is kept unparsed
-                    ' and counted as incomplete. Whole packets before it are still returned.
-                    If unParsedMessage.Length >= parsedSize * 2 Then
+                    ' If a declared size is zero or runs past the end of the text, the tail is kept
+                    ' unparsed and counted as incomplete. Whole packets before it are still returned.
+                    If parsedSize > 0 AndAlso unParsedMessage.Length >= parsedSize * 2 Then
 
                         Dim _msg As String = unParsedMessage.Substring(0, parsedSize * 2)
                         Dim lumCommPack As LuminaireCommPack = New LuminaireCommPack(_msg)

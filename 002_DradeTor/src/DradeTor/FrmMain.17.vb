@@ -45,10 +45,10 @@ Partial Public Class FrmMain
                         ' this trimmed string, so stored serial ports and IPs must match it
                         ' without surrounding spaces.
                         comPortOrIP = comPortOrIP.Trim
-                        ' Only packet types ChrW(2) & "R" (payloads 'L' and 'l') and ChrW(2) & "N"
+                        ' Only data packets (node and gateway status payloads) and config packets
                         ' are handled. A good pack of any other type is counted and logged but
                         ' otherwise ignored.
-                        If ThisLumPack.PacketType = ChrW(2) & "R" Then
+                        If ThisLumPack.PacketType = Support.AppStrings.DataPacketType() Then
                             If Not CheckGatewayRegistration(comPortOrIP, connType) Then
                                 Select Case connType
                                     Case GatewayConnType.USB
@@ -73,10 +73,10 @@ Partial Public Class FrmMain
                                 End Select
                             End If
 
-                            ' For 'L' payloads the unregistered-node check runs before the status
+                            ' For node status payloads the unregistered-node check runs before the status
                             ' update below. A reported node that already sits in a gateway list is
                             ' therefore still updated in the same pass.
-                            If ThisLumPack.PayloadMessageType = CChar("L") Then
+                            If ThisLumPack.PayloadMessageType = Support.AppStrings.NodeStatusMessageType() Then
                                 If Not CheckWirelessNodeRegistration(comPortOrIP, connType, ThisLumPack.UniqueID, ThisLumPack.NodeType) Then
                                     Dim TmpGw As Gateway
                                     If connType = GatewayConnType.USB Then
@@ -116,7 +116,7 @@ Partial Public Class FrmMain
                                 End If
                             End If
                             'Micro Den				S00;..I;   0  079 020 136  79 W LZSONY ..
-                            If ThisLumPack.PayloadMessageType = CChar("L") Then
+                            If ThisLumPack.PayloadMessageType = Support.AppStrings.NodeStatusMessageType() Then
                                 If ThisLumPack.NodeType = PointType.Extender Then
                                     Dim thisStatus As ExtenderStatus = ThisLumPack.ExtdStatus
                                     ' The status count goes up before the search, so packs from
@@ -231,7 +231,7 @@ Partial Public Class FrmMain
                                 End If
                                 '			GW;04;;Date/Time:03/25/2010 05:38:15 -04:00, Ver 1.04, UID:01101, MS-TP Mode, MAC: 00-21-4D-00-00-8D, Eth IP-Cfg: Programmable
                                 ' NUCURRENTEMPUTECA		GW;11;01100;D/T:03/16/2010 04:19:32 -04:00, V1.01(Se,MS-TP,MAC:00-21-4D-00-00-8B,Flash param: programmable
-                            ElseIf ThisLumPack.PayloadMessageType = CChar("l") Then
+                            ElseIf ThisLumPack.PayloadMessageType = Support.AppStrings.GatewayStatusMessageType() Then
                                 ' The gateway is identified by the port or IP the pack arrived on,
                                 ' not by the pack's UID. Its Uid is then overwritten with the UID
                                 ' carried in the pack.
@@ -254,7 +254,7 @@ Partial Public Class FrmMain
                                         ' Only unknown IP gateways whose Gateway_Type matches one
                                         ' of the two IP types are reported; unknown USB gateways
                                         ' and other types are ignored. GWstatus is dereferenced
-                                        ' here, so an 'l' pack without it throws and the Catch
+                                        ' here, so a gateway status pack without it throws and the Catch
                                         ' drops the rest of the batch. The first argument is the
                                         ' current Unix time in milliseconds as a string.
                                         If ThisLumPack.GWstatus.Gateway_Type = Gateway_Type_IP Then
@@ -266,7 +266,7 @@ Partial Public Class FrmMain
                                 End If
                             End If
                             ' 01;E;;;  D/T:12:17.33, 00003, R,  7, 35,  4:52, 59, V4.0:Reset
-                        ElseIf ThisLumPack.PacketType = ChrW(2) & "N" Then
+                        ElseIf ThisLumPack.PacketType = Support.AppStrings.ConfigPacketType() Then
                             If ThisLumPack.MessageDetail = CChar("n") Then
                                 ' Event packs ('n', 'Q', 'i' and ChrW(2) & "R") refresh the link
                                 ' fields of any listed device with this Address, registered or
@@ -349,8 +349,8 @@ Partial Public Class FrmMain
                                 End If
                                 ' Called once after the search, whether or not a device matched.
                                 PersistentStatusManager1.Update_Persistent_Status_File_IfNeeded()
-                            ElseIf ThisLumPack.MessageDetail = CChar("o") Then
-                                ' Same gateway update as for the 'l' payload, but an unknown
+                            ElseIf ThisLumPack.MessageDetail = Support.AppStrings.GatewayStatusDetail() Then
+                                ' Same gateway update as for the gateway status payload, but an unknown
                                 ' gateway is not reported from this branch.
                                 Dim thisStatus As GatewayRTStatus = ThisLumPack.GWstatus
                                 Dim TmpGw As Gateway

@@ -55,15 +55,12 @@ Partial Public Class FrmMain
                 Dim Luminaire_list_size As Integer = 0
                 Dim LuminaireCommPackList As List(Of LuminaireCommPack) = ParseAllPackets(cadena_salvada, Luminaire_list_size)
 
-                Dim lst3 = MasterPanel1.Gateways.FindIndex(Function(Buscando As Gateway)
-                                                               Return Buscando.DeviceSerialNumber = Mid(New String(cadena1), 18).Trim
-                                                           End Function)
-                If (lst3 > -1) Then
-                    MasterPanel1.Gateways.Item(lst3).TimeoutCounter = 0
+                If (lst1 > -1) Then
+                    MasterPanel1.Gateways.Item(lst1).TimeoutCounter = 0
                     ProcessPackets(sts.RemoteEndPoint.Address.ToString.PadLeft(15, " "), GenDef.GatewayConnType.IP, Luminaire_list_size, LuminaireCommPackList, New String(cadena1))
                 Else
                     'no tenemos registrado el gateway 
-                    'lst3 aparece como -1 si en la posición 18 de la cadena recibida no está el Serial Number de un gateway previamente reconocido.
+                    'lst1 es -1 si ningún gateway registrado tiene la IP del remitente.
                     ShowToast(toastRXfromNotRegGwayIP & vbNewLine & sts.RemoteEndPoint.Address.ToString)
                     ProcessPackets(sts.RemoteEndPoint.Address.ToString.PadLeft(15, " "), GenDef.GatewayConnType.IP, Luminaire_list_size, LuminaireCommPackList, New String(cadena1))
 

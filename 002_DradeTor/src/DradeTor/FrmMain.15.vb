@@ -241,9 +241,9 @@ Partial Public Class FrmMain
                 Dim gwayuid = MasterPanel1.Gateways(gatewayIndex).Uid
                 Dim gwayuid_b(3) As Byte
                 gwayuid_b(0) = Convert.ToByte(gwayuid And &HFF)
-                gwayuid_b(1) = Convert.ToByte((gwayuid >> 2) And &HFF)
-                gwayuid_b(2) = Convert.ToByte((gwayuid >> 4) And &HFF)
-                gwayuid_b(3) = Convert.ToByte((gwayuid >> 6) And &HFF)
+                gwayuid_b(1) = Convert.ToByte((gwayuid >> 8) And &HFF)
+                gwayuid_b(2) = Convert.ToByte((gwayuid >> 16) And &HFF)
+                gwayuid_b(3) = Convert.ToByte((gwayuid >> 24) And &HFF)
                 Dim NetRef As Byte() = New Byte(3) {}
                 ' Each gateway gets its own four fresh random bytes, which feed the second key
                 ' passed to EncryptAes.

@@ -16,7 +16,7 @@ Partial Public Class FrmMain
         ' only that address is tested; otherwise a system-wide test is requested.
         Dim SelectedLum As WLessLuminaire = TryCast(tabAllCommands.Tag, WLessLuminaire)
         If SelectedLum IsNot Nothing Then
-            SendCommand(ovlAllCommandsStartLampTest, Command._START_LAMP_TEST, SelectedLum.Address.ToString(CultureWithNumGroupSeparator), CultureWithNumGroupSeparator, True, ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
+            SendCommand(ovlAllCommandsStartLampTest, Command._START_LAMP_TEST, SelectedLum.Address.ToString(Support.AppStrings.JP()), Support.AppStrings.Jq(), True, ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
         Else
             RequestSystemTest(Command._START_LAMP_TEST)
         End If

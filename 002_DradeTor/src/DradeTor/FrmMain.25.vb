@@ -74,7 +74,7 @@ Partial Public Class FrmMain
     Private Sub RequestStatusFromGateways(Optional all_gateways As Boolean = True)
         For Each _gw As Gateway In EventTextMapper.MasterPanel1.Gateways
             If all_gateways OrElse _gw.Registered Then
-                SendCommand2Gateway(Nothing, GatewayCommand._REQUEST_STATUS, _gw, False, "", False, True, ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
+                SendCommand2Gateway(Nothing, GatewayCommand._REQUEST_STATUS, _gw, False, , False, True, ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
             End If
         Next
     End Sub

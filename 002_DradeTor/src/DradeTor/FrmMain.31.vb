@@ -116,7 +116,7 @@ Partial Public Class FrmMain
                                             App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.LampTestSentToLuminaireLog & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
 
                                         ElseIf State.ActiveCommand = GenDef.Command._START_BATTERY_TEST Then
-                                            State.Owner.SendCommand(State.Owner.ovlAllCommandsStartBatTest, GenDef.Command._START_BATTERY_TEST, Support.AppStrings.KR, Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
+                                            State.Owner.SendCommand(State.Owner.ovlAllCommandsStartBatTest, GenDef.Command._START_BATTERY_TEST, luminaire.Address.ToString(Support.AppStrings.JP), Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
                                             App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.BatteryTestSentToLuminaireLog & luminaire.Address.ToString(Support.AppStrings.JP) & Support.AppStrings.aCE & elapsedMs.ToString)
                                         End If

@@ -863,7 +863,7 @@ Partial Module EventTextMapper
             ' strings still hold the old language and a later call can still match the labels. The
             ' toast shows only the message; the stack trace goes only to the error log file.
             FrmMain.ShowToast(ex.Message)
-            WriteToErrorsLog(ixneriaErrorsFile, ex.Message & vbCrLf & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(Support.AppStrings.JN(), ex.Message & vbCrLf & ex.StackTrace)
         End Try
     End Sub
 

@@ -237,7 +237,7 @@ Partial Module EventTextMapper
             selectTester = NorwegianStrings.selectTester
             selectWirelessIO = NorwegianStrings.selectWirelessIO
 
-            selectPointType = LocalizedStrings.selectPointType
+            selectPointType = NorwegianStrings.selectPointType
 
             lblInsertNewFloorPlanTitle = NorwegianStrings.insertNewFloorPlanTitle
 

@@ -353,7 +353,7 @@ Partial Module EventTextMapper
             Case AppStrings.LE()
                 Return GetEventText(evType)
             Case AppStrings.LanguageOption4()
-                Return GetEventText(evType)
+                Return GetEventDescription(evType)
             Case Else
                 ' An unrecognised language returns a formatted message instead of throwing, so
                 ' callers always get a String back. lang fills placeholder {0}. If the format
@@ -573,7 +573,7 @@ Partial Module EventTextMapper
             Case AppStrings.LE()
                 Return GetGatewayStatusTextTertiary(evType)
             Case AppStrings.LanguageOption4()
-                Return GetGatewayStatusTextTertiary(evType)
+                Return GetGatewayStatusTextDefault(evType)
             Case Else
                 ' lang fills placeholder {0}. A higher index in the format string would make
                 ' String.Format throw FormatException.

@@ -198,7 +198,7 @@ Partial Public Class frmInstallationWizard
 
     Private Sub OnFailedDevicesRowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles dgvInstallWizardGwaysList.RowPostPaint
         Try
-            PaintRowHeaderNumber(dgvInstallWizardFailedDevices, e)
+            PaintRowHeaderNumber(dgvInstallWizardGwaysList, e)
         Catch ex As Exception
             FrmMain.ShowToast(ex.Message)
             LogWriter1.WriteToErrorsLog(App_Executable_Path, ex.Message & vbNewLine & ex.StackTrace)
@@ -382,7 +382,7 @@ Partial Public Class frmInstallationWizard
                 Dim nodeRow As New DataGridViewRow
                 nodeRow.CreateCells(dgvInstallWizardFoundDevices)
                 nodeRow.Height = dgvInstallWizardFoundDevices.RowTemplate.Height
-                nodeRow.Cells(Col_InstallWizardUnregDeviceUID.Index).Value = node.UID.ToString("")
+                nodeRow.Cells(Col_InstallWizardUnregDeviceUID.Index).Value = node.UID.ToString(Support.AppStrings.JP())
                 ' The type text follows the current language setting and is not updated if the
                 ' setting changes later.
                 nodeRow.Cells(Col_InstallWizardUnregDeviceType.Index).Value = GetPointTypeTextByLanguage(node.NodeType, SettingsModule.Settings.Language)

@@ -344,7 +344,7 @@ Partial Class frmInstallationWizard
         '
         'picboxConfigChangeProgressStatus
         '
-        Me.picboxConfigChangeProgressStatus.Image = Global.App2.LocalizedImages.loading_green
+        Me.picboxConfigChangeProgressStatus.Image = Global.App.LocalizedImages.loading_green
         Me.picboxConfigChangeProgressStatus.Location = New System.Drawing.Point(3, 3)
         Me.picboxConfigChangeProgressStatus.Name = "picboxConfigChangeProgressStatus"
         Me.picboxConfigChangeProgressStatus.Size = New System.Drawing.Size(53, 32)
@@ -1030,7 +1030,7 @@ Partial Class frmInstallationWizard
         '
         'picboxGwaysListLoading
         '
-        Me.picboxGwaysListLoading.Image = Global.App2.LocalizedImages.loading_green
+        Me.picboxGwaysListLoading.Image = Global.App.LocalizedImages.loading_green
         Me.picboxGwaysListLoading.Location = New System.Drawing.Point(325, 110)
         Me.picboxGwaysListLoading.Name = "picboxGwaysListLoading"
         Me.picboxGwaysListLoading.Size = New System.Drawing.Size(59, 59)

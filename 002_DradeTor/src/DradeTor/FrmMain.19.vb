@@ -389,7 +389,7 @@ Partial Public Class FrmMain
 
       ' The wrong-type check runs only when the report carries a model. Otherwise its counter and
       ' flag stay as they were.
-      If ThePointStatus.Luminary_Model Then
+      If Val(ThePointStatus.Luminary_Model) <> 0 Then
         ' Option Compare Text makes this comparison case-insensitive when both sides are strings.
         If ThePointStatus.Luminary_Model <> ToStandardLabel(ThePoint.Model.Code) Then
           ThePoint.Wrong_Luminaire_Debounce += 1

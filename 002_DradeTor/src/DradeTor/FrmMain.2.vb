@@ -42,11 +42,11 @@ Partial Public Class FrmMain
             ModelLines = ModelsText.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).ToList
             For Each ModelLine As String In ModelLines
                 Dim Code, Duration, Maintained, Description, MaxLampCurrent As String
-                Dim Sep1 As Integer = ModelLine.IndexOf("")
-                Dim Sep2 As Integer = ModelLine.IndexOf("", Sep1 + 1)
-                Dim Sep3 As Integer = ModelLine.IndexOf("", Sep2 + 1)
-                Dim Sep4 As Integer = ModelLine.IndexOf("", Sep3 + 1)
-                Dim Sep5 As Integer = ModelLine.IndexOf("", Sep4 + 1)
+                Dim Sep1 As Integer = ModelLine.IndexOf(";")
+                Dim Sep2 As Integer = ModelLine.IndexOf(";", Sep1 + 1)
+                Dim Sep3 As Integer = ModelLine.IndexOf(";", Sep2 + 1)
+                Dim Sep4 As Integer = ModelLine.IndexOf(";", Sep3 + 1)
+                Dim Sep5 As Integer = ModelLine.IndexOf(";", Sep4 + 1)
                 ' Mid is 1-based and separator indexes are 0-based. With Sep1 = 5 and Sep2 = 9,
                 ' Code is characters 1 to 5. Duration starts at position 7 (the character after
                 ' the separator) with length 9 - 6 = 3.
@@ -88,8 +88,8 @@ Partial Public Class FrmMain
             ModelLines = ModelsText.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).ToList
             For Each ModelLine As String In ModelLines
                 Dim Code, ConnectionType, Description As String
-                Dim Sep1 As Integer = ModelLine.IndexOf("")
-                Dim Sep2 As Integer = ModelLine.IndexOf("", Sep1 + 1)
+                Dim Sep1 As Integer = ModelLine.IndexOf(";")
+                Dim Sep2 As Integer = ModelLine.IndexOf(";", Sep1 + 1)
                 ' The format is Code, separator, ConnectionType, separator, Description. The text
                 ' after the second separator is taken whole.
                 Code = ModelLine.Substring(0, Sep1)
@@ -126,7 +126,7 @@ Partial Public Class FrmMain
             ModelLines = ModelsText.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).ToList
             For Each ModelLine As String In ModelLines
                 Dim Code, Description As String
-                Dim Sep1 As Integer = ModelLine.IndexOf("")
+                Dim Sep1 As Integer = ModelLine.IndexOf(";")
                 ' The line holds two fields. The first separator splits Code from Description, and
                 ' later separators stay inside Description.
                 Code = ModelLine.Substring(0, Sep1)
@@ -160,7 +160,7 @@ Partial Public Class FrmMain
             ModelLines = ModelsText.Split({Environment.NewLine}, StringSplitOptions.RemoveEmptyEntries).ToList
             For Each ModelLine As String In ModelLines
                 Dim Code, Description As String
-                Dim Sep1 As Integer = ModelLine.IndexOf("")
+                Dim Sep1 As Integer = ModelLine.IndexOf(";")
                 Code = ModelLine.Substring(0, Sep1)
                 Description = ModelLine.Substring(Sep1 + 1)
                 Dim Model As New WirelessIOModel

@@ -342,12 +342,12 @@ Partial Public Class FrmMain
         RefreshFaultRows()
 
         ' Each call creates a new 1.5 s timer. The timer stops itself on the first tick when the
-        ' selected tab is not tabFloorPlans.
+        ' selected tab is not tabAllFaults.
         Dim allFaultsTmr = New System.Windows.Forms.Timer With {.Interval = 1500}
 
         AddHandler allFaultsTmr.Tick, Sub(sdr, ev)
 
-                                          If tbcMainTabs.SelectedTab IsNot tabFloorPlans Then
+                                          If tbcMainTabs.SelectedTab IsNot tabAllFaults Then
                                               allFaultsTmr.Stop()
                                               Return
                                           End If
@@ -653,7 +653,7 @@ Partial Public Class FrmMain
         If FunctionTestTimerTicks = True Then
             Dim registeredGateways = EventTextMapper.MasterPanel1.Gateways.Where(Function(c) c.Registered = True)
 
-            If registeredGateways.Count <= 0 Then
+            If registeredGateways.Count > 0 Then
 
                 tmrPerformScheduledTests.Stop()
                 RequestSystemTest(GenDef.Command._START_LAMP_TEST)

@@ -368,9 +368,9 @@ Partial Public Class FrmMain
             ' The flag stays set while the module is probed and then configured. Both calls run on
             ' the UI thread while the semaphore is held.
             rc1181ModuleConfigRunning = True
-            ProbeModule(NewGateway.FTDI_conn_wrapper_used)
+            If NewGateway IsNot Nothing Then ProbeModule(NewGateway.FTDI_conn_wrapper_used)
 
-            ConfigureModule(NewGateway.FTDI_conn_wrapper_used)
+            If NewGateway IsNot Nothing Then ConfigureModule(NewGateway.FTDI_conn_wrapper_used)
             rc1181ModuleConfigRunning = False
         End If
 

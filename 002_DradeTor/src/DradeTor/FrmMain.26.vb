@@ -82,7 +82,7 @@ Partial Public Class FrmMain
         myDevPort1 = GenDef.String_Empty
 
         CloseDevice(2, True, True)
-        myDevPort1 = GenDef.String_Empty
+        myDevPort2 = GenDef.String_Empty
 
         Device_Communication_Controller.Remove_all_usb_connections()
 
@@ -276,7 +276,7 @@ Partial Public Class FrmMain
         Dim averageMeasurements As Integer
         For Each channelMeasurement As SpectrumAnalyser.ChannelWithMeasurement In MasterPanel1.CurrentSpectrumAnalyser.Channels_With_Measurements
             For Each display As SpectrumVolumeDisplay In dbpSpecAnDisplaysContainer.Controls.OfType(Of SpectrumVolumeDisplay)()
-                If display.Name = "" & CStr(channelMeasurement.channel) AndAlso channelMeasurement.dbm_measurements.Count > 0 Then
+                If display.Name = "SpectrumChannel" & CStr(channelMeasurement.channel) & "Display" AndAlso channelMeasurement.dbm_measurements.Count > 0 Then
                     Dim customAverage As Integer = channelMeasurement.GetCustomAverageDbm()
                     display.Volume = channelMeasurement.dbm_measurements.Last()
                     If customAverage <> 0 Then

@@ -141,8 +141,8 @@ Partial Public Class FrmMain
         ElseIf brightness_lvl > 100 Then
             brightness_lvl = 100
         End If
-        ' Val reads the leading digits, so "70%" is stored as 70.
-        MasterPanel1.Settings.TabletScreenBrightnessInEmergency = CByte(Val(cboxSettingsTabletScreenBrightness.SelectedItem))
+        ' Val reads the leading digits, so "70%" is stored as 70; the value kept is the clamped one.
+        MasterPanel1.Settings.TabletScreenBrightnessInEmergency = CByte(brightness_lvl)
         ' The button stays disabled until the selection differs from the saved value. The
         ' brightness is applied now only during an emergency; otherwise it is only stored.
         btnSettingsTabletScreenBrightnessSet.Enabled = False

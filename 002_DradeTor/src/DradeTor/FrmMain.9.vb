@@ -703,7 +703,7 @@ Handles DGVpoints.RowPostPaint
                     Dim genGatewaySid As String = Support.AppStrings.NullErratic
                     Dim genGatewayChan As String = Support.AppStrings.NullErratic
                     For Each genGate In EventTextMapper.MasterPanel1.Gateways
-                        If genGate.Extenders.FindIndex(Function(ByVal xt As Extender)
+                        If genGate.WirelessIOs.FindIndex(Function(ByVal xt As WirelessIO)
                                                            Return xt.Address = gen_lum.Address
                                                        End Function) > -1 Then
 

@@ -185,7 +185,7 @@ Public Class LuminaireStatus
     Public ReadOnly Property Lamp_Current As String
         Get
             Dim highCurrent As Boolean = False
-            If (Not Convert.ToInt32(Luminary_Model_High_And_Flags_Hex, 16)) And 0 Then
+            If Resolved_FLAG_HIGH_CURRENT_FLAG Then
                 highCurrent = True
             End If
             If highCurrent Then
@@ -239,7 +239,7 @@ Public Class LuminaireStatus
                 ' The same byte carries the flags read by the Resolved_ properties at BIT4 to
                 ' BIT7.
                 highModel = ExtractLowBits(Convert.ToByte(Luminary_Model_High_And_Flags_Hex, 16), 2)
-                Return CStr(lowModel + highModel)
+                Return CStr(lowModel + highModel * 256)
             End If
         End Get
     End Property

@@ -282,7 +282,7 @@ Public Class frmManufacturerMenu
 
         If valueTestDebounce < 0 Or valueTestDebounce > 10 Then
 
-            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), EventTextMapper.msgFaultDebounceMustBeBetween, 0, EventTextMapper._and, 10))
+            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), EventTextMapper.msgTestDebounceMustBeBetween1, 0, EventTextMapper._and, 10))
             If valueTestDebounce < 0 Then
                 txtoskTimesTestDebounceLimit.Text = 0
                 Exit Sub
@@ -365,7 +365,7 @@ Public Class frmManufacturerMenu
         MasterPanel1.Settings.ReportEventsWrongData = unsaved_DebuggingFeaturesOn
         ManufMenu_allows_extra_commands_for_broadcast = unsaved_DebuggingFeaturesOn
         FrmMain.btnSystemTestLampTestCancel.Visible = unsaved_DebuggingFeaturesOn
-        Debug_Features_ON = True
+        Debug_Features_ON = unsaved_DebuggingFeaturesOn
 
 
         With FrmMain                                        'show tabControl after with temp setting

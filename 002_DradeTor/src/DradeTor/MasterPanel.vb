@@ -424,13 +424,14 @@ Public Class MasterPanel
     End Function
 
     ''' <summary>
-    ''' Only registered extenders and registered luminaires are searched, on every gateway whether
-    ''' registered or not. Wireless IOs are not searched.
+    ''' Only registered extenders, luminaires and wireless IOs are searched, on every gateway
+    ''' whether registered or not.
     ''' </summary>
     Public Function AddressIsInUse(address As UInt32) As Boolean
         For Each g As Gateway In Gateways
             If g.Extenders.FindIndex(Function(e As Extender) e.Address = address And e.Registered) > -1 _
-            Or g.WLessLuminairies.FindIndex(Function(l As WLessLuminaire) l.Address = address And l.Registered) > -1 Then Return True
+            Or g.WLessLuminairies.FindIndex(Function(l As WLessLuminaire) l.Address = address And l.Registered) > -1 _
+            Or g.WirelessIOs.FindIndex(Function(w As WirelessIO) w.Address = address And w.Registered) > -1 Then Return True
         Next
         Return False
     End Function

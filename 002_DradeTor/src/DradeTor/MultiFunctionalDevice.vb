@@ -208,7 +208,7 @@ Namespace DradeTor
                 Case My.Resources.DeviceSA
                     Return GenDef.MF_Device_Function._SPECTRUM_ANALYSER
                 Case Else
-                    Return CType(My.Resources.DeviceUNKNOWN, GenDef.MF_Device_Function)
+                    Return GenDef.MF_Device_Function._UNASSIGNED
             End Select
         End Function
         ''' <summary>

@@ -111,8 +111,9 @@ Namespace DradeTor
 
         For Each crtSign As SimplifiedSign In Signs
             ' Signs that convert to Nothing are left out.
-            If crtSign.ConvertToLuminaireSign IsNot Nothing Then
-                tmpSchemeScreen.Controls.Add(crtSign.ConvertToLuminaireSign)
+            Dim tmpSign As LuminaireSign = crtSign.ConvertToLuminaireSign
+            If tmpSign IsNot Nothing Then
+                tmpSchemeScreen.Controls.Add(tmpSign)
             End If
         Next
 

@@ -6479,15 +6479,15 @@ Namespace Support
 
         ' Labels ToStandardLabel gives the catalogue codes; ToLocalizedLabel keeps them.
         Public Function PC() As String
-            Return "Model 1"
+            Return "1"
         End Function
 
         Public Function PD() As String
-            Return "Model 2"
+            Return "2"
         End Function
 
         Public Function PE() As String
-            Return "Model 3"
+            Return "3"
         End Function
 
         Public Function Pending_24Key() As String
@@ -6503,19 +6503,19 @@ Namespace Support
         End Function
 
         Public Function PF() As String
-            Return "Model 4"
+            Return "4"
         End Function
 
         Public Function PG() As String
-            Return "Model 5"
+            Return "5"
         End Function
 
         Public Function PH() As String
-            Return "Model 6"
+            Return "6"
         End Function
 
         Public Function PI() As String
-            Return "Model 7"
+            Return "7"
         End Function
 
         Public Function Picture_29Key() As String
@@ -6527,15 +6527,15 @@ Namespace Support
         End Function
 
         Public Function PJ() As String
-            Return "Model 8"
+            Return "8"
         End Function
 
         Public Function PK() As String
-            Return "Model 10"
+            Return "10"
         End Function
 
         Public Function PL() As String
-            Return "Model 11"
+            Return "11"
         End Function
 
         Public Function Plus_22Key() As String
@@ -6547,15 +6547,15 @@ Namespace Support
         End Function
 
         Public Function PM() As String
-            Return "Model 12"
+            Return "12"
         End Function
 
         Public Function PN() As String
-            Return "Model 13"
+            Return "13"
         End Function
 
         Public Function PO() As String
-            Return "Model 14"
+            Return "14"
         End Function
 
         Public Function Point_38Key() As String
@@ -6663,11 +6663,11 @@ Namespace Support
         End Function
 
         Public Function PP() As String
-            Return "Model 15"
+            Return "15"
         End Function
 
         Public Function PQ() As String
-            Return "Model 16"
+            Return "16"
         End Function
 
         Public Function PR() As String

@@ -1041,6 +1041,15 @@ Namespace App
         '''<summary>
         '''  Recherche une chaîne localisée.
         '''</summary>
+        Friend ReadOnly Property http_root_data() As String
+            Get
+                Return ResourceManager.GetString("http_root_data", resourceCulture)
+            End Get
+        End Property
+
+        '''<summary>
+        '''  Recherche une chaîne localisée.
+        '''</summary>
         Friend ReadOnly Property index() As String
             Get
                 Return ResourceManager.GetString(Support.AppStrings.indexKey(), resourceCulture)

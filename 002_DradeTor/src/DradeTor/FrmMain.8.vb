@@ -178,7 +178,7 @@ Namespace DradeTor
                 Else
                     ' Only Yes leaves. No and Cancel both keep the window open with the unsaved
                     ' changes.
-                    If MessageBox.Show(msgAreYouSureExitAndDiscardChanges, titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = DialogResult.Yes Then
+                    If MessageBox.Show(msgAreYouSureExitAndDiscardChanges, EventTextMapper.titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = DialogResult.Yes Then
                         AddSystemEvent(GenDef.eventCategoryType.INFO, RC_GenTexts.text_NotAvailable, GenDef.eventSource.SOURCE_SYSTEM,
                                        GenDef.eventDescription.SYSTEM_STOPPED)
                         ' The stop is logged first, then the pipe server is told to cancel, and

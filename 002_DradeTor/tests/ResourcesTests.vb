@@ -35,7 +35,7 @@ Public Class ResourcesTests
                 Assert.True(p.GetValue(Nothing) IsNot Nothing, t.FullName & "." & p.Name)
             Next
         Next
-        Assert.True(checkedTypes >= 3)
+        Assert.True(checkedTypes >= 10, checkedTypes & " resource classes")
     End Sub
 
     <Fact>
@@ -43,7 +43,7 @@ Public Class ResourcesTests
         Dim images = Manager("DradeTor.Resources")
         Assert.IsType(Of System.Drawing.Bitmap)(images.GetObject("Great_Britain_38"))
         Assert.IsType(Of System.Drawing.Icon)(images.GetObject("honeyWireless_logo"))
-        Assert.IsType(Of System.Drawing.Bitmap)(Manager("DradeTor.My.Resources").GetObject("luminSign_Red"))
+        Assert.IsType(Of System.Drawing.Bitmap)(Manager("DradeTor.Resources").GetObject("exit_sign_circle_45_red"))
     End Sub
 
     <Fact>

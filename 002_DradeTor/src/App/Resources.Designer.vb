@@ -571,37 +571,37 @@ Namespace My.Resources
 
         Friend ReadOnly Property luminSign_Blue() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("luminSign_Blue", resourceCulture), System.Drawing.Bitmap)
+                Return Global.App.LocalizedImages.exit_sign_circle_45_blue
             End Get
         End Property
 
         Friend ReadOnly Property luminSign_Red() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("luminSign_Red", resourceCulture), System.Drawing.Bitmap)
+                Return Global.App.LocalizedImages.exit_sign_circle_45_red
             End Get
         End Property
 
         Friend ReadOnly Property luminSign_Yellow() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("luminSign_Yellow", resourceCulture), System.Drawing.Bitmap)
+                Return Global.App.LocalizedImages.exit_sign_circle_45_yellow
             End Get
         End Property
 
         Friend ReadOnly Property checkedCheckbox_48() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("checkedCheckbox_48", resourceCulture), System.Drawing.Bitmap)
+                Return Global.App.LocalizedImages.CheckedCheckbox_48
             End Get
         End Property
 
         Friend ReadOnly Property error_48() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("error_48", resourceCulture), System.Drawing.Bitmap)
+                Return Global.App.LocalizedImages.Error_48
             End Get
         End Property
 
         Friend ReadOnly Property subtract_26_in48pxCanvas() As System.Drawing.Bitmap
             Get
-                Return CType(ResourceManager.GetObject("subtract_26_in48pxCanvas", resourceCulture), System.Drawing.Bitmap)
+                Return Global.App.LocalizedImages.Subtract_26_in_48pxCanvas
             End Get
         End Property
     End Module

@@ -89,7 +89,7 @@ Partial Public Class FrmMain
 
 
     Private Sub OnWifiClick(sender As Object, e As EventArgs) Handles btnSettingsWiFi.Click
-        If wifi.NoWifiAvailable Then
+        If EventTextMapper.wifi.NoWifiAvailable Then
             MessageBox.Show(Support.AppStrings.NoWifiMessage(), titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             Dim wifiF As New frmWifi

@@ -331,7 +331,7 @@ Partial Public Class FrmMain
         MakeSoftwareFlavorChanges()
         Try
 
-            AddHandler wifi.ConnectionStatusChanged, AddressOf OnWifiStatusChanged
+            AddHandler EventTextMapper.wifi.ConnectionStatusChanged, AddressOf OnWifiStatusChanged
 
             AddHandler Application.ThreadException, AddressOf OnThreadException
 

@@ -203,7 +203,7 @@ Partial Module EventTextMapper
     Function ApplyXorChecksum(ByRef Packet() As Byte, BitValue As Byte)
 
         Dim rtnChkSum As Integer = Packet(0)
-        For index = 1 To Packet.Length - 4
+        For index As Integer = 1 To Packet.Length - 4
             rtnChkSum = rtnChkSum Xor Packet(index)
         Next
         Dim CheckSumHex As String

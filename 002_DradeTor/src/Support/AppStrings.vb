@@ -5408,7 +5408,7 @@ Namespace Support
         End Function
 
         Public Function MaintainedFalseText() As String
-            Return "No"
+            Return "N"
         End Function
 
         Public Function MaintainedKey() As String
@@ -5416,7 +5416,7 @@ Namespace Support
         End Function
 
         Public Function MaintainedTrueText() As String
-            Return "Yes"
+            Return "Y"
         End Function
 
         Public Function ManualInstallationToolKey() As String

@@ -3,7 +3,8 @@
 // 0.0.0.0:1200), answers the gateway "CP:" requests with a gateway-status packet and the "GW:" node
 // commands with the status packets of the addressed nodes, which it reads from a data file
 // (Gateway.cs), and sends them to the program's port 1200 in the program's datagram form: 17
-// characters that the program skips, then the hex text of the packets.
+// characters that the program skips, then the hex text of the packets. The answers come from
+// GatewaySim (stubs/GatewaySim), which the USB gateway stand-in (FTD2XX_NET) uses too.
 //   mono GatewayStandIn.exe <data file> [--ip 127.0.0.2] [--sid HEX] [--channel N] [--uid HEX]
 //        [--version H.L] [--test-seconds N] [--every SECONDS] [--reply-to IP]
 using System;
@@ -14,6 +15,7 @@ using System.Net;
 using System.Net.Sockets;
 using System.Text;
 using System.Threading;
+using GatewaySim;
 
 namespace GatewayStandIn
 {
@@ -89,7 +91,7 @@ namespace GatewayStandIn
             gateway.VersionLow = versionLow;
             gateway.TestSeconds = testSeconds;
             gateway.Log = line => Console.WriteLine("{0:HH:mm:ss} {1}", DateTime.Now, line);
-            CheckProgramCode();
+            foreach (string warning in Gateway.CheckProgramCode()) Console.WriteLine("warning: " + warning);
 
             var socket = new Socket(AddressFamily.InterNetwork, SocketType.Dgram, ProtocolType.Udp);
             socket.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, true);
@@ -114,11 +116,11 @@ namespace GatewayStandIn
                     Thread.Sleep(500);
                     IPAddress to = program;
                     if (to == null) continue;
-                    Send(socket, ip, to, Safe(gateway, gateway.Tick));
+                    Send(socket, ip, to, gateway.Try(gateway.Tick));
                     if (every > 0 && DateTime.Now >= next)
                     {
                         next = DateTime.Now.AddSeconds(every);
-                        Send(socket, ip, to, Safe(gateway, gateway.AllStatus));
+                        Send(socket, ip, to, gateway.Try(gateway.AllStatus));
                     }
                 }
             }) { IsBackground = true, Name = "timer" };
@@ -136,7 +138,7 @@ namespace GatewayStandIn
                 // 127.0.0.1.
                 IPAddress to = replyTo ?? (sender.Address.Equals(ip) ? IPAddress.Loopback : sender.Address);
                 program = to;
-                Send(socket, ip, to, Safe(gateway, () => gateway.Handle(frame)));
+                Send(socket, ip, to, gateway.Try(() => gateway.Handle(frame)));
             }
         }
 
@@ -155,20 +157,6 @@ namespace GatewayStandIn
             return error == null ? 0 : 2;
         }
 
-        private static List<byte[]> Safe(Gateway gateway, Func<List<byte[]>> answer)
-        {
-            try
-            {
-                return answer();
-            }
-            catch (Exception ex)
-            {
-                Exception inner = ex is System.Reflection.TargetInvocationException && ex.InnerException != null ? ex.InnerException : ex;
-                gateway.Log("cannot answer: " + inner.Message);
-                return new List<byte[]>();
-            }
-        }
-
         /// <summary>One datagram: 17 characters the program skips (the gateway's address), then the packets as hex text.</summary>
         private static void Send(Socket socket, IPAddress own, IPAddress to, List<byte[]> packets)
         {
@@ -184,32 +172,6 @@ namespace GatewayStandIn
                 socket.SendTo(datagram, new IPEndPoint(to, Port));
             }
             Console.WriteLine("{0:HH:mm:ss} sent {1} packet(s) to {2}:{3}", DateTime.Now, packets.Count, to, Port);
-        }
-
-        /// <summary>Says at start which parts of the program the answers need and whether they are there yet.</summary>
-        private static void CheckProgramCode()
-        {
-            var checks = new List<Tuple<string, Func<object>>>
-            {
-                Tuple.Create("CTU_Encrypt (node status)", (Func<object>)(() => ProgramCode.Encrypt(new byte[] { 1, 2 }))),
-                Tuple.Create("Ixneria_Status_Fields_Identifiers (luminaire status)", (Func<object>)(() => ProgramCode.Field("Ixneria_Status_Fields_Identifiers", "MODULE_TYPE_AND_FLAGS"))),
-                Tuple.Create("PID.Extender_* (extender status)", (Func<object>)(() => ProgramCode.Field("PID", "Extender_Module_Type_And_Flags")))
-            };
-            foreach (var check in checks)
-            {
-                try
-                {
-                    object value = check.Item2();
-                    // LuminaireCommPack takes the node type from the pair numbered 11.
-                    if (value is byte && (byte)value != 11)
-                        Console.WriteLine("warning: {0}: the type field is numbered {1}, LuminaireCommPack reads the pair numbered 11", check.Item1, value);
-                }
-                catch (Exception ex)
-                {
-                    Exception inner = ex is System.Reflection.TargetInvocationException && ex.InnerException != null ? ex.InnerException : ex;
-                    Console.WriteLine("warning: {0}: {1}", check.Item1, inner.Message);
-                }
-            }
         }
     }
 }

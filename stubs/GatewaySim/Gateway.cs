@@ -1,4 +1,5 @@
-// Part of the gateway stand-in (see Program.cs): the gateway and its nodes. It reads the node list
+// The answering part of the gateway stand-ins (stubs/GatewayStandIn over UDP, FTD2XX_NET over USB):
+// a gateway and its nodes. It reads the node list
 // from the data file, decodes the program's "GW:" and "CP:" commands, changes the nodes' state the
 // way the command asks, and builds the status packets in the layout that the program's
 // LuminaireCommPack, GatewayRTStatus, LuminaireStatus, ExtenderStatus and WirelessIOStatus read.
@@ -11,7 +12,7 @@ using System.Linq;
 using System.Security.Cryptography;
 using System.Text;
 
-namespace GatewayStandIn
+namespace GatewaySim
 {
     internal enum NodeKind
     {
@@ -59,7 +60,7 @@ namespace GatewayStandIn
         }
     }
 
-    internal class Gateway
+    public class Gateway
     {
         private static readonly string[] KnownFlags =
         {
@@ -167,6 +168,7 @@ namespace GatewayStandIn
             ReloadIfChanged();
             if (frame.Length >= 11 && frame[7] == 'G' && frame[8] == 'W' && frame[9] == ':') return HandleNodeCommand(frame);
             if (frame.Length >= 11 && frame[7] == 'C' && frame[8] == 'P' && frame[9] == ':') return HandleGatewayCommand(frame);
+            if (frame.Length >= 10 && frame[0] == frame.Length && frame[5] == 6 && frame[6] == 3) return HandleUsbGatewayCommand(frame);
             Log("not a GW: or CP: frame, ignored: " + BitConverter.ToString(frame));
             return new List<byte[]>();
         }
@@ -217,7 +219,7 @@ namespace GatewayStandIn
                 foreach (Node node in targets)
                 {
                     node.TimeToSend = timeToSend;
-                    Apply(node, (DradeTor.GenDef.Command)cmd, ioCommand);
+                    Apply(node, ProgramCode.GenDefName("Command", cmd), ioCommand);
                     if (!node.Silent) replies.Add(NodeStatus(node));
                 }
             }
@@ -225,40 +227,40 @@ namespace GatewayStandIn
         }
 
         /// <summary>Changes a node the way the command asks; tests end by themselves after TestSeconds.</summary>
-        private void Apply(Node node, DradeTor.GenDef.Command cmd, byte ioCommand)
+        private void Apply(Node node, string cmd, byte ioCommand)
         {
             DateTime end = DateTime.Now.AddSeconds(TestSeconds);
             switch (cmd)
             {
-                case DradeTor.GenDef.Command._START_LAMP_TEST:
+                case "_START_LAMP_TEST":
                     if (node.Kind == NodeKind.Luminaire) node.LampTestUntil = end;
                     break;
-                case DradeTor.GenDef.Command._START_BATTERY_TEST:
+                case "_START_BATTERY_TEST":
                     if (node.Kind == NodeKind.Luminaire) node.BatteryTestUntil = end;
                     break;
-                case DradeTor.GenDef.Command._STOP_TEST:
+                case "_STOP_TEST":
                     node.LampTestUntil = node.BatteryTestUntil = node.ForcedUntil = DateTime.MinValue;
                     break;
-                case DradeTor.GenDef.Command._FORCED_EMERGENCY:
+                case "_FORCED_EMERGENCY":
                     if (node.Kind == NodeKind.Luminaire) node.ForcedUntil = end;
                     break;
-                case DradeTor.GenDef.Command._RESET_FAULTS:
+                case "_RESET_FAULTS":
                     // Cleared until a test finds them again (the file says whether it will).
                     node.LampFault = node.BatteryFault = node.CapacityFault = node.ChargerFault = false;
                     break;
-                case DradeTor.GenDef.Command._RESET_SOFTWARE:
+                case "_RESET_SOFTWARE":
                     node.LampTestUntil = node.BatteryTestUntil = node.ForcedUntil = DateTime.MinValue;
                     node.Inhibit = false;
                     break;
-                case DradeTor.GenDef.Command._INIHIBIT_LUMINARY:
+                case "_INIHIBIT_LUMINARY":
                     node.Inhibit = true;
                     break;
-                case DradeTor.GenDef.Command._DIMMING_LEVEL_0: node.Dimming = 0; break;
-                case DradeTor.GenDef.Command._DIMMING_LEVEL_20: node.Dimming = 20; break;
-                case DradeTor.GenDef.Command._DIMMING_LEVEL_40: node.Dimming = 40; break;
-                case DradeTor.GenDef.Command._DIMMING_LEVEL_60: node.Dimming = 60; break;
-                case DradeTor.GenDef.Command._DIMMING_LEVEL_80: node.Dimming = 80; break;
-                case DradeTor.GenDef.Command._DIMMING_LEVEL_100: node.Dimming = 100; break;
+                case "_DIMMING_LEVEL_0": node.Dimming = 0; break;
+                case "_DIMMING_LEVEL_20": node.Dimming = 20; break;
+                case "_DIMMING_LEVEL_40": node.Dimming = 40; break;
+                case "_DIMMING_LEVEL_60": node.Dimming = 60; break;
+                case "_DIMMING_LEVEL_80": node.Dimming = 80; break;
+                case "_DIMMING_LEVEL_100": node.Dimming = 100; break;
             }
             // IOCommand values are 0x80 plus bit 1 for output 1 and bit 2 for output 2 (GenDef.IOCommand).
             if (node.Kind == NodeKind.IO && (ioCommand & 0x80) != 0)
@@ -340,22 +342,94 @@ namespace GatewayStandIn
             lock (_lock)
             {
                 TimeToSend = Get(p, 2);
-                switch ((DradeTor.GenDef.ModuleCommand)moduleCmd)
+                string moduleName = ProgramCode.GenDefName("ModuleCommand", moduleCmd);
+                switch (moduleName)
                 {
-                    case DradeTor.GenDef.ModuleCommand._UPDATE_NOW:
-                    case DradeTor.GenDef.ModuleCommand._NEW_ID:
+                    case "_UPDATE_NOW":
+                    case "_NEW_ID":
                         RfChannelToGo = Get(p, 3);
                         SidToGo = (uint)(Get(p, 4) << 24 | Get(p, 5) << 16 | Get(p, 6) << 8 | Get(p, 7));
                         break;
-                    case DradeTor.GenDef.ModuleCommand._CANCEL_UPDATE:
+                    case "_CANCEL_UPDATE":
                         RfChannelToGo = 0;
                         SidToGo = 0;
                         break;
                 }
                 Log(string.Format("CP: {0}{1}", ProgramCode.GatewayCommandName(cmd),
-                    moduleCmd != 0 ? string.Format(", module command {0}, channel {1}, SID {2:X8}", (DradeTor.GenDef.ModuleCommand)moduleCmd, RfChannelToGo, SidToGo) : ""));
+                    moduleCmd != 0 ? string.Format(", module command {0}, channel {1}, SID {2:X8}", moduleName ?? moduleCmd.ToString(), RfChannelToGo, SidToGo) : ""));
             }
             return new List<byte[]> { GatewayStatus() };
+        }
+
+        /// <summary>
+        /// USB gateway commands (FrmMain.SendCommand2Gateway, USB): 10 bytes "0A 00000000 06 03 cc 00 00"
+        /// (cc 0x13 status request, 0x15 reset), or 40 bytes "28 00000000 06 03 03 ..." with either the
+        /// configuration lock (6E 00/01) or a module command (00, RF channel, 31 s0 32 s1 33 s2 34 s3, SID
+        /// low byte first). Each is answered with the gateway's status.
+        /// </summary>
+        private List<byte[]> HandleUsbGatewayCommand(byte[] frame)
+        {
+            lock (_lock)
+            {
+                if (frame.Length == 10)
+                {
+                    Log(frame[7] == 0x15 ? "USB: reset" : "USB: status request");
+                }
+                else if (frame.Length >= 18 && frame[8] == 0x6E)
+                {
+                    Log("USB: module configuration " + (frame[9] == 0 ? "locked" : "unlocked"));
+                }
+                else if (frame.Length >= 18)
+                {
+                    RfChannelToGo = frame[9];
+                    SidToGo = (uint)(frame[17] << 24 | frame[15] << 16 | frame[13] << 8 | frame[11]);
+                    Log(string.Format("USB: module command, channel {0}, SID {1:X8}", RfChannelToGo, SidToGo));
+                }
+            }
+            return new List<byte[]> { GatewayStatus() };
+        }
+
+        /// <summary>Tells which parts of the program that the answers need are not there yet (or do not fit).</summary>
+        public static List<string> CheckProgramCode()
+        {
+            var warnings = new List<string>();
+            var checks = new List<Tuple<string, Func<object>>>
+            {
+                Tuple.Create("CTU_Encrypt (node status)", (Func<object>)(() => ProgramCode.Encrypt(new byte[] { 1, 2 }))),
+                Tuple.Create("Ixneria_Status_Fields_Identifiers (luminaire status)", (Func<object>)(() => ProgramCode.Field("Ixneria_Status_Fields_Identifiers", "MODULE_TYPE_AND_FLAGS"))),
+                Tuple.Create("PID.Extender_* (extender status)", (Func<object>)(() => ProgramCode.Field("PID", "Extender_Module_Type_And_Flags")))
+            };
+            foreach (var check in checks)
+            {
+                try
+                {
+                    object value = check.Item2();
+                    // LuminaireCommPack takes the node type from the pair numbered 11.
+                    if (value is byte && (byte)value != 11)
+                        warnings.Add(string.Format("{0}: the type field is numbered {1}, LuminaireCommPack reads the pair numbered 11", check.Item1, value));
+                }
+                catch (Exception ex)
+                {
+                    Exception inner = ex is System.Reflection.TargetInvocationException && ex.InnerException != null ? ex.InnerException : ex;
+                    warnings.Add(check.Item1 + ": " + inner.Message);
+                }
+            }
+            return warnings;
+        }
+
+        /// <summary>Runs one answering step; a failure (such as a part of the program not there yet) is logged and answers nothing.</summary>
+        public List<byte[]> Try(Func<List<byte[]>> answer)
+        {
+            try
+            {
+                return answer();
+            }
+            catch (Exception ex)
+            {
+                Exception inner = ex is System.Reflection.TargetInvocationException && ex.InnerException != null ? ex.InnerException : ex;
+                Log("cannot answer: " + inner.Message);
+                return new List<byte[]>();
+            }
         }
 
         /// <summary>

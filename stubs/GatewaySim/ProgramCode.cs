@@ -1,25 +1,55 @@
-// Part of the gateway stand-in (see Program.cs): the program's own code that the stand-in uses, so
-// that both sides agree by construction. The packet values come from Support.AppStrings and the
-// command numbers from GenDef (compiled against the program). CTU_Encrypt and the status field
-// numbers (Ixneria_Status_Fields_Identifiers for luminaires, PID.Extender_* for extenders) are
-// looked up by name in the program's assembly when first needed, so the stand-in builds before
-// they land in the program and uses them as soon as they do. Types are looked for in the program's
-// assembly first, then in the other assemblies loaded in the same process.
+// Part of the gateway stand-ins (see Gateway.cs): the program's own code that the answers use, so
+// that both sides agree by construction: the packet values of Support.AppStrings, the command numbers
+// of GenDef, CTU_Encrypt and the status field numbers (Ixneria_Status_Fields_Identifiers for
+// luminaires, PID.Extender_* for extenders). They are looked up by name in the program's assembly
+// (DradeTor, loaded in the same process or found beside it) when first needed, so this library
+// builds without the program, and uses each part as soon as it has landed in the program. Types are
+// looked for in the program's assembly first, then in the other assemblies loaded in the process.
 using System;
 using System.Globalization;
 using System.Linq;
 using System.Reflection;
 
-namespace GatewayStandIn
+namespace GatewaySim
 {
     internal static class ProgramCode
     {
-        private static readonly Assembly App = typeof(Support.AppStrings).Assembly;
+        private const string ProgramAssembly = "DradeTor";
+        private static Assembly _app;
 
-        public static string NodeStatusPrefix { get { return Support.AppStrings.NodeStatusMessageType(); } }
-        public static string GatewayStatusPrefix { get { return Support.AppStrings.GatewayStatusMessageType(); } }
-        public static byte DataPacketType { get { return HexByte(Support.AppStrings.DataPacketType()); } }
-        public static byte PayloadDetail { get { return HexByte(Support.AppStrings.PayloadDetail()); } }
+        private static Assembly App
+        {
+            get
+            {
+                if (_app == null)
+                {
+                    _app = AppDomain.CurrentDomain.GetAssemblies().FirstOrDefault(a => a.GetName().Name == ProgramAssembly)
+                           ?? Assembly.Load(ProgramAssembly);
+                }
+                return _app;
+            }
+        }
+
+        public static string NodeStatusPrefix { get { return AppString("NodeStatusMessageType"); } }
+        public static string GatewayStatusPrefix { get { return AppString("GatewayStatusMessageType"); } }
+        public static byte DataPacketType { get { return HexByte(AppString("DataPacketType")); } }
+        public static byte PayloadDetail { get { return HexByte(AppString("PayloadDetail")); } }
+
+        private static string AppString(string name)
+        {
+            Type strings = App.GetType("Support.AppStrings");
+            MethodInfo m = strings == null ? null : strings.GetMethod(name, BindingFlags.Public | BindingFlags.Static, null, Type.EmptyTypes, null);
+            if (m == null) throw new MissingProgramCodeException("Support.AppStrings." + name);
+            return (string)m.Invoke(null, null);
+        }
+
+        /// <summary>The name of a value of one of GenDef's enums (e.g. "Command", 16 gives "_START_LAMP_TEST"), or null.</summary>
+        public static string GenDefName(string enumName, byte value)
+        {
+            Type type = App.GetType("DradeTor.GenDef+" + enumName);
+            if (type == null) throw new MissingProgramCodeException("GenDef." + enumName);
+            return Enum.GetName(type, Enum.ToObject(type, value));
+        }
 
         private static byte HexByte(string text)
         {
@@ -94,17 +124,17 @@ namespace GatewayStandIn
 
         public static string CommandName(byte cmd)
         {
-            return Enum.IsDefined(typeof(DradeTor.GenDef.Command), cmd) ? ((DradeTor.GenDef.Command)cmd).ToString() : "command " + cmd;
+            return GenDefName("Command", cmd) ?? "command " + cmd;
         }
 
         public static string GatewayCommandName(byte cmd)
         {
-            return Enum.IsDefined(typeof(DradeTor.GenDef.GatewayCommand), cmd) ? ((DradeTor.GenDef.GatewayCommand)cmd).ToString() : "command " + cmd;
+            return GenDefName("GatewayCommand", cmd) ?? "command " + cmd;
         }
     }
 
     /// <summary>A part of the program that the stand-in uses is not in the program's build yet.</summary>
-    internal class MissingProgramCodeException : Exception
+    public class MissingProgramCodeException : Exception
     {
         public MissingProgramCodeException(string name)
             : base(name + " is not in the program's build yet (build 002_DradeTor/src/App.vbproj once it has landed)")

@@ -28,6 +28,7 @@ namespace FTD2XX_NET
         {
             SerialNumber = serialNumber;
             ComPort = comPort;
+            GatewaySim.UsbGateway.Attach(serialNumber, data => QueueReceive(data), answer => DataWritten += (device, data) => answer(data));
         }
 
         public string SerialNumber { get; }

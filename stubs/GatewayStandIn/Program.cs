@@ -63,6 +63,10 @@ namespace GatewayStandIn
                     }
                 }
                 if (dataFile == null) return Usage("no data file given");
+                // LuminaireCommPack drops a luminaire whose pairs 6 and 7 (the version digits) are
+                // both 0 or 255, as an unaddressed one.
+                if ((versionHigh == 0 || versionHigh == 255) && (versionLow == 0 || versionLow == 255))
+                    return Usage("--version: 0.0 (or 255) reads as an unaddressed luminaire in the program");
             }
             catch (FormatException ex)
             {

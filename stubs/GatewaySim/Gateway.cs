@@ -319,7 +319,11 @@ namespace GatewaySim
             var replies = new List<byte[]> { GatewayStatus() };
             lock (_lock)
             {
-                replies.AddRange(_nodes.Where(n => !n.Silent).Select(NodeStatus));
+                // The gateway's status goes out even when the node status cannot be made yet.
+                foreach (Node node in _nodes.Where(n => !n.Silent))
+                {
+                    replies.AddRange(Try(() => new List<byte[]> { NodeStatus(node) }));
+                }
             }
             return replies;
         }

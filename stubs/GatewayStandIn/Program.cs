@@ -111,7 +111,8 @@ namespace GatewayStandIn
             gateway.Log(string.Format("gateway {0}:{1}, UID {2:X8}, SID {3:X8}, RF channel {4}, version {5}.{6}; enter {0} as the gateway's IP in the program",
                 ip, Port, gateway.Uid, sid, channel, versionHigh, versionLow));
 
-            IPAddress program = replyTo;
+            // Until the program's first frame shows its address, a loopback gateway sends to 127.0.0.1.
+            IPAddress program = replyTo ?? (IPAddress.IsLoopback(ip) ? IPAddress.Loopback : null);
             var timer = new Thread(() =>
             {
                 DateTime next = DateTime.Now.AddSeconds(every);

@@ -130,7 +130,7 @@ Partial Public Class FrmMain
                         row.Cells(Col_Type.Index).Value = GetPointTypeTextByLanguage(GenDef.PointType.Luminaire, SettingsModule.Settings.Language)
                         row.Cells(Col_Luminaire.Index).Value = ToLocalizedLabel(ToStandardLabel(lumin.Model?.Code))
                         ' If Model is Nothing, only the suffix is shown.
-                        row.Cells(Col_Duration.Index).Value = lumin.Model?.Duration & Support.AppStrings.JS()
+                        row.Cells(Col_Duration.Index).Value = lumin.Model?.Duration & Support.AppStrings.MinutesSuffix()
                         ' If Model is Nothing, the nullable result falls to NoLabel.
                         row.Cells(Col_Maintained.Index).Value = If(lumin.Model?.IsMaintained, yes, NoLabel)
                         row.Cells(Col_Notes.Index).Value = lumin.Notes
@@ -435,7 +435,7 @@ Partial Public Class FrmMain
         Dim lumin As WLessLuminaire = TryCast(DGVLumDetails.Tag, WLessLuminaire)
         If lumin IsNot Nothing Then
             SendCommand(btnLumDetailsRequestStatusCmd,
-                        GenDef.Command.CMD_REQUEST_STATUS, lumin.Address.ToString(Address_format), SetAllModulesAddress,
+                        GenDef.Command._REQUEST_STATUS, lumin.Address.ToString(Address_format), SetAllModulesAddress,
                         True, GenDef.ModuleCommand._DO_NOTHING,
                         0, 0, 0UI, 0UI, 0UI, 0)
         End If
@@ -498,7 +498,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub RefreshLuminaireDetailsIfShown(ByVal lumin As WLessLuminaire)
         If tabLumDetails.InvokeRequired Then
-            tabLumDetails.Invoke(New RefreshDetailsDelegate(AddressOf RefreshLuminaireDetailsIfShown), New Object() {lumin})
+            tabLumDetails.Invoke(New UpdateLuminOnlineIfNeededDelegate(AddressOf RefreshLuminaireDetailsIfShown), New Object() {lumin})
 
         Else
             Try
@@ -558,7 +558,7 @@ Partial Public Class FrmMain
     Private Sub ApplyFloorPlanLayoutForUserLevel()
         ' hide container of buttons if not ADMIN
 
-        If MasterPanel1.UserLevel = UserLevels.Level_2_Admin Then
+        If MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin Then
             dbpFloorPlansAdminToolsContainer.Visible = True
             dbpFloorPlansContainer.Location = New Point(15, 138)
             dbpFloorPlansContainer.Size = New Size(830, 355)

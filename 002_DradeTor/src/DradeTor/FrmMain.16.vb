@@ -16,7 +16,6 @@ Namespace DradeTor
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal process As IntPtr, ByVal minimumWorkingSetSize As Integer, ByVal maximumWorkingSetSize As Integer) As Integer
 
 #Region " ALL COMMANDS "
 
@@ -364,9 +363,9 @@ Partial Public Class FrmMain
 
                     End If
 
-                    ' If a declared size runs past the end of the text, the tail is kept unparsed
-                    ' and counted as incomplete. Whole packets before it are still returned.
-                    If unParsedMessage.Length >= parsedSize * 2 Then
+                    ' If a declared size is zero or runs past the end of the text, the tail is kept
+                    ' unparsed and counted as incomplete. Whole packets before it are still returned.
+                    If parsedSize > 0 AndAlso unParsedMessage.Length >= parsedSize * 2 Then
 
                         Dim _msg As String = unParsedMessage.Substring(0, parsedSize * 2)
                         Dim lumCommPack As LuminaireCommPack = New LuminaireCommPack(_msg)

@@ -29,7 +29,6 @@ Partial Public Class FrmMain
   ''' Win32 call taking a process handle and minimum and maximum working-set sizes. The Integer
   ''' parameters limit the sizes to 32-bit values.
   ''' </summary>
-  Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Integer
 
 #End Region
 
@@ -390,7 +389,7 @@ Partial Public Class FrmMain
 
       ' The wrong-type check runs only when the report carries a model. Otherwise its counter and
       ' flag stay as they were.
-      If ThePointStatus.Luminary_Model Then
+      If Val(ThePointStatus.Luminary_Model) <> 0 Then
         ' Option Compare Text makes this comparison case-insensitive when both sides are strings.
         If ThePointStatus.Luminary_Model <> ToStandardLabel(ThePoint.Model.Code) Then
           ThePoint.Wrong_Luminaire_Debounce += 1

@@ -20,7 +20,6 @@ Partial Public Class FrmMain
 
 #End Region
 #Region "Compatibility Functions"
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal p1 As Integer, ByVal p2 As Integer) As Int32
 #End Region
 
     ''' <summary>
@@ -90,7 +89,7 @@ Partial Public Class FrmMain
 
 
     Private Sub OnWifiClick(sender As Object, e As EventArgs) Handles btnSettingsWiFi.Click
-        If wifi.NoWifiAvailable Then
+        If EventTextMapper.wifi.NoWifiAvailable Then
             MessageBox.Show(Support.AppStrings.NoWifiMessage(), titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Else
             Dim wifiF As New frmWifi
@@ -142,8 +141,8 @@ Partial Public Class FrmMain
         ElseIf brightness_lvl > 100 Then
             brightness_lvl = 100
         End If
-        ' Val reads the leading digits, so "70%" is stored as 70.
-        MasterPanel1.Settings.TabletScreenBrightnessInEmergency = CByte(Val(cboxSettingsTabletScreenBrightness.SelectedItem))
+        ' Val reads the leading digits, so "70%" is stored as 70; the value kept is the clamped one.
+        MasterPanel1.Settings.TabletScreenBrightnessInEmergency = CByte(brightness_lvl)
         ' The button stays disabled until the selection differs from the saved value. The
         ' brightness is applied now only during an emergency; otherwise it is only stored.
         btnSettingsTabletScreenBrightnessSet.Enabled = False

@@ -8,9 +8,6 @@ Namespace DradeTor
 Partial Public Class FrmMain
     Inherits System.Windows.Forms.Form
 
-    <System.Runtime.InteropServices.DllImport("kernel32.dll", EntryPoint:="SetProcessWorkingSetSize", SetLastError:=True, CharSet:=System.Runtime.InteropServices.CharSet.Ansi, ExactSpelling:=True)>
-    Private Shared Function SetProcessWorkingSetSize(ByVal processHandle As IntPtr, ByVal minimumWorkingSetSize As Int32, ByVal maximumWorkingSetSize As Int32) As Int32
-    End Function
 
 #Region " Configuration Forced Emergency"
     Private Sub RequestSystemTest(ByVal current_command As GenDef.Command)
@@ -155,7 +152,7 @@ Partial Public Class FrmMain
         ' This is also called from the worker, so it marshals to the UI thread before touching
         ' controls.
         If Me.InvokeRequired Then
-            Me.Invoke(New LampTestResetDelegate(AddressOf ResetLampTestState))
+            Me.Invoke(New SimpleActionDelegate(AddressOf ResetLampTestState))
             Return
         End If
 
@@ -587,7 +584,7 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Sub StartStartPulseTimerSafe()
         If Me.InvokeRequired Then
-            Me.Invoke(New StartPulseDelegate(AddressOf StartStartPulseTimerSafe))
+            Me.Invoke(New SimpleActionDelegate(AddressOf StartStartPulseTimerSafe))
             Return
         End If
 
@@ -758,7 +755,7 @@ Partial Public Class FrmMain
 
     Private Sub ResetBatteryTestState()
         If Me.InvokeRequired Then
-            Me.Invoke(New BatteryTestResetDelegate(AddressOf ResetBatteryTestState))
+            Me.Invoke(New SimpleActionDelegate(AddressOf ResetBatteryTestState))
             Return
         End If
 

@@ -39,11 +39,12 @@ Partial Public Class FrmMain
     End Enum
 
     Private Delegate Sub TabletStatusDelegate(ByVal status As EvralorTabletManager.EvralorTabletStatus)
-    Private Delegate Sub RefreshActionDelegate()
-    Private Delegate Sub ColorDelegate(ByVal conStatus As Color)
     Private Delegate Sub CompletionDelegate()
     Private Delegate Sub ExtenderDelegate(ByVal extender As Extender)
     Private Delegate Sub AddExtenderInvoker(ByVal gateway As Gateway, ByVal extender As Extender, ByVal online As Boolean)
+    Private Delegate Sub AddLuminaireInvoker(ByVal gateway As Gateway, ByVal luminaire As WLessLuminaire, ByVal online As Boolean)
+    Private Delegate Sub AddWirelessIOInvoker(ByVal gateway As Gateway, ByVal wirelessIO As WirelessIO, ByVal online As Boolean)
+    Private Delegate Sub WirelessIORowUpdater(ByVal wirelessIO As WirelessIO)
     Private Delegate Sub AddGatewayRowInvoker(ByVal row As DataGridViewRow)
     Private Delegate Sub EventLogDelegate(ByVal st As GenDef.eventCategoryType, ByVal luminRFAddr As String, ByVal source As GenDef.eventSource, ByVal desc As GenDef.eventDescription)
     Private Delegate Sub MessageDelegate(ByVal message As String)

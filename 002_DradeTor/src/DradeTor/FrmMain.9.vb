@@ -571,7 +571,7 @@ Handles DGVpoints.RowPostPaint
         ' Status updates can arrive off the UI thread. Invoke marshals the call to the grid's
         ' thread and blocks the caller until it finishes.
         If Me.DGVpoints.InvokeRequired Then
-            Me.DGVpoints.Invoke(New LuminaireRowUpdater(AddressOf UpdateLuminaireRowStatus), genLum)
+            Me.DGVpoints.Invoke(New UpdateLuminOnlineIfNeededDelegate(AddressOf UpdateLuminaireRowStatus), genLum)
             Return
         End If
 
@@ -703,7 +703,7 @@ Handles DGVpoints.RowPostPaint
                     Dim genGatewaySid As String = Support.AppStrings.NullErratic
                     Dim genGatewayChan As String = Support.AppStrings.NullErratic
                     For Each genGate In EventTextMapper.MasterPanel1.Gateways
-                        If genGate.Extenders.FindIndex(Function(ByVal xt As Extender)
+                        If genGate.WirelessIOs.FindIndex(Function(ByVal xt As WirelessIO)
                                                            Return xt.Address = gen_lum.Address
                                                        End Function) > -1 Then
 

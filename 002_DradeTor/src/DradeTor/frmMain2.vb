@@ -56,7 +56,6 @@ Partial Public Class FrmMain
     ''' </summary>
     Private Property SecondsLampStillInForcedEmergency As UInt16
     Private Property SystemForcedEmergencyTaskCancellationToken As CancellationTokenSource
-    Private Property SystemShutdownOnTabletCutOffWorker As BackgroundWorker
 
     Private ReadOnly Property RX_pulse_Locked As Image
         Get
@@ -332,7 +331,7 @@ Partial Public Class FrmMain
         MakeSoftwareFlavorChanges()
         Try
 
-            AddHandler wifi.ConnectionStatusChanged, AddressOf OnWifiStatusChanged
+            AddHandler EventTextMapper.wifi.ConnectionStatusChanged, AddressOf OnWifiStatusChanged
 
             AddHandler Application.ThreadException, AddressOf OnThreadException
 
@@ -341,6 +340,8 @@ Partial Public Class FrmMain
             AddHandler NotRegisteredGatewayDetected, AddressOf OnNotRegisteredGatewayDetected
 
             AddHandler NotRegisteredLuminDetected, AddressOf HandleDetectedDevice
+
+            AddHandler EmailSender1.SendCompleted, AddressOf EmailSender1_SendCompleted
 
             tbcMainTabs.ShowTabs = False
 
@@ -510,7 +511,6 @@ Partial Public Class FrmMain
         SaveMemory()
     End Sub
 
-    Private Declare Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal p0 As IntPtr, ByVal size As Integer, ByVal size2 As Integer) As Integer
 
     Public Function SaveMemory() As Integer
         ' Passing -1 for both sizes asks Windows to trim the process working set. A nonzero result

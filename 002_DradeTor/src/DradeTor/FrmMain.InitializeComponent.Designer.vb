@@ -940,108 +940,108 @@ Partial Class FrmMain
         '
         'picboxAppLogo
         '
-        Me.picboxAppLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxAppLogo.Location = New System.Drawing.Point(0, 0)
         Me.picboxAppLogo.Name = "picboxAppLogo"
         Me.picboxAppLogo.Size = New System.Drawing.Size(110, 33)
+        Me.picboxAppLogo.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxAppLogo.TabIndex = 0
         '
         'lblSystemDateTime
         '
-        Me.lblSystemDateTime.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSystemDateTime.Location = New System.Drawing.Point(112, 0)
         Me.lblSystemDateTime.Name = "lblSystemDateTime"
         Me.lblSystemDateTime.Size = New System.Drawing.Size(150, 33)
         Me.lblSystemDateTime.TabIndex = 1
+        Me.lblSystemDateTime.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblCurrentWorkingFileName
         '
-        Me.lblCurrentWorkingFileName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblCurrentWorkingFileName.Location = New System.Drawing.Point(264, 0)
         Me.lblCurrentWorkingFileName.Name = "lblCurrentWorkingFileName"
         Me.lblCurrentWorkingFileName.Size = New System.Drawing.Size(140, 33)
         Me.lblCurrentWorkingFileName.TabIndex = 2
+        Me.lblCurrentWorkingFileName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblTitleBarOnlineSign
         '
-        Me.lblTitleBarOnlineSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTitleBarOnlineSign.Location = New System.Drawing.Point(406, 0)
         Me.lblTitleBarOnlineSign.Name = "lblTitleBarOnlineSign"
         Me.lblTitleBarOnlineSign.Size = New System.Drawing.Size(64, 33)
         Me.lblTitleBarOnlineSign.TabIndex = 3
+        Me.lblTitleBarOnlineSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblTitleBarFaultSign
         '
-        Me.lblTitleBarFaultSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTitleBarFaultSign.Location = New System.Drawing.Point(472, 0)
         Me.lblTitleBarFaultSign.Name = "lblTitleBarFaultSign"
         Me.lblTitleBarFaultSign.Size = New System.Drawing.Size(64, 33)
         Me.lblTitleBarFaultSign.TabIndex = 4
+        Me.lblTitleBarFaultSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblTitleBarInEmergencySign
         '
-        Me.lblTitleBarInEmergencySign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTitleBarInEmergencySign.Location = New System.Drawing.Point(538, 0)
         Me.lblTitleBarInEmergencySign.Name = "lblTitleBarInEmergencySign"
         Me.lblTitleBarInEmergencySign.Size = New System.Drawing.Size(64, 33)
         Me.lblTitleBarInEmergencySign.TabIndex = 5
+        Me.lblTitleBarInEmergencySign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblTitleBarInTestSign
         '
-        Me.lblTitleBarInTestSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTitleBarInTestSign.Location = New System.Drawing.Point(604, 0)
         Me.lblTitleBarInTestSign.Name = "lblTitleBarInTestSign"
         Me.lblTitleBarInTestSign.Size = New System.Drawing.Size(64, 33)
         Me.lblTitleBarInTestSign.TabIndex = 6
+        Me.lblTitleBarInTestSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblTitleBarInForcedEmergencySign
         '
-        Me.lblTitleBarInForcedEmergencySign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTitleBarInForcedEmergencySign.Location = New System.Drawing.Point(670, 0)
         Me.lblTitleBarInForcedEmergencySign.Name = "lblTitleBarInForcedEmergencySign"
         Me.lblTitleBarInForcedEmergencySign.Size = New System.Drawing.Size(64, 33)
         Me.lblTitleBarInForcedEmergencySign.TabIndex = 7
         Me.lblTitleBarInForcedEmergencySign.Text = "Forced emergency"
+        Me.lblTitleBarInForcedEmergencySign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picBoxUSB
         '
-        Me.picBoxUSB.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picBoxUSB.Location = New System.Drawing.Point(736, 0)
         Me.picBoxUSB.Name = "picBoxUSB"
         Me.picBoxUSB.Size = New System.Drawing.Size(33, 33)
+        Me.picBoxUSB.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picBoxUSB.TabIndex = 8
         '
         'picboxLanguageSettingFlag
         '
-        Me.picboxLanguageSettingFlag.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLanguageSettingFlag.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.picboxLanguageSettingFlag.Location = New System.Drawing.Point(771, 0)
         Me.picboxLanguageSettingFlag.Name = "picboxLanguageSettingFlag"
         Me.picboxLanguageSettingFlag.Size = New System.Drawing.Size(38, 33)
+        Me.picboxLanguageSettingFlag.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLanguageSettingFlag.TabIndex = 9
         '
         'lblUserLevel
         '
-        Me.lblUserLevel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblUserLevel.Location = New System.Drawing.Point(811, 0)
         Me.lblUserLevel.Name = "lblUserLevel"
         Me.lblUserLevel.Size = New System.Drawing.Size(100, 33)
         Me.lblUserLevel.TabIndex = 10
+        Me.lblUserLevel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxUserLevel
         '
-        Me.picboxUserLevel.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxUserLevel.Location = New System.Drawing.Point(913, 0)
         Me.picboxUserLevel.Name = "picboxUserLevel"
         Me.picboxUserLevel.Size = New System.Drawing.Size(33, 33)
+        Me.picboxUserLevel.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxUserLevel.TabIndex = 11
         '
         'picboxExit
         '
-        Me.picboxExit.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxExit.Location = New System.Drawing.Point(948, 0)
         Me.picboxExit.Name = "picboxExit"
         Me.picboxExit.Size = New System.Drawing.Size(33, 33)
+        Me.picboxExit.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxExit.TabIndex = 12
         '
         'dbpTabsMenuContainer
@@ -1185,11 +1185,11 @@ Partial Class FrmMain
         '
         'lblHomeLuminaireStatusTitle
         '
-        Me.lblHomeLuminaireStatusTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblHomeLuminaireStatusTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblHomeLuminaireStatusTitle.Name = "lblHomeLuminaireStatusTitle"
         Me.lblHomeLuminaireStatusTitle.Size = New System.Drawing.Size(480, 22)
         Me.lblHomeLuminaireStatusTitle.TabIndex = 0
+        Me.lblHomeLuminaireStatusTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlHomeLumsSum
         '
@@ -1221,27 +1221,27 @@ Partial Class FrmMain
         '
         'lblHomeGatewaysStatusTitle
         '
-        Me.lblHomeGatewaysStatusTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblHomeGatewaysStatusTitle.Location = New System.Drawing.Point(8, 132)
         Me.lblHomeGatewaysStatusTitle.Name = "lblHomeGatewaysStatusTitle"
         Me.lblHomeGatewaysStatusTitle.Size = New System.Drawing.Size(236, 22)
         Me.lblHomeGatewaysStatusTitle.TabIndex = 5
+        Me.lblHomeGatewaysStatusTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblHomeOtherDevicesStatusTitle
         '
-        Me.lblHomeOtherDevicesStatusTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblHomeOtherDevicesStatusTitle.Location = New System.Drawing.Point(250, 132)
         Me.lblHomeOtherDevicesStatusTitle.Name = "lblHomeOtherDevicesStatusTitle"
         Me.lblHomeOtherDevicesStatusTitle.Size = New System.Drawing.Size(236, 22)
         Me.lblHomeOtherDevicesStatusTitle.TabIndex = 6
+        Me.lblHomeOtherDevicesStatusTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblHomeFaultsTitle
         '
-        Me.lblHomeFaultsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblHomeFaultsTitle.Location = New System.Drawing.Point(492, 132)
         Me.lblHomeFaultsTitle.Name = "lblHomeFaultsTitle"
         Me.lblHomeFaultsTitle.Size = New System.Drawing.Size(236, 22)
         Me.lblHomeFaultsTitle.TabIndex = 7
+        Me.lblHomeFaultsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlHomeGatewaysSum
         '
@@ -1280,11 +1280,11 @@ Partial Class FrmMain
         '
         'lblHomeCommonActionsTitle
         '
-        Me.lblHomeCommonActionsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblHomeCommonActionsTitle.Location = New System.Drawing.Point(8, 256)
         Me.lblHomeCommonActionsTitle.Name = "lblHomeCommonActionsTitle"
         Me.lblHomeCommonActionsTitle.Size = New System.Drawing.Size(480, 22)
         Me.lblHomeCommonActionsTitle.TabIndex = 13
+        Me.lblHomeCommonActionsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'FlowLayoutPanel1
         '
@@ -1467,19 +1467,19 @@ Partial Class FrmMain
         '
         'lblLumListTitle
         '
-        Me.lblLumListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumListTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblLumListTitle.Name = "lblLumListTitle"
         Me.lblLumListTitle.Size = New System.Drawing.Size(200, 26)
         Me.lblLumListTitle.TabIndex = 0
+        Me.lblLumListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblLuminairesSearch
         '
-        Me.lblLuminairesSearch.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLuminairesSearch.Location = New System.Drawing.Point(214, 8)
         Me.lblLuminairesSearch.Name = "lblLuminairesSearch"
         Me.lblLuminairesSearch.Size = New System.Drawing.Size(70, 24)
         Me.lblLuminairesSearch.TabIndex = 1
+        Me.lblLuminairesSearch.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskLuminairesSearchbox
         '
@@ -1490,19 +1490,19 @@ Partial Class FrmMain
         '
         'picboxLuminairesSearch
         '
-        Me.picboxLuminairesSearch.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLuminairesSearch.Location = New System.Drawing.Point(476, 8)
         Me.picboxLuminairesSearch.Name = "picboxLuminairesSearch"
         Me.picboxLuminairesSearch.Size = New System.Drawing.Size(24, 24)
+        Me.picboxLuminairesSearch.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLuminairesSearch.TabIndex = 3
         '
         'lblLuminairesSearchCurrentLang
         '
-        Me.lblLuminairesSearchCurrentLang.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLuminairesSearchCurrentLang.Location = New System.Drawing.Point(506, 8)
         Me.lblLuminairesSearchCurrentLang.Name = "lblLuminairesSearchCurrentLang"
         Me.lblLuminairesSearchCurrentLang.Size = New System.Drawing.Size(60, 24)
         Me.lblLuminairesSearchCurrentLang.TabIndex = 4
+        Me.lblLuminairesSearchCurrentLang.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnLuminairesListPrint
         '
@@ -1515,22 +1515,27 @@ Partial Class FrmMain
         '
         'lblLuminairesSearchInfo
         '
-        Me.lblLuminairesSearchInfo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLuminairesSearchInfo.Location = New System.Drawing.Point(8, 44)
         Me.lblLuminairesSearchInfo.Name = "lblLuminairesSearchInfo"
         Me.lblLuminairesSearchInfo.Size = New System.Drawing.Size(810, 20)
         Me.lblLuminairesSearchInfo.TabIndex = 6
+        Me.lblLuminairesSearchInfo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'DGVpoints
         '
-        Me.DGVpoints.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.DGVpoints.AllowUserToAddRows = False
         Me.DGVpoints.AllowUserToDeleteRows = False
         Me.DGVpoints.AllowUserToResizeRows = False
+        Me.DGVpoints.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DGVpoints.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVpoints.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_Address, Me.Col_Zone, Me.Col_Name, Me.Col_Gateway, Me.Col_Type, Me.Col_Installed, Me.Col_Luminaire, Me.Col_Duration, Me.Col_Maintained, Me.Col_Notes, Me.Col_FullyCharged, Me.Col_BatteryTest, Me.Col_LampTest, Me.Col_BatteryFault, Me.Col_NotConnectedBattery, Me.Col_LampFault, Me.Col_ChargerFault, Me.Col_MainsFault, Me.Col_InForcedEmergency, Me.Col_Hopcounter, Me.Col_Rssi, Me.Col_EventsCounter, Me.Col_StatusCounter, Me.Col_LumVersion, Me.Col_ModVersion, Me.Col_RC1181version, Me.Col_DimmingLevel, Me.Col_LastAutonomy, Me.Col_LampTestMade})
         Me.DGVpoints.Location = New System.Drawing.Point(8, 70)
+        Me.DGVpoints.MultiSelect = False
         Me.DGVpoints.Name = "DGVpoints"
+        Me.DGVpoints.ReadOnly = True
+        Me.DGVpoints.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVpoints.Size = New System.Drawing.Size(814, 317)
         Me.DGVpoints.TabIndex = 7
         '
@@ -1714,7 +1719,7 @@ Partial Class FrmMain
         Me.tabLumDetails.Name = "tabLumDetails"
         Me.tabLumDetails.Size = New System.Drawing.Size(866, 499)
         Me.tabLumDetails.TabIndex = 2
-        Me.tabLumDetails.Text = "Lum details"
+        Me.tabLumDetails.Text = "Luminaire details"
         Me.tabLumDetails.UseVisualStyleBackColor = True
         '
         'dbpLumDetailsViewContainer
@@ -1759,75 +1764,75 @@ Partial Class FrmMain
         '
         'lblLumName
         '
-        Me.lblLumName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumName.Location = New System.Drawing.Point(104, 8)
         Me.lblLumName.Name = "lblLumName"
         Me.lblLumName.Size = New System.Drawing.Size(300, 30)
         Me.lblLumName.TabIndex = 1
+        Me.lblLumName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblLumDetailsUID
         '
-        Me.lblLumDetailsUID.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumDetailsUID.Location = New System.Drawing.Point(410, 8)
         Me.lblLumDetailsUID.Name = "lblLumDetailsUID"
         Me.lblLumDetailsUID.Size = New System.Drawing.Size(140, 24)
         Me.lblLumDetailsUID.TabIndex = 2
+        Me.lblLumDetailsUID.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblLumDetailsOnlineSign
         '
-        Me.lblLumDetailsOnlineSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumDetailsOnlineSign.Location = New System.Drawing.Point(556, 8)
         Me.lblLumDetailsOnlineSign.Name = "lblLumDetailsOnlineSign"
         Me.lblLumDetailsOnlineSign.Size = New System.Drawing.Size(80, 24)
         Me.lblLumDetailsOnlineSign.TabIndex = 3
+        Me.lblLumDetailsOnlineSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblLumDetailsFaultSign
         '
-        Me.lblLumDetailsFaultSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumDetailsFaultSign.Location = New System.Drawing.Point(642, 8)
         Me.lblLumDetailsFaultSign.Name = "lblLumDetailsFaultSign"
         Me.lblLumDetailsFaultSign.Size = New System.Drawing.Size(80, 24)
         Me.lblLumDetailsFaultSign.TabIndex = 4
+        Me.lblLumDetailsFaultSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblLumDetailsEmergencySign
         '
-        Me.lblLumDetailsEmergencySign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumDetailsEmergencySign.Location = New System.Drawing.Point(728, 8)
         Me.lblLumDetailsEmergencySign.Name = "lblLumDetailsEmergencySign"
         Me.lblLumDetailsEmergencySign.Size = New System.Drawing.Size(80, 24)
         Me.lblLumDetailsEmergencySign.TabIndex = 5
+        Me.lblLumDetailsEmergencySign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxLumDetailsPulseOnMessage
         '
-        Me.picboxLumDetailsPulseOnMessage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLumDetailsPulseOnMessage.Location = New System.Drawing.Point(814, 8)
         Me.picboxLumDetailsPulseOnMessage.Name = "picboxLumDetailsPulseOnMessage"
         Me.picboxLumDetailsPulseOnMessage.Size = New System.Drawing.Size(24, 24)
+        Me.picboxLumDetailsPulseOnMessage.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLumDetailsPulseOnMessage.TabIndex = 6
         '
         'lblLumModelDesc
         '
-        Me.lblLumModelDesc.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumModelDesc.Location = New System.Drawing.Point(8, 50)
         Me.lblLumModelDesc.Name = "lblLumModelDesc"
         Me.lblLumModelDesc.Size = New System.Drawing.Size(500, 24)
         Me.lblLumModelDesc.TabIndex = 7
+        Me.lblLumModelDesc.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxLumDetailsNote
         '
-        Me.picboxLumDetailsNote.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLumDetailsNote.Location = New System.Drawing.Point(514, 50)
         Me.picboxLumDetailsNote.Name = "picboxLumDetailsNote"
         Me.picboxLumDetailsNote.Size = New System.Drawing.Size(24, 24)
+        Me.picboxLumDetailsNote.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLumDetailsNote.TabIndex = 8
         '
         'lblLumDetailsNotes
         '
-        Me.lblLumDetailsNotes.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumDetailsNotes.Location = New System.Drawing.Point(544, 50)
         Me.lblLumDetailsNotes.Name = "lblLumDetailsNotes"
         Me.lblLumDetailsNotes.Size = New System.Drawing.Size(280, 24)
         Me.lblLumDetailsNotes.TabIndex = 9
+        Me.lblLumDetailsNotes.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnLumDetailsRequestStatusCmd
         '
@@ -1872,23 +1877,28 @@ Partial Class FrmMain
         '
         'lblLumDetailsLiveStatusTitle
         '
-        Me.lblLumDetailsLiveStatusTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLumDetailsLiveStatusTitle.Location = New System.Drawing.Point(8, 122)
         Me.lblLumDetailsLiveStatusTitle.Name = "lblLumDetailsLiveStatusTitle"
         Me.lblLumDetailsLiveStatusTitle.Size = New System.Drawing.Size(400, 24)
         Me.lblLumDetailsLiveStatusTitle.TabIndex = 15
+        Me.lblLumDetailsLiveStatusTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'DGVLumDetails
         '
-        Me.DGVLumDetails.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.DGVLumDetails.AllowUserToAddRows = False
         Me.DGVLumDetails.AllowUserToDeleteRows = False
         Me.DGVLumDetails.AllowUserToResizeRows = False
+        Me.DGVLumDetails.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DGVLumDetails.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DGVLumDetails.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVLumDetails.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_ValueName, Me.Col_Value})
         Me.DGVLumDetails.Location = New System.Drawing.Point(8, 152)
+        Me.DGVLumDetails.MultiSelect = False
         Me.DGVLumDetails.Name = "DGVLumDetails"
+        Me.DGVLumDetails.ReadOnly = True
+        Me.DGVLumDetails.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVLumDetails.Size = New System.Drawing.Size(850, 339)
         Me.DGVLumDetails.TabIndex = 16
         '
@@ -1970,19 +1980,19 @@ Partial Class FrmMain
         '
         'lblNewBGFilename
         '
-        Me.lblNewBGFilename.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblNewBGFilename.Location = New System.Drawing.Point(4, 82)
         Me.lblNewBGFilename.Name = "lblNewBGFilename"
         Me.lblNewBGFilename.Size = New System.Drawing.Size(160, 20)
         Me.lblNewBGFilename.TabIndex = 4
+        Me.lblNewBGFilename.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblNewBGFilename2
         '
-        Me.lblNewBGFilename2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblNewBGFilename2.Location = New System.Drawing.Point(170, 82)
         Me.lblNewBGFilename2.Name = "lblNewBGFilename2"
         Me.lblNewBGFilename2.Size = New System.Drawing.Size(160, 20)
         Me.lblNewBGFilename2.TabIndex = 5
+        Me.lblNewBGFilename2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'DGVavailableLuminaires
         '
@@ -1993,7 +2003,10 @@ Partial Class FrmMain
         Me.DGVavailableLuminaires.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVavailableLuminaires.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_AvailableLumsName})
         Me.DGVavailableLuminaires.Location = New System.Drawing.Point(344, 4)
+        Me.DGVavailableLuminaires.MultiSelect = False
         Me.DGVavailableLuminaires.Name = "DGVavailableLuminaires"
+        Me.DGVavailableLuminaires.ReadOnly = True
+        Me.DGVavailableLuminaires.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVavailableLuminaires.Size = New System.Drawing.Size(250, 118)
         Me.DGVavailableLuminaires.TabIndex = 6
         '
@@ -2046,20 +2059,20 @@ Partial Class FrmMain
         '
         'lblFloorPlansTitle
         '
-        Me.lblFloorPlansTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblFloorPlansTitle.Location = New System.Drawing.Point(4, 4)
         Me.lblFloorPlansTitle.Name = "lblFloorPlansTitle"
         Me.lblFloorPlansTitle.Size = New System.Drawing.Size(220, 24)
         Me.lblFloorPlansTitle.TabIndex = 0
+        Me.lblFloorPlansTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblFloorPlansZoomTitle
         '
-        Me.lblFloorPlansZoomTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblFloorPlansZoomTitle.Location = New System.Drawing.Point(230, 4)
         Me.lblFloorPlansZoomTitle.Name = "lblFloorPlansZoomTitle"
         Me.lblFloorPlansZoomTitle.Size = New System.Drawing.Size(60, 24)
         Me.lblFloorPlansZoomTitle.TabIndex = 1
         Me.lblFloorPlansZoomTitle.Text = "Zoom"
+        Me.lblFloorPlansZoomTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnFloorPlansSizeMinus10
         '
@@ -2072,11 +2085,11 @@ Partial Class FrmMain
         '
         'lblFloorPlansCurrentPlanZoomLevel
         '
-        Me.lblFloorPlansCurrentPlanZoomLevel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblFloorPlansCurrentPlanZoomLevel.Location = New System.Drawing.Point(352, 4)
         Me.lblFloorPlansCurrentPlanZoomLevel.Name = "lblFloorPlansCurrentPlanZoomLevel"
         Me.lblFloorPlansCurrentPlanZoomLevel.Size = New System.Drawing.Size(50, 24)
         Me.lblFloorPlansCurrentPlanZoomLevel.TabIndex = 3
+        Me.lblFloorPlansCurrentPlanZoomLevel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnFloorPlansSizePlus10
         '
@@ -2113,7 +2126,9 @@ Partial Class FrmMain
         '
         'tbcFloorPlans
         '
-        Me.tbcFloorPlans.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
+        Me.tbcFloorPlans.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.tbcFloorPlans.Location = New System.Drawing.Point(4, 38)
         Me.tbcFloorPlans.Name = "tbcFloorPlans"
         Me.tbcFloorPlans.Size = New System.Drawing.Size(822, 313)
@@ -2143,11 +2158,11 @@ Partial Class FrmMain
         '
         'lblLanguagesTitle
         '
-        Me.lblLanguagesTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLanguagesTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblLanguagesTitle.Name = "lblLanguagesTitle"
         Me.lblLanguagesTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblLanguagesTitle.TabIndex = 0
+        Me.lblLanguagesTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlEnglishLang
         '
@@ -2232,19 +2247,19 @@ Partial Class FrmMain
         '
         'lblInsertPointTitle
         '
-        Me.lblInsertPointTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblInsertPointTitle.Name = "lblInsertPointTitle"
         Me.lblInsertPointTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblInsertPointTitle.TabIndex = 1
+        Me.lblInsertPointTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertPointSelectModel
         '
-        Me.lblInsertPointSelectModel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointSelectModel.Location = New System.Drawing.Point(8, 50)
         Me.lblInsertPointSelectModel.Name = "lblInsertPointSelectModel"
         Me.lblInsertPointSelectModel.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertPointSelectModel.TabIndex = 2
+        Me.lblInsertPointSelectModel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxInsertPointSelectModel
         '
@@ -2257,19 +2272,19 @@ Partial Class FrmMain
         '
         'lblInsertPointModelDescription
         '
-        Me.lblInsertPointModelDescription.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointModelDescription.Location = New System.Drawing.Point(440, 50)
         Me.lblInsertPointModelDescription.Name = "lblInsertPointModelDescription"
         Me.lblInsertPointModelDescription.Size = New System.Drawing.Size(260, 24)
         Me.lblInsertPointModelDescription.TabIndex = 4
+        Me.lblInsertPointModelDescription.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertPointAddress
         '
-        Me.lblInsertPointAddress.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointAddress.Location = New System.Drawing.Point(8, 80)
         Me.lblInsertPointAddress.Name = "lblInsertPointAddress"
         Me.lblInsertPointAddress.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertPointAddress.TabIndex = 5
+        Me.lblInsertPointAddress.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertPointAddress
         '
@@ -2280,27 +2295,29 @@ Partial Class FrmMain
         '
         'lblInsertPointBubbleAddNewAddress
         '
-        Me.lblInsertPointBubbleAddNewAddress.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointBubbleAddNewAddress.Location = New System.Drawing.Point(440, 80)
         Me.lblInsertPointBubbleAddNewAddress.Name = "lblInsertPointBubbleAddNewAddress"
         Me.lblInsertPointBubbleAddNewAddress.Size = New System.Drawing.Size(220, 24)
         Me.lblInsertPointBubbleAddNewAddress.TabIndex = 7
+        Me.lblInsertPointBubbleAddNewAddress.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblInsertPointBubbleAddNewAddress.Visible = False
         '
         'picboxInsertPointLuminAddedOk
         '
-        Me.picboxInsertPointLuminAddedOk.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxInsertPointLuminAddedOk.Location = New System.Drawing.Point(666, 80)
         Me.picboxInsertPointLuminAddedOk.Name = "picboxInsertPointLuminAddedOk"
         Me.picboxInsertPointLuminAddedOk.Size = New System.Drawing.Size(33, 33)
+        Me.picboxInsertPointLuminAddedOk.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxInsertPointLuminAddedOk.TabIndex = 8
+        Me.picboxInsertPointLuminAddedOk.Visible = False
         '
         'lblInsertPointName
         '
-        Me.lblInsertPointName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointName.Location = New System.Drawing.Point(8, 119)
         Me.lblInsertPointName.Name = "lblInsertPointName"
         Me.lblInsertPointName.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertPointName.TabIndex = 9
+        Me.lblInsertPointName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertPointName
         '
@@ -2311,11 +2328,11 @@ Partial Class FrmMain
         '
         'lblInsertPointSelectZone
         '
-        Me.lblInsertPointSelectZone.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointSelectZone.Location = New System.Drawing.Point(8, 149)
         Me.lblInsertPointSelectZone.Name = "lblInsertPointSelectZone"
         Me.lblInsertPointSelectZone.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertPointSelectZone.TabIndex = 11
+        Me.lblInsertPointSelectZone.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxInsertPointSelectZone
         '
@@ -2328,11 +2345,11 @@ Partial Class FrmMain
         '
         'lblInsertPointSelectGateway
         '
-        Me.lblInsertPointSelectGateway.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointSelectGateway.Location = New System.Drawing.Point(8, 179)
         Me.lblInsertPointSelectGateway.Name = "lblInsertPointSelectGateway"
         Me.lblInsertPointSelectGateway.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertPointSelectGateway.TabIndex = 13
+        Me.lblInsertPointSelectGateway.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxInsertPointSelectGateway
         '
@@ -2345,11 +2362,11 @@ Partial Class FrmMain
         '
         'lblInsertPointNotes
         '
-        Me.lblInsertPointNotes.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointNotes.Location = New System.Drawing.Point(8, 209)
         Me.lblInsertPointNotes.Name = "lblInsertPointNotes"
         Me.lblInsertPointNotes.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertPointNotes.TabIndex = 15
+        Me.lblInsertPointNotes.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertPointNotes
         '
@@ -2375,11 +2392,11 @@ Partial Class FrmMain
         '
         'lblInsertPointMaintained
         '
-        Me.lblInsertPointMaintained.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointMaintained.Location = New System.Drawing.Point(20, 20)
         Me.lblInsertPointMaintained.Name = "lblInsertPointMaintained"
         Me.lblInsertPointMaintained.Size = New System.Drawing.Size(180, 24)
         Me.lblInsertPointMaintained.TabIndex = 0
+        Me.lblInsertPointMaintained.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'gboxInsertPointDuration
         '
@@ -2391,11 +2408,11 @@ Partial Class FrmMain
         '
         'lblInsertPointDuration
         '
-        Me.lblInsertPointDuration.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertPointDuration.Location = New System.Drawing.Point(20, 20)
         Me.lblInsertPointDuration.Name = "lblInsertPointDuration"
         Me.lblInsertPointDuration.Size = New System.Drawing.Size(180, 24)
         Me.lblInsertPointDuration.TabIndex = 0
+        Me.lblInsertPointDuration.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnInsertPointAddNext
         '
@@ -2423,10 +2440,10 @@ Partial Class FrmMain
         '
         'picboxInsertPointLuminPic
         '
-        Me.picboxInsertPointLuminPic.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxInsertPointLuminPic.Location = New System.Drawing.Point(700, 50)
         Me.picboxInsertPointLuminPic.Name = "picboxInsertPointLuminPic"
         Me.picboxInsertPointLuminPic.Size = New System.Drawing.Size(140, 140)
+        Me.picboxInsertPointLuminPic.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxInsertPointLuminPic.TabIndex = 23
         '
         'tabInsertFloorPlan
@@ -2464,19 +2481,19 @@ Partial Class FrmMain
         '
         'lblInsertFloorPlanTitle
         '
-        Me.lblInsertFloorPlanTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertFloorPlanTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblInsertFloorPlanTitle.Name = "lblInsertFloorPlanTitle"
         Me.lblInsertFloorPlanTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblInsertFloorPlanTitle.TabIndex = 1
+        Me.lblInsertFloorPlanTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertFloorPlanName
         '
-        Me.lblInsertFloorPlanName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertFloorPlanName.Location = New System.Drawing.Point(8, 50)
         Me.lblInsertFloorPlanName.Name = "lblInsertFloorPlanName"
         Me.lblInsertFloorPlanName.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertFloorPlanName.TabIndex = 2
+        Me.lblInsertFloorPlanName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertFloorPlanName
         '
@@ -2583,11 +2600,11 @@ Partial Class FrmMain
         '
         'lblInsertFloorPlanWidth
         '
-        Me.lblInsertFloorPlanWidth.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertFloorPlanWidth.Location = New System.Drawing.Point(20, 140)
         Me.lblInsertFloorPlanWidth.Name = "lblInsertFloorPlanWidth"
         Me.lblInsertFloorPlanWidth.Size = New System.Drawing.Size(60, 24)
         Me.lblInsertFloorPlanWidth.TabIndex = 4
+        Me.lblInsertFloorPlanWidth.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertFloorPlanCustomWidth
         '
@@ -2598,20 +2615,20 @@ Partial Class FrmMain
         '
         'lblInsertFloorPlanPX1
         '
-        Me.lblInsertFloorPlanPX1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertFloorPlanPX1.Location = New System.Drawing.Point(162, 140)
         Me.lblInsertFloorPlanPX1.Name = "lblInsertFloorPlanPX1"
         Me.lblInsertFloorPlanPX1.Size = New System.Drawing.Size(30, 24)
         Me.lblInsertFloorPlanPX1.TabIndex = 6
         Me.lblInsertFloorPlanPX1.Text = "px"
+        Me.lblInsertFloorPlanPX1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertFloorPlanHeight
         '
-        Me.lblInsertFloorPlanHeight.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertFloorPlanHeight.Location = New System.Drawing.Point(198, 140)
         Me.lblInsertFloorPlanHeight.Name = "lblInsertFloorPlanHeight"
         Me.lblInsertFloorPlanHeight.Size = New System.Drawing.Size(60, 24)
         Me.lblInsertFloorPlanHeight.TabIndex = 7
+        Me.lblInsertFloorPlanHeight.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertFloorPlanCustomHeight
         '
@@ -2622,12 +2639,12 @@ Partial Class FrmMain
         '
         'lblInsertFloorPlanPX2
         '
-        Me.lblInsertFloorPlanPX2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertFloorPlanPX2.Location = New System.Drawing.Point(340, 140)
         Me.lblInsertFloorPlanPX2.Name = "lblInsertFloorPlanPX2"
         Me.lblInsertFloorPlanPX2.Size = New System.Drawing.Size(30, 24)
         Me.lblInsertFloorPlanPX2.TabIndex = 9
         Me.lblInsertFloorPlanPX2.Text = "px"
+        Me.lblInsertFloorPlanPX2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnInsertFloorPlanAdd
         '
@@ -2681,27 +2698,27 @@ Partial Class FrmMain
         '
         'lblAdminLoginAdminTitle
         '
-        Me.lblAdminLoginAdminTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAdminLoginAdminTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblAdminLoginAdminTitle.Name = "lblAdminLoginAdminTitle"
         Me.lblAdminLoginAdminTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblAdminLoginAdminTitle.TabIndex = 1
+        Me.lblAdminLoginAdminTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxAdminLoginUser
         '
-        Me.picboxAdminLoginUser.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxAdminLoginUser.Location = New System.Drawing.Point(8, 50)
         Me.picboxAdminLoginUser.Name = "picboxAdminLoginUser"
         Me.picboxAdminLoginUser.Size = New System.Drawing.Size(96, 96)
+        Me.picboxAdminLoginUser.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxAdminLoginUser.TabIndex = 2
         '
         'lblAdminLoginPassTitle
         '
-        Me.lblAdminLoginPassTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAdminLoginPassTitle.Location = New System.Drawing.Point(8, 152)
         Me.lblAdminLoginPassTitle.Name = "lblAdminLoginPassTitle"
         Me.lblAdminLoginPassTitle.Size = New System.Drawing.Size(200, 24)
         Me.lblAdminLoginPassTitle.TabIndex = 3
+        Me.lblAdminLoginPassTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskAdminLoginPassword
         '
@@ -2729,19 +2746,19 @@ Partial Class FrmMain
         '
         'lblAdminLoginWrongPass
         '
-        Me.lblAdminLoginWrongPass.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAdminLoginWrongPass.Location = New System.Drawing.Point(164, 182)
         Me.lblAdminLoginWrongPass.Name = "lblAdminLoginWrongPass"
         Me.lblAdminLoginWrongPass.Size = New System.Drawing.Size(400, 24)
         Me.lblAdminLoginWrongPass.TabIndex = 7
+        Me.lblAdminLoginWrongPass.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblAdminForgotPass
         '
-        Me.lblAdminForgotPass.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAdminForgotPass.Location = New System.Drawing.Point(8, 228)
         Me.lblAdminForgotPass.Name = "lblAdminForgotPass"
         Me.lblAdminForgotPass.Size = New System.Drawing.Size(300, 24)
         Me.lblAdminForgotPass.TabIndex = 8
+        Me.lblAdminForgotPass.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'tabSettings
         '
@@ -2766,11 +2783,11 @@ Partial Class FrmMain
         '
         'lblSettingsTabTitle
         '
-        Me.lblSettingsTabTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSettingsTabTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblSettingsTabTitle.Name = "lblSettingsTabTitle"
         Me.lblSettingsTabTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblSettingsTabTitle.TabIndex = 0
+        Me.lblSettingsTabTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnSettingsChangeAdminPass
         '
@@ -2791,7 +2808,9 @@ Partial Class FrmMain
         '
         'tbcSettings
         '
-        Me.tbcSettings.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
+        Me.tbcSettings.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.tbcSettings.Controls.Add(Me.tabSettingsGeneral)
         Me.tbcSettings.Controls.Add(Me.tabSettingsTests)
         Me.tbcSettings.Controls.Add(Me.tabSettingsNotifications)
@@ -2836,10 +2855,10 @@ Partial Class FrmMain
         Me.tlpSettingsHowManyTimesFaultDebounce.Controls.Add(Me.btnSetDebounceLimit, 2, 0)
         Me.tlpSettingsHowManyTimesFaultDebounce.Location = New System.Drawing.Point(8, 8)
         Me.tlpSettingsHowManyTimesFaultDebounce.Name = "tlpSettingsHowManyTimesFaultDebounce"
-        Me.tlpSettingsHowManyTimesFaultDebounce.Size = New System.Drawing.Size(568, 36)
-        Me.tlpSettingsHowManyTimesFaultDebounce.TabIndex = 0
         Me.tlpSettingsHowManyTimesFaultDebounce.RowCount = 1
         Me.tlpSettingsHowManyTimesFaultDebounce.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.tlpSettingsHowManyTimesFaultDebounce.Size = New System.Drawing.Size(568, 36)
+        Me.tlpSettingsHowManyTimesFaultDebounce.TabIndex = 0
         '
         'lblSettingsHowManyTimesFaultDebounce
         '
@@ -2875,10 +2894,10 @@ Partial Class FrmMain
         Me.tlpSettingsTimeoutCounterLimit.Controls.Add(Me.btnSetTimeoutCounterLimit, 2, 0)
         Me.tlpSettingsTimeoutCounterLimit.Location = New System.Drawing.Point(8, 50)
         Me.tlpSettingsTimeoutCounterLimit.Name = "tlpSettingsTimeoutCounterLimit"
-        Me.tlpSettingsTimeoutCounterLimit.Size = New System.Drawing.Size(568, 36)
-        Me.tlpSettingsTimeoutCounterLimit.TabIndex = 1
         Me.tlpSettingsTimeoutCounterLimit.RowCount = 1
         Me.tlpSettingsTimeoutCounterLimit.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.tlpSettingsTimeoutCounterLimit.Size = New System.Drawing.Size(568, 36)
+        Me.tlpSettingsTimeoutCounterLimit.TabIndex = 1
         '
         'lblSettingsTimeoutCounterLimit
         '
@@ -2918,10 +2937,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel4.Controls.Add(Me.btnSettingsLowRssiLimitSet, 4, 0)
         Me.TableLayoutPanel4.Location = New System.Drawing.Point(8, 92)
         Me.TableLayoutPanel4.Name = "TableLayoutPanel4"
-        Me.TableLayoutPanel4.Size = New System.Drawing.Size(540, 36)
-        Me.TableLayoutPanel4.TabIndex = 2
         Me.TableLayoutPanel4.RowCount = 1
         Me.TableLayoutPanel4.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TableLayoutPanel4.Size = New System.Drawing.Size(540, 36)
+        Me.TableLayoutPanel4.TabIndex = 2
         '
         'chkSettingsLowRssiAsFault
         '
@@ -3020,11 +3039,11 @@ Partial Class FrmMain
         '
         'lblSettingsFunctionTestTitle
         '
-        Me.lblSettingsFunctionTestTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSettingsFunctionTestTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblSettingsFunctionTestTitle.Name = "lblSettingsFunctionTestTitle"
         Me.lblSettingsFunctionTestTitle.Size = New System.Drawing.Size(400, 24)
         Me.lblSettingsFunctionTestTitle.TabIndex = 0
+        Me.lblSettingsFunctionTestTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'TableLayoutPanel6
         '
@@ -3041,10 +3060,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel6.Controls.Add(Me.btnSettingsFunctionTestSet, 4, 0)
         Me.TableLayoutPanel6.Location = New System.Drawing.Point(8, 38)
         Me.TableLayoutPanel6.Name = "TableLayoutPanel6"
-        Me.TableLayoutPanel6.Size = New System.Drawing.Size(610, 36)
-        Me.TableLayoutPanel6.TabIndex = 1
         Me.TableLayoutPanel6.RowCount = 1
         Me.TableLayoutPanel6.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TableLayoutPanel6.Size = New System.Drawing.Size(610, 36)
+        Me.TableLayoutPanel6.TabIndex = 1
         '
         'lblFunctionTestIntervalRunEveryTitle
         '
@@ -3074,9 +3093,9 @@ Partial Class FrmMain
         'dtSettingsFunctionTestTimeInterval
         '
         Me.dtSettingsFunctionTestTimeInterval.Format = System.Windows.Forms.DateTimePickerFormat.Time
-        Me.dtSettingsFunctionTestTimeInterval.ShowUpDown = True
         Me.dtSettingsFunctionTestTimeInterval.Location = New System.Drawing.Point(411, 3)
         Me.dtSettingsFunctionTestTimeInterval.Name = "dtSettingsFunctionTestTimeInterval"
+        Me.dtSettingsFunctionTestTimeInterval.ShowUpDown = True
         Me.dtSettingsFunctionTestTimeInterval.Size = New System.Drawing.Size(100, 24)
         Me.dtSettingsFunctionTestTimeInterval.TabIndex = 3
         '
@@ -3099,10 +3118,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel5.Controls.Add(Me.btnSettingsLampTestResendIntervalSet, 2, 0)
         Me.TableLayoutPanel5.Location = New System.Drawing.Point(8, 80)
         Me.TableLayoutPanel5.Name = "TableLayoutPanel5"
-        Me.TableLayoutPanel5.Size = New System.Drawing.Size(568, 36)
-        Me.TableLayoutPanel5.TabIndex = 2
         Me.TableLayoutPanel5.RowCount = 1
         Me.TableLayoutPanel5.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TableLayoutPanel5.Size = New System.Drawing.Size(568, 36)
+        Me.TableLayoutPanel5.TabIndex = 2
         '
         'lblSettingsLampTestResendInterval
         '
@@ -3131,11 +3150,11 @@ Partial Class FrmMain
         '
         'lblSettingsBatteryTestTitle
         '
-        Me.lblSettingsBatteryTestTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSettingsBatteryTestTitle.Location = New System.Drawing.Point(8, 122)
         Me.lblSettingsBatteryTestTitle.Name = "lblSettingsBatteryTestTitle"
         Me.lblSettingsBatteryTestTitle.Size = New System.Drawing.Size(400, 24)
         Me.lblSettingsBatteryTestTitle.TabIndex = 3
+        Me.lblSettingsBatteryTestTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'TableLayoutPanel7
         '
@@ -3150,10 +3169,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel7.Controls.Add(Me.btnSettingsCapacityTest1Set, 3, 0)
         Me.TableLayoutPanel7.Location = New System.Drawing.Point(8, 152)
         Me.TableLayoutPanel7.Name = "TableLayoutPanel7"
-        Me.TableLayoutPanel7.Size = New System.Drawing.Size(584, 36)
-        Me.TableLayoutPanel7.TabIndex = 4
         Me.TableLayoutPanel7.RowCount = 1
         Me.TableLayoutPanel7.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TableLayoutPanel7.Size = New System.Drawing.Size(584, 36)
+        Me.TableLayoutPanel7.TabIndex = 4
         '
         'chkSettingsCapacityTestEnabled1
         '
@@ -3174,9 +3193,9 @@ Partial Class FrmMain
         'dtSettingsCapacityTestTime1
         '
         Me.dtSettingsCapacityTestTime1.Format = System.Windows.Forms.DateTimePickerFormat.Time
-        Me.dtSettingsCapacityTestTime1.ShowUpDown = True
         Me.dtSettingsCapacityTestTime1.Location = New System.Drawing.Point(385, 3)
         Me.dtSettingsCapacityTestTime1.Name = "dtSettingsCapacityTestTime1"
+        Me.dtSettingsCapacityTestTime1.ShowUpDown = True
         Me.dtSettingsCapacityTestTime1.Size = New System.Drawing.Size(100, 24)
         Me.dtSettingsCapacityTestTime1.TabIndex = 2
         '
@@ -3201,10 +3220,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel8.Controls.Add(Me.btnSettingsCapacityTest2Set, 3, 0)
         Me.TableLayoutPanel8.Location = New System.Drawing.Point(8, 194)
         Me.TableLayoutPanel8.Name = "TableLayoutPanel8"
-        Me.TableLayoutPanel8.Size = New System.Drawing.Size(584, 36)
-        Me.TableLayoutPanel8.TabIndex = 5
         Me.TableLayoutPanel8.RowCount = 1
         Me.TableLayoutPanel8.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TableLayoutPanel8.Size = New System.Drawing.Size(584, 36)
+        Me.TableLayoutPanel8.TabIndex = 5
         '
         'chkSettingsCapacityTestEnabled2
         '
@@ -3225,9 +3244,9 @@ Partial Class FrmMain
         'dtSettingsCapacityTestTime2
         '
         Me.dtSettingsCapacityTestTime2.Format = System.Windows.Forms.DateTimePickerFormat.Time
-        Me.dtSettingsCapacityTestTime2.ShowUpDown = True
         Me.dtSettingsCapacityTestTime2.Location = New System.Drawing.Point(385, 3)
         Me.dtSettingsCapacityTestTime2.Name = "dtSettingsCapacityTestTime2"
+        Me.dtSettingsCapacityTestTime2.ShowUpDown = True
         Me.dtSettingsCapacityTestTime2.Size = New System.Drawing.Size(100, 24)
         Me.dtSettingsCapacityTestTime2.TabIndex = 2
         '
@@ -3343,10 +3362,10 @@ Partial Class FrmMain
         Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.Controls.Add(Me.btnSettingsEmailsSendScheduledReportMailsIntervalSet, 2, 0)
         Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.Location = New System.Drawing.Point(8, 38)
         Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.Name = "tlpSettingsEmailsSendScheduledScheduledGeneralReportMails"
-        Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.Size = New System.Drawing.Size(608, 36)
-        Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.TabIndex = 1
         Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.RowCount = 1
         Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.Size = New System.Drawing.Size(608, 36)
+        Me.tlpSettingsEmailsSendScheduledScheduledGeneralReportMails.TabIndex = 1
         '
         'chkSettingsEmailsSendScheduledReportMails
         '
@@ -3375,15 +3394,17 @@ Partial Class FrmMain
         '
         'lblSettingsEmailsInfo
         '
-        Me.lblSettingsEmailsInfo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSettingsEmailsInfo.Location = New System.Drawing.Point(8, 80)
         Me.lblSettingsEmailsInfo.Name = "lblSettingsEmailsInfo"
         Me.lblSettingsEmailsInfo.Size = New System.Drawing.Size(800, 24)
         Me.lblSettingsEmailsInfo.TabIndex = 2
+        Me.lblSettingsEmailsInfo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'tbcEmailSettings
         '
-        Me.tbcEmailSettings.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
+        Me.tbcEmailSettings.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.tbcEmailSettings.Controls.Add(Me.tabEmailSettingsSender)
         Me.tbcEmailSettings.Controls.Add(Me.tabEmailSettingsRecipients)
         Me.tbcEmailSettings.Location = New System.Drawing.Point(8, 110)
@@ -3417,19 +3438,19 @@ Partial Class FrmMain
         '
         'lblSettingEmailSenderTitle
         '
-        Me.lblSettingEmailSenderTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSettingEmailSenderTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblSettingEmailSenderTitle.Name = "lblSettingEmailSenderTitle"
         Me.lblSettingEmailSenderTitle.Size = New System.Drawing.Size(250, 24)
         Me.lblSettingEmailSenderTitle.TabIndex = 0
+        Me.lblSettingEmailSenderTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblSettingsEmailSenderMailDisplay
         '
-        Me.lblSettingsEmailSenderMailDisplay.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSettingsEmailSenderMailDisplay.Location = New System.Drawing.Point(264, 8)
         Me.lblSettingsEmailSenderMailDisplay.Name = "lblSettingsEmailSenderMailDisplay"
         Me.lblSettingsEmailSenderMailDisplay.Size = New System.Drawing.Size(400, 24)
         Me.lblSettingsEmailSenderMailDisplay.TabIndex = 1
+        Me.lblSettingsEmailSenderMailDisplay.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnSettingsSetSenderMail
         '
@@ -3476,10 +3497,10 @@ Partial Class FrmMain
         Me.tlpSettingsEmailsHowToConfigureAcc.Controls.Add(Me.lblConfigureYahoo, 2, 0)
         Me.tlpSettingsEmailsHowToConfigureAcc.Location = New System.Drawing.Point(8, 76)
         Me.tlpSettingsEmailsHowToConfigureAcc.Name = "tlpSettingsEmailsHowToConfigureAcc"
-        Me.tlpSettingsEmailsHowToConfigureAcc.Size = New System.Drawing.Size(518, 30)
-        Me.tlpSettingsEmailsHowToConfigureAcc.TabIndex = 6
         Me.tlpSettingsEmailsHowToConfigureAcc.RowCount = 1
         Me.tlpSettingsEmailsHowToConfigureAcc.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.tlpSettingsEmailsHowToConfigureAcc.Size = New System.Drawing.Size(518, 30)
+        Me.tlpSettingsEmailsHowToConfigureAcc.TabIndex = 6
         '
         'lblHowToConfigureEmail
         '
@@ -3516,10 +3537,10 @@ Partial Class FrmMain
         Me.tlpSettingsEmailsHowToSmtpHostPort.Controls.Add(Me.lblYahooHostPort, 2, 0)
         Me.tlpSettingsEmailsHowToSmtpHostPort.Location = New System.Drawing.Point(8, 112)
         Me.tlpSettingsEmailsHowToSmtpHostPort.Name = "tlpSettingsEmailsHowToSmtpHostPort"
-        Me.tlpSettingsEmailsHowToSmtpHostPort.Size = New System.Drawing.Size(518, 30)
-        Me.tlpSettingsEmailsHowToSmtpHostPort.TabIndex = 7
         Me.tlpSettingsEmailsHowToSmtpHostPort.RowCount = 1
         Me.tlpSettingsEmailsHowToSmtpHostPort.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.tlpSettingsEmailsHowToSmtpHostPort.Size = New System.Drawing.Size(518, 30)
+        Me.tlpSettingsEmailsHowToSmtpHostPort.TabIndex = 7
         '
         'lblHowToMailServerHostAndPort
         '
@@ -3593,15 +3614,20 @@ Partial Class FrmMain
         '
         'dgvSettingsEmailRecipients
         '
-        Me.dgvSettingsEmailRecipients.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.dgvSettingsEmailRecipients.AllowUserToAddRows = False
         Me.dgvSettingsEmailRecipients.AllowUserToDeleteRows = False
         Me.dgvSettingsEmailRecipients.AllowUserToResizeRows = False
+        Me.dgvSettingsEmailRecipients.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgvSettingsEmailRecipients.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.dgvSettingsEmailRecipients.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvSettingsEmailRecipients.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn3})
         Me.dgvSettingsEmailRecipients.Location = New System.Drawing.Point(8, 46)
+        Me.dgvSettingsEmailRecipients.MultiSelect = False
         Me.dgvSettingsEmailRecipients.Name = "dgvSettingsEmailRecipients"
+        Me.dgvSettingsEmailRecipients.ReadOnly = True
+        Me.dgvSettingsEmailRecipients.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvSettingsEmailRecipients.Size = New System.Drawing.Size(802, 219)
         Me.dgvSettingsEmailRecipients.TabIndex = 3
         '
@@ -3640,10 +3666,10 @@ Partial Class FrmMain
         Me.tlpSettingsScreenBrightness.Controls.Add(Me.btnSettingsTabletScreenBrightnessSet, 2, 0)
         Me.tlpSettingsScreenBrightness.Location = New System.Drawing.Point(8, 8)
         Me.tlpSettingsScreenBrightness.Name = "tlpSettingsScreenBrightness"
-        Me.tlpSettingsScreenBrightness.Size = New System.Drawing.Size(528, 36)
-        Me.tlpSettingsScreenBrightness.TabIndex = 0
         Me.tlpSettingsScreenBrightness.RowCount = 1
         Me.tlpSettingsScreenBrightness.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.tlpSettingsScreenBrightness.Size = New System.Drawing.Size(528, 36)
+        Me.tlpSettingsScreenBrightness.TabIndex = 0
         '
         'lblSettingsTabletScreenBrightness
         '
@@ -3683,10 +3709,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel11.Controls.Add(Me.btnSettingsTabletFanModeSet, 2, 0)
         Me.TableLayoutPanel11.Location = New System.Drawing.Point(8, 50)
         Me.TableLayoutPanel11.Name = "TableLayoutPanel11"
-        Me.TableLayoutPanel11.Size = New System.Drawing.Size(528, 36)
-        Me.TableLayoutPanel11.TabIndex = 1
         Me.TableLayoutPanel11.RowCount = 1
         Me.TableLayoutPanel11.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TableLayoutPanel11.Size = New System.Drawing.Size(528, 36)
+        Me.TableLayoutPanel11.TabIndex = 1
         '
         'lblSettingsTabletFanMode
         '
@@ -3746,11 +3772,11 @@ Partial Class FrmMain
         '
         'lblGatewaysTitle
         '
-        Me.lblGatewaysTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblGatewaysTitle.Location = New System.Drawing.Point(4, 4)
         Me.lblGatewaysTitle.Name = "lblGatewaysTitle"
         Me.lblGatewaysTitle.Size = New System.Drawing.Size(400, 24)
         Me.lblGatewaysTitle.TabIndex = 0
+        Me.lblGatewaysTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlGatewaysAddNew
         '
@@ -3786,11 +3812,11 @@ Partial Class FrmMain
         '
         'lblGatewaysListTitle
         '
-        Me.lblGatewaysListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblGatewaysListTitle.Location = New System.Drawing.Point(4, 4)
         Me.lblGatewaysListTitle.Name = "lblGatewaysListTitle"
         Me.lblGatewaysListTitle.Size = New System.Drawing.Size(300, 26)
         Me.lblGatewaysListTitle.TabIndex = 0
+        Me.lblGatewaysListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'tlpGatewaysListSum
         '
@@ -3801,10 +3827,10 @@ Partial Class FrmMain
         Me.tlpGatewaysListSum.Controls.Add(Me.lblGatewaysListSumValue, 1, 0)
         Me.tlpGatewaysListSum.Location = New System.Drawing.Point(310, 4)
         Me.tlpGatewaysListSum.Name = "tlpGatewaysListSum"
-        Me.tlpGatewaysListSum.Size = New System.Drawing.Size(222, 30)
-        Me.tlpGatewaysListSum.TabIndex = 1
         Me.tlpGatewaysListSum.RowCount = 1
         Me.tlpGatewaysListSum.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.tlpGatewaysListSum.Size = New System.Drawing.Size(222, 30)
+        Me.tlpGatewaysListSum.TabIndex = 1
         '
         'lblGatewaysListSumTitle
         '
@@ -3833,14 +3859,19 @@ Partial Class FrmMain
         '
         'DGVgateways
         '
-        Me.DGVgateways.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.DGVgateways.AllowUserToAddRows = False
         Me.DGVgateways.AllowUserToDeleteRows = False
         Me.DGVgateways.AllowUserToResizeRows = False
+        Me.DGVgateways.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DGVgateways.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVgateways.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_GatewayName, Me.Col_GatewayIPSerial, Me.Col_GatewayUid, Me.Col_GatewayModel, Me.Col_GatewayConnStatus, Me.Col_GatewaySID, Me.Col_GatewayRFChannel, Me.Col_GatewayVersion, Me.Col_GatewayRCmodVersion, Me.Col_GatewayLumsCount, Me.Col_GatewayExtendersCount, Me.Col_GatewayWirelessIOCount, Me.Col_GatewayNotRegNodesCount})
         Me.DGVgateways.Location = New System.Drawing.Point(4, 40)
+        Me.DGVgateways.MultiSelect = False
         Me.DGVgateways.Name = "DGVgateways"
+        Me.DGVgateways.ReadOnly = True
+        Me.DGVgateways.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVgateways.Size = New System.Drawing.Size(822, 311)
         Me.DGVgateways.TabIndex = 3
         '
@@ -3963,19 +3994,19 @@ Partial Class FrmMain
         '
         'lblInsertGatewayTitle
         '
-        Me.lblInsertGatewayTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblInsertGatewayTitle.Name = "lblInsertGatewayTitle"
         Me.lblInsertGatewayTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblInsertGatewayTitle.TabIndex = 1
+        Me.lblInsertGatewayTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertGatewaySelectGateway
         '
-        Me.lblInsertGatewaySelectGateway.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewaySelectGateway.Location = New System.Drawing.Point(8, 50)
         Me.lblInsertGatewaySelectGateway.Name = "lblInsertGatewaySelectGateway"
         Me.lblInsertGatewaySelectGateway.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertGatewaySelectGateway.TabIndex = 2
+        Me.lblInsertGatewaySelectGateway.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxInsertGatewaySelectGateway
         '
@@ -3988,19 +4019,19 @@ Partial Class FrmMain
         '
         'lblInsertGatewayModelDescription
         '
-        Me.lblInsertGatewayModelDescription.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayModelDescription.Location = New System.Drawing.Point(440, 50)
         Me.lblInsertGatewayModelDescription.Name = "lblInsertGatewayModelDescription"
         Me.lblInsertGatewayModelDescription.Size = New System.Drawing.Size(260, 24)
         Me.lblInsertGatewayModelDescription.TabIndex = 4
+        Me.lblInsertGatewayModelDescription.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertGatewayName
         '
-        Me.lblInsertGatewayName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayName.Location = New System.Drawing.Point(8, 80)
         Me.lblInsertGatewayName.Name = "lblInsertGatewayName"
         Me.lblInsertGatewayName.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertGatewayName.TabIndex = 5
+        Me.lblInsertGatewayName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertGatewayName
         '
@@ -4011,11 +4042,12 @@ Partial Class FrmMain
         '
         'lblInsertGatewayBubbleAddNewName
         '
-        Me.lblInsertGatewayBubbleAddNewName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayBubbleAddNewName.Location = New System.Drawing.Point(440, 80)
         Me.lblInsertGatewayBubbleAddNewName.Name = "lblInsertGatewayBubbleAddNewName"
         Me.lblInsertGatewayBubbleAddNewName.Size = New System.Drawing.Size(260, 24)
         Me.lblInsertGatewayBubbleAddNewName.TabIndex = 7
+        Me.lblInsertGatewayBubbleAddNewName.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblInsertGatewayBubbleAddNewName.Visible = False
         '
         'gboxInsertGatewayConnectionType
         '
@@ -4027,21 +4059,21 @@ Partial Class FrmMain
         '
         'lblInsertGatewayConnectionType
         '
-        Me.lblInsertGatewayConnectionType.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayConnectionType.Location = New System.Drawing.Point(18, 18)
         Me.lblInsertGatewayConnectionType.Name = "lblInsertGatewayConnectionType"
         Me.lblInsertGatewayConnectionType.Size = New System.Drawing.Size(400, 24)
         Me.lblInsertGatewayConnectionType.TabIndex = 0
         Me.lblInsertGatewayConnectionType.Text = "Connection type"
+        Me.lblInsertGatewayConnectionType.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertGatewayIP
         '
-        Me.lblInsertGatewayIP.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayIP.Location = New System.Drawing.Point(8, 166)
         Me.lblInsertGatewayIP.Name = "lblInsertGatewayIP"
         Me.lblInsertGatewayIP.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertGatewayIP.TabIndex = 9
         Me.lblInsertGatewayIP.Text = "IP"
+        Me.lblInsertGatewayIP.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertGatewayIP
         '
@@ -4052,19 +4084,20 @@ Partial Class FrmMain
         '
         'lblInsertGatewayBubbleAddNewIP
         '
-        Me.lblInsertGatewayBubbleAddNewIP.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayBubbleAddNewIP.Location = New System.Drawing.Point(440, 166)
         Me.lblInsertGatewayBubbleAddNewIP.Name = "lblInsertGatewayBubbleAddNewIP"
         Me.lblInsertGatewayBubbleAddNewIP.Size = New System.Drawing.Size(260, 24)
         Me.lblInsertGatewayBubbleAddNewIP.TabIndex = 11
+        Me.lblInsertGatewayBubbleAddNewIP.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblInsertGatewayBubbleAddNewIP.Visible = False
         '
         'lblInsertGatewayFTserial
         '
-        Me.lblInsertGatewayFTserial.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayFTserial.Location = New System.Drawing.Point(8, 196)
         Me.lblInsertGatewayFTserial.Name = "lblInsertGatewayFTserial"
         Me.lblInsertGatewayFTserial.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertGatewayFTserial.TabIndex = 12
+        Me.lblInsertGatewayFTserial.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertGatewayFTSerialNumber
         '
@@ -4075,19 +4108,20 @@ Partial Class FrmMain
         '
         'lblInsertGatewayBubbleAddNewSerial
         '
-        Me.lblInsertGatewayBubbleAddNewSerial.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayBubbleAddNewSerial.Location = New System.Drawing.Point(440, 196)
         Me.lblInsertGatewayBubbleAddNewSerial.Name = "lblInsertGatewayBubbleAddNewSerial"
         Me.lblInsertGatewayBubbleAddNewSerial.Size = New System.Drawing.Size(260, 24)
         Me.lblInsertGatewayBubbleAddNewSerial.TabIndex = 14
+        Me.lblInsertGatewayBubbleAddNewSerial.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblInsertGatewayBubbleAddNewSerial.Visible = False
         '
         'lblInsertGatewaySysID
         '
-        Me.lblInsertGatewaySysID.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewaySysID.Location = New System.Drawing.Point(8, 226)
         Me.lblInsertGatewaySysID.Name = "lblInsertGatewaySysID"
         Me.lblInsertGatewaySysID.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertGatewaySysID.TabIndex = 15
+        Me.lblInsertGatewaySysID.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertGatewaySysID
         '
@@ -4098,20 +4132,20 @@ Partial Class FrmMain
         '
         'Label6
         '
-        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label6.Location = New System.Drawing.Point(440, 226)
         Me.Label6.Name = "Label6"
         Me.Label6.Size = New System.Drawing.Size(260, 24)
         Me.Label6.TabIndex = 17
+        Me.Label6.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertGatewayDevID
         '
-        Me.lblInsertGatewayDevID.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInsertGatewayDevID.Location = New System.Drawing.Point(8, 256)
         Me.lblInsertGatewayDevID.Name = "lblInsertGatewayDevID"
         Me.lblInsertGatewayDevID.Size = New System.Drawing.Size(160, 24)
         Me.lblInsertGatewayDevID.TabIndex = 18
         Me.lblInsertGatewayDevID.Text = "Device ID"
+        Me.lblInsertGatewayDevID.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskInsertGatewayDevID
         '
@@ -4146,18 +4180,19 @@ Partial Class FrmMain
         '
         'picboxInsertGatewayAddedOk
         '
-        Me.picboxInsertGatewayAddedOk.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxInsertGatewayAddedOk.Location = New System.Drawing.Point(446, 286)
         Me.picboxInsertGatewayAddedOk.Name = "picboxInsertGatewayAddedOk"
         Me.picboxInsertGatewayAddedOk.Size = New System.Drawing.Size(33, 33)
+        Me.picboxInsertGatewayAddedOk.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxInsertGatewayAddedOk.TabIndex = 23
+        Me.picboxInsertGatewayAddedOk.Visible = False
         '
         'picboxInsertGateway
         '
-        Me.picboxInsertGateway.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxInsertGateway.Location = New System.Drawing.Point(700, 50)
         Me.picboxInsertGateway.Name = "picboxInsertGateway"
         Me.picboxInsertGateway.Size = New System.Drawing.Size(140, 140)
+        Me.picboxInsertGateway.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxInsertGateway.TabIndex = 24
         '
         'tabFloorPlansReorder
@@ -4190,7 +4225,10 @@ Partial Class FrmMain
         Me.dgvFloorPlansReorderList.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvFloorPlansReorderList.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_FPlansReorderName})
         Me.dgvFloorPlansReorderList.Location = New System.Drawing.Point(8, 8)
+        Me.dgvFloorPlansReorderList.MultiSelect = False
         Me.dgvFloorPlansReorderList.Name = "dgvFloorPlansReorderList"
+        Me.dgvFloorPlansReorderList.ReadOnly = True
+        Me.dgvFloorPlansReorderList.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvFloorPlansReorderList.Size = New System.Drawing.Size(420, 380)
         Me.dgvFloorPlansReorderList.TabIndex = 0
         '
@@ -4207,11 +4245,11 @@ Partial Class FrmMain
         Me.TableLayoutPanel10.Controls.Add(Me.btnFloorPlansReorderMoveDown, 0, 1)
         Me.TableLayoutPanel10.Location = New System.Drawing.Point(434, 8)
         Me.TableLayoutPanel10.Name = "TableLayoutPanel10"
-        Me.TableLayoutPanel10.Size = New System.Drawing.Size(126, 92)
-        Me.TableLayoutPanel10.TabIndex = 1
         Me.TableLayoutPanel10.RowCount = 2
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
         Me.TableLayoutPanel10.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
+        Me.TableLayoutPanel10.Size = New System.Drawing.Size(126, 92)
+        Me.TableLayoutPanel10.TabIndex = 1
         '
         'btnFloorPlansReorderMoveUp
         '
@@ -4252,7 +4290,7 @@ Partial Class FrmMain
         Me.tabInsertPointSelectType.Name = "tabInsertPointSelectType"
         Me.tabInsertPointSelectType.Size = New System.Drawing.Size(866, 499)
         Me.tabInsertPointSelectType.TabIndex = 12
-        Me.tabInsertPointSelectType.Text = "Insert point select type"
+        Me.tabInsertPointSelectType.Text = "Select point type"
         Me.tabInsertPointSelectType.UseVisualStyleBackColor = True
         '
         'dbpInsertPointSelectTypeView
@@ -4277,11 +4315,11 @@ Partial Class FrmMain
         '
         'lblPointTypesTitle
         '
-        Me.lblPointTypesTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblPointTypesTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblPointTypesTitle.Name = "lblPointTypesTitle"
         Me.lblPointTypesTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblPointTypesTitle.TabIndex = 1
+        Me.lblPointTypesTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlPointTypeLuminaire
         '
@@ -4336,11 +4374,11 @@ Partial Class FrmMain
         '
         'lblEventsListTitle
         '
-        Me.lblEventsListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblEventsListTitle.Location = New System.Drawing.Point(8, 8)
         Me.lblEventsListTitle.Name = "lblEventsListTitle"
         Me.lblEventsListTitle.Size = New System.Drawing.Size(300, 26)
         Me.lblEventsListTitle.TabIndex = 0
+        Me.lblEventsListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnEventsListClear
         '
@@ -4369,15 +4407,20 @@ Partial Class FrmMain
         '
         'DGVevents
         '
-        Me.DGVevents.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.DGVevents.AllowUserToAddRows = False
         Me.DGVevents.AllowUserToDeleteRows = False
         Me.DGVevents.AllowUserToResizeRows = False
+        Me.DGVevents.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DGVevents.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DGVevents.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVevents.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_EventDateTime, Me.Col_EventCategory, Me.Col_EventName, Me.Col_EventSource, Me.Col_EventDescription})
         Me.DGVevents.Location = New System.Drawing.Point(8, 44)
+        Me.DGVevents.MultiSelect = False
         Me.DGVevents.Name = "DGVevents"
+        Me.DGVevents.ReadOnly = True
+        Me.DGVevents.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVevents.Size = New System.Drawing.Size(850, 447)
         Me.DGVevents.TabIndex = 4
         '
@@ -4453,35 +4496,35 @@ Partial Class FrmMain
         '
         'lblEventDetailsTitle
         '
-        Me.lblEventDetailsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblEventDetailsTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblEventDetailsTitle.Name = "lblEventDetailsTitle"
         Me.lblEventDetailsTitle.Size = New System.Drawing.Size(500, 30)
         Me.lblEventDetailsTitle.TabIndex = 1
+        Me.lblEventDetailsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxEventDetails
         '
-        Me.picboxEventDetails.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxEventDetails.Location = New System.Drawing.Point(610, 8)
         Me.picboxEventDetails.Name = "picboxEventDetails"
         Me.picboxEventDetails.Size = New System.Drawing.Size(40, 40)
+        Me.picboxEventDetails.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxEventDetails.TabIndex = 2
         '
         'lblEventDetailsTime
         '
-        Me.lblEventDetailsTime.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblEventDetailsTime.Location = New System.Drawing.Point(8, 54)
         Me.lblEventDetailsTime.Name = "lblEventDetailsTime"
         Me.lblEventDetailsTime.Size = New System.Drawing.Size(400, 24)
         Me.lblEventDetailsTime.TabIndex = 3
+        Me.lblEventDetailsTime.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblEventDetailsDescription
         '
-        Me.lblEventDetailsDescription.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblEventDetailsDescription.Location = New System.Drawing.Point(8, 84)
         Me.lblEventDetailsDescription.Name = "lblEventDetailsDescription"
         Me.lblEventDetailsDescription.Size = New System.Drawing.Size(800, 24)
         Me.lblEventDetailsDescription.TabIndex = 4
+        Me.lblEventDetailsDescription.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnEventDetailsShowInFloorPlan
         '
@@ -4494,15 +4537,20 @@ Partial Class FrmMain
         '
         'DGVeventDetails
         '
-        Me.DGVeventDetails.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.DGVeventDetails.AllowUserToAddRows = False
         Me.DGVeventDetails.AllowUserToDeleteRows = False
         Me.DGVeventDetails.AllowUserToResizeRows = False
+        Me.DGVeventDetails.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.DGVeventDetails.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.DGVeventDetails.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVeventDetails.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn5, Me.DataGridViewTextBoxColumn6})
         Me.DGVeventDetails.Location = New System.Drawing.Point(8, 154)
+        Me.DGVeventDetails.MultiSelect = False
         Me.DGVeventDetails.Name = "DGVeventDetails"
+        Me.DGVeventDetails.ReadOnly = True
+        Me.DGVeventDetails.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVeventDetails.Size = New System.Drawing.Size(850, 337)
         Me.DGVeventDetails.TabIndex = 6
         '
@@ -4563,12 +4611,12 @@ Partial Class FrmMain
         '
         'lblAllCommandsTitle
         '
-        Me.lblAllCommandsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAllCommandsTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblAllCommandsTitle.Name = "lblAllCommandsTitle"
         Me.lblAllCommandsTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblAllCommandsTitle.TabIndex = 1
         Me.lblAllCommandsTitle.Text = "All commands"
+        Me.lblAllCommandsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlAllCommandsStartLampTest
         '
@@ -4734,11 +4782,11 @@ Partial Class FrmMain
         '
         'lblTabInfoTitle
         '
-        Me.lblTabInfoTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTabInfoTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblTabInfoTitle.Name = "lblTabInfoTitle"
         Me.lblTabInfoTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblTabInfoTitle.TabIndex = 1
+        Me.lblTabInfoTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'TableLayoutPanel9
         '
@@ -4749,10 +4797,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel9.Controls.Add(Me.lblInfoSoftwareVersionValue, 1, 0)
         Me.TableLayoutPanel9.Location = New System.Drawing.Point(8, 50)
         Me.TableLayoutPanel9.Name = "TableLayoutPanel9"
-        Me.TableLayoutPanel9.Size = New System.Drawing.Size(412, 30)
-        Me.TableLayoutPanel9.TabIndex = 2
         Me.TableLayoutPanel9.RowCount = 1
         Me.TableLayoutPanel9.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.TableLayoutPanel9.Size = New System.Drawing.Size(412, 30)
+        Me.TableLayoutPanel9.TabIndex = 2
         '
         'lblInfoSoftwareVersion
         '
@@ -4772,19 +4820,19 @@ Partial Class FrmMain
         '
         'lblInfoNetworkStatus
         '
-        Me.lblInfoNetworkStatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInfoNetworkStatus.Location = New System.Drawing.Point(426, 50)
         Me.lblInfoNetworkStatus.Name = "lblInfoNetworkStatus"
         Me.lblInfoNetworkStatus.Size = New System.Drawing.Size(120, 24)
         Me.lblInfoNetworkStatus.TabIndex = 3
         Me.lblInfoNetworkStatus.Text = "Network status"
+        Me.lblInfoNetworkStatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxNetworkAvailability
         '
-        Me.picboxNetworkAvailability.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxNetworkAvailability.Location = New System.Drawing.Point(552, 50)
         Me.picboxNetworkAvailability.Name = "picboxNetworkAvailability"
         Me.picboxNetworkAvailability.Size = New System.Drawing.Size(40, 40)
+        Me.picboxNetworkAvailability.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxNetworkAvailability.TabIndex = 4
         '
         'TableLayoutPanel2
@@ -4798,10 +4846,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel2.Controls.Add(Me.btnInfoTechInfoSet, 2, 0)
         Me.TableLayoutPanel2.Location = New System.Drawing.Point(8, 96)
         Me.TableLayoutPanel2.Name = "TableLayoutPanel2"
-        Me.TableLayoutPanel2.Size = New System.Drawing.Size(658, 36)
-        Me.TableLayoutPanel2.TabIndex = 5
         Me.TableLayoutPanel2.RowCount = 1
         Me.TableLayoutPanel2.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TableLayoutPanel2.Size = New System.Drawing.Size(658, 36)
+        Me.TableLayoutPanel2.TabIndex = 5
         '
         'lblInfoTechInfo
         '
@@ -4837,10 +4885,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel1.Controls.Add(Me.btnInfoTechTelephoneSet, 2, 0)
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(8, 138)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
-        Me.TableLayoutPanel1.Size = New System.Drawing.Size(658, 36)
-        Me.TableLayoutPanel1.TabIndex = 6
         Me.TableLayoutPanel1.RowCount = 1
         Me.TableLayoutPanel1.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 36.0!))
+        Me.TableLayoutPanel1.Size = New System.Drawing.Size(658, 36)
+        Me.TableLayoutPanel1.TabIndex = 6
         '
         'lblInfoTechTelephone
         '
@@ -4876,11 +4924,11 @@ Partial Class FrmMain
         '
         'lblInfoNetworkIfsTitle
         '
-        Me.lblInfoNetworkIfsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblInfoNetworkIfsTitle.Location = New System.Drawing.Point(4, 4)
         Me.lblInfoNetworkIfsTitle.Name = "lblInfoNetworkIfsTitle"
         Me.lblInfoNetworkIfsTitle.Size = New System.Drawing.Size(400, 24)
         Me.lblInfoNetworkIfsTitle.TabIndex = 0
+        Me.lblInfoNetworkIfsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'DGVnetworkInterfaces
         '
@@ -4891,7 +4939,10 @@ Partial Class FrmMain
         Me.DGVnetworkInterfaces.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGVnetworkInterfaces.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_ActiveNetIfsName, Me.Col_ActiveNetIfsIP, Me.Col_ActiveNetIfsMac})
         Me.DGVnetworkInterfaces.Location = New System.Drawing.Point(4, 34)
+        Me.DGVnetworkInterfaces.MultiSelect = False
         Me.DGVnetworkInterfaces.Name = "DGVnetworkInterfaces"
+        Me.DGVnetworkInterfaces.ReadOnly = True
+        Me.DGVnetworkInterfaces.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.DGVnetworkInterfaces.Size = New System.Drawing.Size(555, 150)
         Me.DGVnetworkInterfaces.TabIndex = 1
         '
@@ -4931,19 +4982,19 @@ Partial Class FrmMain
         '
         'Label12
         '
-        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label12.Location = New System.Drawing.Point(4, 4)
         Me.Label12.Name = "Label12"
         Me.Label12.Size = New System.Drawing.Size(250, 20)
         Me.Label12.TabIndex = 0
+        Me.Label12.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label3
         '
-        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label3.Location = New System.Drawing.Point(4, 28)
         Me.Label3.Name = "Label3"
         Me.Label3.Size = New System.Drawing.Size(130, 22)
         Me.Label3.TabIndex = 1
+        Me.Label3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtGoodPacks
         '
@@ -4954,11 +5005,11 @@ Partial Class FrmMain
         '
         'Label4
         '
-        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label4.Location = New System.Drawing.Point(4, 54)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(130, 22)
         Me.Label4.TabIndex = 3
+        Me.Label4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtBadPacks
         '
@@ -4969,11 +5020,11 @@ Partial Class FrmMain
         '
         'Label9
         '
-        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label9.Location = New System.Drawing.Point(4, 80)
         Me.Label9.Name = "Label9"
         Me.Label9.Size = New System.Drawing.Size(130, 22)
         Me.Label9.TabIndex = 5
+        Me.Label9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtEventsCount
         '
@@ -4984,11 +5035,11 @@ Partial Class FrmMain
         '
         'Label11
         '
-        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label11.Location = New System.Drawing.Point(4, 106)
         Me.Label11.Name = "Label11"
         Me.Label11.Size = New System.Drawing.Size(130, 22)
         Me.Label11.TabIndex = 7
+        Me.Label11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtStatusCount
         '
@@ -5015,10 +5066,10 @@ Partial Class FrmMain
         '
         'OvalShape1
         '
-        Me.OvalShape1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.OvalShape1.Location = New System.Drawing.Point(192, 132)
         Me.OvalShape1.Name = "OvalShape1"
         Me.OvalShape1.Size = New System.Drawing.Size(24, 24)
+        Me.OvalShape1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.OvalShape1.TabIndex = 11
         '
         'tabAllFaults
@@ -5061,11 +5112,11 @@ Partial Class FrmMain
         '
         'lblAllFaultsTitle
         '
-        Me.lblAllFaultsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAllFaultsTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblAllFaultsTitle.Name = "lblAllFaultsTitle"
         Me.lblAllFaultsTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblAllFaultsTitle.TabIndex = 1
+        Me.lblAllFaultsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnAllFaultsRegisterLuminaire
         '
@@ -5085,15 +5136,20 @@ Partial Class FrmMain
         '
         'dgvAllFaults
         '
-        Me.dgvAllFaults.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.dgvAllFaults.AllowUserToAddRows = False
         Me.dgvAllFaults.AllowUserToDeleteRows = False
         Me.dgvAllFaults.AllowUserToResizeRows = False
+        Me.dgvAllFaults.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgvAllFaults.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.dgvAllFaults.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvAllFaults.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_FaultsAddress, Me.Col_FaultsName, Me.Col_FaultsSource, Me.Col_FaultsDescription, Me.ParentGateway})
         Me.dgvAllFaults.Location = New System.Drawing.Point(8, 90)
+        Me.dgvAllFaults.MultiSelect = False
         Me.dgvAllFaults.Name = "dgvAllFaults"
+        Me.dgvAllFaults.ReadOnly = True
+        Me.dgvAllFaults.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvAllFaults.Size = New System.Drawing.Size(850, 401)
         Me.dgvAllFaults.TabIndex = 4
         '
@@ -5155,19 +5211,19 @@ Partial Class FrmMain
         '
         'lblSystemTestTitle
         '
-        Me.lblSystemTestTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSystemTestTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblSystemTestTitle.Name = "lblSystemTestTitle"
         Me.lblSystemTestTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblSystemTestTitle.TabIndex = 1
+        Me.lblSystemTestTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblSystemTestCountdown
         '
-        Me.lblSystemTestCountdown.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSystemTestCountdown.Location = New System.Drawing.Point(510, 8)
         Me.lblSystemTestCountdown.Name = "lblSystemTestCountdown"
         Me.lblSystemTestCountdown.Size = New System.Drawing.Size(150, 30)
         Me.lblSystemTestCountdown.TabIndex = 2
+        Me.lblSystemTestCountdown.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnSystemTestLampTestCancel
         '
@@ -5309,60 +5365,60 @@ Partial Class FrmMain
         '
         'lblSystemTestTxStartTestCounter
         '
-        Me.lblSystemTestTxStartTestCounter.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSystemTestTxStartTestCounter.Location = New System.Drawing.Point(4, 4)
         Me.lblSystemTestTxStartTestCounter.Name = "lblSystemTestTxStartTestCounter"
         Me.lblSystemTestTxStartTestCounter.Size = New System.Drawing.Size(220, 24)
         Me.lblSystemTestTxStartTestCounter.TabIndex = 0
+        Me.lblSystemTestTxStartTestCounter.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxSystemTestTxStartTestCmd
         '
-        Me.picboxSystemTestTxStartTestCmd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxSystemTestTxStartTestCmd.Location = New System.Drawing.Point(230, 4)
         Me.picboxSystemTestTxStartTestCmd.Name = "picboxSystemTestTxStartTestCmd"
         Me.picboxSystemTestTxStartTestCmd.Size = New System.Drawing.Size(33, 33)
+        Me.picboxSystemTestTxStartTestCmd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxSystemTestTxStartTestCmd.TabIndex = 1
         '
         'lblLampTestTxStartLampTestCounterValue
         '
-        Me.lblLampTestTxStartLampTestCounterValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLampTestTxStartLampTestCounterValue.Location = New System.Drawing.Point(269, 4)
         Me.lblLampTestTxStartLampTestCounterValue.Name = "lblLampTestTxStartLampTestCounterValue"
         Me.lblLampTestTxStartLampTestCounterValue.Size = New System.Drawing.Size(80, 24)
         Me.lblLampTestTxStartLampTestCounterValue.TabIndex = 2
+        Me.lblLampTestTxStartLampTestCounterValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblSystemTestUIDsSentStatus
         '
-        Me.lblSystemTestUIDsSentStatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSystemTestUIDsSentStatus.Location = New System.Drawing.Point(355, 4)
         Me.lblSystemTestUIDsSentStatus.Name = "lblSystemTestUIDsSentStatus"
         Me.lblSystemTestUIDsSentStatus.Size = New System.Drawing.Size(300, 24)
         Me.lblSystemTestUIDsSentStatus.TabIndex = 3
         Me.lblSystemTestUIDsSentStatus.Text = "UIDs that sent status"
+        Me.lblSystemTestUIDsSentStatus.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblSystemTestTxStopTestCounter
         '
-        Me.lblSystemTestTxStopTestCounter.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSystemTestTxStopTestCounter.Location = New System.Drawing.Point(4, 43)
         Me.lblSystemTestTxStopTestCounter.Name = "lblSystemTestTxStopTestCounter"
         Me.lblSystemTestTxStopTestCounter.Size = New System.Drawing.Size(220, 24)
         Me.lblSystemTestTxStopTestCounter.TabIndex = 4
+        Me.lblSystemTestTxStopTestCounter.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxSystemTestTxStopTestCmd
         '
-        Me.picboxSystemTestTxStopTestCmd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxSystemTestTxStopTestCmd.Location = New System.Drawing.Point(230, 43)
         Me.picboxSystemTestTxStopTestCmd.Name = "picboxSystemTestTxStopTestCmd"
         Me.picboxSystemTestTxStopTestCmd.Size = New System.Drawing.Size(33, 33)
+        Me.picboxSystemTestTxStopTestCmd.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxSystemTestTxStopTestCmd.TabIndex = 5
         '
         'lblLampTestTxStopTestCounterValue
         '
-        Me.lblLampTestTxStopTestCounterValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblLampTestTxStopTestCounterValue.Location = New System.Drawing.Point(269, 43)
         Me.lblLampTestTxStopTestCounterValue.Name = "lblLampTestTxStopTestCounterValue"
         Me.lblLampTestTxStopTestCounterValue.Size = New System.Drawing.Size(80, 24)
         Me.lblLampTestTxStopTestCounterValue.TabIndex = 6
+        Me.lblLampTestTxStopTestCounterValue.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lbSystemTestUIDsSentStatus
         '
@@ -5414,27 +5470,27 @@ Partial Class FrmMain
         '
         'lblAutoDetectionTitle
         '
-        Me.lblAutoDetectionTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAutoDetectionTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblAutoDetectionTitle.Name = "lblAutoDetectionTitle"
         Me.lblAutoDetectionTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblAutoDetectionTitle.TabIndex = 1
+        Me.lblAutoDetectionTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblAutoDetectionCountdown
         '
-        Me.lblAutoDetectionCountdown.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAutoDetectionCountdown.Location = New System.Drawing.Point(510, 8)
         Me.lblAutoDetectionCountdown.Name = "lblAutoDetectionCountdown"
         Me.lblAutoDetectionCountdown.Size = New System.Drawing.Size(150, 30)
         Me.lblAutoDetectionCountdown.TabIndex = 2
+        Me.lblAutoDetectionCountdown.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblAutoDetectionListTitle
         '
-        Me.lblAutoDetectionListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblAutoDetectionListTitle.Location = New System.Drawing.Point(8, 50)
         Me.lblAutoDetectionListTitle.Name = "lblAutoDetectionListTitle"
         Me.lblAutoDetectionListTitle.Size = New System.Drawing.Size(300, 26)
         Me.lblAutoDetectionListTitle.TabIndex = 3
+        Me.lblAutoDetectionListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'tlpAutoDetectionTotalFound
         '
@@ -5445,10 +5501,10 @@ Partial Class FrmMain
         Me.tlpAutoDetectionTotalFound.Controls.Add(Me.lblAutoDetectionTotalFoundValue, 1, 0)
         Me.tlpAutoDetectionTotalFound.Location = New System.Drawing.Point(314, 50)
         Me.tlpAutoDetectionTotalFound.Name = "tlpAutoDetectionTotalFound"
-        Me.tlpAutoDetectionTotalFound.Size = New System.Drawing.Size(222, 30)
-        Me.tlpAutoDetectionTotalFound.TabIndex = 4
         Me.tlpAutoDetectionTotalFound.RowCount = 1
         Me.tlpAutoDetectionTotalFound.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.tlpAutoDetectionTotalFound.Size = New System.Drawing.Size(222, 30)
+        Me.tlpAutoDetectionTotalFound.TabIndex = 4
         '
         'lblAutoDetectionTotalFoundTitle
         '
@@ -5468,15 +5524,20 @@ Partial Class FrmMain
         '
         'dgvAutoDetected
         '
-        Me.dgvAutoDetected.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.dgvAutoDetected.AllowUserToAddRows = False
         Me.dgvAutoDetected.AllowUserToDeleteRows = False
         Me.dgvAutoDetected.AllowUserToResizeRows = False
+        Me.dgvAutoDetected.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgvAutoDetected.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.Fill
         Me.dgvAutoDetected.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvAutoDetected.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_AutoDetectedName, Me.Col_AutoDetectedType, Me.Col_AutoDetectedModel})
         Me.dgvAutoDetected.Location = New System.Drawing.Point(8, 86)
+        Me.dgvAutoDetected.MultiSelect = False
         Me.dgvAutoDetected.Name = "dgvAutoDetected"
+        Me.dgvAutoDetected.ReadOnly = True
+        Me.dgvAutoDetected.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvAutoDetected.Size = New System.Drawing.Size(850, 405)
         Me.dgvAutoDetected.TabIndex = 5
         '
@@ -5538,11 +5599,11 @@ Partial Class FrmMain
         '
         'lblOtherOptionsTitle
         '
-        Me.lblOtherOptionsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblOtherOptionsTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblOtherOptionsTitle.Name = "lblOtherOptionsTitle"
         Me.lblOtherOptionsTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblOtherOptionsTitle.TabIndex = 1
+        Me.lblOtherOptionsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlOtherOptsAddPoint
         '
@@ -5674,11 +5735,11 @@ Partial Class FrmMain
         '
         'lblOtherDevicesTitle
         '
-        Me.lblOtherDevicesTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblOtherDevicesTitle.Location = New System.Drawing.Point(4, 4)
         Me.lblOtherDevicesTitle.Name = "lblOtherDevicesTitle"
         Me.lblOtherDevicesTitle.Size = New System.Drawing.Size(400, 24)
         Me.lblOtherDevicesTitle.TabIndex = 0
+        Me.lblOtherDevicesTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlOtherDevsAddExtender
         '
@@ -5714,11 +5775,11 @@ Partial Class FrmMain
         '
         'lblOtherDevicesListTitle
         '
-        Me.lblOtherDevicesListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblOtherDevicesListTitle.Location = New System.Drawing.Point(4, 4)
         Me.lblOtherDevicesListTitle.Name = "lblOtherDevicesListTitle"
         Me.lblOtherDevicesListTitle.Size = New System.Drawing.Size(300, 26)
         Me.lblOtherDevicesListTitle.TabIndex = 0
+        Me.lblOtherDevicesListTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'tlbOtherDevicesSum
         '
@@ -5729,10 +5790,10 @@ Partial Class FrmMain
         Me.tlbOtherDevicesSum.Controls.Add(Me.lblOtherDevicesSumValue, 1, 0)
         Me.tlbOtherDevicesSum.Location = New System.Drawing.Point(310, 4)
         Me.tlbOtherDevicesSum.Name = "tlbOtherDevicesSum"
-        Me.tlbOtherDevicesSum.Size = New System.Drawing.Size(222, 30)
-        Me.tlbOtherDevicesSum.TabIndex = 1
         Me.tlbOtherDevicesSum.RowCount = 1
         Me.tlbOtherDevicesSum.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 30.0!))
+        Me.tlbOtherDevicesSum.Size = New System.Drawing.Size(222, 30)
+        Me.tlbOtherDevicesSum.TabIndex = 1
         '
         'lblOtherDevicesSumTitle
         '
@@ -5761,14 +5822,19 @@ Partial Class FrmMain
         '
         'dgvOtherDevices
         '
-        Me.dgvOtherDevices.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left Or System.Windows.Forms.AnchorStyles.Right)), System.Windows.Forms.AnchorStyles)
         Me.dgvOtherDevices.AllowUserToAddRows = False
         Me.dgvOtherDevices.AllowUserToDeleteRows = False
         Me.dgvOtherDevices.AllowUserToResizeRows = False
+        Me.dgvOtherDevices.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.dgvOtherDevices.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvOtherDevices.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_OtherDevs_Name, Me.Col_OtherDevs_UID, Me.Col_OtherDevs_Type, Me.Col_OtherDevs_Gateway, Me.Col_OtherDevs_Status, Me.Col_OtherDevs_HopCounter, Me.Col_OtherDevs_RssiLevel, Me.Col_OtherDevs_RC1181_version, Me.Col_OtherDevs_Sid, Me.Col_OtherDevs_Channel, Me.Col_OtherDevs_DeviceVersion, Me.Col_OtherDevs_EventsCounter, Me.Col_OtherDevs_StatusCounter, Me.Col_OtherDevs_Relay1Armed, Me.Col_OtherDevs_Relay2Armed, Me.Col_OtherDevs_Signal1Detected, Me.Col_OtherDevs_Signal2Detected, Me.Col_OtherDevs_VCC_NOK, Me.Col_OtherDevs_Supply_From_DC})
         Me.dgvOtherDevices.Location = New System.Drawing.Point(4, 40)
+        Me.dgvOtherDevices.MultiSelect = False
         Me.dgvOtherDevices.Name = "dgvOtherDevices"
+        Me.dgvOtherDevices.ReadOnly = True
+        Me.dgvOtherDevices.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvOtherDevices.Size = New System.Drawing.Size(822, 311)
         Me.dgvOtherDevices.TabIndex = 3
         '
@@ -5887,7 +5953,7 @@ Partial Class FrmMain
         Me.tabRSSITester.Name = "tabRSSITester"
         Me.tabRSSITester.Size = New System.Drawing.Size(866, 499)
         Me.tabRSSITester.TabIndex = 22
-        Me.tabRSSITester.Text = "Rssitester"
+        Me.tabRSSITester.Text = "RSSI tester"
         Me.tabRSSITester.UseVisualStyleBackColor = True
         '
         'dbpRssiTesterContainer
@@ -5917,20 +5983,20 @@ Partial Class FrmMain
         '
         'lblRssiTesterConfigTitle
         '
-        Me.lblRssiTesterConfigTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblRssiTesterConfigTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblRssiTesterConfigTitle.Name = "lblRssiTesterConfigTitle"
         Me.lblRssiTesterConfigTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblRssiTesterConfigTitle.TabIndex = 1
+        Me.lblRssiTesterConfigTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblRssiTesterSelectDevice
         '
-        Me.lblRssiTesterSelectDevice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblRssiTesterSelectDevice.Location = New System.Drawing.Point(8, 50)
         Me.lblRssiTesterSelectDevice.Name = "lblRssiTesterSelectDevice"
         Me.lblRssiTesterSelectDevice.Size = New System.Drawing.Size(160, 24)
         Me.lblRssiTesterSelectDevice.TabIndex = 2
         Me.lblRssiTesterSelectDevice.Text = "Select device"
+        Me.lblRssiTesterSelectDevice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxRssiTesterSelectDevice
         '
@@ -5943,12 +6009,12 @@ Partial Class FrmMain
         '
         'lblRssiTesterConfigSID
         '
-        Me.lblRssiTesterConfigSID.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblRssiTesterConfigSID.Location = New System.Drawing.Point(8, 80)
         Me.lblRssiTesterConfigSID.Name = "lblRssiTesterConfigSID"
         Me.lblRssiTesterConfigSID.Size = New System.Drawing.Size(160, 24)
         Me.lblRssiTesterConfigSID.TabIndex = 4
         Me.lblRssiTesterConfigSID.Text = "SID"
+        Me.lblRssiTesterConfigSID.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskRssiTesterConfigSID
         '
@@ -5959,12 +6025,12 @@ Partial Class FrmMain
         '
         'lblRssiTesterConfigChannel
         '
-        Me.lblRssiTesterConfigChannel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblRssiTesterConfigChannel.Location = New System.Drawing.Point(8, 110)
         Me.lblRssiTesterConfigChannel.Name = "lblRssiTesterConfigChannel"
         Me.lblRssiTesterConfigChannel.Size = New System.Drawing.Size(160, 24)
         Me.lblRssiTesterConfigChannel.TabIndex = 6
         Me.lblRssiTesterConfigChannel.Text = "Channel"
+        Me.lblRssiTesterConfigChannel.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxRssiTesterConfigRFChannel
         '
@@ -5998,7 +6064,7 @@ Partial Class FrmMain
         Me.tabWlessNetConfig.Name = "tabWlessNetConfig"
         Me.tabWlessNetConfig.Size = New System.Drawing.Size(866, 499)
         Me.tabWlessNetConfig.TabIndex = 23
-        Me.tabWlessNetConfig.Text = "Wless net config"
+        Me.tabWlessNetConfig.Text = "Wireless network configuration"
         Me.tabWlessNetConfig.UseVisualStyleBackColor = True
         '
         'dbpWlessNetConfigContainer
@@ -6040,20 +6106,20 @@ Partial Class FrmMain
         '
         'lblManualNetConfigUpdateProcessTitle
         '
-        Me.lblManualNetConfigUpdateProcessTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblManualNetConfigUpdateProcessTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblManualNetConfigUpdateProcessTitle.Name = "lblManualNetConfigUpdateProcessTitle"
         Me.lblManualNetConfigUpdateProcessTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblManualNetConfigUpdateProcessTitle.TabIndex = 1
+        Me.lblManualNetConfigUpdateProcessTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblManualNetConfigUpdateSelectDevice
         '
-        Me.lblManualNetConfigUpdateSelectDevice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblManualNetConfigUpdateSelectDevice.Location = New System.Drawing.Point(8, 50)
         Me.lblManualNetConfigUpdateSelectDevice.Name = "lblManualNetConfigUpdateSelectDevice"
         Me.lblManualNetConfigUpdateSelectDevice.Size = New System.Drawing.Size(160, 24)
         Me.lblManualNetConfigUpdateSelectDevice.TabIndex = 2
         Me.lblManualNetConfigUpdateSelectDevice.Text = "Select device"
+        Me.lblManualNetConfigUpdateSelectDevice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxManualNetConfigUpdateSelectDevice
         '
@@ -6074,28 +6140,28 @@ Partial Class FrmMain
         '
         'lblManualNetConfigUpdateProcessFrom
         '
-        Me.lblManualNetConfigUpdateProcessFrom.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblManualNetConfigUpdateProcessFrom.Location = New System.Drawing.Point(8, 88)
         Me.lblManualNetConfigUpdateProcessFrom.Name = "lblManualNetConfigUpdateProcessFrom"
         Me.lblManualNetConfigUpdateProcessFrom.Size = New System.Drawing.Size(408, 24)
         Me.lblManualNetConfigUpdateProcessFrom.TabIndex = 5
+        Me.lblManualNetConfigUpdateProcessFrom.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblManualNetConfigUpdateProcessTo
         '
-        Me.lblManualNetConfigUpdateProcessTo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblManualNetConfigUpdateProcessTo.Location = New System.Drawing.Point(422, 88)
         Me.lblManualNetConfigUpdateProcessTo.Name = "lblManualNetConfigUpdateProcessTo"
         Me.lblManualNetConfigUpdateProcessTo.Size = New System.Drawing.Size(408, 24)
         Me.lblManualNetConfigUpdateProcessTo.TabIndex = 6
+        Me.lblManualNetConfigUpdateProcessTo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblManualNetConfigUpdateSID_from
         '
-        Me.lblManualNetConfigUpdateSID_from.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblManualNetConfigUpdateSID_from.Location = New System.Drawing.Point(8, 118)
         Me.lblManualNetConfigUpdateSID_from.Name = "lblManualNetConfigUpdateSID_from"
         Me.lblManualNetConfigUpdateSID_from.Size = New System.Drawing.Size(100, 24)
         Me.lblManualNetConfigUpdateSID_from.TabIndex = 7
         Me.lblManualNetConfigUpdateSID_from.Text = "SID"
+        Me.lblManualNetConfigUpdateSID_from.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskManualNetConfigUpdateSID_from
         '
@@ -6106,12 +6172,12 @@ Partial Class FrmMain
         '
         'lblManualNetConfigUpdateRFChannel_from
         '
-        Me.lblManualNetConfigUpdateRFChannel_from.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblManualNetConfigUpdateRFChannel_from.Location = New System.Drawing.Point(240, 118)
         Me.lblManualNetConfigUpdateRFChannel_from.Name = "lblManualNetConfigUpdateRFChannel_from"
         Me.lblManualNetConfigUpdateRFChannel_from.Size = New System.Drawing.Size(100, 24)
         Me.lblManualNetConfigUpdateRFChannel_from.TabIndex = 9
         Me.lblManualNetConfigUpdateRFChannel_from.Text = "RF channel"
+        Me.lblManualNetConfigUpdateRFChannel_from.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxManualNetConfigUpdateCH_from
         '
@@ -6124,11 +6190,11 @@ Partial Class FrmMain
         '
         'Label8
         '
-        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label8.Location = New System.Drawing.Point(422, 118)
         Me.Label8.Name = "Label8"
         Me.Label8.Size = New System.Drawing.Size(100, 24)
         Me.Label8.TabIndex = 11
+        Me.Label8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskManualNetConfigUpdateSID_to
         '
@@ -6139,11 +6205,11 @@ Partial Class FrmMain
         '
         'Label10
         '
-        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label10.Location = New System.Drawing.Point(654, 118)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(100, 24)
         Me.Label10.TabIndex = 13
+        Me.Label10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxManualNetConfigUpdateCH_to
         '
@@ -6156,11 +6222,11 @@ Partial Class FrmMain
         '
         'Label15
         '
-        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label15.Location = New System.Drawing.Point(8, 148)
         Me.Label15.Name = "Label15"
         Me.Label15.Size = New System.Drawing.Size(100, 24)
         Me.Label15.TabIndex = 15
+        Me.Label15.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskManualNetConfigUpdateNID_from
         '
@@ -6171,11 +6237,11 @@ Partial Class FrmMain
         '
         'Label14
         '
-        Me.Label14.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label14.Location = New System.Drawing.Point(422, 148)
         Me.Label14.Name = "Label14"
         Me.Label14.Size = New System.Drawing.Size(100, 24)
         Me.Label14.TabIndex = 17
+        Me.Label14.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'txtoskManualNetConfigUpdateNID_to
         '
@@ -6193,7 +6259,10 @@ Partial Class FrmMain
         Me.dgvListManualNetConfigUpdate_from.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvListManualNetConfigUpdate_from.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_ManualNetConfigFromUid, Me.Col_ManualNetConfigFromNodeType})
         Me.dgvListManualNetConfigUpdate_from.Location = New System.Drawing.Point(8, 178)
+        Me.dgvListManualNetConfigUpdate_from.MultiSelect = False
         Me.dgvListManualNetConfigUpdate_from.Name = "dgvListManualNetConfigUpdate_from"
+        Me.dgvListManualNetConfigUpdate_from.ReadOnly = True
+        Me.dgvListManualNetConfigUpdate_from.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvListManualNetConfigUpdate_from.Size = New System.Drawing.Size(408, 210)
         Me.dgvListManualNetConfigUpdate_from.TabIndex = 19
         '
@@ -6217,7 +6286,10 @@ Partial Class FrmMain
         Me.dgvListManualNetConfigUpdate_to.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvListManualNetConfigUpdate_to.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_ManualNetConfigToUid, Me.Col_ManualNetConfigToNodeType})
         Me.dgvListManualNetConfigUpdate_to.Location = New System.Drawing.Point(422, 178)
+        Me.dgvListManualNetConfigUpdate_to.MultiSelect = False
         Me.dgvListManualNetConfigUpdate_to.Name = "dgvListManualNetConfigUpdate_to"
+        Me.dgvListManualNetConfigUpdate_to.ReadOnly = True
+        Me.dgvListManualNetConfigUpdate_to.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvListManualNetConfigUpdate_to.Size = New System.Drawing.Size(408, 210)
         Me.dgvListManualNetConfigUpdate_to.TabIndex = 20
         '
@@ -6276,12 +6348,12 @@ Partial Class FrmMain
         '
         'lblTabletInfoTitle
         '
-        Me.lblTabletInfoTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblTabletInfoTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblTabletInfoTitle.Name = "lblTabletInfoTitle"
         Me.lblTabletInfoTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblTabletInfoTitle.TabIndex = 1
         Me.lblTabletInfoTitle.Text = "Tablet info"
+        Me.lblTabletInfoTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'BatteryIndicatorTabletInfo1
         '
@@ -6314,8 +6386,6 @@ Partial Class FrmMain
         Me.tlpTabletInfo.Controls.Add(Me.txtoskTabletInfoBatVoltageDebug, 1, 8)
         Me.tlpTabletInfo.Location = New System.Drawing.Point(8, 50)
         Me.tlpTabletInfo.Name = "tlpTabletInfo"
-        Me.tlpTabletInfo.Size = New System.Drawing.Size(432, 288)
-        Me.tlpTabletInfo.TabIndex = 3
         Me.tlpTabletInfo.RowCount = 9
         Me.tlpTabletInfo.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
         Me.tlpTabletInfo.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
@@ -6326,6 +6396,8 @@ Partial Class FrmMain
         Me.tlpTabletInfo.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
         Me.tlpTabletInfo.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
         Me.tlpTabletInfo.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 32.0!))
+        Me.tlpTabletInfo.Size = New System.Drawing.Size(432, 288)
+        Me.tlpTabletInfo.TabIndex = 3
         '
         'lblTabletInfoFWversion
         '
@@ -6492,10 +6564,10 @@ Partial Class FrmMain
         '
         'picboxOlyTabletRX_LED
         '
-        Me.picboxOlyTabletRX_LED.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxOlyTabletRX_LED.Location = New System.Drawing.Point(486, 344)
         Me.picboxOlyTabletRX_LED.Name = "picboxOlyTabletRX_LED"
         Me.picboxOlyTabletRX_LED.Size = New System.Drawing.Size(24, 24)
+        Me.picboxOlyTabletRX_LED.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxOlyTabletRX_LED.TabIndex = 7
         '
         'tabDeviceFunctionSelect
@@ -6534,27 +6606,27 @@ Partial Class FrmMain
         '
         'lblDevFuncSelectTitle
         '
-        Me.lblDevFuncSelectTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblDevFuncSelectTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblDevFuncSelectTitle.Name = "lblDevFuncSelectTitle"
         Me.lblDevFuncSelectTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblDevFuncSelectTitle.TabIndex = 1
+        Me.lblDevFuncSelectTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblDevFuncSelectAvailable
         '
-        Me.lblDevFuncSelectAvailable.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblDevFuncSelectAvailable.Location = New System.Drawing.Point(8, 50)
         Me.lblDevFuncSelectAvailable.Name = "lblDevFuncSelectAvailable"
         Me.lblDevFuncSelectAvailable.Size = New System.Drawing.Size(408, 24)
         Me.lblDevFuncSelectAvailable.TabIndex = 2
+        Me.lblDevFuncSelectAvailable.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblDevFuncSelectAssigned
         '
-        Me.lblDevFuncSelectAssigned.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblDevFuncSelectAssigned.Location = New System.Drawing.Point(422, 50)
         Me.lblDevFuncSelectAssigned.Name = "lblDevFuncSelectAssigned"
         Me.lblDevFuncSelectAssigned.Size = New System.Drawing.Size(408, 24)
         Me.lblDevFuncSelectAssigned.TabIndex = 3
+        Me.lblDevFuncSelectAssigned.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'dgvDevFunctSel_Available
         '
@@ -6565,7 +6637,10 @@ Partial Class FrmMain
         Me.dgvDevFunctSel_Available.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvDevFunctSel_Available.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_DevFunctSel_ftdiserial})
         Me.dgvDevFunctSel_Available.Location = New System.Drawing.Point(8, 80)
+        Me.dgvDevFunctSel_Available.MultiSelect = False
         Me.dgvDevFunctSel_Available.Name = "dgvDevFunctSel_Available"
+        Me.dgvDevFunctSel_Available.ReadOnly = True
+        Me.dgvDevFunctSel_Available.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvDevFunctSel_Available.Size = New System.Drawing.Size(408, 300)
         Me.dgvDevFunctSel_Available.TabIndex = 4
         '
@@ -6583,7 +6658,10 @@ Partial Class FrmMain
         Me.dgvDevFunctSel_Assigned.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.dgvDevFunctSel_Assigned.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Col_DevFunctSel_name2, Me.Col_DevFunctSel_ftdiserial2, Me.Col_DevFunctSel_function2})
         Me.dgvDevFunctSel_Assigned.Location = New System.Drawing.Point(422, 80)
+        Me.dgvDevFunctSel_Assigned.MultiSelect = False
         Me.dgvDevFunctSel_Assigned.Name = "dgvDevFunctSel_Assigned"
+        Me.dgvDevFunctSel_Assigned.ReadOnly = True
+        Me.dgvDevFunctSel_Assigned.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
         Me.dgvDevFunctSel_Assigned.Size = New System.Drawing.Size(408, 300)
         Me.dgvDevFunctSel_Assigned.TabIndex = 5
         '
@@ -6685,20 +6763,20 @@ Partial Class FrmMain
         '
         'Label16
         '
-        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label16.Location = New System.Drawing.Point(104, 8)
         Me.Label16.Name = "Label16"
         Me.Label16.Size = New System.Drawing.Size(400, 30)
         Me.Label16.TabIndex = 1
+        Me.Label16.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblSpecAnSelectDevice
         '
-        Me.lblSpecAnSelectDevice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpecAnSelectDevice.Location = New System.Drawing.Point(8, 50)
         Me.lblSpecAnSelectDevice.Name = "lblSpecAnSelectDevice"
         Me.lblSpecAnSelectDevice.Size = New System.Drawing.Size(130, 24)
         Me.lblSpecAnSelectDevice.TabIndex = 2
         Me.lblSpecAnSelectDevice.Text = "Select device"
+        Me.lblSpecAnSelectDevice.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'cboxSpecAnSelectDevice
         '
@@ -6738,11 +6816,11 @@ Partial Class FrmMain
         '
         'lblSpecAnPositionTimeDisplay
         '
-        Me.lblSpecAnPositionTimeDisplay.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpecAnPositionTimeDisplay.Location = New System.Drawing.Point(648, 50)
         Me.lblSpecAnPositionTimeDisplay.Name = "lblSpecAnPositionTimeDisplay"
         Me.lblSpecAnPositionTimeDisplay.Size = New System.Drawing.Size(80, 24)
         Me.lblSpecAnPositionTimeDisplay.TabIndex = 7
+        Me.lblSpecAnPositionTimeDisplay.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'btnSpecAnPrint
         '
@@ -6870,175 +6948,175 @@ Partial Class FrmMain
         '
         'lblSpectAnalysisChannel2
         '
-        Me.lblSpectAnalysisChannel2.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel2.Location = New System.Drawing.Point(8, 384)
         Me.lblSpectAnalysisChannel2.Name = "lblSpectAnalysisChannel2"
         Me.lblSpectAnalysisChannel2.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel2.TabIndex = 10
         Me.lblSpectAnalysisChannel2.Text = "2"
+        Me.lblSpectAnalysisChannel2.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel3
         '
-        Me.lblSpectAnalysisChannel3.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel3.Location = New System.Drawing.Point(65, 384)
         Me.lblSpectAnalysisChannel3.Name = "lblSpectAnalysisChannel3"
         Me.lblSpectAnalysisChannel3.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel3.TabIndex = 11
         Me.lblSpectAnalysisChannel3.Text = "3"
+        Me.lblSpectAnalysisChannel3.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel4
         '
-        Me.lblSpectAnalysisChannel4.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel4.Location = New System.Drawing.Point(122, 384)
         Me.lblSpectAnalysisChannel4.Name = "lblSpectAnalysisChannel4"
         Me.lblSpectAnalysisChannel4.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel4.TabIndex = 12
         Me.lblSpectAnalysisChannel4.Text = "4"
+        Me.lblSpectAnalysisChannel4.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel5
         '
-        Me.lblSpectAnalysisChannel5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel5.Location = New System.Drawing.Point(179, 384)
         Me.lblSpectAnalysisChannel5.Name = "lblSpectAnalysisChannel5"
         Me.lblSpectAnalysisChannel5.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel5.TabIndex = 13
         Me.lblSpectAnalysisChannel5.Text = "5"
+        Me.lblSpectAnalysisChannel5.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel8
         '
-        Me.lblSpectAnalysisChannel8.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel8.Location = New System.Drawing.Point(236, 384)
         Me.lblSpectAnalysisChannel8.Name = "lblSpectAnalysisChannel8"
         Me.lblSpectAnalysisChannel8.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel8.TabIndex = 14
         Me.lblSpectAnalysisChannel8.Text = "8"
+        Me.lblSpectAnalysisChannel8.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel9
         '
-        Me.lblSpectAnalysisChannel9.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel9.Location = New System.Drawing.Point(293, 384)
         Me.lblSpectAnalysisChannel9.Name = "lblSpectAnalysisChannel9"
         Me.lblSpectAnalysisChannel9.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel9.TabIndex = 15
         Me.lblSpectAnalysisChannel9.Text = "9"
+        Me.lblSpectAnalysisChannel9.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel10
         '
-        Me.lblSpectAnalysisChannel10.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel10.Location = New System.Drawing.Point(350, 384)
         Me.lblSpectAnalysisChannel10.Name = "lblSpectAnalysisChannel10"
         Me.lblSpectAnalysisChannel10.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel10.TabIndex = 16
         Me.lblSpectAnalysisChannel10.Text = "10"
+        Me.lblSpectAnalysisChannel10.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel11
         '
-        Me.lblSpectAnalysisChannel11.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel11.Location = New System.Drawing.Point(407, 384)
         Me.lblSpectAnalysisChannel11.Name = "lblSpectAnalysisChannel11"
         Me.lblSpectAnalysisChannel11.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel11.TabIndex = 17
         Me.lblSpectAnalysisChannel11.Text = "11"
+        Me.lblSpectAnalysisChannel11.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel13
         '
-        Me.lblSpectAnalysisChannel13.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel13.Location = New System.Drawing.Point(464, 384)
         Me.lblSpectAnalysisChannel13.Name = "lblSpectAnalysisChannel13"
         Me.lblSpectAnalysisChannel13.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel13.TabIndex = 18
         Me.lblSpectAnalysisChannel13.Text = "13"
+        Me.lblSpectAnalysisChannel13.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel15
         '
-        Me.lblSpectAnalysisChannel15.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel15.Location = New System.Drawing.Point(521, 384)
         Me.lblSpectAnalysisChannel15.Name = "lblSpectAnalysisChannel15"
         Me.lblSpectAnalysisChannel15.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel15.TabIndex = 19
         Me.lblSpectAnalysisChannel15.Text = "15"
+        Me.lblSpectAnalysisChannel15.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel17
         '
-        Me.lblSpectAnalysisChannel17.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel17.Location = New System.Drawing.Point(578, 384)
         Me.lblSpectAnalysisChannel17.Name = "lblSpectAnalysisChannel17"
         Me.lblSpectAnalysisChannel17.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel17.TabIndex = 20
         Me.lblSpectAnalysisChannel17.Text = "17"
+        Me.lblSpectAnalysisChannel17.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpectAnalysisChannel18
         '
-        Me.lblSpectAnalysisChannel18.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpectAnalysisChannel18.Location = New System.Drawing.Point(635, 384)
         Me.lblSpectAnalysisChannel18.Name = "lblSpectAnalysisChannel18"
         Me.lblSpectAnalysisChannel18.Size = New System.Drawing.Size(57, 20)
         Me.lblSpectAnalysisChannel18.TabIndex = 21
         Me.lblSpectAnalysisChannel18.Text = "18"
+        Me.lblSpectAnalysisChannel18.TextAlign = System.Drawing.ContentAlignment.MiddleCenter
         '
         'lblSpecAnLastRunMeasurements
         '
-        Me.lblSpecAnLastRunMeasurements.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpecAnLastRunMeasurements.Location = New System.Drawing.Point(700, 90)
         Me.lblSpecAnLastRunMeasurements.Name = "lblSpecAnLastRunMeasurements"
         Me.lblSpecAnLastRunMeasurements.Size = New System.Drawing.Size(150, 24)
         Me.lblSpecAnLastRunMeasurements.TabIndex = 22
+        Me.lblSpecAnLastRunMeasurements.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblSpecAnLastRunDuration
         '
-        Me.lblSpecAnLastRunDuration.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpecAnLastRunDuration.Location = New System.Drawing.Point(700, 120)
         Me.lblSpecAnLastRunDuration.Name = "lblSpecAnLastRunDuration"
         Me.lblSpecAnLastRunDuration.Size = New System.Drawing.Size(150, 24)
         Me.lblSpecAnLastRunDuration.TabIndex = 23
+        Me.lblSpecAnLastRunDuration.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'picboxSpecAnShortDurationWarning
         '
-        Me.picboxSpecAnShortDurationWarning.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxSpecAnShortDurationWarning.Location = New System.Drawing.Point(700, 150)
         Me.picboxSpecAnShortDurationWarning.Name = "picboxSpecAnShortDurationWarning"
         Me.picboxSpecAnShortDurationWarning.Size = New System.Drawing.Size(24, 24)
+        Me.picboxSpecAnShortDurationWarning.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxSpecAnShortDurationWarning.TabIndex = 24
         '
         'lblSpecAnShortDurationWarning
         '
-        Me.lblSpecAnShortDurationWarning.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblSpecAnShortDurationWarning.Location = New System.Drawing.Point(728, 150)
         Me.lblSpecAnShortDurationWarning.Name = "lblSpecAnShortDurationWarning"
         Me.lblSpecAnShortDurationWarning.Size = New System.Drawing.Size(122, 48)
         Me.lblSpecAnShortDurationWarning.TabIndex = 25
+        Me.lblSpecAnShortDurationWarning.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblMaxColorMemo
         '
-        Me.lblMaxColorMemo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblMaxColorMemo.Location = New System.Drawing.Point(700, 210)
         Me.lblMaxColorMemo.Name = "lblMaxColorMemo"
         Me.lblMaxColorMemo.Size = New System.Drawing.Size(150, 24)
         Me.lblMaxColorMemo.TabIndex = 26
+        Me.lblMaxColorMemo.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label5
         '
-        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label5.Location = New System.Drawing.Point(700, 240)
         Me.Label5.Name = "Label5"
         Me.Label5.Size = New System.Drawing.Size(150, 24)
         Me.Label5.TabIndex = 27
+        Me.Label5.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label7
         '
-        Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label7.Location = New System.Drawing.Point(700, 270)
         Me.Label7.Name = "Label7"
         Me.Label7.Size = New System.Drawing.Size(150, 24)
         Me.Label7.TabIndex = 28
+        Me.Label7.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'Label1
         '
-        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.Label1.Location = New System.Drawing.Point(700, 300)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(150, 24)
         Me.Label1.TabIndex = 29
+        Me.Label1.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'tabFile
         '
@@ -7073,11 +7151,11 @@ Partial Class FrmMain
         '
         'lblFileTitle
         '
-        Me.lblFileTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         Me.lblFileTitle.Location = New System.Drawing.Point(104, 8)
         Me.lblFileTitle.Name = "lblFileTitle"
         Me.lblFileTitle.Size = New System.Drawing.Size(400, 30)
         Me.lblFileTitle.TabIndex = 1
+        Me.lblFileTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlFileNew
         '
@@ -7119,10 +7197,10 @@ Partial Class FrmMain
         '
         'picboxLastNotification
         '
-        Me.picboxLastNotification.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLastNotification.Location = New System.Drawing.Point(3, 3)
         Me.picboxLastNotification.Name = "picboxLastNotification"
         Me.picboxLastNotification.Size = New System.Drawing.Size(36, 36)
+        Me.picboxLastNotification.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         Me.picboxLastNotification.TabIndex = 0
         '
         'txtLastNotification
@@ -7159,10 +7237,10 @@ Partial Class FrmMain
         Me.TableLayoutPanel3.Controls.Add(Me.btnToastClose, 1, 0)
         Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.TableLayoutPanel3.Name = "TableLayoutPanel3"
-        Me.TableLayoutPanel3.Size = New System.Drawing.Size(1024, 42)
-        Me.TableLayoutPanel3.TabIndex = 0
         Me.TableLayoutPanel3.RowCount = 1
         Me.TableLayoutPanel3.RowStyles.Add(New System.Windows.Forms.RowStyle(System.Windows.Forms.SizeType.Absolute, 42.0!))
+        Me.TableLayoutPanel3.Size = New System.Drawing.Size(1024, 42)
+        Me.TableLayoutPanel3.TabIndex = 0
         '
         'lblNotification
         '

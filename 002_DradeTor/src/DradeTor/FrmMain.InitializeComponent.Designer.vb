@@ -1030,6 +1030,7 @@ Partial Class FrmMain
         '
         'picboxUserLevel
         '
+        Me.picboxUserLevel.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.picboxUserLevel.Location = New System.Drawing.Point(913, 0)
         Me.picboxUserLevel.Name = "picboxUserLevel"
         Me.picboxUserLevel.Size = New System.Drawing.Size(33, 33)
@@ -2034,11 +2035,11 @@ Partial Class FrmMain
         '
         'btnFloorPlansLockSignsPosition
         '
+        Me.btnFloorPlansLockSignsPosition.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Zoom
         Me.btnFloorPlansLockSignsPosition.Location = New System.Drawing.Point(600, 80)
         Me.btnFloorPlansLockSignsPosition.Name = "btnFloorPlansLockSignsPosition"
-        Me.btnFloorPlansLockSignsPosition.Size = New System.Drawing.Size(220, 34)
+        Me.btnFloorPlansLockSignsPosition.Size = New System.Drawing.Size(40, 40)
         Me.btnFloorPlansLockSignsPosition.TabIndex = 9
-        Me.btnFloorPlansLockSignsPosition.Text = "Lock signs position"
         Me.btnFloorPlansLockSignsPosition.UseVisualStyleBackColor = True
         '
         'dbpFloorPlansContainer
@@ -4063,7 +4064,6 @@ Partial Class FrmMain
         Me.lblInsertGatewayConnectionType.Name = "lblInsertGatewayConnectionType"
         Me.lblInsertGatewayConnectionType.Size = New System.Drawing.Size(400, 24)
         Me.lblInsertGatewayConnectionType.TabIndex = 0
-        Me.lblInsertGatewayConnectionType.Text = "Connection type"
         Me.lblInsertGatewayConnectionType.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'lblInsertGatewayIP
@@ -4615,7 +4615,6 @@ Partial Class FrmMain
         Me.lblAllCommandsTitle.Name = "lblAllCommandsTitle"
         Me.lblAllCommandsTitle.Size = New System.Drawing.Size(600, 30)
         Me.lblAllCommandsTitle.TabIndex = 1
-        Me.lblAllCommandsTitle.Text = "All commands"
         Me.lblAllCommandsTitle.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
         '
         'ovlAllCommandsStartLampTest

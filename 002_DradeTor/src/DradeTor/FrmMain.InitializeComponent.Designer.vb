@@ -7230,8 +7230,8 @@ Partial Class FrmMain
         'TableLayoutPanel3
         '
         Me.TableLayoutPanel3.ColumnCount = 2
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 976.0!))
-        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 46.0!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 946.0!))
+        Me.TableLayoutPanel3.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Absolute, 76.0!))
         Me.TableLayoutPanel3.Controls.Add(Me.lblNotification, 0, 0)
         Me.TableLayoutPanel3.Controls.Add(Me.btnToastClose, 1, 0)
         Me.TableLayoutPanel3.Dock = System.Windows.Forms.DockStyle.Fill
@@ -7246,14 +7246,14 @@ Partial Class FrmMain
         Me.lblNotification.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblNotification.Location = New System.Drawing.Point(3, 3)
         Me.lblNotification.Name = "lblNotification"
-        Me.lblNotification.Size = New System.Drawing.Size(970, 36)
+        Me.lblNotification.Size = New System.Drawing.Size(940, 36)
         Me.lblNotification.TabIndex = 0
         '
         'btnToastClose
         '
-        Me.btnToastClose.Location = New System.Drawing.Point(979, 3)
+        Me.btnToastClose.Location = New System.Drawing.Point(949, 3)
         Me.btnToastClose.Name = "btnToastClose"
-        Me.btnToastClose.Size = New System.Drawing.Size(40, 36)
+        Me.btnToastClose.Size = New System.Drawing.Size(70, 36)
         Me.btnToastClose.TabIndex = 1
         Me.btnToastClose.Text = "Close"
         Me.btnToastClose.UseVisualStyleBackColor = True

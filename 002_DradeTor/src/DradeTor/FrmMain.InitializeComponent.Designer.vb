@@ -7487,6 +7487,7 @@ Partial Class FrmMain
         Me.dbpTabsMenuContainer.ResumeLayout(False)
         Me.pTitleBackground.ResumeLayout(False)
         Me.ResumeLayout(False)
+        Me.PerformLayout()
 
     End Sub
 

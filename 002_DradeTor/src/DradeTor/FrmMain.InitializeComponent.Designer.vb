@@ -1598,6 +1598,7 @@ Partial Class FrmMain
         Me.Col_FullyCharged.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
         Me.Col_FullyCharged.Name = "Col_FullyCharged"
         Me.Col_FullyCharged.ReadOnly = True
+        Me.Col_FullyCharged.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         '
         'Col_BatteryTest
         '
@@ -1606,6 +1607,7 @@ Partial Class FrmMain
         Me.Col_BatteryTest.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
         Me.Col_BatteryTest.Name = "Col_BatteryTest"
         Me.Col_BatteryTest.ReadOnly = True
+        Me.Col_BatteryTest.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         '
         'Col_LampTest
         '
@@ -1614,6 +1616,7 @@ Partial Class FrmMain
         Me.Col_LampTest.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
         Me.Col_LampTest.Name = "Col_LampTest"
         Me.Col_LampTest.ReadOnly = True
+        Me.Col_LampTest.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         '
         'Col_BatteryFault
         '
@@ -1622,6 +1625,7 @@ Partial Class FrmMain
         Me.Col_BatteryFault.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
         Me.Col_BatteryFault.Name = "Col_BatteryFault"
         Me.Col_BatteryFault.ReadOnly = True
+        Me.Col_BatteryFault.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         '
         'Col_NotConnectedBattery
         '
@@ -1630,6 +1634,7 @@ Partial Class FrmMain
         Me.Col_NotConnectedBattery.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
         Me.Col_NotConnectedBattery.Name = "Col_NotConnectedBattery"
         Me.Col_NotConnectedBattery.ReadOnly = True
+        Me.Col_NotConnectedBattery.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         '
         'Col_LampFault
         '
@@ -1638,6 +1643,7 @@ Partial Class FrmMain
         Me.Col_LampFault.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
         Me.Col_LampFault.Name = "Col_LampFault"
         Me.Col_LampFault.ReadOnly = True
+        Me.Col_LampFault.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         '
         'Col_ChargerFault
         '
@@ -1646,6 +1652,7 @@ Partial Class FrmMain
         Me.Col_ChargerFault.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
         Me.Col_ChargerFault.Name = "Col_ChargerFault"
         Me.Col_ChargerFault.ReadOnly = True
+        Me.Col_ChargerFault.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         '
         'Col_MainsFault
         '
@@ -1654,6 +1661,7 @@ Partial Class FrmMain
         Me.Col_MainsFault.ImageLayout = System.Windows.Forms.DataGridViewImageCellLayout.Zoom
         Me.Col_MainsFault.Name = "Col_MainsFault"
         Me.Col_MainsFault.ReadOnly = True
+        Me.Col_MainsFault.SortMode = System.Windows.Forms.DataGridViewColumnSortMode.Programmatic
         '
         'Col_InForcedEmergency
         '

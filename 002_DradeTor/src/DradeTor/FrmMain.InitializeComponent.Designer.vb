@@ -1039,6 +1039,7 @@ Partial Class FrmMain
         '
         'picboxExit
         '
+        Me.picboxExit.Image = Global.App.LocalizedImages.Close_Window_48
         Me.picboxExit.Location = New System.Drawing.Point(948, 0)
         Me.picboxExit.Name = "picboxExit"
         Me.picboxExit.Size = New System.Drawing.Size(33, 33)
@@ -1491,6 +1492,7 @@ Partial Class FrmMain
         '
         'picboxLuminairesSearch
         '
+        Me.picboxLuminairesSearch.Image = Global.App.LocalizedImages.Search_38
         Me.picboxLuminairesSearch.Location = New System.Drawing.Point(476, 8)
         Me.picboxLuminairesSearch.Name = "picboxLuminairesSearch"
         Me.picboxLuminairesSearch.Size = New System.Drawing.Size(24, 24)
@@ -1829,6 +1831,7 @@ Partial Class FrmMain
         '
         'picboxLumDetailsNote
         '
+        Me.picboxLumDetailsNote.Image = Global.App.LocalizedImages.Note_48
         Me.picboxLumDetailsNote.Location = New System.Drawing.Point(514, 50)
         Me.picboxLumDetailsNote.Name = "picboxLumDetailsNote"
         Me.picboxLumDetailsNote.Size = New System.Drawing.Size(24, 24)
@@ -2313,6 +2316,7 @@ Partial Class FrmMain
         '
         'picboxInsertPointLuminAddedOk
         '
+        Me.picboxInsertPointLuminAddedOk.Image = Global.App.LocalizedImages.Ok_48
         Me.picboxInsertPointLuminAddedOk.Location = New System.Drawing.Point(666, 80)
         Me.picboxInsertPointLuminAddedOk.Name = "picboxInsertPointLuminAddedOk"
         Me.picboxInsertPointLuminAddedOk.Size = New System.Drawing.Size(33, 33)
@@ -4188,6 +4192,7 @@ Partial Class FrmMain
         '
         'picboxInsertGatewayAddedOk
         '
+        Me.picboxInsertGatewayAddedOk.Image = Global.App.LocalizedImages.Ok_48
         Me.picboxInsertGatewayAddedOk.Location = New System.Drawing.Point(446, 286)
         Me.picboxInsertGatewayAddedOk.Name = "picboxInsertGatewayAddedOk"
         Me.picboxInsertGatewayAddedOk.Size = New System.Drawing.Size(33, 33)

@@ -81,6 +81,58 @@ Partial Public Class FrmMain
 
     End Sub
 
+    Private Sub OnNewFileClick(sender As Object, e As EventArgs) Handles ovlFileNew.Click
+
+        Try
+            ' Unsaved changes are dropped only after a Yes. The new project's file is chosen
+            ' before anything is reset, so cancelling the dialog leaves the current project as it
+            ' was.
+            If Not IsSameConfig(LastSaved_Config, Generate_Config_StringToSave()) AndAlso
+                MessageBox.Show(msgAreYouSureDiscardAndNewFile, titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) <> DialogResult.Yes Then Exit Sub
+            SaveFile.Filter = GenDef._AppConfigFilesFilter
+            If SaveFile.ShowDialog() <> DialogResult.OK Then Exit Sub
+
+            MasterPanel1.ResetToDefaults()
+            tbcFloorPlans.TabPages.Clear()
+            SaveProjectFile(SaveFile.FileName)
+            Call RefreshMainView()
+
+        Catch ex As Exception
+            ShowToast(ex.Message)
+            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+        End Try
+
+    End Sub
+
+    Private Sub OnSaveFileClick(sender As Object, e As EventArgs) Handles ovlFileSaveFile.Click
+        ' A project that has no file yet is saved through Save As.
+        If String.IsNullOrEmpty(CurrentWorkingFilePath) Then
+            OnSaveFileAsClick(sender, e)
+        Else
+            SaveProjectFile(CurrentWorkingFilePath)
+        End If
+    End Sub
+
+    Private Sub OnSaveFileAsClick(sender As Object, e As EventArgs) Handles ovlFileSaveFileAs.Click
+
+        Try
+            SaveFile.Filter = GenDef._AppConfigFilesFilter
+            If SaveFile.ShowDialog() = DialogResult.OK Then
+                ' SaveProjectFile makes the new file the current and most recent one.
+                SaveProjectFile(SaveFile.FileName)
+            End If
+
+        Catch ex As Exception
+            ShowToast(ex.Message)
+            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+        End Try
+
+    End Sub
+
+    Private Sub OnFileGoBackClick(sender As Object, e As EventArgs) Handles btnFileGoBack.Click
+        ShowHomeTab()
+    End Sub
+
     Private Sub OnResetClick(sender As Object, e As EventArgs) Handles btnInfoGoBack.Click
         ShowHomeTab()
     End Sub

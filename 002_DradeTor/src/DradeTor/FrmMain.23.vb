@@ -419,6 +419,22 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    Private Sub PrintOtherDevicesGrid(ByVal sender As Object, ByVal e As EventArgs) Handles btnOtherDevsPrint.Click
+        Dim printer As New DGVPrinter()
+        printer.Title = lblOtherDevicesListTitle.Text
+        printer.SubTitle = GenDef._AppName
+        printer.SubTitleFormatFlags = StringFormatFlags.LineLimit Or StringFormatFlags.NoClip
+        printer.PageNumbers = True
+        printer.PageNumberInHeader = False
+        printer.ColumnWidth = DGVPrinter.ColumnWidthSetting.DataWidth
+        printer.HeaderCellAlignment = StringAlignment.Near
+        printer.Footer = GenDef._AppCompany
+        printer.FooterSpacing = 15
+        If printer.DisplayPrintDialog() = DialogResult.OK Then
+            printer.PrintNoDisplay(dgvOtherDevices)
+        End If
+    End Sub
+
     Private Sub OnActionRequested(ByVal sender As Object, ByVal e As EventArgs) Handles picboxLanguageSettingFlag.Click
         ShowLanguagesTab()
     End Sub
@@ -472,6 +488,42 @@ Partial Public Class FrmMain
         Else
             btnSettingsLowRssiLimitSet.Enabled = True
         End If
+    End Sub
+
+    Private Sub OnSetDebounceLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetDebounceLimit.Click
+        ' Same bounds as the other fault debounce limits of the manufacturer menu.
+        Dim value As Double = Val(txtoskTimesFaultDebounceLimit.Text)
+        If value < 0 Or value > 10 Then
+            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), EventTextMapper.msgFaultDebounceMustBeBetween, 0, EventTextMapper._and, 10))
+            Exit Sub
+        End If
+        EventTextMapper.MasterPanel1.Settings.HOW_MANY_TIMES_FAULT_DEBOUNCE = CInt(value)
+        btnSetDebounceLimit.Enabled = False
+    End Sub
+
+    Private Sub OnSetTimeoutCounterLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetTimeoutCounterLimit.Click
+        ' The devices count one a second, so the limit runs from a minute to a day.
+        Dim value As Double = Val(txtoskTimeoutCounterLimit.Text)
+        If value < 60 Or value > 86400 Then
+            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), EventTextMapper.msgTimeoutCounterLimitMustBeBetween, 60, EventTextMapper._and, 86400))
+            Exit Sub
+        End If
+        EventTextMapper.MasterPanel1.Settings.TIMEOUT_COUNTER_LIMIT = CInt(value)
+        btnSetTimeoutCounterLimit.Enabled = False
+    End Sub
+
+    Private Sub OnSetLowRssiLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSettingsLowRssiLimitSet.Click
+        Dim value As Integer = Convert.ToInt32(Val(txtoskSettingsLowRssiLimit.Text))
+        If value < -120 Or value > 0 Then
+            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), EventTextMapper.msgRssiLevelLimitMustBeBetween, -120, EventTextMapper._and, 0))
+            Exit Sub
+        End If
+        EventTextMapper.MasterPanel1.Settings.LowRssiLimit = value
+        btnSettingsLowRssiLimitSet.Enabled = False
+    End Sub
+
+    Private Sub OnLowRssiAsFaultCheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkSettingsLowRssiAsFault.CheckedChanged
+        EventTextMapper.MasterPanel1.Settings.ReportLowRssiAsFault = chkSettingsLowRssiAsFault.Checked
     End Sub
 
     Private Sub OnRefreshDeviceListRequested(ByVal sender As Object, ByVal e As EventArgs) Handles ovlHomeOtherOptions.Click

@@ -240,7 +240,7 @@ Partial Public Class FrmMain
         sem_DevFunctSel_refresh.Release()
 
     End Sub
-    Private Sub RefreshAssignedDevices() Handles chkSettingsLowRssiAsFault.CheckedChanged
+    Private Sub RefreshAssignedDevices()
         Dim _list_of_ass_devs_to_select As List(Of MultiFunctionalDevice.DeviceInfo)
         Dim _serial As String
         Dim _found As Boolean
@@ -448,7 +448,7 @@ Partial Public Class FrmMain
 #End Region
 
 #Region "tab wlessnetconfig"
-    Private Sub ResetManualNetConfigLists() Handles btnSettingsLowRssiLimitSet.Click
+    Private Sub ResetManualNetConfigLists()
 
         dgvListManualNetConfigUpdate_from.Rows.Clear()
         dgvListManualNetConfigUpdate_to.Rows.Clear()
@@ -457,7 +457,7 @@ Partial Public Class FrmMain
         tbcMainTabs.SelectedTab = tabWlessNetConfig
     End Sub
 
-    Private Sub RefreshKnownWirelessNodes() Handles btnFileGoBack.Click
+    Private Sub RefreshKnownWirelessNodes()
         Dim _list_nodes As List(Of WLessNode)
         Dim _uid As String
         Dim _found As Boolean
@@ -518,7 +518,7 @@ Partial Public Class FrmMain
     ''' Sets the stopping flag and disables the buttons at once. The update process itself runs on a
     ''' background worker so the UI is not blocked.
     ''' </summary>
-    Private Sub StartManualInstallationScan() Handles ovlFileNew.Click
+    Private Sub StartManualInstallationScan()
         ' stop manual net configuration update
         manualInstallationIsStopping = True
         btnManualNetConfigUpdateProcessScan.Text = "[STOPPING]"
@@ -702,11 +702,11 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub ShowRssiTesterTab() Handles ovlFileSaveFile.Click
+    Private Sub ShowRssiTesterTab()
         tbcMainTabs.SelectedTab = tabRSSITester
     End Sub
 
-    Private Sub ShowSpectrumAnalysisTab() Handles ovlFileSaveFileAs.Click
+    Private Sub ShowSpectrumAnalysisTab()
         tbcMainTabs.SelectedTab = tabSpectrumAnalysis
     End Sub
 #End Region

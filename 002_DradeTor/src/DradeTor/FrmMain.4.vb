@@ -649,8 +649,67 @@ Partial Public Class FrmMain
 
 #Region "FLOOR PLANS"
 
-    Private Sub ShowFloorPlansReorderTab()
+    Private Sub ShowFloorPlansReorderTab() Handles ovlFloorPlansReorderPlans.Click
         tbcMainTabs.SelectedTab = tabFloorPlansReorder
+    End Sub
+
+    Private Sub OnFloorPlansReorderMoveUpClick(sender As Object, e As EventArgs) Handles btnFloorPlansReorderMoveUp.Click
+        MoveFloorPlansReorderRow(-1)
+    End Sub
+
+    Private Sub OnFloorPlansReorderMoveDownClick(sender As Object, e As EventArgs) Handles btnFloorPlansReorderMoveDown.Click
+        MoveFloorPlansReorderRow(1)
+    End Sub
+
+    ''' <summary>
+    ''' Swaps the selected row with its neighbour above (-1) or below (+1) and keeps it selected.
+    ''' </summary>
+    Private Sub MoveFloorPlansReorderRow(offset As Integer)
+        If dgvFloorPlansReorderList.SelectedRows.Count < 1 Then Exit Sub
+        Dim row As DataGridViewRow = dgvFloorPlansReorderList.SelectedRows(0)
+        Dim newIndex As Integer = row.Index + offset
+        If newIndex < 0 OrElse newIndex >= dgvFloorPlansReorderList.Rows.Count OrElse dgvFloorPlansReorderList.Rows(newIndex).IsNewRow Then Exit Sub
+        dgvFloorPlansReorderList.Rows.Remove(row)
+        dgvFloorPlansReorderList.Rows.Insert(newIndex, row)
+        dgvFloorPlansReorderList.ClearSelection()
+        row.Selected = True
+    End Sub
+
+    Private Sub OnFloorPlansReorderApplyClick(sender As Object, e As EventArgs) Handles btnFloorPlansReorderApply.Click
+        ' Each row keeps its floor-plan TabPage in Tag; the pages are put back in row order.
+        Dim orderedPages As New List(Of TabPage)
+        Dim savedTags As New List(Of Object)
+        For Each row As DataGridViewRow In dgvFloorPlansReorderList.Rows
+            Dim page As TabPage = TryCast(row.Tag, TabPage)
+            If page IsNot Nothing Then
+                orderedPages.Add(page)
+                savedTags.Add(page.Tag)
+                ' A tagged page keeps its signs while it is off the tab control
+                ' (OnFloorPlanTabControlRemoved); the tags are put back afterwards.
+                page.Tag = GenDef.g_sKey_SORTING_TAB_TAG
+            End If
+        Next
+        If orderedPages.Count = tbcFloorPlans.TabPages.Count Then
+            tbcFloorPlans.TabPages.Clear()
+            tbcFloorPlans.TabPages.AddRange(orderedPages.ToArray())
+        End If
+        For i As Integer = 0 To orderedPages.Count - 1
+            orderedPages(i).Tag = savedTags(i)
+        Next
+        ShowFloorPlansTab()
+    End Sub
+
+    Private Sub OnFloorPlansReorderCancelClick(sender As Object, e As EventArgs) Handles btnFloorPlansReorderCancel.Click
+        ShowFloorPlansTab()
+    End Sub
+
+    Private Sub OnFloorPlansReorderRowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles dgvFloorPlansReorderList.RowPostPaint
+        Try
+            PaintRowHeaderNumber(dgvFloorPlansReorderList, e)
+        Catch ex As Exception
+            ShowToast(ex.Message)
+            LogWriter1.WriteToErrorsLog(MultiLanguage.InterfaceText.GenericEmptyString, ex.Message & Environment.NewLine & ex.StackTrace)
+        End Try
     End Sub
 
 #End Region

@@ -382,7 +382,7 @@ Namespace DradeTor
             ApplyUserLevelAccess()
         End Sub
 
-        Private Sub OnClearGatewayClick(sender As Object, e As EventArgs)
+        Private Sub OnClearGatewayClick(sender As Object, e As EventArgs) Handles ovlGatewaysAddNew.Click
             ShowInsertGatewayTab(Nothing)
         End Sub
 
@@ -399,6 +399,81 @@ Namespace DradeTor
             Else
                 LogoutAdmin()
             End If
+        End Sub
+
+        Private Sub OnEditGatewayClick(sender As Object, e As EventArgs) Handles ovlGatewaysEditSelected.Click
+            ' Each gateway row keeps its Gateway in Tag; only the first selected row is edited.
+            Dim gw As Gateway = If(DGVgateways.SelectedRows.Count > 0, TryCast(DGVgateways.SelectedRows(0).Tag, Gateway), Nothing)
+            If gw Is Nothing Then
+                MessageBox.Show(msgGatewayNotSetFailure)
+            Else
+                ShowInsertGatewayTab(gw)
+            End If
+        End Sub
+
+        Private Sub OnDeleteGatewayClick(sender As Object, e As EventArgs) Handles ovlGatewaysDeleteSelected.Click
+            Dim gw As Gateway = If(DGVgateways.SelectedRows.Count > 0, TryCast(DGVgateways.SelectedRows(0).Tag, Gateway), Nothing)
+            If gw Is Nothing Then
+                MessageBox.Show(msgGatewayNotSetFailure)
+                Exit Sub
+            End If
+            ' The warning says the gateway's devices go with it; only Yes deletes.
+            If MessageBox.Show(msgDeletingGatewayWarning, titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning) = DialogResult.Yes Then
+                PersistentStatusManager1.Suspend()
+                Perform_remove_gateway(gw)
+                PersistentStatusManager1.Release()
+            End If
+        End Sub
+
+        Private Sub OnGatewaysRowPostPaint(sender As Object, e As DataGridViewRowPostPaintEventArgs) Handles DGVgateways.RowPostPaint
+            Try
+                PaintRowHeaderNumber(DGVgateways, e)
+            Catch ex As Exception
+                ShowToast(ex.Message)
+                LogWriter1.WriteToErrorsLog(Support.AppStrings.NullErratic, ex.Message & Environment.NewLine & ex.StackTrace)
+            End Try
+        End Sub
+
+        Private Sub OnAdminLoginClick(sender As Object, e As EventArgs) Handles btnAdminLoginLogin.Click
+            ' After a failed attempt the next one is refused until waitSinceLastAttempt ms per
+            ' failure so far have passed, so guessing slows down as failures add up.
+            Dim nowMs As UInteger = CUInt(Environment.TickCount And Integer.MaxValue)
+            If failedAttemptsCount > 0 AndAlso nowMs >= lastFailedAttemptAt AndAlso nowMs - lastFailedAttemptAt < waitSinceLastAttempt * failedAttemptsCount Then
+                lblAdminLoginWrongPass.Visible = True
+                Exit Sub
+            End If
+
+            ' Without a salt the stored value is the password itself, as in frmChangeAdminPass.
+            Dim passwordOk As Boolean
+            If MasterPanel1.AdminSalt = String.Empty Then
+                passwordOk = (txtoskAdminLoginPassword.Text = MasterPanel1.AdminPasswordHashed)
+            Else
+                passwordOk = (Encrypt.DoPasswordHashing(txtoskAdminLoginPassword.Text, MasterPanel1.AdminSalt) = MasterPanel1.AdminPasswordHashed)
+            End If
+            If Not passwordOk Then
+                If failedAttemptsCount < 1000UI Then failedAttemptsCount += 1UI
+                lastFailedAttemptAt = nowMs
+                lblAdminLoginWrongPass.Visible = True
+                Exit Sub
+            End If
+
+            failedAttemptsCount = 0
+            txtoskAdminLoginPassword.Text = String.Empty
+            MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin
+            lblUserLevel.Text = administrator
+            ovlHomeSwitchUserLevel.ValueName = adminLogout
+            AddSystemEvent(GenDef.eventCategoryType.INFO, RC_GenTexts.text_NotAvailable, GenDef.eventSource.SOURCE_SYSTEM,
+                           GenDef.eventDescription.ADMIN_LOGGED_IN)
+            ' Selecting the home tab shows its admin tiles (UpdateHomeOverviewVisibility).
+            ShowHomeTab()
+        End Sub
+
+        Private Sub OnAdminLoginPasswordChanged(sender As Object, e As EventArgs) Handles txtoskAdminLoginPassword.TextChanged
+            lblAdminLoginWrongPass.Visible = False
+        End Sub
+
+        Private Sub OnAdminLoginGoBackClick(sender As Object, e As EventArgs) Handles btnAdminLoginGoBack.Click
+            ShowHomeTab()
         End Sub
 
         Private Sub OnResetLuminairesStatusClick(sender As Object, e As EventArgs) Handles ovlOtherOptsResetEntitiesStatus.Click

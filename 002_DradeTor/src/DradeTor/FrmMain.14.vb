@@ -366,6 +366,7 @@ Partial Public Class FrmMain
         ' Beep and blink are triggered only when a notification was actually shown.
         If changed = True Then
             callBeepAndBlink(newEventObj)
+            MasterPanel1_SendNotificationMail(newEventObj)
         End If
 
     End Sub

@@ -24,7 +24,7 @@ Partial Public Class FrmMain
         ShowHomeTab()
     End Sub
 
-    Private Sub SetLampTestResendInterval(sender As Object, e As EventArgs)
+    Private Sub SetLampTestResendInterval(sender As Object, e As EventArgs) Handles btnSettingsLampTestResendIntervalSet.Click
         Try
             ' The trimmed text is written back to the box, so the user sees what was parsed.
             txtoskSettingsLampTestResendIntervalValue.Text = Trim(txtoskSettingsLampTestResendIntervalValue.Text)
@@ -226,6 +226,7 @@ Partial Public Class FrmMain
 
     Private Sub ovlOtherOptsAutoDetection_Click(sender As Object, e As EventArgs) Handles ovlOtherOptsAutoDetection.Click
         ShowAutoDetectionTab()
+        DoAutoDetection()
     End Sub
 
     Private Sub DoAutoDetection()
@@ -657,6 +658,10 @@ Partial Public Class FrmMain
 
     Private Sub EmailSender1_SendCompleted(sender As Object, e As System.ComponentModel.AsyncCompletedEventArgs)
         If e.Cancelled OrElse e.Error IsNot Nothing Then
+            ' A mail that was not sent is shown and logged; the sender goes on with the next one.
+            Dim reason As String = If(e.Error IsNot Nothing, e.Error.Message, titleError)
+            ShowToast(reason)
+            LogWriter1.WriteToErrorsLog(Support.AppStrings.SystemSourceName, reason)
         End If
     End Sub
 

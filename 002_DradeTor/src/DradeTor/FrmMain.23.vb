@@ -329,7 +329,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub DeleteSelectedLuminaireSign(ByVal sender As Object, ByVal e As EventArgs) Handles btnFloorPlansRemoveLuminaireSign.Click
+    Friend Sub DeleteSelectedLuminaireSign(ByVal sender As Object, ByVal e As EventArgs) Handles btnFloorPlansRemoveLuminaireSign.Click
         For Each page As TabPage In tbcFloorPlans.TabPages
             ' Every tab page must hold a SchemeScreen, because First throws when the page has
             ' none.

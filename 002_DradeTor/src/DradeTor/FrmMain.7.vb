@@ -564,6 +564,8 @@ Partial Public Class FrmMain
         device_updater_timer.Interval = 500
         AddHandler device_updater_timer.Tick, New EventHandler(Sub()
                                                                    device_updater_timer.Dispose()
+                                                                   RefreshOtherDevicesExtenders()
+                                                                   RefreshOtherDevicesWirelessIOs()
                                                                End Sub)
         device_updater_timer.Start()
 

@@ -311,6 +311,8 @@ Partial Public Class LuminaireSign
 	End Sub
 
 	Private Sub Me_MouseDown(sender As Object, e As MouseEventArgs) Handles Me.MouseDown
+		' The Delete menu opens on a right click, for users above SimpleUser only.
+		Me.ContextMenuStrip = If(EventTextMapper.MasterPanel1.UserLevel <> MasterPanel.UserLevels.SimpleUser, ContextMenuStrip1, Nothing)
 		If e.Button = Windows.Forms.MouseButtons.Left Then
 			IsSelected = True
 
@@ -534,6 +536,12 @@ Partial Public Class LuminaireSign
 		loc_Y_aspectRatio = Me.Parent.Height / Me.Location.Y
 	End Sub
 
+
+	Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem.Click
+		' The sign is selected first, then the floor plans' remove command asks and deletes it.
+		IsSelected = True
+		TryCast(FindForm(), FrmMain)?.DeleteSelectedLuminaireSign(Me, e)
+	End Sub
 
 	Private Sub Me_Disposed(sender As Object, e As EventArgs) Handles Me.Disposed
 		tmrBlinkIcon.Stop()

@@ -28,6 +28,7 @@ Public Class WebServer
         httpListenWorker.WorkerSupportsCancellation = True
         AddHandler httpListenWorker.DoWork, AddressOf DoWork
         AddHandler httpListenWorker.RunWorkerCompleted, AddressOf RunWorkerCompleted
+        Start_httpListen_Thread()
 
     End Sub
 

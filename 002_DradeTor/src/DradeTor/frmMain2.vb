@@ -546,6 +546,9 @@ Partial Public Class FrmMain
 
             AddHandler WebServer.Server_Status_Changed, AddressOf OnFlagChanged
 
+            ' The status web server (port 8080) starts with the window.
+            Dim statusWebServer As New WebServer()
+
 
         Catch ex As Exception
 

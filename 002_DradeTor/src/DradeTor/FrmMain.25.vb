@@ -74,7 +74,7 @@ Partial Public Class FrmMain
     Private Sub RequestStatusFromGateways(Optional all_gateways As Boolean = True)
         For Each _gw As Gateway In EventTextMapper.MasterPanel1.Gateways
             If all_gateways OrElse _gw.Registered Then
-                SendCommand2Gateway(Nothing, GatewayCommand._REQUEST_STATUS, _gw, False, "", False, True, ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
+                SendCommand2Gateway(Nothing, GatewayCommand._REQUEST_STATUS, _gw, False, , False, True, ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
             End If
         Next
     End Sub
@@ -368,9 +368,9 @@ Partial Public Class FrmMain
             ' The flag stays set while the module is probed and then configured. Both calls run on
             ' the UI thread while the semaphore is held.
             rc1181ModuleConfigRunning = True
-            ProbeModule(NewGateway.FTDI_conn_wrapper_used)
+            If NewGateway IsNot Nothing Then ProbeModule(NewGateway.FTDI_conn_wrapper_used)
 
-            ConfigureModule(NewGateway.FTDI_conn_wrapper_used)
+            If NewGateway IsNot Nothing Then ConfigureModule(NewGateway.FTDI_conn_wrapper_used)
             rc1181ModuleConfigRunning = False
         End If
 

@@ -127,7 +127,7 @@ Public Class BatteryIndicator
     ''' <summary>
     ''' Linear map. Equal original bounds divide by zero, and CInt then throws OverflowException.
     ''' </summary>
-    Public Function ConvertRange(originalStart As Double, originalEnd As Double, _
+    Public Shared Function ConvertRange(originalStart As Double, originalEnd As Double, _
                                  newStart As Double, newEnd As Double, value As Double) As Integer
 
         Dim scale As Double = CType((newEnd - newStart), Double) / (originalEnd - originalStart)

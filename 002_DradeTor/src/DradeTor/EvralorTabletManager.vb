@@ -219,7 +219,7 @@ Public Class EvralorTabletManager
 
             com1.Write(send_buffer, 0, send_buffer.Length)
 
-            Dim log As String = s.EMPTY
+            Dim log As String = String.Empty
             For Each byte1 In send_buffer
                 log &= byte1.ToString(Constants.HEX_FORMAT)
             Next

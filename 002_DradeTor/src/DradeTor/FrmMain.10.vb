@@ -540,7 +540,7 @@ Partial Public Class FrmMain
         AddHandler pulse_on_message_timer.Elapsed,
             Sub()
                 sem_pulse_image_draw.WaitOne()
-                picboxLumDetailsPulseOnMessage.Image = RX_pulse_UnLocked
+                picboxLumDetailsPulseOnMessage.Image = RX_pulse_Locked_Off
                 sem_pulse_image_draw.Release()
             End Sub
         pulse_on_message_timer.Start()

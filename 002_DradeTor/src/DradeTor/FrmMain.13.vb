@@ -750,15 +750,15 @@ Partial Public Class FrmMain
                                                countDown.Stop()
                                            End Sub
 
-                Me.lblInsertGatewayBubbleAddNewName.Text = bubbleAddNewName
+                Me.lblInsertGatewayBubbleAddNewName.Text = cautionBubbleAddNewName
                 Me.lblInsertGatewayBubbleAddNewName.Visible = True
 
                 If newGateway.ConnType = GenDef.GatewayConnType.FTDI Then
-                    Me.lblInsertGatewayBubbleAddNewSerial.Text = bubbleAddNewSerial
+                    Me.lblInsertGatewayBubbleAddNewSerial.Text = cautionBubbleAddNewSerial
                     Me.lblInsertGatewayBubbleAddNewSerial.Visible = True
 
                 ElseIf newGateway.ConnType = GenDef.GatewayConnType.IP Then
-                    Me.lblInsertGatewayBubbleAddNewIP.Text = bubbleAddNewIP
+                    Me.lblInsertGatewayBubbleAddNewIP.Text = cautionBubbleAddNewIP
                     Me.lblInsertGatewayBubbleAddNewIP.Visible = True
                 End If
                 Me.picboxInsertGatewayAddedOk.Visible = True

@@ -218,7 +218,7 @@ Partial Public Class FrmMain
         ' ShowEventDetails2 writes Rows(0) to Rows(4), Cells(1), so these five rows must exist
         ' before details are shown.
         DGVeventDetails.Rows.Add(5)
-        DGVeventDetails.Rows(0).Cells(0).Value = rs.s0035
+        DGVeventDetails.Rows(0).Cells(0).Value = evtDetailsAddress
         DGVeventDetails.Rows(0).Cells(1).Value = rs.s0000
         DGVeventDetails.Rows(1).Cells(0).Value = evtDetailsName
         DGVeventDetails.Rows(1).Cells(1).Value = rs.s0000

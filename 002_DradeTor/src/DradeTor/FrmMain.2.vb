@@ -625,7 +625,7 @@ Partial Public Class FrmMain
                 rbInsertFloorPlanBGexisting.Checked = True
             End If
 
-            Title = String.Format(InsertFloorPlanTitleFMT, lblFileEditFloorPlan_Text, CurrentScheme.Name)
+            Title = String.Format(InsertFloorPlanTitleFMT, ovlFloorPlansEditFloor.ValueName, CurrentScheme.Name)
             lblInsertFloorPlanTitle.Text = Title
 
             btnInsertFloorPlanAdd.Text = save

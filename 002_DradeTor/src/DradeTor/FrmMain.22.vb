@@ -216,7 +216,7 @@ Partial Public Class FrmMain
         If frmCustom.PressedSendAndCmdIsOK Then
             ' PressedSendAndCmdIsOK can be True with zero bytes, so empty input is rejected here.
             If frmCustom.CommandBytes.Length < 1 Then
-                MessageBox.Show(msgInvalidHexView)
+                MessageBox.Show(msgCommandTextIsEmpty)
                 Return
             Else
                 SendCustomCommand(frmCustom.CommandBytes)

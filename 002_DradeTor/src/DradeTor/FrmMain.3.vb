@@ -266,6 +266,7 @@ Partial Public Class FrmMain
 
             wk_sw.Start()
 
+            scheduledTestContext = New LampTestTimerContext(Nothing) With {.ElapsedTimer = wk_sw, .TestDurationMs = saved_current_time, .StartTime = empty_date, .PollTimer = trigger_calling_start_timer, .CountdownStart = saved_current_date, .NextCheckMs = timeout_check_after, .NextRequestMs = next_command_after, .FaultDeadlineMs = test_timeout, .LampTestStartCount = number_of_calls_to_start_command, .LampTestStopCount = number_of_calls_to_stop_command, .State = New ScheduledTestState(Nothing) With {.ActiveCommand = current_command, .Owner = Me}}
             trigger_calling_start_timer.Start()
         End If
     End Sub

@@ -298,6 +298,93 @@ Public Module GenDef
     Public _AppSetupNameBeginning As String = "eCentre_"
     Public RfChannels_Allowed As Integer() = {2, 3, 4, 5, 8, 9, 10, 11, 13, 15, 17, 18}
 
+    ' ---- Names the callers use (issue 6): keys, formats, addresses and program names ----
+    Public Const String_Empty As String = ""
+    Public Const Hex_String_Prefix As String = ""
+    Public Const FORMAT_hex_value As String = "X2"
+    Public Const FORMAT_hex_no4bytes As String = "X8"
+    ' The radio module answers a channel command with this one character.
+    Public Const Response_to_Channel_Command As String = ">"
+    ' The broadcast address every gateway forwards, and the module address (time-to-send 0).
+    Public Const GatewayAddress As UInteger = &HFFFFFFFFUI
+    Public Const ModuleAddress As UInteger = 0UI
+    Public ReadOnly globalCultureInfo As Globalization.CultureInfo = Globalization.CultureInfo.InvariantCulture
+    Public ReadOnly SystemCultureInfo As Globalization.CultureInfo = globalCultureInfo
+    Public ReadOnly defSystem As String = Support.AppStrings.SystemSourceName()
+
+    ' The language codes kept in Settings.Language.
+    Public Class UiLang
+        Public Class UiLang
+            Public Shared ReadOnly TelmerioLang As String = Support.AppStrings.LanguageOption1()
+            Public Shared ReadOnly TelmerioEng As String = Support.AppStrings.LanguageOption2()
+            Public Shared ReadOnly FIRE1 As String = Support.AppStrings.LanguageOption3()
+            Public Shared ReadOnly FIRE2 As String = Support.AppStrings.LanguageOption4()
+        End Class
+    End Class
+    Public ReadOnly g_sKey_ENGLISH As String = UiLang.UiLang.TelmerioLang
+    Public ReadOnly g_sKey_GREEK As String = UiLang.UiLang.TelmerioEng
+
+    Public Const g_sKey_ERROR As String = "Error"
+    Public Const g_sKey_vbcrlf As String = vbCrLf
+    Public ReadOnly g_sKey_BACKSLASH As String = IO.Path.DirectorySeparatorChar
+    Public Const g_sKey_SORTING_TAB_TAG As String = "Sorting"
+    Public Const g_sKey_WRONGFILE_EXTENSION1 As String = "The file with the extension "
+    Public Const g_sKey_WRONGFILE_EXTENSION2 As String = " could not be read: it is damaged or is not a configuration file."
+    Public Const g_sKey_WRONGFILE_EXTENSION2_OLD As String = " could not be read: it is damaged or is not a backup configuration file."
+    Public Const g_sKey_FILE_EXTENSION1 As String = "The imported file with the extension "
+    Public Const g_sKey_FILE_EXTENSION2 As String = " is damaged."
+    Public Const g_sKey_IMPORT_FILE_EXTENSION2 As String = " could not be imported."
+    Public Const g_sKey_IMPORT_FROM_SAVEFILEVER1 As String = "SaveFileVer1"
+    Public Const g_sKey_IMPORT_FROM_CENTRALIZED_WORKING_FILE As String = "CentralizedWorkingFile"
+    Public Const g_sKey_IMPORTING_VERSION_DIFFER_FROM_APP_VERSION1 As String = "This file was saved by another version of "
+    Public Const g_sKey_IMPORTING_VERSION_DIFFER_FROM_APP_VERSION2 As String = ". File version: "
+    ' Both import structures are configuration files.
+    Public ReadOnly Property sEncr_JSON_SaveFilever1 As String
+        Get
+            Return _AppConfigFileExt
+        End Get
+    End Property
+    Public ReadOnly Property sEncr_JSON_Centralized_working_file As String
+        Get
+            Return _AppConfigFileExt
+        End Get
+    End Property
+
+    ' The serialized property names of FileSaveTemplate.Master, MasterPanel and Gateway.
+    Public Const JSON_ROOT_MASTER As String = "Master"
+    Public Const JSON_GATEWAY_LIST As String = "Gateways"
+    Public Const JSON_LUMINAIRES_LIST As String = "WLessLuminairies"
+    Public Const JSON_EXTENDER_LIST As String = "Extenders"
+    Public Const JSON_WLESSIO_LIST As String = "WirelessIOs"
+
+    Public Class UnicodeChars
+        Public Const BulletChar As Char = ChrW(&H2022)
+    End Class
+
+    ' The wizard's steps are the network-configuration states.
+    Public Enum ProgressStates As Byte
+        _STEP_1_WLESS_NODES_UPDATE_SCHEDULE = NetconfigUpdateState._WLESS_NODES_SCHEDULE_UPDATE
+        _STEP_2_WLESS_NODES_UPDATE_NOW = NetconfigUpdateState._WLESS_NODES_UPDATE_NOW
+        _STEP_3_GATEWAY_UPDATE = NetconfigUpdateState._UPDATE_GATEWAY
+        _STEP_4_NETCONFIG_CANCELATION = NetconfigUpdateState._NETCONFIG_CANCEL
+    End Enum
+    Public Const ListOfWlessNodesThatHasToBeubscribed As String = "These wireless devices did not answer and must be updated again:"
+    Public Const ListOfWlessNodesThatHasToBeubscribedNodeSuccess As String = "All wireless devices were updated."
+
+    ' Windows tools started from the settings tab, and the command that ends the program.
+    Public Const _WindowsDateTimePanel As String = "timedate.cpl"
+    Public Const _WindowsControlPanel_megafinder As String = "ncpa.cpl"
+    Public Const _WindowsLibraryRunDLL_LiteUI As String = "rundll32.exe"
+    Public Const _WindowsLibraryRunDLL_Arguments As String = "shell32.dll,Control_RunDLL desk.cpl,,1"
+    Public Const _TaskManFileName As String = "taskkill"
+    Public ReadOnly _TaskManArguments As String = "/F /IM " & Process.GetCurrentProcess().ProcessName & ".exe"
+
+    ' Names FrmMain.5 gives the tablet battery controls.
+    Public Const _ControlName_MainForm_BatteryIndicatorsContainerFlowLayoutPanel As String = "pannTabletParams"
+    Public Const _ControlName_MainForm_BatteryIndicatorInstance As String = "TabletConfig_BatteryIndicatorTabletInfo"
+    Public Const _ControlName_MainForm_BatteryIndicatorInstance_PercentageLabel As String = "ValueNameLabel"
+    ' ---- end of the issue 6 names ----
+
     Public Enum enCel
         Address = 0
         Zone

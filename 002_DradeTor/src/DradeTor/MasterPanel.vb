@@ -830,7 +830,7 @@ Public Class MasterPanel
         result_builder.AppendLine()
         result_builder.AppendLine(msgInformationTitleNormal)
         result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.gatewaysAll, Gateways.FindAll(Function(g As Gateway) g.Registered).Count))
-        result_builder.AppendLine(String.Format(msg1ParamNormal, msgGatewaysOfflineNormal, GatewaysOfflineCount))
+        result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.gatewaysOffline, GatewaysOfflineCount))
         result_builder.AppendLine()
         result_builder.AppendLine(msgLuminairesTitleNormal)
         result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.luminaires, LuminairesCount))

@@ -59,6 +59,7 @@ Namespace DradeTor
         Private _Selected_Function As GenDef.MF_Device_Function
         Private _Connected As Boolean
         Private _FTDI_conn_wrapper_used As FTDI
+        Private FT_Status As FTDI.FT_STATUS
         Private _FTDI_port_used As String
 
         Private _RX_comms_Worker As System.ComponentModel.BackgroundWorker '_RX_comms_Worker = RX comms worker 

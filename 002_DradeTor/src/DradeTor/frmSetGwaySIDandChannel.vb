@@ -119,7 +119,7 @@ Public Class frmSetGwaySIDandChannel
                                           If swTimeout.ElapsedMilliseconds >= 5000 Then ' in miliseconds
                                               tmr1.Stop()
                                               swTimeout.Stop()
-                                              MessageBox.Show(GV_Language_TimeoutRequestGatewayStatus, GV_Language_Title_ErrMsgbox, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                                              MessageBox.Show(msgCouldNotGetGatewayStatus_SetSIDAborted, titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)
                                               ' PerformClick goes through btnClose_Click, which
                                               ' sets closedByX, so the Closing handler lets this
                                               ' close go through.
@@ -207,7 +207,7 @@ Public Class frmSetGwaySIDandChannel
 
             ' Only an unchanged SID together with an unchanged channel is rejected. Changing just
             ' one of them goes ahead.
-            MessageBox.Show(GV_Language_ErrMsg_NewSIDequate2oldSIDandRFchannel,
+            MessageBox.Show(msgNewSettingsSameAsOld_SetSIDAborted,
                     EventTextMapper.titleError,
                     MessageBoxButtons.OK,
                     MessageBoxIcon.Error)

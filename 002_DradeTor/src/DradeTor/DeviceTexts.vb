@@ -161,7 +161,7 @@ Public NotInheritable Class DevBroadcast
         Public size As Integer
         Public deviceType As Integer
         Public reserved As Integer
-        <MarshalAs(UnmanagedType.ByValArray, SizeConst:=255)>
+        <MarshalAs(UnmanagedType.ByValArray, SizeConst:=64)>
         Public name As Char()
     End Structure
 End Class

@@ -22,8 +22,8 @@ Public Module FormTexts
     Public ReadOnly AllModules As String = Support.AppStrings.Jq()
     Public ReadOnly SetAllModulesAddress As String = AllModules
     Public ReadOnly CultureWithNumGroupSeparator As String = AllModules
-    ' The arguments of RC_GenTexts.__restart (the program that ends this one).
-    Public ReadOnly npLanguage As String = GenDef._TaskManArguments
+    ' The arguments of RC_GenTexts.__restart.
+    Public Const npLanguage As String = GenDef._TaskManArguments
     ' SendCommand2Gateway's default time-to-send.
     Public Const GV_Language_NA As String = "3030"
 

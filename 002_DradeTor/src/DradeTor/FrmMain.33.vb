@@ -100,11 +100,22 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
-    ''' Removes a gateway from the panel and its row from DGVgateways. The caller suspends the
-    ''' status manager around it.
+    ''' Removes a gateway with its devices from the panel (as MasterPanel.ClearGateways does for
+    ''' all of them), its row from DGVgateways and its fault rows. The caller suspends the status
+    ''' manager around it.
     ''' </summary>
     Private Sub Perform_remove_gateway(gw As Gateway)
         If gw Is Nothing Then Return
+        gw.tmrIncrementTimeoutCounter.Stop()
+        For i As Integer = gw.WLessLuminairies.Count - 1 To 0 Step -1
+            RemoveSelectedLuminaire(gw.WLessLuminairies(i))
+        Next
+        For Each ext As Extender In gw.Extenders
+            ext.tmrIncrementTimeoutCounter.Stop()
+        Next
+        For Each wio As WirelessIO In gw.WirelessIOs
+            wio.tmrIncrementTimeoutCounter.Stop()
+        Next
         MasterPanel1.Gateways.Remove(gw)
         For j As Integer = DGVgateways.Rows.Count - 1 To 0 Step -1
             If DGVgateways.Rows(j).Tag Is gw Then DGVgateways.Rows.RemoveAt(j)

@@ -371,13 +371,14 @@ Public Module GenDef
     Public Const ListOfWlessNodesThatHasToBeubscribed As String = "These wireless devices did not answer and must be updated again:"
     Public Const ListOfWlessNodesThatHasToBeubscribedNodeSuccess As String = "All wireless devices were updated."
 
-    ' Windows tools started from the settings tab, and the command that ends the program.
+    ' Windows tools started from the settings tab, and the task manager left to the user when
+    ' the program stops on the tablet.
     Public Const _WindowsDateTimePanel As String = "timedate.cpl"
     Public Const _WindowsControlPanel_megafinder As String = "ncpa.cpl"
     Public Const _WindowsLibraryRunDLL_LiteUI As String = "rundll32.exe"
     Public Const _WindowsLibraryRunDLL_Arguments As String = "shell32.dll,Control_RunDLL desk.cpl,,1"
-    Public Const _TaskManFileName As String = "taskkill"
-    Public ReadOnly _TaskManArguments As String = "/F /IM " & Process.GetCurrentProcess().ProcessName & ".exe"
+    Public Const _TaskManFileName As String = "taskmgr.exe"
+    Public Const _TaskManArguments As String = ""
 
     ' Names FrmMain.5 gives the tablet battery controls.
     Public Const _ControlName_MainForm_BatteryIndicatorsContainerFlowLayoutPanel As String = "pannTabletParams"

@@ -25,7 +25,7 @@ Public NotInheritable Class RC_GenTexts
     Public Const text_Extender_en As String = "Extender"
     ' The type text Main.Gateway.Modules writes in the same column.
     Public Const text_WirelessIO As String = "RC1181"
-    ' The unsaved-changes exit matches ConfirmAndExit: tell the loader, then end the program.
+    ' The unsaved-changes exit matches ConfirmAndExit: tell the loader, then start the task manager.
     Public Shared ReadOnly __cancel As String = Support.AppStrings.ExitMessage()
     Public Shared ReadOnly __restart As String = GenDef._TaskManFileName
 End Class

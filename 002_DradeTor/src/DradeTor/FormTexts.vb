@@ -148,14 +148,12 @@ Public Module FormTexts
     End Function
 
     ''' <summary>
-    ''' Texts numbered in the older code: 117 the communication timeout, 1105 no gateway.
+    ''' Texts numbered in the older code: 117, the value of a wireless IO's timeout event, and
+    ''' 1105, the gateway of a device no gateway lists. Both are the placeholder the extender
+    ''' code writes in the same places.
     ''' </summary>
     Public Function MovedToResString(id As Integer) As String
-        Select Case id
-            Case 117 : Return "Communication timeout"
-            Case 1105 : Return NA
-            Case Else : Return String.Empty
-        End Select
+        Return NoStringValue
     End Function
 
     Public Function Lecture(id As Integer) As String

@@ -828,11 +828,11 @@ Public Class MasterPanel
         result_builder.AppendLine()
         result_builder.AppendLine(msgDateHeader & DateTime.Now.ToLongDateString & msgTimeSeparator & DateTime.Now.ToLongTimeString)
         result_builder.AppendLine()
-        result_builder.AppendLine(msgInformationTitleNormal)
+        result_builder.AppendLine(LocalizedStrings.information)
         result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.gatewaysAll, Gateways.FindAll(Function(g As Gateway) g.Registered).Count))
         result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.gatewaysOffline, GatewaysOfflineCount))
         result_builder.AppendLine()
-        result_builder.AppendLine(msgLuminairesTitleNormal)
+        result_builder.AppendLine(LocalizedStrings.luminaires)
         result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.luminaires, LuminairesCount))
         result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.offline, OfflineLuminairesCount))
         result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.lumsInEmergency, InEmergencyLumsCount))
@@ -841,7 +841,7 @@ Public Class MasterPanel
         result_builder.AppendLine(String.Format(msg1ParamNormal, LocalizedStrings.lumsInTest, OnTestLuminairesCount))
         result_builder.AppendLine()
         Dim fault_list As List(Of Fault) = frmMain.Get_Latest_AnyDeviceWithFault_List()
-        result_builder.AppendLine(msgFailsFoundTitleNormal)
+        result_builder.AppendLine(LocalizedStrings.faultsTitle)
         For Each FaultCode In fault_list
             result_builder.AppendLine(CType(FaultCode, Fault).ToString)
         Next
@@ -930,25 +930,25 @@ Public Class MasterPanel
             Dim data_table As New DataTable
 
             Dim nameColumn As New DataColumn()
-            nameColumn.Caption = txtName
+            nameColumn.Caption = LocalizedStrings.name
             nameColumn.DataType = Type.GetType("System.String")
             nameColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(nameColumn)
 
             Dim Sid_Column As New DataColumn()
-            Sid_Column.Caption = System_ID
+            Sid_Column.Caption = LocalizedStrings.systemID
             Sid_Column.DataType = Type.GetType("System.String")
             Sid_Column.DefaultValue = msgNotAvailable
             data_table.Columns.Add(Sid_Column)
 
             Dim Rf_Ch_Column As New DataColumn()
-            Rf_Ch_Column.Caption = RF_ch
+            Rf_Ch_Column.Caption = LocalizedStrings.rfChannel
             Rf_Ch_Column.DataType = Type.GetType("System.UInt32")
             Rf_Ch_Column.DefaultValue = 0
             data_table.Columns.Add(Rf_Ch_Column)
 
             Dim Luminaires_Count_Column As New DataColumn()
-            Luminaires_Count_Column.Caption = lum_count
+            Luminaires_Count_Column.Caption = LocalizedStrings.luminaires
             Luminaires_Count_Column.DataType = Type.GetType("System.UInt32")
             Luminaires_Count_Column.DefaultValue = 0
             data_table.Columns.Add(Luminaires_Count_Column)
@@ -974,37 +974,37 @@ Public Class MasterPanel
             Dim data_table As New DataTable
 
             Dim nameColumn As New DataColumn()
-            nameColumn.Caption = txtName
+            nameColumn.Caption = LocalizedStrings.name
             nameColumn.DataType = Type.GetType("System.String")
             nameColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(nameColumn)
 
             Dim AddressColumn As New DataColumn()
-            AddressColumn.Caption = AddressColumnHeader
+            AddressColumn.Caption = LocalizedStrings.address
             AddressColumn.DataType = Type.GetType("System.String")
             AddressColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(AddressColumn)
 
             Dim IsMainFaultColumn As New DataColumn()
-            IsMainFaultColumn.Caption = boolIsMainsFaultHeader
+            IsMainFaultColumn.Caption = LocalizedStrings.mainsFault
             IsMainFaultColumn.DataType = Type.GetType("System.String")
             IsMainFaultColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(IsMainFaultColumn)
 
             Dim IsInTestColumn As New DataColumn()
-            IsInTestColumn.Caption = boolIsInTestHeader
+            IsInTestColumn.Caption = LocalizedStrings.inTest
             IsInTestColumn.DataType = Type.GetType("System.String")
             IsInTestColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(IsInTestColumn)
 
             Dim IsBatteryFaultColumn As New DataColumn()
-            IsBatteryFaultColumn.Caption = boolIsBatteryFaultHeader
+            IsBatteryFaultColumn.Caption = LocalizedStrings.batteryFault
             IsBatteryFaultColumn.DataType = Type.GetType("System.String")
             IsBatteryFaultColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(IsBatteryFaultColumn)
 
             Dim IsLampFaultColumn As New DataColumn()
-            IsLampFaultColumn.Caption = boolIsLampFaultHeader
+            IsLampFaultColumn.Caption = LocalizedStrings.lampFault
             IsLampFaultColumn.DataType = Type.GetType("System.String")
             IsLampFaultColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(IsLampFaultColumn)
@@ -1038,19 +1038,19 @@ Public Class MasterPanel
             Dim data_table As New DataTable
 
             Dim nameColumn As New DataColumn()
-            nameColumn.Caption = txtName
+            nameColumn.Caption = LocalizedStrings.name
             nameColumn.DataType = Type.GetType("System.String")
             nameColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(nameColumn)
 
             Dim AddressColumn As New DataColumn()
-            AddressColumn.Caption = AddressColumnHeader
+            AddressColumn.Caption = LocalizedStrings.address
             AddressColumn.DataType = Type.GetType("System.String")
             AddressColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(AddressColumn)
 
             Dim IsInEmergencyFaultColumn As New DataColumn()
-            IsInEmergencyFaultColumn.Caption = boolIsInInputEmergencyHeader
+            IsInEmergencyFaultColumn.Caption = LocalizedStrings.inEmergency
             IsInEmergencyFaultColumn.DataType = Type.GetType("System.String")
             IsInEmergencyFaultColumn.DefaultValue = msgNotAvailable
             data_table.Columns.Add(IsInEmergencyFaultColumn)

@@ -285,7 +285,7 @@ Partial Public Class FrmMain
                         If index > -1 Then
 
                             EventTextMapper.MasterPanel1.Gateways.Item(index).TimeoutCounter = 0
-                            ' The serial number is passed with the LOG_USB prefix, and bCntr, the
+                            ' The serial number is passed as it is (LOG_USB is empty), and bCntr, the
                             ' count of discarded remainders, is passed as the byte count.
                             ProcessPackets(Messages.LOG_USB & strSerial, GenDef.GatewayConnType.FTDI, bCntr, packlist, ToasterMessage)
 

@@ -8,7 +8,8 @@ Public NotInheritable Class Messages
     Public Const LOG_ERROR As String = "USB gateway"
     Public Const LOG_RECEIVED As String = "Received: "
     Public ReadOnly Shared LOG_SYSTEM As String = Support.AppStrings.SystemSourceName()
-    Public Const LOG_USB As String = "USB "
+    ' Nothing goes before the serial: ProcessPackets matches it with the gateway's FTDI_Serial.
+    Public Const LOG_USB As String = ""
     Public Const Space_String_Same_As_GatewayMessage As String = " "
 End Class
 

@@ -347,7 +347,7 @@ Namespace DradeTor
             ' DateDiff counts whole seconds: a broadcast at 10:00:00 is repeated at 10:00:20 or
             ' later.
             If DateDiff(DateInterval.Second, last_broadcast_datetime, Now) >= Delay_Between_Status_Req_broadcasts_sec Then
-                SendCommand2WlessNodeFromUSBGatewayModule(GenDef.Command._REQUEST_STATUS, FrmtProv, FrmtProv, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
+                SendCommand2WlessNodeFromUSBGatewayModule(GenDef.Command._REQUEST_STATUS, , , GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
                 last_broadcast_datetime = Now
                 LogWriter1.ManualNetConfigUpdate_Log("Â Network-node status request broadcast periodically issuing (first 4 already spent)")
             End If
@@ -388,7 +388,7 @@ Namespace DradeTor
                                 ' BackgroundWorker catches it in e.Error and the completion
                                 ' callback still runs, so the whole process ends, not just this
                                 ' node.
-                                SendCommand2WlessNodeFromUSBGatewayModule(GenDef.Command._UPDATE_NOW, node.UID.ToString(FrmtProv), FrmtProv, GenDef.ModuleCommand._UPDATE_NOW, 0, CByte(node_network_update_requests.Item(i).target_channel), node_network_update_requests.Item(i).target_sid, 0)
+                                SendCommand2WlessNodeFromUSBGatewayModule(GenDef.Command._UPDATE_NOW, node.UID.ToString(FrmtProv), , GenDef.ModuleCommand._UPDATE_NOW, 0, CByte(node_network_update_requests.Item(i).target_channel), node_network_update_requests.Item(i).target_sid, 0)
                                 node_network_update_requests.Item(i).update_now_requests_sent_counter += 1
                                 LogWriter1.ManualNetConfigUpdate_Log("Update_Now command was sent to node: " & node_network_update_requests.Item(i).update_now_requests_sent_counter.ToString & " time(s) out of twice (i.e. once, twice) to wireless node: " & node.UID.ToString(FrmtProv))
                                 ' With NumberOfUpdateRequests = 2 and the 4 s spacing, a node sent
@@ -403,7 +403,7 @@ Namespace DradeTor
                                 ' this is important to recognize - once we give id the node, the values are applied right ahead, thus, possibly we will that give the 
                                 ' node the update_now command this swawp every loop, but eventually all and unique nodes will get correctly configured; unless another individual node 
                                 ' acts in the network, e.g. an extender star triad is present in the network; then those won't probably get configured well (assuming they still have got identical uids)
-                                SendCommand2WlessNodeFromUSBGatewayModule(GenDef.Command._UPDATE_NOW, node.UID.ToString(FrmtProv), FrmtProv, GenDef.ModuleCommand._NEW_ID, 0, CByte(node_network_update_requests.Item(i).target_channel), node_network_update_requests.Item(i).target_sid, 0)
+                                SendCommand2WlessNodeFromUSBGatewayModule(GenDef.Command._UPDATE_NOW, node.UID.ToString(FrmtProv), , GenDef.ModuleCommand._NEW_ID, 0, CByte(node_network_update_requests.Item(i).target_channel), node_network_update_requests.Item(i).target_sid, 0)
                                 LogWriter1.ManualNetConfigUpdate_Log("New_ID command was sent to Wireless node to complete the network update requested: " & node.UID.ToString(FrmtProv))
                             End If
                             ' Spaces consecutive unicasts to different nodes within one pass.

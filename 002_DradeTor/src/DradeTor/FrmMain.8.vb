@@ -418,7 +418,7 @@ Namespace DradeTor
                 Exit Sub
             End If
             ' The warning says the gateway's devices go with it; only Yes deletes.
-            If MessageBox.Show(msgDeletingGatewayWarning, titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning) = DialogResult.Yes Then
+            If MessageBox.Show(msgDeletingGatewayWarning, EventTextMapper.titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Warning) = DialogResult.Yes Then
                 PersistentStatusManager1.Suspend()
                 Perform_remove_gateway(gw)
                 PersistentStatusManager1.Release()

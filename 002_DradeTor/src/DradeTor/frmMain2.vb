@@ -236,7 +236,7 @@ Partial Public Class FrmMain
             bArr1(i) = CByte(Asc(cArr(i)))
         Next
         Dim HashedSha512Key As Byte()
-        Dim hasher1 As New Security.Cryptography.SHA512Managed
+        Dim hasher1 As New System.Security.Cryptography.SHA512Managed
         HashedSha512Key = hasher1.ComputeHash(bArr1)
         ' The key is bytes 0..31 of the SHA-512 digest, which is the 32-byte length
         ' RijndaelManaged takes for a 256-bit key.
@@ -254,7 +254,7 @@ Partial Public Class FrmMain
             bArr1(i) = CByte(Asc(cArr(i)))
         Next
         Dim HashedSha512Key As Byte()
-        Dim hasher1 As New Security.Cryptography.SHA512Managed
+        Dim hasher1 As New System.Security.Cryptography.SHA512Managed
         HashedSha512Key = hasher1.ComputeHash(bArr1)
         Dim CleansedAes256Key(15) As Byte
         ' The IV is bytes 32..47 of the same digest, so key and IV come from one string but never

@@ -472,7 +472,7 @@ Partial Public Class frmInstallationWizard
             If NewConfigUpdateGW.ConnType = GenDef.GatewayConnType.IP Then  'Network connection-> GW extra register
                 Threading.Thread.Sleep(20000)
                 My.Forms.FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, NewConfigUpdateGW, CBool(False),
-                                       Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), CBool(True), CBool(False),
+                                        , CBool(True), CBool(False),
                                        GenDef.ModuleCommand._DO_NOTHING, CByte(False), CByte(False), &H0UI, &H0UI)
                 LogWriter1.NetConfigUpdate_Log("[CONFIG UPDATE]  Sendcommand2Gateway() execueted: register to GW, 2rd time")
 
@@ -516,7 +516,7 @@ Partial Public Class frmInstallationWizard
                 ElseIf sw_NetConfigUpdate.ElapsedMilliseconds > Maximum_allowed_time_NOWAIT Then
 
                     My.Forms.FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, NewConfigUpdateGW, CBool(False),
-                                           Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), CBool(False), CBool(True),
+                                            , CBool(False), CBool(True),
                                            GenDef.ModuleCommand._UPDATE_NOW, CByte(False), CByte(NewConfigUpdateChannel), NewConfigUpdateSID, &H0UI)
 
                     LogWriter1.NetConfigUpdate_Log("[CONFIG UPDATE]  Sendcommand2Gateway() executed, Update AP not Gateway")
@@ -526,7 +526,7 @@ Partial Public Class frmInstallationWizard
                     Threading.Thread.Sleep(20000)
 
                     My.Forms.FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, NewConfigUpdateGW, CBool(False),
-                                           Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), CBool(False), CBool(True),
+                                            , CBool(False), CBool(True),
                                            GenDef.ModuleCommand._DO_NOTHING, CByte(False), CByte(False), &H0UI, &H0UI)
                     Retry_for_Wless_node_update_now -= 1
                     If Retry_for_Wless_node_update_now = 0 Then
@@ -564,7 +564,7 @@ Partial Public Class frmInstallationWizard
             If NewConfigUpdateGW.ConnType = GenDef.GatewayConnType.IP Then  'Network connection-> GW extra register
                 Threading.Thread.Sleep(20000)
                 My.Forms.FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, NewConfigUpdateGW, CBool(False),
-                                       Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), CBool(True), CBool(True),
+                                        , CBool(True), CBool(True),
                                        GenDef.ModuleCommand._DO_NOTHING, CByte(False), CByte(False), &H0UI, &H0UI)
                 LogWriter1.NetConfigUpdate_Log("[CONFIG UPDATE]  Sendcommand2Gateway() executed, register to GW, end of transfer")
 

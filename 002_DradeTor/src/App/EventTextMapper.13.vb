@@ -13,7 +13,6 @@ Partial Module EventTextMapper
     Public ReadOnly appCfgFileExtAsSeen As Func(Of String, String) = AddressOf FORMAT_BACKUP_EXT
 
     ' Texts that no language resource holds.
-    Public msgSystemStopped As String = "System stopped"
     Public msgSystemWillShutdown As String = "The tablet battery is cut off: the system will shut down."
     Public msgSystemWillNoLongerShutdown As String = "The tablet power is back: the system will no longer shut down."
     Public msgIxneriaUpdatePerform As String = "A newer version was found on the USB drive. Update now?"

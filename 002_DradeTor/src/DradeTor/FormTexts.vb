@@ -85,13 +85,15 @@ Public Module FormTexts
     Public Const NonOnboardGPRSGatePseudoSerialNumber As String = "N/A"
     Public Const NONOBGWAY_IP_PSEUDONUM As String = "N/A"
 
-    ' ---- e-mail help and export dialogs ----
-    Public Const strConfigureGmail As String = "How to configure a Gmail account"
-    Public Const strConfigureYahoo As String = "How to configure a Yahoo account"
-    Public Const strHostPortConfig As String = "SMTP host and port: "
-    Public Const strGmail As String = "smtp.gmail.com : 587"
-    Public Const strYahoo As String = "smtp.mail.yahoo.com : 587"
-    Public Const strArticle1Part1 As String = "{0}" & vbCrLf & vbCrLf & "{1}"
+    ' ---- e-mail help pages (OpenInBrowser's address; the title shows heading: link text) ----
+    Public Const strConfigureGmail As String = "https://support.google.com/mail/answer/7126229"
+    Public Const strConfigureYahoo As String = "https://help.yahoo.com/kb/SLN4075.html"
+    ' A search for the SMTP host and port of the provider named after it.
+    Public Const strHostPortConfig As String = "https://duckduckgo.com/?q=smtp+server+host+port+"
+    Public Const strGmail As String = "gmail"
+    Public Const strYahoo As String = "yahoo"
+    Public Const strArticle1Part1 As String = "{0}: {1}"
+    ' The naming-file export dialog.
     Public Const strExportNameFileSuffix As String = "txt"
     Public Const strExportNameFileDefaultName As String = "Text files (*.txt)|*.txt"
     Public Const msgBackgroundImageFilter As String = "Image files|*.bmp;*.jpg;*.jpeg;*.png;*.gif"

@@ -473,7 +473,7 @@ Partial Public Class FrmMain
             MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
 
         If tresult = Windows.Forms.DialogResult.Yes Then
-            AddSystemEvent(GenDef.eventCategoryType.INFO, msgSystemStopped,
+            AddSystemEvent(GenDef.eventCategoryType.INFO, GenDef.defSystem,
                      GenDef.eventSource.SOURCE_SYSTEM, GenDef.eventDescription.SYSTEM_STOPPED)
             My.Application._server.PushMessage(GenDef.eventDescription.SYSTEM_STOPPED)
             System.Diagnostics.Process.Start(GenDef._TaskManFileName, GenDef._TaskManArguments)

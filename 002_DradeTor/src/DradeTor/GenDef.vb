@@ -368,8 +368,6 @@ Public Module GenDef
         _STEP_3_GATEWAY_UPDATE = NetconfigUpdateState._UPDATE_GATEWAY
         _STEP_4_NETCONFIG_CANCELATION = NetconfigUpdateState._NETCONFIG_CANCEL
     End Enum
-    Public Const ListOfWlessNodesThatHasToBeubscribed As String = "These wireless devices did not answer and must be updated again:"
-    Public Const ListOfWlessNodesThatHasToBeubscribedNodeSuccess As String = "All wireless devices were updated."
 
     ' Windows tools started from the settings tab, and the task manager left to the user when
     ' the program stops on the tablet.

@@ -573,9 +573,9 @@ Partial Public Class frmInstallationWizard
 
         ' Also reached after a cancel, with the list taken from the scheduling snapshot.
         If List_of_Notcomunicating_Wless_node_for_Reboot.Count > 0 Then
-            ShowInstallResult(GenDef.ListOfWlessNodesThatHasToBeubscribed, List_of_Notcomunicating_Wless_node_for_Reboot)
+            ShowInstallResult(step6TitleFailed, List_of_Notcomunicating_Wless_node_for_Reboot)
         Else
-            ShowInstallResult(GenDef.ListOfWlessNodesThatHasToBeubscribedNodeSuccess, Nothing)
+            ShowInstallResult(step6TitleSuccess, Nothing)
         End If
 
         LogWriter1.NetConfigUpdate_Log("[CONFIG UPDATE] All Node_Luminaires that are not registered to NC are: ")

@@ -70,10 +70,10 @@ Public Class WebServer
     Private Sub DoWork(sender As Object, e As DoWorkEventArgs)
 
         ' The wildcard prefix needs a URL reservation for this user or administrator rights,
-        ' otherwise Start fails.
-        Dim prefixes(1) As String
-        prefixes(0) = "http://localhost:8080/"
-        prefixes(1) = "http://*:8080/"
+        ' otherwise Start fails. It answers localhost too; a second localhost prefix on the same
+        ' port makes Start fail under Mono (the address is already bound).
+        Dim prefixes(0) As String
+        prefixes(0) = "http://*:8080/"
         StartListening(prefixes, sender)
 
     End Sub

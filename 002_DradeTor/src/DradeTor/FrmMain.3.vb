@@ -206,11 +206,7 @@ Partial Public Class FrmMain
 
             trigger_calling_start_timer = New System.Windows.Forms.Timer
             trigger_calling_start_timer.Interval = 500
-            ' Each tick runs one step of the test on the state gathered here (RunTestStep).
-            Dim testSteps As New LampTestTimerContext(Nothing) With {.ElapsedTimer = wk_sw, .TestDurationMs = saved_current_time, .StartTime = empty_date,
-                .PollTimer = trigger_calling_start_timer, .CountdownStart = saved_current_date, .NextCheckMs = timeout_check_after, .NextRequestMs = next_command_after,
-                .FaultDeadlineMs = test_timeout, .State = New ScheduledTestState(Nothing) With {.ActiveCommand = current_command, .Owner = Me}}
-            AddHandler trigger_calling_start_timer.Tick, AddressOf testSteps.HandleTick
+            AddHandler trigger_calling_start_timer.Tick, AddressOf HandleTick
 
             Dim system_lamp_test_ongoing As New PictureBox
             system_lamp_test_ongoing.Image = LocalizedImages.loading_green
@@ -263,7 +259,6 @@ Partial Public Class FrmMain
 
             ' The first start is counted right after it is sent, so the label shows 1.
             number_of_calls_to_start_command += 1
-            testSteps.LampTestStartCount = number_of_calls_to_start_command
 
             Me.lblLampTestTxStartLampTestCounterValue.Text = number_of_calls_to_start_command
 

@@ -7,15 +7,6 @@ Namespace DradeTor
     Partial Public Class FrmMain
         Inherits Form
 
-        ''' <summary>
-        ''' The body of the system lamp test task (StartLampTestTask): LampTestTask runs the test
-        ''' and checks the token between steps.
-        ''' </summary>
-        Private Sub RunSystemLampTest(token As CancellationToken)
-            Dim lampTest As New LampTestTask(Nothing) With {.StopToken = token, .Owner = Me}
-            lampTest.RunSystemLampTest()
-        End Sub
-
         Partial Friend NotInheritable Class LampTestTimerHolder
 
             Public StatusPollTimer As System.Windows.Forms.Timer

@@ -190,27 +190,6 @@ Partial Public Class FrmMain
     End Function
 
     ''' <summary>
-    ''' The body of the system battery test task (StartBatteryTestTask). RunBatteryTestLoop is
-    ''' written for a BackgroundWorker; a worker object here only carries the task's cancellation
-    ''' to it. Whatever the outcome, the idle state is restored as for the lamp test.
-    ''' </summary>
-    Private Sub RunSystemBatteryTest(token As CancellationToken)
-        Dim worker As New System.ComponentModel.BackgroundWorker With {.WorkerSupportsCancellation = True}
-        Try
-            SystemBatteryTestTaskRunning = True
-            Using token.Register(AddressOf worker.CancelAsync)
-                RunBatteryTestLoop(worker, New System.ComponentModel.DoWorkEventArgs(Nothing))
-            End Using
-        Catch ex As Exception
-            LogWriter1.WriteToErrorsLog(MultiLanguage.InterfaceText.GenericEmptyString, ex.Message & Environment.NewLine & ex.StackTrace)
-        Finally
-            worker.Dispose()
-            ResetBatteryTestState()
-            SystemBatteryTestTaskRunning = False
-        End Try
-    End Sub
-
-    ''' <summary>
     ''' This undoes the running-test state once the battery worker ends, whether it finished or was
     ''' cancelled. It clears the tab marker and status counters, re-enables the start control,
     ''' removes the loading picture by its name and restarts the scheduled-test timer.

@@ -125,15 +125,12 @@ Partial Public Class FrmMain
             EventTextMapper.Status_packets_received_on_systemLampTest = 0
             EventTextMapper.UIDs_that_sent_status_on_systemLampTest.Clear()
             EventTextMapper.UIDs_that_sent_status_on_systemLampTest.TrimExcess()
-            ' This is a one-shot 300 ms timer: on its first tick the handler stops it and drops
-            ' its reference.
+            ' While the task runs, each tick of this 300 ms timer shows its status counters; the
+            ' poll stops itself when the task ends (as the forced-emergency timer does).
             trigger_calling_start_timer = New System.Windows.Forms.Timer
             trigger_calling_start_timer.Interval = 300
-            AddHandler trigger_calling_start_timer.Tick, Sub()
-                                                             trigger_calling_start_timer.Stop()
-                                                             trigger_calling_start_timer = Nothing
-
-                                                         End Sub
+            Dim statusPoll As New LampTestTimerHolder With {.StatusPollTimer = trigger_calling_start_timer, .State = New LampTestTask(Nothing) With {.Owner = Me}}
+            AddHandler trigger_calling_start_timer.Tick, AddressOf statusPoll.UpdateSystemTestStatus
 
 
             ' RunSystemLampTest runs on a thread-pool thread and must reach controls only through
@@ -738,11 +735,8 @@ Partial Public Class FrmMain
             EventTextMapper.UIDs_that_sent_status_on_systemBatteryTest.TrimExcess()
             trigger_calling_start_timer = New System.Windows.Forms.Timer
             trigger_calling_start_timer.Interval = 300
-            AddHandler trigger_calling_start_timer.Tick, Sub()
-                                                             trigger_calling_start_timer.Stop()
-                                                             trigger_calling_start_timer = Nothing
-
-                                                         End Sub
+            Dim statusPoll As New BatteryTestTimerHolder(Nothing) With {.RefreshTimer = trigger_calling_start_timer, .State = New BatteryTestTaskState(Nothing) With {.Owner = Me}}
+            AddHandler trigger_calling_start_timer.Tick, AddressOf statusPoll.OnRefreshTick
 
 
             Me.SystemBatteryTestTask = System.Threading.Tasks.Task.Factory.StartNew(Sub() Me.RunSystemBatteryTest(token))

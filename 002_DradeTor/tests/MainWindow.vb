@@ -30,7 +30,8 @@ Public NotInheritable Class MainWindow
         Do While Date.Now < deadline
             Thread.Sleep(200)
             _form = Application.OpenForms.OfType(Of DradeTor.FrmMain)().FirstOrDefault()
-            If _form IsNot Nothing AndAlso _form.IsHandleCreated AndAlso CBool(_form.Invoke(Function() _form.Visible)) Then Exit Do
+            ' Until its handle belongs to the UI thread, Mono runs Invoke on the caller's thread.
+            If _form IsNot Nothing AndAlso _form.InvokeRequired AndAlso CBool(_form.Invoke(Function() _form.Visible)) Then Exit Do
         Loop
         If _form Is Nothing Then Throw New TimeoutException("the main window did not open")
     End Sub

@@ -20,8 +20,10 @@ Public Class ClassLibCTests
 
     <Fact>
     Public Sub KillMyProcessesByName_EndsTheNamedProcesses()
-        Dim sleeper = Process.Start(New ProcessStartInfo("sleep", "30") With {.UseShellExecute = False})
-        Assert.True(StaticFuncs.KillMyProcessesByName("sleep"))
+        Dim sleeperPath = IO.Path.Combine(IO.Path.GetTempPath(), "classlibc-sleeper")
+        IO.File.Copy("/bin/sleep", sleeperPath, True)
+        Dim sleeper = Process.Start(New ProcessStartInfo(sleeperPath, "30") With {.UseShellExecute = False})
+        Assert.True(StaticFuncs.KillMyProcessesByName("classlibc-sleeper"))
         Assert.True(sleeper.WaitForExit(5000))
         Assert.True(StaticFuncs.KillMyProcessesByName("no-such-process-name"))
     End Sub

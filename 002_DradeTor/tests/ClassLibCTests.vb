@@ -6,11 +6,23 @@ Public Class ClassLibCTests
 
     <Fact>
     Public Sub GetMyCurrentProcess_MatchesPartOfARunningProcessName()
-        Assert.True(StaticFuncs.GetMyCurrentProcess(ownName.Substring(0, ownName.Length - 1)))
-        Assert.False(StaticFuncs.GetMyCurrentProcess(ownName.ToUpperInvariant() & "-none"))
+        Assert.True(Scan(ownName.Substring(0, ownName.Length - 1)))
+        Assert.False(Scan(ownName.ToUpperInvariant() & "-none"))
         Assert.False(StaticFuncs.GetMyCurrentProcess(""))
         Assert.False(StaticFuncs.GetMyCurrentProcess(Nothing))
     End Sub
+
+    ' Under Mono, reading the name of a process that ended after the list was taken throws: the
+    ' scan is tried again when another process of the machine ended mid-scan.
+    Private Shared Function Scan(name As String) As Boolean
+        For attempt = 1 To 5
+            Try
+                Return StaticFuncs.GetMyCurrentProcess(name)
+            Catch ex As InvalidOperationException
+            End Try
+        Next
+        Return StaticFuncs.GetMyCurrentProcess(name)
+    End Function
 
     <Fact>
     Public Sub GetMyProcessesByName_NeedsTheExactName()

@@ -360,7 +360,7 @@ Partial Public Class FrmMain
         If InEmergencyOtherDevicesSum > 0 Then
             If lblTitleBarInForcedEmergencySign.Visible = False Then
                 lblTitleBarInForcedEmergencySign.Visible = True
-                RequestSystemTest(Command._STOP_TEST) 'send Stop Test to all Wireless IO
+                SendCommand(Nothing, Command._STOP_TEST, "00000000", 1, False, ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0) 'send Stop Test to all Wireless IO
                 AddSystemEvent(eventCategoryType.EMERGENCY_EVENT, _ModuleCodeGateway, eventSource.SOURCE_WIRELESS_IO, eventDescription.EMERGENCY) 'key value on dictionary !
             End If
         Else

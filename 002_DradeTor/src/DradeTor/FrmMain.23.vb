@@ -540,6 +540,7 @@ Partial Public Class FrmMain
                 ' These handlers are lambdas, so they stay attached for the life of the controls.
                 ' A click on an empty part of the plan clears the selection.
                 AddHandler scheme.Click, Sub(clickSender, clickArgs) scheme.SelectedLuminaireSign = Nothing
+                AddHandler scheme.MouseClick, AddressOf PlaceLuminaireSign
                 ' Only signs already on the scheme when the tab is added get click handlers here;
                 ' a sign placed later needs its own.
                 For Each sign As LuminaireSign In scheme.Controls.OfType(Of LuminaireSign)()
@@ -552,6 +553,26 @@ Partial Public Class FrmMain
                 Next
             End If
         End If
+    End Sub
+
+    ''' <summary>
+    ''' In draw mode a click on a plan places the sign of the luminaire row carried in the
+    ''' cursor's Tag (OnDrawLuminSignCheckedChanged) at the clicked point; the row leaves the
+    ''' available list and draw mode ends.
+    ''' </summary>
+    Private Sub PlaceLuminaireSign(ByVal sender As Object, ByVal e As MouseEventArgs)
+        Dim row As DataGridViewRow = TryCast(Cursor.Tag, DataGridViewRow)
+        If Not chkDrawLuminSign.Checked OrElse row Is Nothing Then Exit Sub
+        Dim lum As WLessLuminaire = TryCast(row.Tag, WLessLuminaire)
+        Dim scheme As SchemeScreen = DirectCast(sender, SchemeScreen)
+        If lum IsNot Nothing AndAlso Not HasLuminaireSign(lum.Address) Then
+            Dim sign As New LuminaireSign(lum) With {.Location = e.Location, .Name = lum.Address.ToString(AppStrings.AddressHexFormat())}
+            scheme.Controls.Add(sign)
+            AddHandler sign.Click, Sub(clickSender, clickArgs) scheme.SelectedLuminaireSign = sign
+            AddHandler sign.DoubleClick, Sub(clickSender, clickArgs) ShowLumDetailsTab(sign.Luminaire)
+            If row.DataGridView Is DGVavailableLuminaires Then DGVavailableLuminaires.Rows.Remove(row)
+        End If
+        chkDrawLuminSign.Checked = False
     End Sub
 
     Private Sub PrintFloorPlan(ByVal sender As Object, ByVal e As EventArgs) Handles btnFloorPlansPrint.Click

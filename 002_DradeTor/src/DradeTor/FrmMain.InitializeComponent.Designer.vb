@@ -977,6 +977,7 @@ Partial Class FrmMain
         Me.lblTitleBarFaultSign.Size = New System.Drawing.Size(64, 33)
         Me.lblTitleBarFaultSign.TabIndex = 4
         Me.lblTitleBarFaultSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblTitleBarFaultSign.Visible = False
         '
         'lblTitleBarInEmergencySign
         '
@@ -985,6 +986,7 @@ Partial Class FrmMain
         Me.lblTitleBarInEmergencySign.Size = New System.Drawing.Size(64, 33)
         Me.lblTitleBarInEmergencySign.TabIndex = 5
         Me.lblTitleBarInEmergencySign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblTitleBarInEmergencySign.Visible = False
         '
         'lblTitleBarInTestSign
         '
@@ -993,6 +995,7 @@ Partial Class FrmMain
         Me.lblTitleBarInTestSign.Size = New System.Drawing.Size(64, 33)
         Me.lblTitleBarInTestSign.TabIndex = 6
         Me.lblTitleBarInTestSign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblTitleBarInTestSign.Visible = False
         '
         'lblTitleBarInForcedEmergencySign
         '
@@ -1002,6 +1005,7 @@ Partial Class FrmMain
         Me.lblTitleBarInForcedEmergencySign.TabIndex = 7
         Me.lblTitleBarInForcedEmergencySign.Text = "Forced emergency"
         Me.lblTitleBarInForcedEmergencySign.TextAlign = System.Drawing.ContentAlignment.MiddleLeft
+        Me.lblTitleBarInForcedEmergencySign.Visible = False
         '
         'picBoxUSB
         '
@@ -1306,36 +1310,43 @@ Partial Class FrmMain
         Me.ovlHomeSwitchUserLevel.Name = "ovlHomeSwitchUserLevel"
         Me.ovlHomeSwitchUserLevel.Size = New System.Drawing.Size(115, 90)
         Me.ovlHomeSwitchUserLevel.TabIndex = 0
+        Me.ovlHomeSwitchUserLevel.Value = ""
+        Me.ovlHomeSwitchUserLevel.ValueName = "Administrator login"
         '
         'ovlHomeShowFileActionsTab
         '
         Me.ovlHomeShowFileActionsTab.Name = "ovlHomeShowFileActionsTab"
         Me.ovlHomeShowFileActionsTab.Size = New System.Drawing.Size(115, 90)
         Me.ovlHomeShowFileActionsTab.TabIndex = 1
+        Me.ovlHomeShowFileActionsTab.Value = ""
         '
         'ovlHomeBroadcastCommands
         '
         Me.ovlHomeBroadcastCommands.Name = "ovlHomeBroadcastCommands"
         Me.ovlHomeBroadcastCommands.Size = New System.Drawing.Size(115, 90)
         Me.ovlHomeBroadcastCommands.TabIndex = 2
+        Me.ovlHomeBroadcastCommands.Value = ""
         '
         'ovlHomeInfo
         '
         Me.ovlHomeInfo.Name = "ovlHomeInfo"
         Me.ovlHomeInfo.Size = New System.Drawing.Size(115, 90)
         Me.ovlHomeInfo.TabIndex = 3
+        Me.ovlHomeInfo.Value = ""
         '
         'ovlHomeOtherOptions
         '
         Me.ovlHomeOtherOptions.Name = "ovlHomeOtherOptions"
         Me.ovlHomeOtherOptions.Size = New System.Drawing.Size(115, 90)
         Me.ovlHomeOtherOptions.TabIndex = 4
+        Me.ovlHomeOtherOptions.Value = ""
         '
         'ovlHomeTabletInfo
         '
         Me.ovlHomeTabletInfo.Name = "ovlHomeTabletInfo"
         Me.ovlHomeTabletInfo.Size = New System.Drawing.Size(115, 90)
         Me.ovlHomeTabletInfo.TabIndex = 5
+        Me.ovlHomeTabletInfo.Value = ""
         '
         'tabLuminairesList
         '
@@ -1968,6 +1979,7 @@ Partial Class FrmMain
         Me.ovlFloorPlansAddNewFloor.Name = "ovlFloorPlansAddNewFloor"
         Me.ovlFloorPlansAddNewFloor.Size = New System.Drawing.Size(80, 70)
         Me.ovlFloorPlansAddNewFloor.TabIndex = 0
+        Me.ovlFloorPlansAddNewFloor.Value = ""
         '
         'ovlFloorPlansEditFloor
         '
@@ -1975,6 +1987,7 @@ Partial Class FrmMain
         Me.ovlFloorPlansEditFloor.Name = "ovlFloorPlansEditFloor"
         Me.ovlFloorPlansEditFloor.Size = New System.Drawing.Size(80, 70)
         Me.ovlFloorPlansEditFloor.TabIndex = 1
+        Me.ovlFloorPlansEditFloor.Value = ""
         '
         'ovlFloorPlansDeleteFloor
         '
@@ -1982,6 +1995,7 @@ Partial Class FrmMain
         Me.ovlFloorPlansDeleteFloor.Name = "ovlFloorPlansDeleteFloor"
         Me.ovlFloorPlansDeleteFloor.Size = New System.Drawing.Size(80, 70)
         Me.ovlFloorPlansDeleteFloor.TabIndex = 2
+        Me.ovlFloorPlansDeleteFloor.Value = ""
         '
         'ovlFloorPlansReorderPlans
         '
@@ -1989,6 +2003,7 @@ Partial Class FrmMain
         Me.ovlFloorPlansReorderPlans.Name = "ovlFloorPlansReorderPlans"
         Me.ovlFloorPlansReorderPlans.Size = New System.Drawing.Size(80, 70)
         Me.ovlFloorPlansReorderPlans.TabIndex = 3
+        Me.ovlFloorPlansReorderPlans.Value = ""
         '
         'lblNewBGFilename
         '

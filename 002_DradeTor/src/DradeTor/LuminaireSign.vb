@@ -540,6 +540,8 @@ Partial Public Class LuminaireSign
 	Private Sub DeleteToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem.Click
 		' The sign is selected first, then the floor plans' remove command asks and deletes it.
 		IsSelected = True
+		Dim scheme As SchemeScreen = TryCast(Parent, SchemeScreen)
+		If scheme IsNot Nothing Then scheme.SelectedLuminaireSign = Me
 		TryCast(FindForm(), FrmMain)?.DeleteSelectedLuminaireSign(Me, e)
 	End Sub
 

@@ -599,7 +599,7 @@ Public Class FloorPlansTests
                             Dim row = form.DGVavailableLuminaires.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Tag Is lum)
                             form.DGVavailableLuminaires.ClearSelection()
                             row.Selected = True
-                            form.chkDrawLuminSign.Checked = True
+                            ClickOn(form.chkDrawLuminSign)
                             Dim plan = Scheme(form.tbcFloorPlans.TabPages(0))
                             GetType(Control).GetMethod("OnMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(plan, {New MouseEventArgs(MouseButtons.Left, 1, x, y, 0)})
                         End Sub

@@ -213,14 +213,15 @@ Partial Public Class FrmMain
 
     ''' <summary>
     ''' Hooks Click on the controls collected from tabFloorPlans, except the two background-filename
-    ''' labels, so a click there ends draw mode. Running this twice adds each handler twice.
+    ''' labels and the draw check box (whose own click starts draw mode), so a click there ends
+    ''' draw mode. Running this twice adds each handler twice.
     ''' </summary>
     Private Sub RegisterLuminaireSignClicks()
 
         Dim LabelsList As New List(Of Control)
         GetControlsCollection(Me.tabFloorPlans, LabelsList, Function(x As Control) x)
         For Each C As Control In LabelsList
-            If C.Name <> lblNewBGFilename.Name And C.Name <> lblNewBGFilename2.Name Then
+            If C.Name <> lblNewBGFilename.Name And C.Name <> lblNewBGFilename2.Name And C IsNot chkDrawLuminSign Then
                 AddHandler C.Click, AddressOf OnFloorPlanControlClick
             End If
         Next

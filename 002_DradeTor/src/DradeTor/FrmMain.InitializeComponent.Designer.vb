@@ -1382,6 +1382,7 @@ Partial Class FrmMain
         Me.ovlLuminairesAddNew.Name = "ovlLuminairesAddNew"
         Me.ovlLuminairesAddNew.Size = New System.Drawing.Size(80, 70)
         Me.ovlLuminairesAddNew.TabIndex = 0
+        Me.ovlLuminairesAddNew.Value = ""
         '
         'dbpLuminairesFilters
         '
@@ -2197,6 +2198,7 @@ Partial Class FrmMain
         Me.ovlEnglishLang.Name = "ovlEnglishLang"
         Me.ovlEnglishLang.Size = New System.Drawing.Size(130, 110)
         Me.ovlEnglishLang.TabIndex = 1
+        Me.ovlEnglishLang.Value = ""
         Me.ovlEnglishLang.ValueName = "English"
         '
         'ovlGreekLang
@@ -2205,6 +2207,7 @@ Partial Class FrmMain
         Me.ovlGreekLang.Name = "ovlGreekLang"
         Me.ovlGreekLang.Size = New System.Drawing.Size(130, 110)
         Me.ovlGreekLang.TabIndex = 2
+        Me.ovlGreekLang.Value = ""
         Me.ovlGreekLang.ValueName = "Greek"
         '
         'ovlNorwegianLang
@@ -2213,6 +2216,7 @@ Partial Class FrmMain
         Me.ovlNorwegianLang.Name = "ovlNorwegianLang"
         Me.ovlNorwegianLang.Size = New System.Drawing.Size(130, 110)
         Me.ovlNorwegianLang.TabIndex = 3
+        Me.ovlNorwegianLang.Value = ""
         Me.ovlNorwegianLang.ValueName = "Norwegian"
         '
         'ovlSwedishLang
@@ -2221,6 +2225,7 @@ Partial Class FrmMain
         Me.ovlSwedishLang.Name = "ovlSwedishLang"
         Me.ovlSwedishLang.Size = New System.Drawing.Size(130, 110)
         Me.ovlSwedishLang.TabIndex = 4
+        Me.ovlSwedishLang.Value = ""
         Me.ovlSwedishLang.ValueName = "Swedish"
         '
         'tabInsertPoint
@@ -3812,6 +3817,7 @@ Partial Class FrmMain
         Me.ovlGatewaysAddNew.Name = "ovlGatewaysAddNew"
         Me.ovlGatewaysAddNew.Size = New System.Drawing.Size(100, 86)
         Me.ovlGatewaysAddNew.TabIndex = 1
+        Me.ovlGatewaysAddNew.Value = ""
         '
         'ovlGatewaysEditSelected
         '
@@ -3819,6 +3825,7 @@ Partial Class FrmMain
         Me.ovlGatewaysEditSelected.Name = "ovlGatewaysEditSelected"
         Me.ovlGatewaysEditSelected.Size = New System.Drawing.Size(100, 86)
         Me.ovlGatewaysEditSelected.TabIndex = 2
+        Me.ovlGatewaysEditSelected.Value = ""
         '
         'ovlGatewaysDeleteSelected
         '
@@ -3826,6 +3833,7 @@ Partial Class FrmMain
         Me.ovlGatewaysDeleteSelected.Name = "ovlGatewaysDeleteSelected"
         Me.ovlGatewaysDeleteSelected.Size = New System.Drawing.Size(100, 86)
         Me.ovlGatewaysDeleteSelected.TabIndex = 3
+        Me.ovlGatewaysDeleteSelected.Value = ""
         '
         'dbpGatewaysList
         '
@@ -4355,6 +4363,7 @@ Partial Class FrmMain
         Me.ovlPointTypeLuminaire.Name = "ovlPointTypeLuminaire"
         Me.ovlPointTypeLuminaire.Size = New System.Drawing.Size(150, 130)
         Me.ovlPointTypeLuminaire.TabIndex = 2
+        Me.ovlPointTypeLuminaire.Value = ""
         '
         'ovlPointTypeExtender
         '
@@ -4362,6 +4371,7 @@ Partial Class FrmMain
         Me.ovlPointTypeExtender.Name = "ovlPointTypeExtender"
         Me.ovlPointTypeExtender.Size = New System.Drawing.Size(150, 130)
         Me.ovlPointTypeExtender.TabIndex = 3
+        Me.ovlPointTypeExtender.Value = ""
         '
         'ovlPointTypeWirelessIO
         '
@@ -4369,6 +4379,7 @@ Partial Class FrmMain
         Me.ovlPointTypeWirelessIO.Name = "ovlPointTypeWirelessIO"
         Me.ovlPointTypeWirelessIO.Size = New System.Drawing.Size(150, 130)
         Me.ovlPointTypeWirelessIO.TabIndex = 4
+        Me.ovlPointTypeWirelessIO.Value = ""
         '
         'tabEvents
         '
@@ -4651,6 +4662,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsStartLampTest.Name = "ovlAllCommandsStartLampTest"
         Me.ovlAllCommandsStartLampTest.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsStartLampTest.TabIndex = 2
+        Me.ovlAllCommandsStartLampTest.Value = ""
         '
         'ovlAllCommandsStartBatTest
         '
@@ -4658,6 +4670,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsStartBatTest.Name = "ovlAllCommandsStartBatTest"
         Me.ovlAllCommandsStartBatTest.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsStartBatTest.TabIndex = 3
+        Me.ovlAllCommandsStartBatTest.Value = ""
         '
         'ovlAllCommandsStopTest
         '
@@ -4665,6 +4678,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsStopTest.Name = "ovlAllCommandsStopTest"
         Me.ovlAllCommandsStopTest.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsStopTest.TabIndex = 4
+        Me.ovlAllCommandsStopTest.Value = ""
         '
         'ovlAllCommandsRequestStatus
         '
@@ -4672,6 +4686,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsRequestStatus.Name = "ovlAllCommandsRequestStatus"
         Me.ovlAllCommandsRequestStatus.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsRequestStatus.TabIndex = 5
+        Me.ovlAllCommandsRequestStatus.Value = ""
         '
         'ovlAllCommandsForcedEmergency
         '
@@ -4679,6 +4694,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsForcedEmergency.Name = "ovlAllCommandsForcedEmergency"
         Me.ovlAllCommandsForcedEmergency.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsForcedEmergency.TabIndex = 6
+        Me.ovlAllCommandsForcedEmergency.Value = ""
         Me.ovlAllCommandsForcedEmergency.ValueName = "Forced emergency"
         '
         'ovlAllCommandsResetFaults
@@ -4687,6 +4703,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsResetFaults.Name = "ovlAllCommandsResetFaults"
         Me.ovlAllCommandsResetFaults.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsResetFaults.TabIndex = 7
+        Me.ovlAllCommandsResetFaults.Value = ""
         '
         'ovlAllCommandsInihibitLuminairy
         '
@@ -4694,6 +4711,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsInihibitLuminairy.Name = "ovlAllCommandsInihibitLuminairy"
         Me.ovlAllCommandsInihibitLuminairy.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsInihibitLuminairy.TabIndex = 8
+        Me.ovlAllCommandsInihibitLuminairy.Value = ""
         '
         'ovlAllCommandsCloseLamp
         '
@@ -4701,6 +4719,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsCloseLamp.Name = "ovlAllCommandsCloseLamp"
         Me.ovlAllCommandsCloseLamp.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsCloseLamp.TabIndex = 9
+        Me.ovlAllCommandsCloseLamp.Value = ""
         '
         'ovlAllCommandsResetSoftware
         '
@@ -4708,6 +4727,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsResetSoftware.Name = "ovlAllCommandsResetSoftware"
         Me.ovlAllCommandsResetSoftware.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsResetSoftware.TabIndex = 10
+        Me.ovlAllCommandsResetSoftware.Value = ""
         '
         'ovlAllCommandsDaliStartIdentification
         '
@@ -4715,6 +4735,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsDaliStartIdentification.Name = "ovlAllCommandsDaliStartIdentification"
         Me.ovlAllCommandsDaliStartIdentification.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsDaliStartIdentification.TabIndex = 11
+        Me.ovlAllCommandsDaliStartIdentification.Value = ""
         '
         'ovlAllCommandsSetTimeToSend
         '
@@ -4722,6 +4743,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsSetTimeToSend.Name = "ovlAllCommandsSetTimeToSend"
         Me.ovlAllCommandsSetTimeToSend.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsSetTimeToSend.TabIndex = 12
+        Me.ovlAllCommandsSetTimeToSend.Value = ""
         '
         'ovlAllCommandsCustom
         '
@@ -4729,6 +4751,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsCustom.Name = "ovlAllCommandsCustom"
         Me.ovlAllCommandsCustom.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsCustom.TabIndex = 13
+        Me.ovlAllCommandsCustom.Value = ""
         Me.ovlAllCommandsCustom.ValueName = "Custom"
         '
         'ovlAllCommandsDimmingLevel0
@@ -4737,6 +4760,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsDimmingLevel0.Name = "ovlAllCommandsDimmingLevel0"
         Me.ovlAllCommandsDimmingLevel0.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsDimmingLevel0.TabIndex = 14
+        Me.ovlAllCommandsDimmingLevel0.Value = ""
         '
         'ovlAllCommandsDimmingLevel20
         '
@@ -4744,6 +4768,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsDimmingLevel20.Name = "ovlAllCommandsDimmingLevel20"
         Me.ovlAllCommandsDimmingLevel20.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsDimmingLevel20.TabIndex = 15
+        Me.ovlAllCommandsDimmingLevel20.Value = ""
         '
         'ovlAllCommandsDimmingLevel40
         '
@@ -4751,6 +4776,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsDimmingLevel40.Name = "ovlAllCommandsDimmingLevel40"
         Me.ovlAllCommandsDimmingLevel40.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsDimmingLevel40.TabIndex = 16
+        Me.ovlAllCommandsDimmingLevel40.Value = ""
         '
         'ovlAllCommandsDimmingLevel60
         '
@@ -4758,6 +4784,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsDimmingLevel60.Name = "ovlAllCommandsDimmingLevel60"
         Me.ovlAllCommandsDimmingLevel60.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsDimmingLevel60.TabIndex = 17
+        Me.ovlAllCommandsDimmingLevel60.Value = ""
         '
         'ovlAllCommandsDimmingLevel80
         '
@@ -4765,6 +4792,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsDimmingLevel80.Name = "ovlAllCommandsDimmingLevel80"
         Me.ovlAllCommandsDimmingLevel80.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsDimmingLevel80.TabIndex = 18
+        Me.ovlAllCommandsDimmingLevel80.Value = ""
         '
         'ovlAllCommandsDimmingLevel100
         '
@@ -4772,6 +4800,7 @@ Partial Class FrmMain
         Me.ovlAllCommandsDimmingLevel100.Name = "ovlAllCommandsDimmingLevel100"
         Me.ovlAllCommandsDimmingLevel100.Size = New System.Drawing.Size(100, 90)
         Me.ovlAllCommandsDimmingLevel100.TabIndex = 19
+        Me.ovlAllCommandsDimmingLevel100.Value = ""
         '
         'tabInfo
         '
@@ -5287,6 +5316,7 @@ Partial Class FrmMain
         Me.ovlSystemTestAllPoints.Name = "ovlSystemTestAllPoints"
         Me.ovlSystemTestAllPoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestAllPoints.TabIndex = 0
+        Me.ovlSystemTestAllPoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestOnlinePoints
         '
@@ -5294,6 +5324,7 @@ Partial Class FrmMain
         Me.ovlSystemTestOnlinePoints.Name = "ovlSystemTestOnlinePoints"
         Me.ovlSystemTestOnlinePoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestOnlinePoints.TabIndex = 1
+        Me.ovlSystemTestOnlinePoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestOfflinePoints
         '
@@ -5301,6 +5332,7 @@ Partial Class FrmMain
         Me.ovlSystemTestOfflinePoints.Name = "ovlSystemTestOfflinePoints"
         Me.ovlSystemTestOfflinePoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestOfflinePoints.TabIndex = 2
+        Me.ovlSystemTestOfflinePoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestInTestPoints
         '
@@ -5308,6 +5340,7 @@ Partial Class FrmMain
         Me.ovlSystemTestInTestPoints.Name = "ovlSystemTestInTestPoints"
         Me.ovlSystemTestInTestPoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestInTestPoints.TabIndex = 3
+        Me.ovlSystemTestInTestPoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestInEmergencyPoints
         '
@@ -5315,6 +5348,7 @@ Partial Class FrmMain
         Me.ovlSystemTestInEmergencyPoints.Name = "ovlSystemTestInEmergencyPoints"
         Me.ovlSystemTestInEmergencyPoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestInEmergencyPoints.TabIndex = 4
+        Me.ovlSystemTestInEmergencyPoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestInForcedEmergencyPoints
         '
@@ -5322,6 +5356,8 @@ Partial Class FrmMain
         Me.ovlSystemTestInForcedEmergencyPoints.Name = "ovlSystemTestInForcedEmergencyPoints"
         Me.ovlSystemTestInForcedEmergencyPoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestInForcedEmergencyPoints.TabIndex = 5
+        Me.ovlSystemTestInForcedEmergencyPoints.Value = ""
+        Me.ovlSystemTestInForcedEmergencyPoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         Me.ovlSystemTestInForcedEmergencyPoints.ValueName = "In forced emergency"
         '
         'ovlSystemTestAnyFaultPoints
@@ -5330,6 +5366,7 @@ Partial Class FrmMain
         Me.ovlSystemTestAnyFaultPoints.Name = "ovlSystemTestAnyFaultPoints"
         Me.ovlSystemTestAnyFaultPoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestAnyFaultPoints.TabIndex = 6
+        Me.ovlSystemTestAnyFaultPoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestLampFaultPoints
         '
@@ -5337,6 +5374,7 @@ Partial Class FrmMain
         Me.ovlSystemTestLampFaultPoints.Name = "ovlSystemTestLampFaultPoints"
         Me.ovlSystemTestLampFaultPoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestLampFaultPoints.TabIndex = 7
+        Me.ovlSystemTestLampFaultPoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestBatteryFaultPoints
         '
@@ -5344,6 +5382,7 @@ Partial Class FrmMain
         Me.ovlSystemTestBatteryFaultPoints.Name = "ovlSystemTestBatteryFaultPoints"
         Me.ovlSystemTestBatteryFaultPoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestBatteryFaultPoints.TabIndex = 8
+        Me.ovlSystemTestBatteryFaultPoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestNotFullyChargedPoints
         '
@@ -5351,6 +5390,7 @@ Partial Class FrmMain
         Me.ovlSystemTestNotFullyChargedPoints.Name = "ovlSystemTestNotFullyChargedPoints"
         Me.ovlSystemTestNotFullyChargedPoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestNotFullyChargedPoints.TabIndex = 9
+        Me.ovlSystemTestNotFullyChargedPoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestLampTestMadePoints
         '
@@ -5358,6 +5398,8 @@ Partial Class FrmMain
         Me.ovlSystemTestLampTestMadePoints.Name = "ovlSystemTestLampTestMadePoints"
         Me.ovlSystemTestLampTestMadePoints.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestLampTestMadePoints.TabIndex = 10
+        Me.ovlSystemTestLampTestMadePoints.Value = ""
+        Me.ovlSystemTestLampTestMadePoints.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         '
         'ovlSystemTestUIDsSentStatusCount
         '
@@ -5365,6 +5407,7 @@ Partial Class FrmMain
         Me.ovlSystemTestUIDsSentStatusCount.Name = "ovlSystemTestUIDsSentStatusCount"
         Me.ovlSystemTestUIDsSentStatusCount.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestUIDsSentStatusCount.TabIndex = 11
+        Me.ovlSystemTestUIDsSentStatusCount.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         Me.ovlSystemTestUIDsSentStatusCount.ValueName = "UIDs sent status"
         '
         'ovlSystemTestAllStatusRXcount
@@ -5373,6 +5416,7 @@ Partial Class FrmMain
         Me.ovlSystemTestAllStatusRXcount.Name = "ovlSystemTestAllStatusRXcount"
         Me.ovlSystemTestAllStatusRXcount.Size = New System.Drawing.Size(96, 80)
         Me.ovlSystemTestAllStatusRXcount.TabIndex = 12
+        Me.ovlSystemTestAllStatusRXcount.ValueFont = New System.Drawing.Font("Tahoma", 20.25!)
         Me.ovlSystemTestAllStatusRXcount.ValueName = "Status received"
         '
         'dbpLampTestViewContainer
@@ -5638,6 +5682,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsAddPoint.Name = "ovlOtherOptsAddPoint"
         Me.ovlOtherOptsAddPoint.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsAddPoint.TabIndex = 2
+        Me.ovlOtherOptsAddPoint.Value = ""
         '
         'ovlOtherOptsAutoDetection
         '
@@ -5645,6 +5690,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsAutoDetection.Name = "ovlOtherOptsAutoDetection"
         Me.ovlOtherOptsAutoDetection.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsAutoDetection.TabIndex = 3
+        Me.ovlOtherOptsAutoDetection.Value = ""
         '
         'ovlOtherOptsInstallWizard
         '
@@ -5652,6 +5698,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsInstallWizard.Name = "ovlOtherOptsInstallWizard"
         Me.ovlOtherOptsInstallWizard.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsInstallWizard.TabIndex = 4
+        Me.ovlOtherOptsInstallWizard.Value = ""
         '
         'ovlOtherOptsImportNamingFile
         '
@@ -5659,6 +5706,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsImportNamingFile.Name = "ovlOtherOptsImportNamingFile"
         Me.ovlOtherOptsImportNamingFile.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsImportNamingFile.TabIndex = 5
+        Me.ovlOtherOptsImportNamingFile.Value = ""
         '
         'ovlOtherOptsExportNamingFile
         '
@@ -5666,6 +5714,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsExportNamingFile.Name = "ovlOtherOptsExportNamingFile"
         Me.ovlOtherOptsExportNamingFile.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsExportNamingFile.TabIndex = 6
+        Me.ovlOtherOptsExportNamingFile.Value = ""
         '
         'ovlOtherOptsResetEntitiesStatus
         '
@@ -5673,6 +5722,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsResetEntitiesStatus.Name = "ovlOtherOptsResetEntitiesStatus"
         Me.ovlOtherOptsResetEntitiesStatus.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsResetEntitiesStatus.TabIndex = 7
+        Me.ovlOtherOptsResetEntitiesStatus.Value = ""
         '
         'ovlOtherOptsPrintReport
         '
@@ -5680,6 +5730,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsPrintReport.Name = "ovlOtherOptsPrintReport"
         Me.ovlOtherOptsPrintReport.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsPrintReport.TabIndex = 8
+        Me.ovlOtherOptsPrintReport.Value = ""
         '
         'ovlOtherOptsExportLogfilesToUSB
         '
@@ -5687,6 +5738,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsExportLogfilesToUSB.Name = "ovlOtherOptsExportLogfilesToUSB"
         Me.ovlOtherOptsExportLogfilesToUSB.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsExportLogfilesToUSB.TabIndex = 9
+        Me.ovlOtherOptsExportLogfilesToUSB.Value = ""
         '
         'ovlOtherOptsCheck4Update
         '
@@ -5694,6 +5746,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsCheck4Update.Name = "ovlOtherOptsCheck4Update"
         Me.ovlOtherOptsCheck4Update.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsCheck4Update.TabIndex = 10
+        Me.ovlOtherOptsCheck4Update.Value = ""
         '
         'ovlOtherOptsConfigureIpGateway
         '
@@ -5701,6 +5754,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsConfigureIpGateway.Name = "ovlOtherOptsConfigureIpGateway"
         Me.ovlOtherOptsConfigureIpGateway.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsConfigureIpGateway.TabIndex = 11
+        Me.ovlOtherOptsConfigureIpGateway.Value = ""
         '
         'ovlOtherOptsMultifuncDevices
         '
@@ -5708,6 +5762,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsMultifuncDevices.Name = "ovlOtherOptsMultifuncDevices"
         Me.ovlOtherOptsMultifuncDevices.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsMultifuncDevices.TabIndex = 12
+        Me.ovlOtherOptsMultifuncDevices.Value = ""
         '
         'ovlOtherOptsManualInstallTool
         '
@@ -5715,6 +5770,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsManualInstallTool.Name = "ovlOtherOptsManualInstallTool"
         Me.ovlOtherOptsManualInstallTool.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsManualInstallTool.TabIndex = 13
+        Me.ovlOtherOptsManualInstallTool.Value = ""
         '
         'ovlOtherOptsRssiTest
         '
@@ -5722,6 +5778,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsRssiTest.Name = "ovlOtherOptsRssiTest"
         Me.ovlOtherOptsRssiTest.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsRssiTest.TabIndex = 14
+        Me.ovlOtherOptsRssiTest.Value = ""
         '
         'ovlOtherOptsSpectrumAnalysis
         '
@@ -5729,6 +5786,7 @@ Partial Class FrmMain
         Me.ovlOtherOptsSpectrumAnalysis.Name = "ovlOtherOptsSpectrumAnalysis"
         Me.ovlOtherOptsSpectrumAnalysis.Size = New System.Drawing.Size(110, 100)
         Me.ovlOtherOptsSpectrumAnalysis.TabIndex = 15
+        Me.ovlOtherOptsSpectrumAnalysis.Value = ""
         '
         'tabOtherDevices
         '
@@ -5774,6 +5832,7 @@ Partial Class FrmMain
         Me.ovlOtherDevsAddExtender.Name = "ovlOtherDevsAddExtender"
         Me.ovlOtherDevsAddExtender.Size = New System.Drawing.Size(100, 86)
         Me.ovlOtherDevsAddExtender.TabIndex = 1
+        Me.ovlOtherDevsAddExtender.Value = ""
         '
         'ovlOtherDevsEditExtender
         '
@@ -5781,6 +5840,7 @@ Partial Class FrmMain
         Me.ovlOtherDevsEditExtender.Name = "ovlOtherDevsEditExtender"
         Me.ovlOtherDevsEditExtender.Size = New System.Drawing.Size(100, 86)
         Me.ovlOtherDevsEditExtender.TabIndex = 2
+        Me.ovlOtherDevsEditExtender.Value = ""
         '
         'ovlOtherDevsDeleteExtender
         '
@@ -5788,6 +5848,7 @@ Partial Class FrmMain
         Me.ovlOtherDevsDeleteExtender.Name = "ovlOtherDevsDeleteExtender"
         Me.ovlOtherDevsDeleteExtender.Size = New System.Drawing.Size(100, 86)
         Me.ovlOtherDevsDeleteExtender.TabIndex = 3
+        Me.ovlOtherDevsDeleteExtender.Value = ""
         '
         'dbpOtherDevsList
         '
@@ -7190,6 +7251,7 @@ Partial Class FrmMain
         Me.ovlFileNew.Name = "ovlFileNew"
         Me.ovlFileNew.Size = New System.Drawing.Size(120, 100)
         Me.ovlFileNew.TabIndex = 2
+        Me.ovlFileNew.Value = ""
         '
         'ovlFileOpen
         '
@@ -7197,6 +7259,7 @@ Partial Class FrmMain
         Me.ovlFileOpen.Name = "ovlFileOpen"
         Me.ovlFileOpen.Size = New System.Drawing.Size(120, 100)
         Me.ovlFileOpen.TabIndex = 3
+        Me.ovlFileOpen.Value = ""
         '
         'ovlFileSaveFile
         '
@@ -7204,6 +7267,7 @@ Partial Class FrmMain
         Me.ovlFileSaveFile.Name = "ovlFileSaveFile"
         Me.ovlFileSaveFile.Size = New System.Drawing.Size(120, 100)
         Me.ovlFileSaveFile.TabIndex = 4
+        Me.ovlFileSaveFile.Value = ""
         '
         'ovlFileSaveFileAs
         '
@@ -7211,6 +7275,7 @@ Partial Class FrmMain
         Me.ovlFileSaveFileAs.Name = "ovlFileSaveFileAs"
         Me.ovlFileSaveFileAs.Size = New System.Drawing.Size(120, 100)
         Me.ovlFileSaveFileAs.TabIndex = 5
+        Me.ovlFileSaveFileAs.Value = ""
         '
         'dbpNotificationsBar
         '

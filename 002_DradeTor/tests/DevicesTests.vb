@@ -159,6 +159,13 @@ Public Class DevicesTests
                                    Raise(F.ovlLuminairesLumsAllFault)
                                    Assert.Empty(visible())
                                    Raise(F.ovlLuminairesLumsSum)
+                                   ' A click on a status column's header sorts by its icons: faults first.
+                                   For Each l In gw.WLessLuminairies
+                                       l.Status = New LuminaireStatus With {.Lamp_Fault = (l.Address = &H1002UI)}
+                                   Next
+                                   Raise(F.tmrAutoRefreshLuminairesStatus, "OnTick")
+                                   Raise(F.DGVpoints, "OnColumnHeaderMouseClick", New DataGridViewCellMouseEventArgs(F.Col_LampFault.Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
+                                   Assert.Equal({"00001002", "00001001"}, visible())
                                End Sub)
 
                 OpenDetails(&H1002UI)

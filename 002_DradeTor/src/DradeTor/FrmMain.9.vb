@@ -752,9 +752,9 @@ Handles DGVpoints.RowPostPaint
         If statusBit_value Then
             ' A set status bit shows a check icon. A clear bit shows a dash rather than an empty
             ' cell.
-            Return My.Resources.checkedCheckbox_48
+            Return checkedCheckbox_48
         Else
-            Return My.Resources.subtract_26_in48pxCanvas
+            Return subtract_26_in48pxCanvas
         End If
 
     End Function
@@ -765,9 +765,9 @@ Handles DGVpoints.RowPostPaint
 
             ' A set fault bit shows the error icon. A clear bit shows the same dash as
             ' BoolToCheckIcon.
-            Return My.Resources.error_48
+            Return error_48
         Else
-            Return My.Resources.subtract_26_in48pxCanvas
+            Return subtract_26_in48pxCanvas
 
         End If
 

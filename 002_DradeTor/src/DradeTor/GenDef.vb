@@ -290,8 +290,8 @@ Public Module GenDef
     Public _EmailNotificationSubject As String = "Automatic Notification from GR7600 - Ixneria"
     'Array containing the different percentages in which the EM dimming level can be set based on the TM scale from 0 to 4
     Public EmergencyBrightnessLevels As Byte() = {10, 20, 30, 40, 50, 60, 70, 80, 90, 100}
-    Public _AppFilesDir As String = "C:\ProgramData\Honeywell\eCentre\"
-    Public _AppLogFilesDir As String = _AppFilesDir & "Events\"
+    Public _AppFilesDir As String = "/DradeTor/"
+    Public _AppLogFilesDir As String = _AppFilesDir & "Events/"
     Public _AppName As String = "Honeywell eCentre"
     Public _AppCompany As String = "HONEYWELL"
     Public _UpdaterAppName As String = "eCentre Updater"

@@ -112,13 +112,13 @@ Public Class ReceivedEvent
         ' V1.0.0.6
 
         _Category = _evtCat
-        _UID = _Uid
-        _Name = _name
+        Me._UID = _Uid
+        Me._Name = _name
         _Source = _evtSource
         _Description = _evtDesc
         ' V1.0.0.6
         Gateway = _gateway
-        _Zone = _zone
+        Me._Zone = _zone
         ' V1.0.0.6
     End Sub
 

@@ -1,5 +1,6 @@
 Imports System.IO
 Imports System.Net.Sockets
+Imports System.Reflection
 Imports System.Text
 Imports System.Threading.Tasks
 Imports System.Windows.Forms
@@ -68,5 +69,70 @@ Public Class WebServerTests
         ' Only the last segment counts, in any case; anything else gets the fixed page.
         Assert.EndsWith(App.LocalizedImages.index, HttpGet("some/where/INDEX"))
         Assert.EndsWith("<HTML><BODY>Hello, you wrong!</BODY></HTML>", HttpGet("status"))
+    End Sub
+End Class
+
+''' <summary>Job 30: the naming file, exported and imported through FrmMain's own routines.</summary>
+Public Class NamingFileTests
+
+    Private Shared Sub CallFrmMain(name As String, ParamArray args As Object())
+        GetType(FrmMain).GetMethod(name, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(MainWindow.Form, args)
+    End Sub
+
+    <Fact>
+    Public Sub ExportThenImport_RenamesTheLuminaires_AndAFaultyOrForeignFileChangesNothing()
+        Dim folder = Path.Combine(Path.GetTempPath(), "naming-" & Guid.NewGuid().ToString("N"))
+        Dim exported = Path.Combine(folder, "names.txt")
+        Dim gw As Gateway = Nothing
+        Dim lums As WLessLuminaire() = Nothing
+        MainWindow.Run(Sub()
+                           gw = Gateway.CreateNewGateway("NamingGw", "127.0.0.9", GenDef.GatewayConnType.IP, Nothing, True)
+                           lums = {WLessLuminaire.CreateNewLuminaire(gw), WLessLuminaire.CreateNewLuminaire(gw)}
+                           For i = 0 To 1
+                               lums(i).Address = CUInt(&HABC00001L + i)
+                               lums(i).Name = "Old " & i
+                               lums(i).Registered = True
+                               gw.WLessLuminairies.Add(lums(i))
+                           Next
+                           App.EventTextMapper.MasterPanel1.Gateways.Add(gw)
+                       End Sub)
+        Try
+            Dim info = MainWindow.Run(Function() App.EventTextMapper.titleInfo)
+            Dim errorTitle = MainWindow.Run(Function() App.EventTextMapper.titleError)
+            ' The export writes the folder too, one "address;name" line a registered luminaire.
+            Assert.Equal({info}, MainWindow.RunAnswering(Sub() CallFrmMain("ExportNamingFile", exported)))
+            Dim lines = File.ReadAllLines(exported)
+            Assert.Contains("ABC00001;Old 0", lines)
+            Assert.Contains("ABC00002;Old 1", lines)
+
+            ' Renamed in the file: imported, names cut to 20 characters and trimmed.
+            Dim renamed = lines.Select(Function(l) l.Replace("ABC00001;Old 0", "ABC00001; Lobby ").Replace("ABC00002;Old 1", "ABC00002;A name far longer than twenty")).ToArray()
+            Dim good = Path.Combine(folder, "good.txt")
+            File.WriteAllLines(good, renamed)
+            Assert.Equal({info}, MainWindow.RunAnswering(Sub() CallFrmMain("ImportNamingFile", good)))
+            Assert.Equal({"Lobby", "A name far longer th"}, lums.Select(Function(l) l.Name).ToArray())
+
+            ' A line without the separator at index 8 rejects the whole file.
+            Dim faulty = Path.Combine(folder, "faulty.txt")
+            File.WriteAllLines(faulty, renamed.Select(Function(l) l.Replace("ABC00001;", "ABC00001 ").Replace("ABC00002; A", "ABC00002;New")))
+            Assert.Single(MainWindow.RunAnswering(Sub() CallFrmMain("ImportNamingFile", faulty)))
+            ' So does an address that no registered luminaire has, or a luminaire left out.
+            Dim foreign = Path.Combine(folder, "foreign.txt")
+            File.WriteAllLines(foreign, renamed.Concat({"0BAD0001;Nobody"}))
+            Assert.Equal({errorTitle}, MainWindow.RunAnswering(Sub() CallFrmMain("ImportNamingFile", foreign)))
+            Dim leftOut = Path.Combine(folder, "partial.txt")
+            File.WriteAllLines(leftOut, renamed.Where(Function(l) Not l.StartsWith("ABC00002")).Select(Function(l) l.Replace("Lobby", "Hall")))
+            Assert.Equal({errorTitle}, MainWindow.RunAnswering(Sub() CallFrmMain("ImportNamingFile", leftOut)))
+            Assert.Equal({"Lobby", "A name far longer th"}, lums.Select(Function(l) l.Name).ToArray())
+        Finally
+            MainWindow.Run(Sub()
+                               App.EventTextMapper.MasterPanel1.Gateways.Remove(gw)
+                               gw.tmrIncrementTimeoutCounter.Stop()
+                               For Each l In lums
+                                   l.tmrIncrementTimeoutCounter.Stop()
+                               Next
+                           End Sub)
+            Directory.Delete(folder, True)
+        End Try
     End Sub
 End Class

@@ -136,3 +136,95 @@ Public Class NamingFileTests
         End Try
     End Sub
 End Class
+
+''' <summary>
+''' Job 32: export to a USB stick. Mono on Linux reports no drive as removable, so the form lists the
+''' files and finds no stick; the export then copies nothing.
+''' </summary>
+Public Class ExportToUsbTests
+
+    <Fact>
+    Public Sub ForgotPassword_ListsTheProjectFileAndItsBackupTicked_AndFindsNoStick()
+        Dim project = MainWindow.Run(Function() App.EventTextMapper.CurrentWorkingFilePath)
+        Dim form As frmSelectLogfilesToExport = Nothing
+        MainWindow.Run(Sub()
+                           form = New frmSelectLogfilesToExport(frmSelectLogfilesToExport.ExportMode.CurrentConfigFile, project)
+                           form.Show()
+                       End Sub)
+        Try
+            Dim listed = MainWindow.Run(Function() form.chklbLogfiles.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToList())
+            Assert.Contains(Path.GetFileName(project), listed)
+            Assert.All(listed, Sub(name) Assert.StartsWith(Path.GetFileNameWithoutExtension(project) & ".", name))
+            Assert.Equal(listed.Count, MainWindow.Run(Function() form.chklbLogfiles.CheckedItems.Count))
+            ' The sizes are summed once the ticks are in.
+            Dim size = MainWindow.Run(Function() form.lblLogsSize.Text)
+            Assert.EndsWith(Support.AppStrings.MegabyteUnit(), size)
+
+            Threading.Thread.Sleep(1200)
+            Assert.Equal(0, MainWindow.Run(Function() form.cboxUSBdrives.Items.Count))
+            Assert.Empty(MainWindow.RunAnswering(Sub() form.btnExportFilesToUSB.PerformClick()))
+            Assert.True(MainWindow.Run(Function() form.btnExportFilesToUSB.Enabled))
+        Finally
+            MainWindow.Run(Sub() form.Close())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub LogFiles_ListsTheTextLogsOfTheLogFolderOnly()
+        Dim logs = MainWindow.Run(Function() App.EventTextMapper.LogWriter1.AllLogsPath)
+        Directory.CreateDirectory(logs)
+        Dim mine = Path.Combine(logs, "ExportTest_log.txt")
+        Dim other = Path.Combine(logs, "ExportTest_log.bin")
+        File.WriteAllText(mine, "one")
+        File.WriteAllText(other, "two")
+        Dim form As frmSelectLogfilesToExport = Nothing
+        Try
+            MainWindow.Run(Sub()
+                               form = New frmSelectLogfilesToExport(frmSelectLogfilesToExport.ExportMode.LogFiles, Nothing)
+                               form.Show()
+                           End Sub)
+            Dim listed = MainWindow.Run(Function() form.chklbLogfiles.Items.Cast(Of Object)().Select(Function(i) i.ToString()).ToList())
+            Assert.Contains("ExportTest_log.txt", listed)
+            Assert.DoesNotContain("ExportTest_log.bin", listed)
+            ' Nothing is ticked until the user ticks it.
+            Assert.Equal(0, MainWindow.Run(Function() form.chklbLogfiles.CheckedItems.Count))
+        Finally
+            If form IsNot Nothing Then MainWindow.Run(Sub() form.Close())
+            File.Delete(mine)
+            File.Delete(other)
+        End Try
+    End Sub
+End Class
+
+''' <summary>
+''' Job 33: update from a USB stick. With no removable drive it stops at its message; the updater is
+''' found beside the program and a setup file counts only when its version is newer.
+''' </summary>
+Public Class UpdateFromUsbTests
+
+    <Fact>
+    Public Sub CheckForUpdate_WithoutAStick_SaysNoDriveWasFound()
+        Dim form = MainWindow.Form
+        Dim errorTitle = MainWindow.Run(Function() App.EventTextMapper.titleError)
+        Assert.Equal({errorTitle}, MainWindow.RunAnswering(Sub() form.CheckForUpdate()))
+    End Sub
+
+    <Fact>
+    Public Sub Updater_IsFoundBesideTheProgram_AndASetupFileMustBeNewer()
+        Dim form = MainWindow.Form
+        Dim updaterName = MainWindow.Run(Function() GenDef._UpdaterAppName)
+        Dim found As String = Nothing
+        Assert.False(MainWindow.Run(Function() form.GetUpdateManagerAppPathFromIxneriaRoot(found)))
+        Dim updater = Path.Combine(Path.GetDirectoryName(GetType(FrmMain).Assembly.Location), updaterName & ".exe")
+        File.WriteAllText(updater, "")
+        Try
+            Assert.True(MainWindow.Run(Function() form.GetUpdateManagerAppPathFromIxneriaRoot(found)))
+            Assert.Equal(updater, found)
+        Finally
+            File.Delete(updater)
+        End Try
+
+        ' The program is 1.0.0.0; a file of product version 2.0.0.0 is newer.
+        Assert.True(MainWindow.Run(Function() form.CurrentIxneriaIsOlderVersion(GetType(Xunit.Abstractions.ITest).Assembly.Location)))
+    End Sub
+End Class

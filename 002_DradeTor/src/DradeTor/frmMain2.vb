@@ -179,20 +179,27 @@ Partial Public Class FrmMain
 
     Private Sub ShowHtmlPrintPreview()
 
-        Dim wb As New WebBrowser
-        wb.Navigate(AppStrings.BlankPageAddress)
-        wb.Document.Write(String.Empty)
-        Dim doc As String
-        doc = GenDocumentImproved()
-        wb.Document.Write(doc)
-        wb.Location = New Point(0, 0)
-        wb.Dock = DockStyle.Fill
-        ' The browser is kept hidden and removed again after the preview call, so it never shows
-        ' on the form.
-        wb.Visible = False
-        Me.Controls.Add(wb)
-        wb.ShowPrintPreviewDialog()
-        Me.Controls.Remove(wb)
+        ' Off Windows the WebBrowser has no engine behind it and Document stays Nothing.
+        Try
+            Dim wb As New WebBrowser
+            wb.Navigate(AppStrings.BlankPageAddress)
+            wb.Document.Write(String.Empty)
+            Dim doc As String
+            doc = GenDocumentImproved()
+            wb.Document.Write(doc)
+            wb.Location = New Point(0, 0)
+            wb.Dock = DockStyle.Fill
+            ' The browser is kept hidden and removed again after the preview call, so it never shows
+            ' on the form.
+            wb.Visible = False
+            Me.Controls.Add(wb)
+            wb.ShowPrintPreviewDialog()
+            Me.Controls.Remove(wb)
+        Catch ex As Exception
+            ShowToast(ex.Message)
+
+            LogWriter1.WriteToErrorsLog(AppStrings.SystemSourceName, ex.Message & AppStrings.ItemSeparator & ex.StackTrace)
+        End Try
     End Sub
 
     Private Sub ShowPrintDialog()

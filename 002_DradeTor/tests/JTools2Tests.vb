@@ -228,3 +228,70 @@ Public Class UpdateFromUsbTests
         Assert.True(MainWindow.Run(Function() form.CurrentIxneriaIsOlderVersion(GetType(Xunit.Abstractions.ITest).Assembly.Location)))
     End Sub
 End Class
+
+''' <summary>
+''' Job 31: printing. With no printer here the grids' pages are shown in the printer library's
+''' preview window; the settings report is drawn by PrintDocument1's own PrintPage handler.
+''' </summary>
+Public Class PrintingTests
+
+    ''' <summary>Clicks, waits for the preview window of that title, and returns its page count.</summary>
+    Private Shared Function PreviewPages(show As Action, title As String) As Integer
+        Dim pending = MainWindow.Form.BeginInvoke(show)
+        Dim preview As Form = Nothing
+        For attempt = 1 To 50
+            Threading.Thread.Sleep(100)
+            preview = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot MainWindow.Form AndAlso CStr(f.Invoke(Function() f.Text)) = title)
+            If preview IsNot Nothing Then Exit For
+        Next
+        Assert.NotNull(preview)
+        Dim pages = CInt(preview.Invoke(Function() preview.Controls(0).Controls.OfType(Of PictureBox)().Count()))
+        preview.Invoke(Sub() preview.Close())
+        MainWindow.Form.EndInvoke(pending)
+        Return pages
+    End Function
+
+    Private Shared Sub ClickOnTab(showTab As Button, button As Button)
+        showTab.PerformClick()
+        button.PerformClick()
+    End Sub
+
+    <Fact>
+    Public Sub Grids_AreLaidOutOnPagesUnderTheirTitles()
+        Dim form = MainWindow.Form
+        ' A button clicks only while its tab is shown.
+        Assert.True(PreviewPages(Sub() ClickOnTab(form.btnShowLuminairesView, form.btnLuminairesListPrint), Support.AppStrings.PointsReportTitle()) >= 1)
+        Assert.True(PreviewPages(Sub() ClickOnTab(form.btnShowEvents, form.btnEventsListPrint), Support.AppStrings.EventsReportTitle()) >= 1)
+        Assert.True(PreviewPages(Sub() ClickOnTab(form.btnShowGatewaysView, form.btnGateWayListPrint), Support.AppStrings.GatewaysReportTitle()) >= 1)
+        MainWindow.Run(Sub() form.btnShowHomeView.PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub SettingsReport_IsDrawnOnOnePage()
+        Dim form = MainWindow.Form
+        Using page As New Drawing.Bitmap(827, 1169)
+            Using g = Drawing.Graphics.FromImage(page)
+                g.Clear(Drawing.Color.White)
+                Dim area As New Drawing.Rectangle(0, 0, 827, 1169)
+                Dim args As New Drawing.Printing.PrintPageEventArgs(g, area, area, form.PrintDocument1.DefaultPageSettings)
+                args.HasMorePages = True
+                MainWindow.Run(Sub() GetType(Drawing.Printing.PrintDocument).GetMethod("OnPrintPage", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(form.PrintDocument1, {args}))
+                Assert.False(args.HasMorePages)
+            End Using
+            ' The title near the top (centred on the printable width, which is 0 without a printer),
+            ' the settings list on the left below it, nothing further down.
+            Dim inked = Function(x0 As Integer, y0 As Integer, x1 As Integer, y1 As Integer) Enumerable.Range(x0, x1 - x0).Any(Function(x) Enumerable.Range(y0, y1 - y0).Any(Function(y) page.GetPixel(x, y).R < 128))
+            Assert.True(inked(0, 45, 827, 70))
+            Assert.True(inked(15, 180, 300, 400))
+            Assert.False(inked(15, 1000, 800, 1160))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub FloorPlans_WithoutPlans_SaysThereIsNothingToPrint()
+        Dim form = MainWindow.Form
+        If MainWindow.Run(Function() form.tbcFloorPlans.TabPages.Count) > 0 Then Return
+        Assert.Single(MainWindow.RunAnswering(Sub() ClickOnTab(form.btnShowFloorPlansView, form.btnFloorPlansPrint)))
+        MainWindow.Run(Sub() form.btnShowHomeView.PerformClick())
+    End Sub
+End Class

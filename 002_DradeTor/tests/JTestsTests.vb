@@ -358,6 +358,8 @@ Public Class FaultsTests
             Assert.Equal("2", MainWindow.Run(Function() form.lblAutoDetectionTotalFoundValue.Text))
         Finally
             MainWindow.Run(Sub()
+                               ' The detection window (3 minutes) would change how later inserts behave.
+                               GetType(FrmMain).GetField("autoDetectionRunning", BindingFlags.Instance Or BindingFlags.NonPublic).SetValue(form, False)
                                SetAdmin(False)
                                RemoveAllGateways()
                                CallForm("ShowHomeTab")
@@ -643,8 +645,12 @@ Public Class FloorPlansTests
     <Fact>
     Public Sub ASavedAndReloadedPlan_KeepsOneSignPerLuminaire()
         Dim form = MainWindow.Form
-        Dim project = MainWindow.Run(Function() App.SettingsModule.Settings.RecentFile1)
+        Dim project = MainWindow.Run(Function() EventTextMapper.CurrentWorkingFilePath)
+        Dim lastSaved = MainWindow.Run(Function() EventTextMapper.LastSaved_Config)
         Dim copy = Path.Combine(Path.GetTempPath(), "jtests-plan" & GenDef._AppConfigFileExt)
+        Dim before = Path.Combine(Path.GetTempPath(), "jtests-before" & GenDef._AppConfigFileExt)
+        ' The program's state as the other tests left it, to be put back afterwards.
+        MainWindow.Run(Sub() EventTextMapper.SaveProjectFile(before))
         Try
             MainWindow.Run(Sub()
                                EventTextMapper.RemoveAllFloorPlanTabs()
@@ -664,9 +670,16 @@ Public Class FloorPlansTests
             MainWindow.Run(Sub()
                                EventTextMapper.RemoveAllFloorPlanTabs()
                                RemoveAllGateways()
-                               EventTextMapper.TryLoadConfigFile(project)
+                               EventTextMapper.TryLoadConfigFile(before)
+                               EventTextMapper.CurrentWorkingFilePath = project
+                               App.SettingsModule.Settings.RecentFile1 = project
+                               App.SettingsModule.Settings.Save()
+                               EventTextMapper.LastSaved_Config = lastSaved
+                               form.lblCurrentWorkingFileName.Text = Path.GetFileName(project)
                            End Sub)
-            File.Delete(copy)
+            For Each f In Directory.GetFiles(Path.GetTempPath(), "jtests-*")
+                File.Delete(f)
+            Next
         End Try
     End Sub
 End Class

@@ -891,7 +891,17 @@ Partial Public Class FrmMain
         AddHandler delayTimeInterval.Tick, Sub()
                                                'Reseting the counter...!
                                                delayTimeInterval.Stop()
-
+                                               ' The list is reloaded only while it is shown.
+                                               If tbcMainTabs.SelectedTab IsNot tabGateways Then delayTimeInterval.Dispose() : Return
+                                               For Each gwRow As DataGridViewRow In DGVgateways.Rows
+                                                   Dim gw As Gateway = TryCast(gwRow.Tag, Gateway)
+                                                   If gw Is Nothing Then Continue For
+                                                   Dim freshRow As DataGridViewRow = gw.CreateDgvRow()
+                                                   For Each col As DataGridViewColumn In {Col_GatewayUid, Col_GatewaySID, Col_GatewayRFChannel, Col_GatewayVersion, Col_GatewayRCmodVersion, Col_GatewayLumsCount, Col_GatewayExtendersCount, Col_GatewayWirelessIOCount}
+                                                       gwRow.Cells(col.Index).Value = freshRow.Cells(col.Index).Value
+                                                   Next
+                                                   UpdateGatewayConnectionStatus(gw)
+                                               Next
                                                delayTimeInterval.Start()
 
                                            End Sub

@@ -239,4 +239,45 @@ Public Class GatewaysTests
         Dim zero = MainWindow.Run(Function() FrmMain.ParseAllPackets("00" & hex, incomplete))
         Assert.Empty(zero)
     End Sub
+
+    <Fact>
+    Public Sub SidAndChannelChange_RefusesBadOrUnchangedValues_SucceedsWhenTheGatewayReportsTheNewOnes()
+        Assert.Empty(AddGateway("IPGW", "GwSid", GatewayIp, "7F000002"))
+        Dim gw = FindGateway("GwSid")
+        Dim dialog As frmSetGwaySIDandChannel = Nothing
+        Try
+            Dim sim As New GatewaySim.Gateway(NodesFile()) With {.Sid = &HA1UI, .RfChannel = 15, .Uid = &H7F000002UI}
+            SendStatusFromGateway(sim)
+            Assert.True(WaitFor(Function() gw.Get_RT_status_Current_SID() = &HA1UI))
+            dialog = MainWindow.Run(Function()
+                                        Dim d As New frmSetGwaySIDandChannel(gw)
+                                        d.Show()
+                                        Return d
+                                    End Function)
+            Dim tryValues = Function(sid As String, channel As String) MainWindow.RunAnswering(
+                Sub()
+                    dialog.txtoskNewSID.Text = sid
+                    dialog.cboxNewRfChannel.SelectedItem = dialog.cboxNewRfChannel.Items.Cast(Of Object)().First(Function(i) i.ToString() = channel)
+                    dialog.btnUpdateNow.PerformClick()
+                End Sub)
+            Assert.Single(tryValues("B2", "17"))
+            Assert.Single(tryValues("00000000", "17"))
+            Assert.Single(tryValues("000000A1", "15"))
+            Assert.Empty(tryValues("000000B2", "17"))
+            ' The gateway takes the new values and reports them; the dialog waits for that report.
+            sim.Sid = &HB2UI
+            sim.RfChannel = 17
+            Dim deadline = Date.Now.AddSeconds(12)
+            Do Until MainWindow.Run(Function() dialog.FinalUpdateSucceded) OrElse Date.Now > deadline
+                SendStatusFromGateway(sim)
+                Thread.Sleep(400)
+            Loop
+            Assert.True(MainWindow.Run(Function() dialog.FinalUpdateSucceded))
+            Assert.Equal(17UI, MainWindow.Run(Function() gw.Get_RT_status_Current_RFChannel()))
+        Finally
+            If dialog IsNot Nothing Then MainWindow.Run(Sub() dialog.Dispose())
+            DeleteGateway(gw, DialogResult.Yes)
+            GoHome()
+        End Try
+    End Sub
 End Class

@@ -106,6 +106,7 @@ Public Class GatewaysTests
             Function()
                 Dim l = WLessLuminaire.CreateNewLuminaire(gw)
                 l.Address = &H1002UI
+                l.Model = EventTextMapper.LumModels(0)
                 l.Registered = True
                 gw.WLessLuminairies.Add(l)
                 Return l

@@ -736,6 +736,8 @@ Partial Public Class FrmMain
 
             MessageBox.Show(My.Resources.msgAdminPassChangedSuccess, My.Resources.titleInfo, MessageBoxButtons.OK, MessageBoxIcon.Asterisk)
         End If
+        ' A form shown with ShowDialog is not disposed when it closes, so it is disposed here.
+        frm.Dispose()
 
     End Sub
 

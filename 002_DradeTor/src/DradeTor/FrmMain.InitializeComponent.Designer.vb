@@ -1304,6 +1304,7 @@ Partial Class FrmMain
         'ovlHomeSwitchUserLevel
         '
         Me.ovlHomeSwitchUserLevel.Name = "ovlHomeSwitchUserLevel"
+        Me.ovlHomeSwitchUserLevel.ValueName = "Administrator login"
         Me.ovlHomeSwitchUserLevel.Size = New System.Drawing.Size(115, 90)
         Me.ovlHomeSwitchUserLevel.TabIndex = 0
         '

@@ -177,7 +177,7 @@ Partial Class frmChangeAdminPass
         '
         Me.txtoskCurrentPass.Font = New System.Drawing.Font(Global.Support.AppStrings.FontName(), 14.0!)
         Me.txtoskCurrentPass.Location = New System.Drawing.Point(62, 126)
-        Me.txtoskCurrentPass.MaxLength = 16
+        Me.txtoskCurrentPass.MaxLength = 32
         Me.txtoskCurrentPass.Name = Global.Support.AppStrings.txtoskCurrentPass_Name()
         Me.txtoskCurrentPass.PasswordChar = "•"c
         Me.txtoskCurrentPass.Size = New System.Drawing.Size(300, 29)

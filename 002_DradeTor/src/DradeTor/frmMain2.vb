@@ -472,6 +472,8 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub OnFormClosing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing
+        ' The user settings (the language chosen with the flags) are kept for the next start.
+        SettingsModule.Settings.Save()
 
         ' The config string is rebuilt and compared with the last saved one. When they match, the
         ' app closes without asking.

@@ -530,9 +530,8 @@ Partial Module EventTextMapper
     End Function
 
     Public Function MatchesConfiguredRegex(text As String) As Boolean
-        ' Uses the same pattern as TryParseIPv4 but without its octet range checks. Nothing text
-        ' throws.
-        Dim regex As New Regex(ProjectSettings.regexStringIp)
+        ' The e-mail forms check an address with it. Nothing text throws.
+        Dim regex As New Regex(ProjectSettings.regexStringEmail)
         Dim match As Match = regex.Match(text)
         Return match.Success
     End Function

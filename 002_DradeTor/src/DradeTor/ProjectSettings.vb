@@ -16,6 +16,7 @@ Public NotInheritable Class ProjectSettings
     Public Const ParentEventValueInTblConnection As String = "-"
     Public Const StackTraceString As String = vbCrLf
     Public Const regexStringIp As String = "^\d{1,3}\.\d{1,3}\.\d{1,3}\.\d{1,3}$"
+    Public Const regexStringEmail As String = "^[^@\s]+@[^@\s]+\.[^@\s]+$"
     Public Const ErrorInAlarmName As String = "Unknown language: {0}"
     Public Const ErrorInScheduleName As String = "Unknown language: {0}"
     Public Const ErrorOutOfTruncateBitRange As String = "The number of bits must be between 0 and 8."

@@ -38,11 +38,13 @@ Public Module FormTexts
     Public Const GV_Language_Traditional_Chinese As String = "zh-TW"
     Public Const GV_Language_Simplified_Chinese As String = "zh-CN"
     Public Const GV_Language_Korean As String = "ko"
-    Public Const LANGUAGE_FRENCH As String = "fr"
-    Public Const LANGUAGE_GERMAN As String = "de"
-    Public Const ln_TW As String = "zh-TW"
-    Public Const ln_HK As String = "zh-HK"
-    Public Const ln_CN As String = "zh-CN"
+    ' The per-form keys of frmWifi and frmWifiEnterPass: each is the language whose texts its
+    ' branch loads.
+    Public ReadOnly LANGUAGE_FRENCH As String = GREEK
+    Public ReadOnly LANGUAGE_GERMAN As String = NORWEGIAN
+    Public ReadOnly ln_TW As String = ENGLISH
+    Public ReadOnly ln_HK As String = GREEK
+    Public ReadOnly ln_CN As String = NORWEGIAN
 
     ' ---- placeholders and name prefixes of the insert forms ----
     Public Const defaultUnregDevName As String = ""
@@ -151,11 +153,11 @@ Public Module FormTexts
 
 End Module
 
-''' <summary>Languages of the IP settings form; only English is offered.</summary>
+''' <summary>The keys of the IP settings form: each is the language whose texts its branch loads.</summary>
 Public NotInheritable Class Language
-    Public Shared ReadOnly English As String = Support.AppStrings.LanguageOption1()
-    Public Const German As String = "de"
-    Public Const Spanish As String = "es"
+    Public Shared ReadOnly German As String = Support.AppStrings.LanguageOption1()
+    Public Shared ReadOnly English As String = Support.AppStrings.LanguageOption2()
+    Public Shared ReadOnly Spanish As String = Support.AppStrings.LanguageOption3()
 End Class
 
 Public NotInheritable Class msg

@@ -428,7 +428,8 @@ Partial Module EventTextMapper
         End With
 
     End Sub
-    Public Function BoolToYesNo(ByVal b As Boolean) As String
+    ' No value (no tablet status yet) reads as No.
+    Public Function BoolToYesNo(ByVal b As Boolean?) As String
         If b Then
             Return yes
         Else

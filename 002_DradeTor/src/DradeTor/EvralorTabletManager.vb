@@ -112,6 +112,9 @@ Public Class EvralorTabletManager
                     Sub()
                         RequestStatus()
                     End Sub
+                ' The port is open: the program runs on the tablet, so its status is asked for
+                ' every 5 s.
+                IsActive = True
 
             Catch ex As Exception
                 My.Forms.FrmMain.ShowToast(ex.Message)

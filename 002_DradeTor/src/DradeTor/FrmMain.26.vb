@@ -513,12 +513,12 @@ Partial Public Class FrmMain
         txtoskTabletInfoBatteryConnected.Text = BoolToYesNo(EvralorTabletManager1.Status?.Battery_Connected)
         txtoskTabletInfoBatteryCutoff.Text = BoolToYesNo(EvralorTabletManager1.Status?.Battery_Cutoff)
         txtoskTabletInfoBatteryLevel.Text = EvralorTabletManager1.Status?.Battery_Level_Percentage_WithChar
-        txtoskTabletInfoBatVoltageDebug.Text = EvralorTabletManager1.Status?.Battery_Voltage
+        txtoskTabletInfoBatVoltageDebug.Text = EvralorTabletManager1.Status?.Battery_Voltage.ToString()
         txtoskTabletInfoBatLevelNoAvgDebug.Text = EvralorTabletManager1.Status?.Battery_Level_Percentage_WithChar
 
         txtoskTabletInfoFWversion.Text = EvralorTabletManager1.Status?.Firmware_Version
-        BatteryIndicatorTabletInfo1.Charging = EvralorTabletManager1.Status?.Battery_Charging
-        BatteryIndicatorTabletInfo1.BatteryLevel = EvralorTabletManager1.Status?.Battery_Level_Percentage
+        BatteryIndicatorTabletInfo1.Charging = If(EvralorTabletManager1.Status?.Battery_Charging, False)
+        BatteryIndicatorTabletInfo1.BatteryLevel = If(EvralorTabletManager1.Status?.Battery_Level_Percentage, 0)
 
         If EvralorTabletManager1.IsActive Then EvralorTabletManager1.RequestStatus()
 

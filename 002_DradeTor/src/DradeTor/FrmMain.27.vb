@@ -146,7 +146,7 @@ Partial Public Class FrmMain
         ' The button stays disabled until the selection differs from the saved value. The
         ' brightness is applied now only during an emergency; otherwise it is only stored.
         btnSettingsTabletScreenBrightnessSet.Enabled = False
-        If EvralorTabletManager1.Status.InEmergency Then
+        If EvralorTabletManager1.Status?.InEmergency Then
             SetBrightnessViaWmi(MasterPanel1.Settings.TabletScreenBrightnessInEmergency)
         End If
     End Sub

@@ -76,7 +76,8 @@ Public NotInheritable Class Config
 End Class
 
 Public NotInheritable Class Common_Constants
-    Public Const evralorComPort As String = "COM3"
+    ' The tablet's serial port: DRADETOR_TABLET_PORT where set (off Windows), else COM3.
+    Public Shared ReadOnly evralorComPort As String = If(Environment.GetEnvironmentVariable("DRADETOR_TABLET_PORT"), "COM3")
     Public Const errorToastTitle As String = "Tablet"
 End Class
 

@@ -290,6 +290,9 @@ Partial Public Class FrmMain
 
     End Sub
     Private Sub RefreshAvailableClick(sender As Object, e As EventArgs) Handles tmr_DevFunctSel_UpdateAvailable.Tick
+        ' A tick while an assignment holds the semaphore (its message box open) skips this refresh.
+        If Not sem_DevFunctSel_refresh.WaitOne(0) Then Exit Sub
+        sem_DevFunctSel_refresh.Release()
         RefreshAvailableDevices()
     End Sub
 

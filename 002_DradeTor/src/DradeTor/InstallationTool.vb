@@ -215,13 +215,13 @@ Namespace DradeTor
     Private Sub InstallationTool_response_packet_processing()
 
         ' Walks backwards because items are removed by position as it goes. With Option Compare
-        ' Text the "e" and "m" type tests are case-insensitive.
+        ' Text the packet and message type tests are case-insensitive.
         For i = RX_comms_parsedPackets.Count - 1 To 0 Step -1
             If RX_comms_parsedPackets.Item(i).PacketIsOk = False Then                   ' for Installation_Tool functionality, we only should process packets that are OK as directed by comm line processing fn
                 RX_comms_parsedPackets.Remove(RX_comms_parsedPackets.Item(i))
             Else
                 ' 'e'-> Node Status', invented 200319 -- to ease installation tool functionality implementation, introduced new 6th packet type
-                If RX_comms_parsedPackets.Item(i).PacketType = "e" AndAlso RX_comms_parsedPackets.Item(i).PayloadMessageType = "m" Then
+                If RX_comms_parsedPackets.Item(i).PacketType = Support.AppStrings.DataPacketType() AndAlso RX_comms_parsedPackets.Item(i).PayloadMessageType = Support.AppStrings.NodeStatusMessageType() Then
                     ' -- this reads as follows:  "regularly the application sends out unicast-status request to a given node, such node either replies with 
                     ' 'e'-> Node Status' or device is to be rebooted to retrieve eventual Node Configuration information ('e'-> Node Configuration Status').
                     ' For now in installation tool only exchange of mere Node Status ('m'-> Node Status') can yield a new event that could possibly be processed inshallah.

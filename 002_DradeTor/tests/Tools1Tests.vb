@@ -1,0 +1,283 @@
+Imports System.Drawing
+Imports System.Drawing.Printing
+Imports System.IO
+Imports System.Reflection
+Imports System.Threading
+Imports System.Windows.Forms
+Imports App
+Imports DradeTor
+Imports FTD2XX_NET
+
+''' <summary>
+''' The USB tools: multi-function devices, the manual network configuration with the installation
+''' tool, the RSSI tester and the spectrum analyser, over the FTD2XX_NET stand-in devices.
+''' </summary>
+Public Class Tools1Tests
+    Private Shared ReadOnly Property Main As FrmMain
+        Get
+            Return MainWindow.Form
+        End Get
+    End Property
+
+    Private Shared Function CallPrivate(name As String, ParamArray args As Object()) As Object
+        Return GetType(FrmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main, args)
+    End Function
+
+    ''' <summary>
+    ''' Plugs stand-in USB devices in (each answers as a gateway with a luminaire 0000A001 and an
+    ''' extender 0000A002) and hands each to the program's device registry as its USB scan does.
+    ''' </summary>
+    Private Shared Sub Plug(ParamArray serials As String())
+        Dim nodes = Path.Combine(Path.GetTempPath(), "tools1-nodes.txt")
+        File.WriteAllText(nodes, "0000A001 luminaire" & vbLf & "0000A002 extender" & vbLf)
+        Environment.SetEnvironmentVariable("DRADETOR_GATEWAY_NODES", nodes)
+        Environment.SetEnvironmentVariable("DRADETOR_FTDI_DEVICES", String.Join(",", serials))
+        For Each serial In serials
+            Dim ftdi As New FTDI()
+            ftdi.OpenByIndex(CUInt(StandInDevice.All.IndexOf(StandInDevice.Find(serial))))
+            Dim port As String = Nothing
+            ftdi.GetCOMPort(port)
+            MainWindow.Run(Sub() MasterPanel1.FTDI_Device_Connected(serial, ftdi, port))
+        Next
+    End Sub
+
+    ''' <summary>Takes the function off each device and unplugs it; back to the home tab as a simple user.</summary>
+    Private Shared Sub Unplug(ParamArray serials As String())
+        MainWindow.Run(Sub()
+                           For Each serial In serials
+                               Dim description = Main.dgvDevFunctSel_Assigned.Rows.Cast(Of DataGridViewRow)().
+                                   Where(Function(r) CStr(r.Cells(Main.Col_DevFunctSel_ftdiserial2.Index).Value) = serial).
+                                   Select(Function(r) CStr(r.Cells(Main.Col_DevFunctSel_function2.Index).Value)).FirstOrDefault()
+                               If description IsNot Nothing Then
+                                   CallPrivate("RemoveFunctionFromDevice", serial, description)
+                               Else
+                                   MasterPanel1.Remove_function_from_ftdi_device(serial)
+                               End If
+                               Dim device = MasterPanel1.Connected_MultiFunction_Devices.Find(Function(d) d.FTDI_Serial = serial)
+                               If device IsNot Nothing Then MasterPanel1.FTDI_Device_Disconnected(device.FTDI_port_used)?.Close()
+                           Next
+                           Main.tbcMainTabs.SelectedTab = Main.tabHome
+                           MasterPanel1.UserLevel = MasterPanel.UserLevels.SimpleUser
+                       End Sub)
+        Environment.SetEnvironmentVariable("DRADETOR_FTDI_DEVICES", Nothing)
+    End Sub
+
+    Private Shared Sub ShowToolTab(tab As Func(Of TabPage))
+        MainWindow.Run(Sub()
+                           MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin
+                           Main.tbcMainTabs.SelectedTab = tab()
+                       End Sub)
+    End Sub
+
+    Private Shared Function WaitFor(condition As Func(Of Boolean), seconds As Double) As Boolean
+        Dim deadline = Date.Now.AddSeconds(seconds)
+        Do Until MainWindow.Run(condition)
+            If Date.Now > deadline Then Return False
+            Thread.Sleep(100)
+        Loop
+        Return True
+    End Function
+
+    ''' <summary>True when the bytes written to the device hold this run of bytes.</summary>
+    Private Shared Function WroteBytes(serial As String, ParamArray run As Byte()) As Boolean
+        Dim written = StandInDevice.Find(serial).Written
+        For i = 0 To written.Length - run.Length
+            If Enumerable.Range(0, run.Length).All(Function(k) written(i + k) = run(k)) Then Return True
+        Next
+        Return False
+    End Function
+
+    Private Shared Function GridTexts(grid As DataGridView, column As Integer) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(column).Value)).ToArray()
+    End Function
+
+    Private Shared Sub SelectRow(grid As DataGridView, column As Integer, text As String)
+        grid.ClearSelection()
+        grid.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(column).Value) = text).Selected = True
+    End Sub
+
+    Private Shared Function Describe(f As GenDef.MF_Device_Function) As String
+        Return New MultiFunctionalDevice().Get_Device_Function_Description_bytype(f)
+    End Function
+
+    <Fact>
+    Public Sub MultiFunctionDevices_AssignAnInstallationToolAndAGateway_ThenRemoveBoth()
+        Plug("TM000001", "TM000002")
+        Try
+            MainWindow.Run(Sub()
+                               CallPrivate("LoadDeviceFunctionLists")
+                               Dim available = GridTexts(Main.dgvDevFunctSel_Available, Main.Col_DevFunctSel_ftdiserial.Index)
+                               Assert.Contains("TM000001", available)
+                               Assert.Contains("TM000002", available)
+
+                               SelectRow(Main.dgvDevFunctSel_Available, Main.Col_DevFunctSel_ftdiserial.Index, "TM000001")
+                               Main.cboxDevFuncSelectFunctions.SelectedItem = Describe(GenDef.MF_Device_Function._INSTALLATION_TOOL)
+                               CallPrivate("AssignFunctionClick", Nothing, EventArgs.Empty)
+                               SelectRow(Main.dgvDevFunctSel_Available, Main.Col_DevFunctSel_ftdiserial.Index, "TM000002")
+                               Main.cboxDevFuncSelectFunctions.SelectedItem = Describe(GenDef.MF_Device_Function._GATEWAY)
+                               CallPrivate("AssignFunctionClick", Nothing, EventArgs.Empty)
+
+                               Assert.DoesNotContain("TM000001", GridTexts(Main.dgvDevFunctSel_Available, Main.Col_DevFunctSel_ftdiserial.Index))
+                               Dim assigned = Main.dgvDevFunctSel_Assigned.Rows.Cast(Of DataGridViewRow)().ToDictionary(
+                                   Function(r) CStr(r.Cells(Main.Col_DevFunctSel_ftdiserial2.Index).Value), Function(r) CStr(r.Cells(Main.Col_DevFunctSel_function2.Index).Value))
+                               Assert.Equal(Describe(GenDef.MF_Device_Function._INSTALLATION_TOOL), assigned("TM000001"))
+                               Assert.Equal(Describe(GenDef.MF_Device_Function._GATEWAY), assigned("TM000002"))
+                               Assert.True(MasterPanel1.InstallationTool_Devices.Exists(Function(t) t.FTDI_Serial = "TM000001" AndAlso t.Connected))
+                               Dim gw = MasterPanel1.Gateways.Find(Function(g) g.FTDI_Serial = "TM000002")
+                               Assert.NotNull(gw)
+                               Assert.Equal(GenDef.GatewayConnType.FTDI, gw.ConnType)
+                               Assert.NotNull(gw.FTDI_conn_wrapper_used)
+                           End Sub)
+            Unplug("TM000001", "TM000002")
+            MainWindow.Run(Sub()
+                               Assert.False(MasterPanel1.InstallationTool_Devices.Exists(Function(t) t.FTDI_Serial = "TM000001"))
+                               Assert.False(MasterPanel1.Gateways.Exists(Function(g) g.FTDI_Serial = "TM000002"))
+                           End Sub)
+        Finally
+            Unplug("TM000001", "TM000002")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MultiFunctionDevices_FunctionDescriptions_ReadBackAndAnUnknownOneIsUnassigned()
+        Dim device As New MultiFunctionalDevice()
+        For Each f In {GenDef.MF_Device_Function._GATEWAY, GenDef.MF_Device_Function._INSTALLATION_TOOL,
+                       GenDef.MF_Device_Function._RSSI_TESTER, GenDef.MF_Device_Function._SPECTRUM_ANALYSER}
+            Assert.Equal(f, device.Get_Device_Function_Type_bydescription(device.Get_Device_Function_Description_bytype(f).ToUpperInvariant()))
+        Next
+        Assert.Equal(GenDef.MF_Device_Function._UNASSIGNED, device.Get_Device_Function_Type_bydescription("no such function"))
+        Assert.Equal(4, device.Get_Known_Device_Functions_Descriptions().Count)
+    End Sub
+
+    <Fact>
+    Public Sub MultiFunctionDevices_AGatewaySerialOfWrongLength_IsRefusedWhileTheListKeepsRefreshing()
+        Plug("TM03")
+        Try
+            Dim captions As New List(Of String)
+            MainWindow.Run(Sub()
+                               CallPrivate("LoadDeviceFunctionLists")
+                               SelectRow(Main.dgvDevFunctSel_Available, Main.Col_DevFunctSel_ftdiserial.Index, "TM03")
+                               Main.cboxDevFuncSelectFunctions.SelectedItem = Describe(GenDef.MF_Device_Function._GATEWAY)
+                           End Sub)
+            Dim pending = Main.BeginInvoke(New Action(Sub() CallPrivate("AssignFunctionClick", Nothing, EventArgs.Empty)))
+            ' The message box stays open over a tick of the available-devices refresh.
+            Dim box As Form = Nothing
+            Dim deadline = Date.Now.AddSeconds(5)
+            Do While box Is Nothing AndAlso Date.Now < deadline
+                Thread.Sleep(100)
+                box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot Main AndAlso CBool(f.Invoke(Function() f.Visible AndAlso f.Modal)))
+            Loop
+            Assert.NotNull(box)
+            Thread.Sleep(1500)
+            Dim answer = box.BeginInvoke(New Action(Sub() box.DialogResult = DialogResult.OK))
+            Assert.True(answer.AsyncWaitHandle.WaitOne(5000), "the window stopped answering")
+            Assert.True(pending.AsyncWaitHandle.WaitOne(5000))
+            MainWindow.Run(Sub() Assert.False(MasterPanel1.Gateways.Exists(Function(g) g.FTDI_Serial = "TM03")))
+        Finally
+            Unplug("TM03")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ManualNetworkConfiguration_ListsTheNodesAndSendsTheChosenNodeItsNewNetwork()
+        Plug("TI000001")
+        Try
+            MainWindow.Run(Sub() MasterPanel1.Assign_function_to_ftdi_device("TI000001", GenDef.MF_Device_Function._INSTALLATION_TOOL))
+            ShowToolTab(Function() Main.tabWlessNetConfig)
+            MainWindow.Run(Sub()
+                               Main.cboxManualNetConfigUpdateSelectDevice.SelectedItem = "TI000001"
+                               Main.txtoskManualNetConfigUpdateSID_from.Text = "00000001"
+                               ' No target SID: the scan does not start.
+                               Main.txtoskManualNetConfigUpdateSID_to.Text = ""
+                               CallPrivate("BeginNetConfigUpdate", Nothing, EventArgs.Empty)
+                               Assert.Null(Main.btnManualNetConfigUpdateProcessScan.Tag)
+                               Main.txtoskManualNetConfigUpdateSID_to.Text = "000000AB"
+                               CallPrivate("BeginNetConfigUpdate", Nothing, EventArgs.Empty)
+                               Assert.NotNull(Main.btnManualNetConfigUpdateProcessScan.Tag)
+                           End Sub)
+            ' The tool asks the network for status after its three gateway-module steps (6 s).
+            Assert.True(WaitFor(Function() Main.dgvListManualNetConfigUpdate_from.Rows.Count = 2, 15))
+            MainWindow.Run(Sub()
+                               Assert.Equal({"0000A001", "0000A002"}, GridTexts(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index).OrderBy(Function(s) s).ToArray())
+                               Dim tool = MasterPanel1.CurrentInstallationTool
+                               ' A request without a channel and SID is not queued.
+                               tool.Set_Node_Network_Configuration(&HA002UI, 0, 0)
+                               Assert.True(tool.ZeroManualNodeUpdatesArePending())
+                               SelectRow(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index, "0000A001")
+                               CallPrivate("MoveSelectedNodeToTarget", Nothing, EventArgs.Empty)
+                               Assert.Equal({"0000A001"}, GridTexts(Main.dgvListManualNetConfigUpdate_to, Main.Col_ManualNetConfigToUid.Index))
+                               Assert.Equal({"0000A002"}, GridTexts(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index))
+                               Assert.False(tool.ZeroManualNodeUpdatesArePending())
+                           End Sub)
+            ' A "GW:" frame to the node's address (low byte first).
+            Assert.True(WaitFor(Function() WroteBytes("TI000001", 35, &H1, &HA0, 0, 0, 6, &H11, AscW("G"c), AscW("W"c), AscW(":"c)), 3))
+        Finally
+            MainWindow.Run(Sub()
+                               MasterPanel1.CurrentInstallationTool?.Installation_Tool_Node_NetConfigUpdate_Process_End()
+                               CallPrivate("ResetManualNetConfigScan")
+                           End Sub)
+            Unplug("TI000001")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RssiTester_TakesTheChosenChannelAndSid_AndRefusesAShortSid()
+        Plug("TR000001")
+        Try
+            MainWindow.Run(Sub() MasterPanel1.Assign_function_to_ftdi_device("TR000001", GenDef.MF_Device_Function._RSSI_TESTER))
+            ShowToolTab(Function() Main.tabRSSITester)
+            Dim shown = MainWindow.RunAnswering(Sub()
+                                                    Main.cboxRssiTesterSelectDevice.SelectedItem = "TR000001"
+                                                    Main.cboxRssiTesterConfigRFChannel.SelectedItem = 8
+                                                    Main.txtoskRssiTesterConfigSID.Text = "ABCD"
+                                                    CallPrivate("ApplyRssiTesterConfig", Nothing, EventArgs.Empty)
+                                                End Sub)
+            Assert.Single(shown)
+            MainWindow.Run(Sub()
+                               Assert.Null(Main.btnRSSITesterConfigUpdate.Tag)
+                               Main.txtoskRssiTesterConfigSID.Text = "0000ABCD"
+                               CallPrivate("ApplyRssiTesterConfig", Nothing, EventArgs.Empty)
+                               Assert.False(Main.btnRSSITesterConfigUpdate.Enabled)
+                           End Sub)
+            ' The module command: channel 8, device type 2, SID low byte first.
+            Assert.True(WaitFor(Function() WroteBytes("TR000001", 40, 0, 0, 0, 0, 6, 3, 3, 0, 8, 3, 0, &HE, 2, &H31, &HCD, &H32, &HAB, &H33, 0, &H34, 0), 4))
+            Assert.True(WaitFor(Function() Main.btnRSSITesterConfigUpdate.Enabled AndAlso Main.btnRSSITesterConfigUpdate.Tag Is Nothing, 8))
+        Finally
+            Unplug("TR000001")
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub SpectrumAnalysis_StartsOnTheDevice_ShowsEachChannelOnItsMeter_AndPrints()
+        Plug("TS000001")
+        Try
+            MainWindow.Run(Sub()
+                               MasterPanel1.Assign_function_to_ftdi_device("TS000001", GenDef.MF_Device_Function._SPECTRUM_ANALYSER)
+                               CallPrivate("OnSpecAnTabLoaded", Nothing, EventArgs.Empty)
+                               Assert.Equal("TS000001", CStr(Main.cboxSpecAnSelectDevice.SelectedItem))
+                               CallPrivate("StartSpectrumAnalysis")
+                               Assert.False(Main.btnSpecAnalysisStart.Enabled)
+                               Assert.True(Main.btnSpecAnalysisStop.Enabled)
+                               ' A measurement of channel 13 (the device's 'S' reply) reaches the meter of that name.
+                               MasterPanel1.CurrentSpectrumAnalyser.Channels_With_Measurements.Find(Function(c) c.channel = 13).dbm_measurements.Add(-70)
+                           End Sub)
+            Assert.True(WaitFor(Function() Main.SpectrumChannel13Display.AverageVolume = -70, 2))
+            MainWindow.Run(Sub() Assert.NotEqual(-70, Main.SpectrumChannel8Display.AverageVolume))
+            ' The module goes into its configuration mode and is asked for a channel ('C').
+            Assert.True(WaitFor(Function() WroteBytes("TS000001", AscW("X"c)) AndAlso WroteBytes("TS000001", AscW("C"c)), 3))
+            MainWindow.Run(Sub()
+                               CallPrivate("StopSpectrumAnalysis")
+                               Assert.True(Main.btnSpecAnalysisStart.Enabled)
+                               Assert.False(Main.btnSpecAnalysisStop.Enabled)
+                               Using page As New Bitmap(850, 1100), g = Graphics.FromImage(page)
+                                   Dim e As New PrintPageEventArgs(g, New Rectangle(50, 50, 750, 1000), New Rectangle(0, 0, 850, 1100), New PageSettings())
+                                   e.HasMorePages = True
+                                   CallPrivate("PrintSpecAnPage", Nothing, e)
+                                   Assert.False(e.HasMorePages)
+                               End Using
+                           End Sub)
+        Finally
+            Unplug("TS000001")
+        End Try
+    End Sub
+End Class

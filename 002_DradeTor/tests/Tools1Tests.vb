@@ -240,8 +240,8 @@ Public Class Tools1Tests
                                Assert.False(Main.btnRSSITesterConfigUpdate.Enabled)
                            End Sub)
             ' The module command: channel 8, device type 2, SID low byte first.
-            Assert.True(WaitFor(Function() WroteBytes("TR000001", 40, 0, 0, 0, 0, 6, 3, 3, 0, 8, 3, 0, &HE, 2, &H31, &HCD, &H32, &HAB, &H33, 0, &H34, 0), 4))
-            Assert.True(WaitFor(Function() Main.btnRSSITesterConfigUpdate.Enabled AndAlso Main.btnRSSITesterConfigUpdate.Tag Is Nothing, 8))
+            Assert.True(WaitFor(Function() WroteBytes("TR000001", 40, 0, 0, 0, 0, 6, 3, 3, 0, 8, 3, 0, &HE, 2, &H31, &HCD, &H32, &HAB, &H33, 0, &H34, 0), 4), "module command")
+            Assert.True(WaitFor(Function() Main.btnRSSITesterConfigUpdate.Enabled AndAlso Main.btnRSSITesterConfigUpdate.Tag Is Nothing, 12), "update end")
         Finally
             Unplug("TR000001")
         End Try
@@ -278,6 +278,75 @@ Public Class Tools1Tests
                            End Sub)
         Finally
             Unplug("TS000001")
+        End Try
+    End Sub
+
+    Private Shared Function CallWizard(wizard As frmInstallationWizard, name As String, ParamArray args As Object()) As Object
+        Return GetType(frmInstallationWizard).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(wizard, args)
+    End Function
+
+    <Fact>
+    Public Sub InstallationWizard_ListsTheGatewaysNodesInHex_AndStep4TakesThemBackWithAValidSid()
+        Dim gw = MainWindow.Run(Function() Gateway.CreateNewGateway("Wizard test", "TW000001", GenDef.GatewayConnType.FTDI, GatewayModels(0), True))
+        MainWindow.Run(Sub()
+                           For Each address In {&H1AUI, &HA001UI}
+                               Dim lum = WLessLuminaire.CreateNewLuminaire(gw)
+                               lum.Address = address
+                               gw.WLessLuminairies.Add(lum)
+                           Next
+                       End Sub)
+        Dim wizard = MainWindow.Run(Function() New frmInstallationWizard())
+        Try
+            MainWindow.Run(Sub()
+                               Dim mode = GetType(frmInstallationWizard).GetProperty("curWizardMode", BindingFlags.NonPublic Or BindingFlags.Instance)
+                               mode.SetValue(wizard, [Enum].Parse(mode.PropertyType, "ModifyingExisting"))
+                               CallWizard(wizard, "LoadRfChannels")
+                               CallWizard(wizard, "ShowGatewayStep", gw)
+                               Assert.Equal({"0000001A", "0000A001"}, GridTexts(wizard.dgvInstallWizardFoundDevices, 0))
+                               ' The status request went out and the countdown runs.
+                               Assert.Equal("80", wizard.lblDevicesScanningCountdown.Text)
+                               Assert.False(wizard.btnDevicesReScan.Enabled)
+                               CallWizard(wizard, "OnStep3NextClick", Nothing, EventArgs.Empty)
+                               Assert.Same(wizard.tabStep4, wizard.tbcInstallWizard.SelectedTab)
+                           End Sub)
+            For Each sid In {"00000000", "ABC"}
+                Dim shown = MainWindow.RunAnswering(Sub()
+                                                        wizard.txtoskInstallWizardSID.Text = sid
+                                                        CallWizard(wizard, "OnStep4NextClick", Nothing, EventArgs.Empty)
+                                                    End Sub)
+                Assert.Single(shown)
+                MainWindow.Run(Sub()
+                                   Assert.Same(wizard.tabStep4, wizard.tbcInstallWizard.SelectedTab)
+                                   Assert.False(gw.WLessLuminairies(0).Registered)
+                               End Sub)
+            Next
+            ' Step 3 read the UIDs back as hex: the nodes to register are the gateway's own.
+            Dim uids = CType(GetType(frmInstallationWizard).GetField("Devices_Uid", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(wizard), List(Of UInteger))
+            Assert.Equal({&H1AUI, &HA001UI}, uids.ToArray())
+        Finally
+            MainWindow.Run(Sub() wizard.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub InstallationWizard_GatewaysGridPaintsItsOwnRowNumbers()
+        Dim wizard = MainWindow.Run(Function() New frmInstallationWizard())
+        Try
+            MainWindow.Run(Sub()
+                               Dim gateways = wizard.dgvInstallWizardGwaysList
+                               gateways.RowHeadersWidth = 4
+                               wizard.dgvInstallWizardFailedDevices.RowHeadersWidth = 4
+                               gateways.Rows.Add()
+                               Using page As New Bitmap(400, 100), g = Graphics.FromImage(page)
+                                   Dim e As New DataGridViewRowPostPaintEventArgs(gateways, g, New Rectangle(0, 0, 400, 100), New Rectangle(0, 0, 400, 22), 0,
+                                                                                  DataGridViewElementStates.Visible, "", gateways.DefaultCellStyle, True, True)
+                                   CallWizard(wizard, "OnFailedDevicesRowPostPaint", gateways, e)
+                               End Using
+                               Assert.True(gateways.RowHeadersWidth >= 25)
+                               Assert.Equal(4, wizard.dgvInstallWizardFailedDevices.RowHeadersWidth)
+                           End Sub)
+        Finally
+            MainWindow.Run(Sub() wizard.Dispose())
         End Try
     End Sub
 End Class

@@ -359,7 +359,7 @@ Partial Public Class frmInstallationWizard
         countdownState._scanTimer.Interval = 1000
         AddHandler countdownState._scanTimer.Tick, AddressOf countdownState.OnCountdownTick
         ' Sent before the timer starts, so the countdown begins only after SendCommand returns.
-        FrmMain.SendCommand(FrmMain.ovlAllCommandsRequestStatus, GenDef.Command._REQUEST_STATUS, "", "", True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
+        FrmMain.SendCommand(FrmMain.ovlAllCommandsRequestStatus, GenDef.Command._REQUEST_STATUS, Support.AppStrings.KR, Support.AppStrings.Nothing_string, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
         countdownState._scanTimer.Start()
     End Sub
 

@@ -184,7 +184,8 @@ Public Class Tools1Tests
         Try
             MainWindow.Run(Sub() MasterPanel1.Assign_function_to_ftdi_device("TI000001", GenDef.MF_Device_Function._INSTALLATION_TOOL))
             ShowToolTab(Function() Main.tabWlessNetConfig)
-            MainWindow.Run(Sub()
+            Dim shown = MainWindow.RunAnswering(Sub()
+                               CallPrivate("PopulateManualNetConfigUpdate")
                                Main.cboxManualNetConfigUpdateSelectDevice.SelectedItem = "TI000001"
                                Main.txtoskManualNetConfigUpdateSID_from.Text = "00000001"
                                ' No target SID: the scan does not start.
@@ -195,9 +196,10 @@ Public Class Tools1Tests
                                CallPrivate("BeginNetConfigUpdate", Nothing, EventArgs.Empty)
                                Assert.NotNull(Main.btnManualNetConfigUpdateProcessScan.Tag)
                            End Sub)
+            Assert.Empty(shown)
             ' The tool asks the network for status after its three gateway-module steps (6 s).
             Assert.True(WaitFor(Function() Main.dgvListManualNetConfigUpdate_from.Rows.Count = 2, 15))
-            MainWindow.Run(Sub()
+            shown = MainWindow.RunAnswering(Sub()
                                Assert.Equal({"0000A001", "0000A002"}, GridTexts(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index).OrderBy(Function(s) s).ToArray())
                                Dim tool = MasterPanel1.CurrentInstallationTool
                                ' A request without a channel and SID is not queued.
@@ -209,6 +211,7 @@ Public Class Tools1Tests
                                Assert.Equal({"0000A002"}, GridTexts(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index))
                                Assert.False(tool.ZeroManualNodeUpdatesArePending())
                            End Sub)
+            Assert.Empty(shown)
             ' A "GW:" frame to the node's address (low byte first).
             Assert.True(WaitFor(Function() WroteBytes("TI000001", 35, &H1, &HA0, 0, 0, 6, &H11, AscW("G"c), AscW("W"c), AscW(":"c)), 3))
         Finally

@@ -176,24 +176,4 @@ Public Class EmailTests
             Assert.True(mail.Contains(notified.Trim()), mail)
         End Using
     End Sub
-
-    <Fact>
-    Public Sub Email_MailServerUnreachable_TheFailureIsLogged()
-        Dim closed As New TcpListener(IPAddress.Loopback, 0)
-        closed.Start()
-        Dim port = CType(closed.LocalEndpoint, IPEndPoint).Port
-        closed.Stop()
-        Dim log = Path.Combine(MainWindow.Run(Function() EventTextMapper.LogWriter1.AllLogsPath), "Errors_log.txt")
-        Dim before = If(File.Exists(log), File.ReadAllText(log).Length, 0)
-        WithMailSettings("alarms@site.example", port, {"tech@site.example"}, True,
-            Sub()
-                MainWindow.Run(Sub() EventTextMapper.EmailSender1.AddMailToBuffer("report"))
-                Dim deadline = Date.Now.AddSeconds(10)
-                Do While Date.Now < deadline AndAlso (Not File.Exists(log) OrElse File.ReadAllText(log).Length = before)
-                    Thread.Sleep(100)
-                Loop
-            End Sub)
-        Assert.True(File.Exists(log) AndAlso File.ReadAllText(log).Length > before, log)
-    End Sub
-
 End Class

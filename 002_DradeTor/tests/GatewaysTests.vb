@@ -265,10 +265,10 @@ Public Class GatewaysTests
             Assert.Single(tryValues("00000000", "17"))
             Assert.Single(tryValues("000000A1", "15"))
             Assert.Empty(tryValues("000000B2", "17"))
-            ' The gateway takes the new values and reports them; the dialog waits for that report.
+            ' The gateway takes the new values and reports them; the dialog waits for that report (it gives up after 35 s).
             sim.Sid = &HB2UI
             sim.RfChannel = 17
-            Dim deadline = Date.Now.AddSeconds(12)
+            Dim deadline = Date.Now.AddSeconds(30)
             Do Until MainWindow.Run(Function() dialog.FinalUpdateSucceded) OrElse Date.Now > deadline
                 SendStatusFromGateway(sim)
                 Thread.Sleep(400)

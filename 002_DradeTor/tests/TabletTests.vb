@@ -66,7 +66,7 @@ Public Class TabletTests
         Assert.True(cut.Battery_Cutoff And cut.Button1_Pressed And cut.Button2_Pressed And Not cut.InEmergency)
     End Sub
 
-    <Fact(Skip:="Hangs in the full suite after some other tests (passes alone); to be found in a later session")>
+    <Fact>
     Public Sub Tablet_CutOffStartsTheShutdownCountdown_ANormalStatusCancelsIt()
         Dim cut = New Status(Frame(Standby Or BatteryIn Or CutOff, 5.5)) With {.After_Debounce_CutOff = True}
         Try

@@ -178,7 +178,7 @@ Public Class Tools1Tests
         End Try
     End Sub
 
-    <Fact(Skip:="Hangs in the full suite after some other tests (passes alone); to be found in a later session")>
+    <Fact>
     Public Sub ManualNetworkConfiguration_ListsTheNodesAndSendsTheChosenNodeItsNewNetwork()
         Plug("TI000001")
         Try

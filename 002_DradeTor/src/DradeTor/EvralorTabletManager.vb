@@ -110,6 +110,8 @@ Public Class EvralorTabletManager
 
                 AddHandler tmrRequestStatus.Tick,
                     Sub()
+                        ' Mono never raises DataReceived: a reply still waiting is read before the next request.
+                        If com1.BytesToRead > 0 Then com1_DataReceived(com1, Nothing)
                         RequestStatus()
                     End Sub
                 ' The port is open: the program runs on the tablet, so its status is asked for

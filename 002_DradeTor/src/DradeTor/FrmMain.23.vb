@@ -490,35 +490,36 @@ Partial Public Class FrmMain
         End If
     End Sub
 
+    ' The box's number, rounded, when it lies within the bounds; else the range message shows and Nothing returns.
+    Private Function LimitInRange(box As Control, low As Integer, high As Integer, rangeMessage As String) As Integer?
+        Dim value As Integer = Convert.ToInt32(Val(box.Text))
+        If value < low Or value > high Then
+            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), rangeMessage, low, EventTextMapper._and, high))
+            Return Nothing
+        End If
+        Return value
+    End Function
+
     Private Sub OnSetDebounceLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetDebounceLimit.Click
         ' Same bounds as the other fault debounce limits of the manufacturer menu.
-        Dim value As Double = Val(txtoskTimesFaultDebounceLimit.Text)
-        If value < 0 Or value > 10 Then
-            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), EventTextMapper.msgFaultDebounceMustBeBetween, 0, EventTextMapper._and, 10))
-            Exit Sub
-        End If
-        EventTextMapper.MasterPanel1.Settings.HOW_MANY_TIMES_FAULT_DEBOUNCE = CInt(value)
+        Dim value = LimitInRange(txtoskTimesFaultDebounceLimit, 0, 10, EventTextMapper.msgFaultDebounceMustBeBetween)
+        If value Is Nothing Then Exit Sub
+        EventTextMapper.MasterPanel1.Settings.HOW_MANY_TIMES_FAULT_DEBOUNCE = value.Value
         btnSetDebounceLimit.Enabled = False
     End Sub
 
     Private Sub OnSetTimeoutCounterLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetTimeoutCounterLimit.Click
         ' The devices count one a second, so the limit runs from a minute to a day.
-        Dim value As Double = Val(txtoskTimeoutCounterLimit.Text)
-        If value < 60 Or value > 86400 Then
-            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), EventTextMapper.msgTimeoutCounterLimitMustBeBetween, 60, EventTextMapper._and, 86400))
-            Exit Sub
-        End If
-        EventTextMapper.MasterPanel1.Settings.TIMEOUT_COUNTER_LIMIT = CInt(value)
+        Dim value = LimitInRange(txtoskTimeoutCounterLimit, 60, 86400, EventTextMapper.msgTimeoutCounterLimitMustBeBetween)
+        If value Is Nothing Then Exit Sub
+        EventTextMapper.MasterPanel1.Settings.TIMEOUT_COUNTER_LIMIT = value.Value
         btnSetTimeoutCounterLimit.Enabled = False
     End Sub
 
     Private Sub OnSetLowRssiLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSettingsLowRssiLimitSet.Click
-        Dim value As Integer = Convert.ToInt32(Val(txtoskSettingsLowRssiLimit.Text))
-        If value < -120 Or value > 0 Then
-            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), EventTextMapper.msgRssiLevelLimitMustBeBetween, -120, EventTextMapper._and, 0))
-            Exit Sub
-        End If
-        EventTextMapper.MasterPanel1.Settings.LowRssiLimit = value
+        Dim value = LimitInRange(txtoskSettingsLowRssiLimit, -120, 0, EventTextMapper.msgRssiLevelLimitMustBeBetween)
+        If value Is Nothing Then Exit Sub
+        EventTextMapper.MasterPanel1.Settings.LowRssiLimit = value.Value
         btnSettingsLowRssiLimitSet.Enabled = False
     End Sub
 

@@ -610,41 +610,17 @@ Namespace My.Resources
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
      Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()> _
     Friend Class AppResources
-
-        Private Shared resourceMan As Global.System.Resources.ResourceManager
-
-        Private Shared resourceCulture As Global.System.Globalization.CultureInfo
-
-        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
-        Friend Shared ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
-            Get
-                If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("DradeTor.My.Resources", GetType(AppResources).Assembly)
-                    resourceMan = temp
-                End If
-                Return resourceMan
-            End Get
-        End Property
-
-        <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
-        Friend Shared Property Culture() As Global.System.Globalization.CultureInfo
-            Get
-                Return resourceCulture
-            End Get
-            Set(ByVal value As Global.System.Globalization.CultureInfo)
-                resourceCulture = value
-            End Set
-        End Property
+        ' Read through the Resources module's manager and culture (the same DradeTor.My.Resources).
 
         Friend Shared ReadOnly Property FilePatternFormatString() As String
             Get
-                Return ResourceManager.GetString("FilePatternFormatString", resourceCulture)
+                Return ResourceManager.GetString("FilePatternFormatString", Culture)
             End Get
         End Property
 
         Friend Shared ReadOnly Property FilePatternWLessRC1181ChangeIndexFormatString() As String
             Get
-                Return ResourceManager.GetString("FilePatternWLessRC1181ChangeIndexFormatString", resourceCulture)
+                Return ResourceManager.GetString("FilePatternWLessRC1181ChangeIndexFormatString", Culture)
             End Get
         End Property
     End Class

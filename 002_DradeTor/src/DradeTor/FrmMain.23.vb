@@ -255,9 +255,11 @@ Partial Public Class FrmMain
         End If
     End Function
 
-    Private Sub PrintEventsGrid(ByVal sender As Object, ByVal e As EventArgs) Handles btnEventsListPrint.Click
+    ' The page layout every grid report shares: the program's name under the title, numbered
+    ' pages and the company in the footer.
+    Private Function NewGridPrinter(title As String) As DGVPrinter
         Dim printer As New DGVPrinter()
-        printer.Title = AppStrings.EventsReportTitle()
+        printer.Title = title
         printer.SubTitle = GenDef._AppName
         printer.SubTitleFormatFlags = StringFormatFlags.LineLimit Or StringFormatFlags.NoClip
         printer.PageNumbers = True
@@ -266,6 +268,11 @@ Partial Public Class FrmMain
         printer.HeaderCellAlignment = StringAlignment.Near
         printer.Footer = GenDef._AppCompany
         printer.FooterSpacing = 15
+        Return printer
+    End Function
+
+    Private Sub PrintEventsGrid(ByVal sender As Object, ByVal e As EventArgs) Handles btnEventsListPrint.Click
+        Dim printer As DGVPrinter = NewGridPrinter(AppStrings.EventsReportTitle())
         If printer.DisplayPrintDialog() = DialogResult.OK Then
             ' Column widths depend on the orientation chosen in the dialog, so they are set only
             ' after it returns OK. Landscape gets the wider columns.
@@ -283,16 +290,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub PrintPointsGrid()
-        Dim printer As New DGVPrinter()
-        printer.Title = AppStrings.PointsReportTitle()
-        printer.SubTitle = GenDef._AppName
-        printer.SubTitleFormatFlags = StringFormatFlags.LineLimit Or StringFormatFlags.NoClip
-        printer.PageNumbers = True
-        printer.PageNumberInHeader = False
-        printer.ColumnWidth = DGVPrinter.ColumnWidthSetting.DataWidth
-        printer.HeaderCellAlignment = StringAlignment.Near
-        printer.Footer = GenDef._AppCompany
-        printer.FooterSpacing = 15
+        Dim printer As DGVPrinter = NewGridPrinter(AppStrings.PointsReportTitle())
         printer.HideColumns.Add(AppStrings.PointsHiddenColumn01())
         printer.HideColumns.Add(AppStrings.PointsHiddenColumn02())
         printer.HideColumns.Add(AppStrings.PointsHiddenColumn03())
@@ -394,16 +392,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub PrintGatewaysGrid()
-        Dim printer As New DGVPrinter()
-        printer.Title = AppStrings.GatewaysReportTitle()
-        printer.SubTitle = GenDef._AppName
-        printer.SubTitleFormatFlags = StringFormatFlags.LineLimit Or StringFormatFlags.NoClip
-        printer.PageNumbers = True
-        printer.PageNumberInHeader = False
-        printer.ColumnWidth = DGVPrinter.ColumnWidthSetting.DataWidth
-        printer.HeaderCellAlignment = StringAlignment.Near
-        printer.Footer = GenDef._AppCompany
-        printer.FooterSpacing = 15
+        Dim printer As DGVPrinter = NewGridPrinter(AppStrings.GatewaysReportTitle())
         If printer.DisplayPrintDialog() = DialogResult.OK Then
             ' Same rule: widths are set after the dialog, wider for landscape.
             If printer.PageSettings.Landscape Then
@@ -420,16 +409,7 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub PrintOtherDevicesGrid(ByVal sender As Object, ByVal e As EventArgs) Handles btnOtherDevsPrint.Click
-        Dim printer As New DGVPrinter()
-        printer.Title = lblOtherDevicesListTitle.Text
-        printer.SubTitle = GenDef._AppName
-        printer.SubTitleFormatFlags = StringFormatFlags.LineLimit Or StringFormatFlags.NoClip
-        printer.PageNumbers = True
-        printer.PageNumberInHeader = False
-        printer.ColumnWidth = DGVPrinter.ColumnWidthSetting.DataWidth
-        printer.HeaderCellAlignment = StringAlignment.Near
-        printer.Footer = GenDef._AppCompany
-        printer.FooterSpacing = 15
+        Dim printer As DGVPrinter = NewGridPrinter(lblOtherDevicesListTitle.Text)
         If printer.DisplayPrintDialog() = DialogResult.OK Then
             printer.PrintNoDisplay(dgvOtherDevices)
         End If

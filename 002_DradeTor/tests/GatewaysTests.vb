@@ -20,10 +20,6 @@ Public Class GatewaysTests
         control.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, {EventArgs.Empty})
     End Sub
 
-    Private Shared Function CallPrivate(name As String) As Object
-        Return GetType(FrmMain).GetMethod(name, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(MainWindow.Form, {True})
-    End Function
-
     ''' <summary>Fills the insert-gateway tab (opened by Add gateway) and clicks Add and close; returns the captions of the messages shown.</summary>
     Private Shared Function AddGateway(model As String, name As String, ipOrSerial As String, deviceId As String) As List(Of String)
         Dim form = MainWindow.Form
@@ -136,6 +132,33 @@ Public Class GatewaysTests
     End Sub
 
     <Fact>
+    Public Sub IpGateway_HeardBeforeItIsAdded_TheAddedOneTakesOverItsStatusAndNodes()
+        Dim atAddress = Function() EventTextMapper.MasterPanel1.Gateways.Where(Function(g) g.IP = GatewayIp).ToList()
+        Assert.Empty(MainWindow.Run(atAddress))
+        Dim sim As New GatewaySim.Gateway(NodesFile("00001004 luminaire")) With {.Sid = &HC3UI, .RfChannel = 14, .Uid = &H7F000002UI}
+        SendStatusFromGateway(sim)
+        Assert.True(WaitFor(Function() atAddress().Any(Function(g) Not g.Registered AndAlso g.Check_if_Wless_node_exists(&H1004UI))))
+        Assert.Empty(AddGateway("IPGW", "GwHeard", GatewayIp, "7F000002"))
+        Dim gw = FindGateway("GwHeard")
+        Try
+            Assert.Equal({gw}, MainWindow.Run(atAddress))
+            Dim lum As WLessLuminaire = MainWindow.Run(
+                Function()
+                    Dim l = WLessLuminaire.CreateNewLuminaire(gw)
+                    l.Address = &H1004UI
+                    l.Registered = True
+                    gw.WLessLuminairies.Add(l)
+                    Return l
+                End Function)
+            SendStatusFromGateway(sim)
+            Assert.True(WaitFor(Function() gw.Get_RT_status_Current_SID() = &HC3UI AndAlso gw.Get_RT_status_Current_RFChannel() = 14UI AndAlso lum.StatusCounter = 1UL))
+        Finally
+            DeleteGateway(gw, DialogResult.Yes)
+            GoHome()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub AddGateway_RefusesNoModelBadIpNoDeviceIdShortSerialAndUsedName()
         Dim before = MainWindow.Run(Function() EventTextMapper.MasterPanel1.Gateways.Count)
         Assert.Single(AddGateway(Nothing, "GwBad", GatewayIp, "1"))
@@ -192,20 +215,21 @@ Public Class GatewaysTests
 
     <Fact>
     Public Sub Supervision_StatusRequestGoesToIpGateways_SilenceTimesOut_StatusBringsItBack()
-        Assert.Empty(AddGateway("IPGW", "GwWatch", GatewayIp, "7F000002"))
-        Dim gw = FindGateway("GwWatch")
+        Dim gw As Gateway
+        ' The poll of the schedule timer (every 2 minutes, and at once after a gateway is added):
+        ' a "CP:" status request reaches the gateway's address.
+        Using listener As New UdpClient()
+            listener.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
+            listener.Client.Bind(New IPEndPoint(IPAddress.Parse(GatewayIp), 1200))
+            listener.Client.ReceiveTimeout = 3000
+            Assert.Empty(AddGateway("IPGW", "GwWatch", GatewayIp, "7F000002"))
+            gw = FindGateway("GwWatch")
+            Dim from As New IPEndPoint(IPAddress.Any, 0)
+            Dim frame = listener.Receive(from)
+            Assert.Equal("CP:", Encoding.ASCII.GetString(frame, 7, 3))
+        End Using
         Dim limit = MainWindow.Run(Function() EventTextMapper.MasterPanel1.Settings.TIMEOUT_COUNTER_LIMIT)
         Try
-            ' The 2-minute poll: a "CP:" status request reaches the gateway's address.
-            Using listener As New UdpClient()
-                listener.Client.SetSocketOption(SocketOptionLevel.Socket, SocketOptionName.ReuseAddress, True)
-                listener.Client.Bind(New IPEndPoint(IPAddress.Parse(GatewayIp), 1200))
-                listener.Client.ReceiveTimeout = 3000
-                MainWindow.Run(Sub() CallPrivate("RequestStatusFromGateways"))
-                Dim from As New IPEndPoint(IPAddress.Any, 0)
-                Dim frame = listener.Receive(from)
-                Assert.Equal("CP:", Encoding.ASCII.GetString(frame, 7, 3))
-            End Using
             ' No status for longer than the limit: offline; a status: online again.
             MainWindow.Run(Sub() EventTextMapper.MasterPanel1.Settings.TIMEOUT_COUNTER_LIMIT = 1)
             Assert.True(WaitFor(Function() gw.Communication_TimedOut, 4))

@@ -131,8 +131,8 @@ Public Class SystemTestsTests
     End Sub
 
     ''' <summary>
-    ''' The schedule starts a test only in seconds 0 and 1 of the set minute, so this waits for the
-    ''' next minute to begin (up to a minute).
+    ''' The program's schedule timer starts a test only in seconds 0 and 1 of the set minute, so each
+    ''' half waits for the next minute to begin (up to a minute each).
     ''' </summary>
     <Fact>
     Public Sub ScheduledLampTest_IsPostponedWithoutARegisteredGateway_AndRunsWithOne()
@@ -140,28 +140,26 @@ Public Class SystemTestsTests
         Dim settings = MainWindow.Run(Function() EventTextMapper.MasterPanel1.Settings)
         Dim savedDay = settings.FunctionTest_Interval_Day, savedTime = settings.FunctionTest_Interval_Time
         Dim gw = MainWindow.Run(Function() AddGateway("ScheduleGw", False))
+        Dim scheduleNextMinute = Sub()
+                                     Dim minute = Date.Now.AddMinutes(1)
+                                     MainWindow.Run(Sub()
+                                                        settings.FunctionTest_Interval_Day = 0
+                                                        settings.FunctionTest_Interval_Time = New Date(2000, 1, 1, minute.Hour, minute.Minute, 0)
+                                                    End Sub)
+                                 End Sub
         Try
-            Dim minute = Date.Now.AddMinutes(1)
-            MainWindow.Run(Sub()
-                               settings.FunctionTest_Interval_Day = 0
-                               settings.FunctionTest_Interval_Time = New Date(2000, 1, 1, minute.Hour, minute.Minute, 0)
-                           End Sub)
-            Do While Date.Now.Minute <> minute.Minute
-                Thread.Sleep(50)
-            Loop
             Dim events = MainWindow.Run(Function() form.DGVevents.Rows.Count)
-            MainWindow.Run(Sub() CallForm("OnScheduleTimerTick", Nothing, EventArgs.Empty))
+            scheduleNextMinute()
+            Assert.True(WaitFor(Function() form.DGVevents.Rows.Count > events AndAlso
+                                    CType(form.DGVevents.Rows(form.DGVevents.Rows.Count - 1).Tag, ReceivedEvent).Description = GenDef.eventDescription.LAMP_TEST_POSTPONED_DUE_TO_BATTERY_TEST_RUNNING, 65))
             Assert.Null(MainWindow.Run(Function() form.tabSystemTest.Tag))
-            Assert.Equal(GenDef.eventDescription.LAMP_TEST_POSTPONED_DUE_TO_BATTERY_TEST_RUNNING,
-                         MainWindow.Run(Function() CType(form.DGVevents.Rows(form.DGVevents.Rows.Count - 1).Tag, ReceivedEvent).Description))
-            Assert.True(events < MainWindow.Run(Function() form.DGVevents.Rows.Count))
 
             MainWindow.Run(Sub()
                                gw.Registered = True
                                AddLuminaire(gw, &H1101UI, True)
                            End Sub)
-            MainWindow.Run(Sub() CallForm("OnScheduleTimerTick", Nothing, EventArgs.Empty))
-            Assert.Equal(GenDef.Command._START_LAMP_TEST.ToString, MainWindow.Run(Function() CStr(form.tabSystemTest.Tag)))
+            scheduleNextMinute()
+            Assert.True(WaitFor(Function() CStr(form.tabSystemTest.Tag) = GenDef.Command._START_LAMP_TEST.ToString, 65))
             Assert.False(MainWindow.Run(Function() form.tmrPerformScheduledTests.Enabled))
             MainWindow.Run(Sub() ClickOn(form.btnSystemTestLampTestCancel))
             Assert.True(WaitFor(Function() form.tabSystemTest.Tag Is Nothing))

@@ -269,6 +269,7 @@ Partial Public Class FrmMain
             ' The dialog is modal. The wizard is refreshed only when the SID and channel update
             ' reports success.
             configForm.ShowDialog()
+            configForm.Dispose()
 
             If configForm.FinalUpdateSucceded = True Then
                 'Reflect gateway changes in GUI
@@ -527,12 +528,7 @@ Partial Public Class FrmMain
                                 Return
                             Else
                                 'Remove the related available devices from the list of available devices
-                                For j As Integer = dgvAllFaults.Rows.Count - 1 To 0 Step -1
-                                    Dim ftcf As Fault = TryCast(dgvAllFaults.Rows(j).Tag, Fault)
-                                    If ftcf IsNot Nothing AndAlso ftcf.Name = EventTextMapper.MasterPanel1.Gateways(i).Name Then
-                                        RemoveDeviceFromAvailableDevices(EventTextMapper.MasterPanel1.Gateways(i), True)
-                                    End If
-                                Next
+                                RemoveDeviceFromAvailableDevices(EventTextMapper.MasterPanel1.Gateways(i), True)
                             End If
                         End If
                     Next
@@ -665,7 +661,7 @@ Partial Public Class FrmMain
                 Return Nothing
             End If
 
-            For i As Integer = 0 To EventTextMapper.MasterPanel1.Gateways.Count - 1
+            For i As Integer = EventTextMapper.MasterPanel1.Gateways.Count - 1 To 0 Step -1
                 ' This compares IP only, not ConnType. A USB gateway whose IP field holds the same
                 ' text also matches.
                 If EventTextMapper.MasterPanel1.Gateways(i).IP = gwayIP Then
@@ -676,12 +672,7 @@ Partial Public Class FrmMain
                         Return Nothing
                     Else
                         'Remove the related available devices from the list of available devices
-                        For j As Integer = dgvAllFaults.Rows.Count - 1 To 0 Step -1
-                            Dim ftcf As Fault = TryCast(dgvAllFaults.Rows(j).Tag, Fault)
-                            If ftcf IsNot Nothing AndAlso ftcf.Name = EventTextMapper.MasterPanel1.Gateways(i).Name Then
-                                RemoveDeviceFromAvailableDevices(EventTextMapper.MasterPanel1.Gateways(i), True)
-                            End If
-                        Next
+                        RemoveDeviceFromAvailableDevices(EventTextMapper.MasterPanel1.Gateways(i), True)
                     End If
                 End If
             Next

@@ -78,10 +78,14 @@ Partial Public Class FrmMain
     End Function
 
     ''' <summary>
-    ''' Drops the fault rows of a device that is no longer offered for registration: the rows
-    ''' named after the gateway and, with withChildren, the rows of the devices under it.
+    ''' The unregistered gateway is no longer an available device: it leaves the gateways (with the
+    ''' devices under it) and the faults view drops the rows named after it and, with withChildren,
+    ''' the rows of the devices under it.
     ''' </summary>
     Private Sub RemoveDeviceFromAvailableDevices(gw As Gateway, withChildren As Boolean)
+        PersistentStatusManager1.Suspend()
+        MasterPanel1.Gateways.Remove(gw)
+        PersistentStatusManager1.Release()
         For j As Integer = dgvAllFaults.Rows.Count - 1 To 0 Step -1
             Dim fault As Fault = TryCast(dgvAllFaults.Rows(j).Tag, Fault)
             If fault IsNot Nothing AndAlso (fault.Name = gw.Name OrElse (withChildren AndAlso fault.ParentGateway = gw.Name)) Then

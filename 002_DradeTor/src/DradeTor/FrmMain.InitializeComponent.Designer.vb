@@ -7377,6 +7377,7 @@ Partial Class FrmMain
         '
         'tmrPerformScheduledTests
         '
+        Me.tmrPerformScheduledTests.Enabled = True
         Me.tmrPerformScheduledTests.Interval = 1000
         '
         'tmr_Insttool_UpdateAvailable

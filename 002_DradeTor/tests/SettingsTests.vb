@@ -95,4 +95,32 @@ Public Class SettingsTests
         Assert.Equal(3, answered.Count)
         Assert.Equal(old, {s.HOW_MANY_TIMES_FAULT_DEBOUNCE, s.TIMEOUT_COUNTER_LIMIT, s.LowRssiLimit})
     End Sub
+
+    ''' <summary>
+    ''' The user settings saved at exit and read again at the next start (Reload) hold the command
+    ''' buttons' delay: a command's button turns off and comes back on after that delay.
+    ''' </summary>
+    <Fact>
+    Public Sub UserSettings_SavedAndReadBack_KeepTheCommandButtonsDelay()
+        Dim form = MainWindow.Form
+        Dim settings = CType(GetType(FrmMain).Assembly.GetType("My.MySettings").GetProperty("Default").GetValue(Nothing), Configuration.ApplicationSettingsBase)
+        Dim errorsLog = IO.Path.Combine(EventTextMapper.LogWriter1.AllLogsPath, "Errors_log.txt")
+        Dim errorsBefore = If(IO.File.Exists(errorsLog), IO.File.ReadAllText(errorsLog).Length, 0)
+        MainWindow.Run(Sub()
+                           settings.Reload()
+                           settings.Save()
+                           settings.Reload()
+                           form.tabAllCommands.Tag = Nothing
+                           form.ovlAllCommandsRequestStatus.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ovlAllCommandsRequestStatus, {EventArgs.Empty})
+                       End Sub)
+        Dim sent = Date.Now
+        Assert.False(MainWindow.Run(Function() form.ovlAllCommandsRequestStatus.Enabled))
+        Dim delay = CInt(settings("delayBlockingButton"))
+        Assert.False(settings.PropertyValues("delayBlockingButton").UsingDefaultValue)
+        Do Until MainWindow.Run(Function() form.ovlAllCommandsRequestStatus.Enabled) OrElse Date.Now > sent.AddMilliseconds(delay + 3000)
+            Threading.Thread.Sleep(50)
+        Loop
+        Assert.InRange((Date.Now - sent).TotalMilliseconds, delay - 100, delay + 3000)
+        Assert.Equal(errorsBefore, If(IO.File.Exists(errorsLog), IO.File.ReadAllText(errorsLog).Length, 0))
+    End Sub
 End Class

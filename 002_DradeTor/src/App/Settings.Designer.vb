@@ -16,6 +16,15 @@ Namespace My
             End Get
         End Property
 
+        ' Mono writes a setting that still has its default value as empty, which then does not
+        ' read back: each setting is given its value before the save.
+        Public Overrides Sub Save()
+            For Each setting As Global.System.Configuration.SettingsProperty In Properties
+                Me(setting.Name) = Me(setting.Name)
+            Next
+            MyBase.Save()
+        End Sub
+
         ' Empty by default: the start takes the Case Else of the language switch, which applies
         ' English and stores its code here.
         <Global.System.Configuration.UserScopedSettingAttribute(),

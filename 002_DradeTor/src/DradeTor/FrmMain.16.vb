@@ -171,6 +171,7 @@ Partial Public Class FrmMain
         ' PressedSend is set.
         Dim frm As New frmSetTimeToSend
         frm.ShowDialog()
+        frm.Dispose()
 
         If frm.PressedSend Then
 

@@ -213,6 +213,7 @@ Partial Public Class FrmMain
     Private Sub OnAllCommandsCustomClick(sender As Object, e As EventArgs) Handles ovlAllCommandsCustom.Click
         Dim frmCustom As New frmCustomCmd
         frmCustom.ShowDialog()
+        frmCustom.Dispose()
         If frmCustom.PressedSendAndCmdIsOK Then
             ' PressedSendAndCmdIsOK can be True with zero bytes, so empty input is rejected here.
             If frmCustom.CommandBytes.Length < 1 Then
@@ -502,6 +503,7 @@ Partial Public Class FrmMain
     Private Sub OnSetSenderMailClick(sender As Object, e As EventArgs) Handles btnSettingsSetSenderMail.Click
         Dim frm As New frmSetSenderEmail
         frm.ShowDialog()
+        frm.Dispose()
         If frm.ClosedSuccessfully Then _
             lblSettingsEmailSenderMailDisplay.Text = frm.SenderMail
 
@@ -543,6 +545,7 @@ Partial Public Class FrmMain
 
         Dim frm As New frmSetRecipientsEmails
         frm.ShowDialog()
+        frm.Dispose()
         If frm.ClosedSuccessfully Then
             MasterPanel1.Settings.NotifySettings.RecipientEmails.Add(frm.NewRecipientMail)
 

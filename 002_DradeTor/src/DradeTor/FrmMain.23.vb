@@ -568,6 +568,7 @@ Partial Public Class FrmMain
             If preview.ShowDialog() = DialogResult.OK Then
                 document.Print()
             End If
+            preview.Dispose()
         Else
             MessageBox.Show(EventTextMapper.msgNoFloorPlansToPrint)
         End If

@@ -753,6 +753,7 @@ Partial Public Class FrmMain
         tmrPerformScheduledTests.Enabled = False
         frm.ShowDialog()
         tmrPerformScheduledTests.Enabled = True
+        frm.Dispose()
 
     End Sub
 #End Region

@@ -122,6 +122,7 @@ Partial Public Class FrmMain
     Private Sub OpenManufacturerMenu(sender As Object, e As EventArgs) Handles btnSettingsManufacturerMenu.Click
         Dim _menu As New frmManufacturerMenu(Me)
         _menu.ShowDialog()
+        _menu.Dispose()
     End Sub
 #End Region
 

@@ -330,6 +330,7 @@ Partial Public Class FrmMain
         Dim pp As New PrintPreviewDialog
         pp.Document = pd
         Dim printPreview As DialogResult = pp.ShowDialog()
+        pp.Dispose()
         If printPreview = Windows.Forms.DialogResult.OK Then
             pd.Print()
         End If

@@ -94,6 +94,7 @@ Partial Public Class FrmMain
         Else
             Dim wifiF As New frmWifi
             wifiF.ShowDialog()
+            wifiF.Dispose()
         End If
     End Sub
 
@@ -236,6 +237,7 @@ Partial Public Class FrmMain
             If EvralorTabletManager1.IsActive Then
                 Dim BrowserForTabletEvent As New frmBrowserForTablet(uri, fileForLogFile)
                 BrowserForTabletEvent.ShowDialog()
+                BrowserForTabletEvent.Dispose()
             Else
                 Process.Start(uri)
             End If
@@ -285,6 +287,7 @@ Partial Public Class FrmMain
             Dim frmSelectFiles1 As frmSelectLogfilesToExport
             frmSelectFiles1 = New frmSelectLogfilesToExport(frmSelectLogfilesToExport.ExportMode.CurrentConfigFile, CurrentWorkingFilePath)
             frmSelectFiles1.ShowDialog()
+            frmSelectFiles1.Dispose()
         End If
     End Sub
     Private Sub OnSetIpClick(sender As Object, e As EventArgs) Handles ovlOtherOptsConfigureIpGateway.Click
@@ -293,6 +296,7 @@ Partial Public Class FrmMain
     Private Sub ShowSetIpDialog()
         Dim SetIpF As New frmSetIP(Support.AppStrings.GatewayIpQuestion())
         SetIpF.ShowDialog()
+        SetIpF.Dispose()
         ' GivenIP is read only when the dialog closed successfully.
         If SetIpF.ClosedSuccessfully Then
             Dim GateWayIP As String = SetIpF.GivenIP
@@ -300,6 +304,7 @@ Partial Public Class FrmMain
             Dim URL As String = Support.AppStrings.ConfigureGatewayUrl() & GateWayIP
             Dim browserEvent As New frmBrowserForTablet(URL, evtDetailsGateway & vbTab & "IP" & "=" & GateWayIP)
             browserEvent.ShowDialog()
+            browserEvent.Dispose()
         End If
     End Sub
 

@@ -224,6 +224,7 @@ Partial Public Class FrmMain
                 .Document = PrintDocument1
             }
             preview.ShowDialog()
+            preview.Dispose()
 
 
         Catch ex As Exception

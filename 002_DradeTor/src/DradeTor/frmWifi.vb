@@ -138,6 +138,7 @@ Public Class frmWifi
                             If (firstTime) Then
                                 Dim frm As New frmWifiEnterPass(Ap.Name)
                                 frm.ShowDialog()
+                                frm.Dispose()
                                 If (frm.closedByConnect = True) Then
                                     request.Password = frm.enteredPass
                                 Else

@@ -76,4 +76,25 @@ Public Class GatewayPageTests
         Dim go = LocalizedStrings.navigate
         Assert.Equal({"1:False::" & go, "1:False::" & go, "0:True:169.1.0.7:" & go}, results)
     End Sub
+
+    <Fact>
+    Public Sub EmailHelpLink_OnTheTablet_OpensTheBrowserFormWithItsArticle()
+        Dim form = MainWindow.Form
+        Dim title As String = Nothing
+        EventTextMapper.EvralorTabletManager1.IsActive = True
+        Try
+            Dim captions = RunFilling(
+                Sub() form.lblConfigureGmail.GetType().GetMethod("OnLinkClicked", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.lblConfigureGmail, {New LinkLabelLinkClickedEventArgs(form.lblConfigureGmail.Links(0))}),
+                Function(d)
+                    If TypeOf d IsNot frmBrowserForTablet Then Return False
+                    title = DirectCast(d, frmBrowserForTablet).lblTabletBrowserTitle.Text
+                    DirectCast(d, frmBrowserForTablet).btnClose.PerformClick()
+                    Return True
+                End Function)
+            Assert.Empty(captions)
+        Finally
+            EventTextMapper.EvralorTabletManager1.IsActive = False
+        End Try
+        Assert.Equal(LocalizedStrings.howToConfigEmail & ": Gmail", title)
+    End Sub
 End Class

@@ -3551,6 +3551,7 @@ Partial Class FrmMain
         Me.lblConfigureGmail.Name = "lblConfigureGmail"
         Me.lblConfigureGmail.Size = New System.Drawing.Size(100, 24)
         Me.lblConfigureGmail.TabIndex = 1
+        Me.lblConfigureGmail.Text = "Gmail"
         '
         'lblConfigureYahoo
         '
@@ -3559,6 +3560,7 @@ Partial Class FrmMain
         Me.lblConfigureYahoo.Name = "lblConfigureYahoo"
         Me.lblConfigureYahoo.Size = New System.Drawing.Size(100, 24)
         Me.lblConfigureYahoo.TabIndex = 2
+        Me.lblConfigureYahoo.Text = "Yahoo"
         '
         'tlpSettingsEmailsHowToSmtpHostPort
         '
@@ -3591,6 +3593,7 @@ Partial Class FrmMain
         Me.lblGmailHostPort.Name = "lblGmailHostPort"
         Me.lblGmailHostPort.Size = New System.Drawing.Size(100, 24)
         Me.lblGmailHostPort.TabIndex = 1
+        Me.lblGmailHostPort.Text = "Gmail"
         '
         'lblYahooHostPort
         '
@@ -3599,6 +3602,7 @@ Partial Class FrmMain
         Me.lblYahooHostPort.Name = "lblYahooHostPort"
         Me.lblYahooHostPort.Size = New System.Drawing.Size(100, 24)
         Me.lblYahooHostPort.TabIndex = 2
+        Me.lblYahooHostPort.Text = "Yahoo"
         '
         'tabEmailSettingsRecipients
         '

@@ -173,6 +173,12 @@ namespace DGVPrinterHelper
 
         private void PrintPage(object sender, PrintPageEventArgs e)
         {
+            // Mono places text on a print surface in points whatever the page unit, but clips it to its
+            // rectangle in the page unit (hundredths of an inch): cells, title and footer came out empty.
+            // Points scaled to hundredths of an inch put text, lines and clips together, as in the preview.
+            e.Graphics.PageUnit = GraphicsUnit.Point;
+            e.Graphics.ResetTransform();
+            e.Graphics.ScaleTransform(0.72f, 0.72f);
             e.HasMorePages = DrawPage(e.Graphics, e.MarginBounds);
         }
 
@@ -211,8 +217,10 @@ namespace DGVPrinterHelper
                 float scale = total > area.Width && total > 0 ? area.Width / total : 1f;
                 float[] widths = _widths.Select(w => w * scale).ToArray();
 
-                using (var headerFormat = new StringFormat { Alignment = HeaderCellAlignment, Trimming = StringTrimming.EllipsisCharacter })
-                using (var cellFormat = new StringFormat { Trimming = StringTrimming.EllipsisCharacter })
+                // Rows are measured to fit their texts, so no ellipsis: on the scaled print surface
+                // Mono's ellipsis cut a two-line cell to its first line.
+                using (var headerFormat = new StringFormat { Alignment = HeaderCellAlignment })
+                using (var cellFormat = new StringFormat())
                 {
                     y += DrawRow(g, _headers, _headerFont, area.Left, y, widths, headerFormat, Brushes.Gainsboro);
                     int rowsOnPage = 0;

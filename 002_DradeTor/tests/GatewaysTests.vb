@@ -267,42 +267,66 @@ Public Class GatewaysTests
 
     <Fact>
     Public Sub SidAndChannelChange_RefusesBadOrUnchangedValues_SucceedsWhenTheGatewayReportsTheNewOnes()
-        Assert.Empty(AddGateway("IPGW", "GwSid", GatewayIp, "7F000002"))
-        Dim gw = FindGateway("GwSid")
-        Dim dialog As frmSetGwaySIDandChannel = Nothing
-        Try
-            Dim sim As New GatewaySim.Gateway(NodesFile()) With {.Sid = &HA1UI, .RfChannel = 15, .Uid = &H7F000002UI}
-            SendStatusFromGateway(sim)
-            Assert.True(WaitFor(Function() gw.Get_RT_status_Current_SID() = &HA1UI))
-            dialog = MainWindow.Run(Function()
-                                        Dim d As New frmSetGwaySIDandChannel(gw)
-                                        d.Show()
-                                        Return d
-                                    End Function)
-            Dim tryValues = Function(sid As String, channel As String) MainWindow.RunAnswering(
-                Sub()
-                    dialog.txtoskNewSID.Text = sid
-                    dialog.cboxNewRfChannel.SelectedItem = dialog.cboxNewRfChannel.Items.Cast(Of Object)().First(Function(i) i.ToString() = channel)
-                    dialog.btnUpdateNow.PerformClick()
-                End Sub)
-            Assert.Single(tryValues("B2", "17"))
-            Assert.Single(tryValues("00000000", "17"))
-            Assert.Single(tryValues("000000A1", "15"))
-            Assert.Empty(tryValues("000000B2", "17"))
-            ' The gateway takes the new values and reports them; the dialog waits for that report (it gives up after 35 s).
-            sim.Sid = &HB2UI
-            sim.RfChannel = 17
-            Dim deadline = Date.Now.AddSeconds(30)
-            Do Until MainWindow.Run(Function() dialog.FinalUpdateSucceded) OrElse Date.Now > deadline
-                SendStatusFromGateway(sim)
-                Thread.Sleep(400)
-            Loop
-            Assert.True(MainWindow.Run(Function() dialog.FinalUpdateSucceded))
-            Assert.Equal(17UI, MainWindow.Run(Function() gw.Get_RT_status_Current_RFChannel()))
-        Finally
-            If dialog IsNot Nothing Then MainWindow.Run(Sub() dialog.Dispose())
-            DeleteGateway(gw, DialogResult.Yes)
-            GoHome()
-        End Try
+        Using standIn As New NetworkGatewayStandIn(NodesFile(), "--sid", "A1", "--channel", "15", "--uid", "7F000002")
+            Assert.Empty(AddGateway("IPGW", "GwSid", GatewayIp, "7F000002"))
+            Dim gw = FindGateway("GwSid")
+            Dim dialog As frmSetGwaySIDandChannel = Nothing
+            Try
+                ' A gateway just added is asked for its status at once.
+                Assert.True(WaitFor(Function() gw.Get_RT_status_Current_SID() = &HA1UI))
+                dialog = MainWindow.Run(Function()
+                                            Dim d As New frmSetGwaySIDandChannel(gw)
+                                            d.Show()
+                                            Return d
+                                        End Function)
+                Dim tryValues = Function(sid As String, channel As String) MainWindow.RunAnswering(
+                    Sub()
+                        dialog.txtoskNewSID.Text = sid
+                        dialog.cboxNewRfChannel.SelectedItem = dialog.cboxNewRfChannel.Items.Cast(Of Object)().First(Function(i) i.ToString() = channel)
+                        dialog.btnUpdateNow.PerformClick()
+                    End Sub)
+                Assert.Single(tryValues("B2", "17"))
+                Assert.Single(tryValues("00000000", "17"))
+                Assert.Single(tryValues("000000A1", "15"))
+                Assert.Empty(tryValues("000000B2", "17"))
+                ' The gateway goes to the new network and reports it; the dialog waits for that (35 s at most).
+                Assert.True(WaitFor(Function() dialog.FinalUpdateSucceded, 40))
+                Assert.Equal({&HB2UI, 17UI}, MainWindow.Run(Function() {gw.Get_RT_status_Current_SID(), gw.Get_RT_status_Current_RFChannel()}))
+            Finally
+                If dialog IsNot Nothing Then MainWindow.Run(Sub() dialog.Dispose())
+                DeleteGateway(gw, DialogResult.Yes)
+                GoHome()
+            End Try
+        End Using
+    End Sub
+End Class
+
+''' <summary>
+''' The network gateway stand-in of the README (stubs/GatewayStandIn), started as its users start it,
+''' at 127.0.0.2 with the given data file and options; it answers the program over UDP. Its lines are
+''' kept in Output.
+''' </summary>
+Friend NotInheritable Class NetworkGatewayStandIn
+    Implements IDisposable
+
+    Private ReadOnly standIn As Process
+    Public ReadOnly Output As New Concurrent.ConcurrentQueue(Of String)
+
+    Public Sub New(nodesFile As String, ParamArray options As String())
+        Dim exe = IO.Path.GetFullPath(IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../../stubs/GatewayStandIn/bin/Debug/net48/GatewayStandIn.exe"))
+        Dim arguments = String.Join(" ", {exe, nodesFile, "--ip", "127.0.0.2"}.Concat(options))
+        standIn = Process.Start(New ProcessStartInfo("mono", arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        AddHandler standIn.OutputDataReceived, Sub(sender, e) If e.Data IsNot Nothing Then Output.Enqueue(e.Data)
+        standIn.BeginOutputReadLine()
+        Dim deadline = Date.Now.AddSeconds(15)
+        Do Until Output.Any(Function(line) line.Contains("enter 127.0.0.2")) OrElse Date.Now > deadline
+            Thread.Sleep(100)
+        Loop
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not standIn.HasExited Then standIn.Kill()
+        standIn.WaitForExit()
+        standIn.Dispose()
     End Sub
 End Class

@@ -149,7 +149,7 @@ Public Class ProgramTests
     <Fact>
     Public Sub Exit_WithTheTablet_ConfirmAndExitActsOnlyOnYes()
         ' The exit of the tablet (picboxExit with its manager active): Yes logs the stop and sends
-        ' its code, then hands over to the Windows task manager, which this host lacks.
+        ' its code, then hands over to the Windows task manager (its stand-in in stubs/wintools).
         Dim form = MainWindow.Form
         Dim confirm = GetType(FrmMain).GetMethod("ConfirmAndExit", BindingFlags.NonPublic Or BindingFlags.Instance)
         Dim stopped = CStr(CInt(GenDef.eventDescription.SYSTEM_STOPPED))
@@ -161,7 +161,7 @@ Public Class ProgramTests
 
             Try
                 MainWindow.RunAnswering(Sub() confirm.Invoke(form, Nothing), DialogResult.Yes)
-            Catch ex As Exception ' the task manager is not found here
+            Catch ex As Exception ' the task manager is not found without stubs/wintools on PATH
             End Try
             Assert.Equal(stops + 1, Logged(GenDef.eventDescription.SYSTEM_STOPPED))
             Assert.True(loader.WaitFor(stopped, 2000))

@@ -179,41 +179,41 @@ Public Class Tools1Tests
     End Sub
 
     <Fact>
-    Public Sub ManualNetworkConfiguration_ListsTheNodesAndSendsTheChosenNodeItsNewNetwork()
+    Public Sub ManualNetworkConfiguration_ListsTheNodesAndMovesTheChosenNodeToItsNewNetwork()
         Plug("TI000001")
         Try
             MainWindow.Run(Sub() MasterPanel1.Assign_function_to_ftdi_device("TI000001", GenDef.MF_Device_Function._INSTALLATION_TOOL))
             ShowToolTab(Function() Main.tabWlessNetConfig)
             Dim shown = MainWindow.RunAnswering(Sub()
-                               CallPrivate("PopulateManualNetConfigUpdate")
                                Main.cboxManualNetConfigUpdateSelectDevice.SelectedItem = "TI000001"
                                Main.txtoskManualNetConfigUpdateSID_from.Text = "00000001"
                                ' No target SID: the scan does not start.
                                Main.txtoskManualNetConfigUpdateSID_to.Text = ""
-                               CallPrivate("BeginNetConfigUpdate", Nothing, EventArgs.Empty)
+                               Main.btnManualNetConfigUpdateProcessScan.PerformClick()
                                Assert.Null(Main.btnManualNetConfigUpdateProcessScan.Tag)
                                Main.txtoskManualNetConfigUpdateSID_to.Text = "000000AB"
-                               CallPrivate("BeginNetConfigUpdate", Nothing, EventArgs.Empty)
+                               Main.btnManualNetConfigUpdateProcessScan.PerformClick()
                                Assert.NotNull(Main.btnManualNetConfigUpdateProcessScan.Tag)
                            End Sub)
             Assert.Empty(shown)
             ' The tool asks the network for status after its three gateway-module steps (6 s).
             Assert.True(WaitFor(Function() Main.dgvListManualNetConfigUpdate_from.Rows.Count = 2, 15))
+            Dim tool = MainWindow.Run(Function() MasterPanel1.CurrentInstallationTool)
             shown = MainWindow.RunAnswering(Sub()
                                Assert.Equal({"0000A001", "0000A002"}, GridTexts(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index).OrderBy(Function(s) s).ToArray())
-                               Dim tool = MasterPanel1.CurrentInstallationTool
                                ' A request without a channel and SID is not queued.
                                tool.Set_Node_Network_Configuration(&HA002UI, 0, 0)
                                Assert.True(tool.ZeroManualNodeUpdatesArePending())
                                SelectRow(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index, "0000A001")
-                               CallPrivate("MoveSelectedNodeToTarget", Nothing, EventArgs.Empty)
+                               Main.btnManualNetConfigUpdateProcessUpdateSelected.PerformClick()
                                Assert.Equal({"0000A001"}, GridTexts(Main.dgvListManualNetConfigUpdate_to, Main.Col_ManualNetConfigToUid.Index))
                                Assert.Equal({"0000A002"}, GridTexts(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index))
                                Assert.False(tool.ZeroManualNodeUpdatesArePending())
                            End Sub)
             Assert.Empty(shown)
-            ' A "GW:" frame to the node's address (low byte first).
-            Assert.True(WaitFor(Function() WroteBytes("TI000001", 35, &H1, &HA0, 0, 0, 6, &H11, AscW("G"c), AscW("W"c), AscW(":"c)), 3))
+            ' The node takes the new network (NEW_ID), reports it, and is told to move there twice (UPDATE_NOW, 4 s apart).
+            Assert.True(WaitFor(Function() tool.ZeroManualNodeUpdatesArePending(), 20))
+            Assert.Equal({&HA001UI}, MainWindow.Run(Function() tool.Get_successfully_configured_wireless_nodes().Select(Function(n) n.UID).ToArray()))
         Finally
             MainWindow.Run(Sub()
                                MasterPanel1.CurrentInstallationTool?.Installation_Tool_Node_NetConfigUpdate_Process_End()
@@ -251,25 +251,23 @@ Public Class Tools1Tests
     End Sub
 
     <Fact>
-    Public Sub SpectrumAnalysis_StartsOnTheDevice_ShowsEachChannelOnItsMeter_AndPrints()
+    Public Sub SpectrumAnalysis_StartsOnTheDevice_ShowsEachChannelsLevelOnItsMeter_AndPrints()
+        Environment.SetEnvironmentVariable(StandInDevice.LevelsVariable, "8:-85,13:-70")
         Plug("TS000001")
         Try
             MainWindow.Run(Sub()
                                MasterPanel1.Assign_function_to_ftdi_device("TS000001", GenDef.MF_Device_Function._SPECTRUM_ANALYSER)
-                               CallPrivate("OnSpecAnTabLoaded", Nothing, EventArgs.Empty)
+                               MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin
+                               Main.ovlOtherOptsSpectrumAnalysis.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.ovlOtherOptsSpectrumAnalysis, {EventArgs.Empty})
                                Assert.Equal("TS000001", CStr(Main.cboxSpecAnSelectDevice.SelectedItem))
-                               CallPrivate("StartSpectrumAnalysis")
+                               Main.btnSpecAnalysisStart.PerformClick()
                                Assert.False(Main.btnSpecAnalysisStart.Enabled)
                                Assert.True(Main.btnSpecAnalysisStop.Enabled)
-                               ' A measurement of channel 13 (the device's 'S' reply) reaches the meter of that name.
-                               MasterPanel1.CurrentSpectrumAnalyser.Channels_With_Measurements.Find(Function(c) c.channel = 13).dbm_measurements.Add(-70)
                            End Sub)
-            Assert.True(WaitFor(Function() Main.SpectrumChannel13Display.AverageVolume = -70, 2))
-            MainWindow.Run(Sub() Assert.NotEqual(-70, Main.SpectrumChannel8Display.AverageVolume))
-            ' The module goes into its configuration mode and is asked for a channel ('C').
-            Assert.True(WaitFor(Function() WroteBytes("TS000001", AscW("X"c)) AndAlso WroteBytes("TS000001", AscW("C"c)), 3))
+            ' The device measures channel after channel; each meter shows its channel's level.
+            Assert.True(WaitFor(Function() Main.SpectrumChannel13Display.AverageVolume = -70 AndAlso Main.SpectrumChannel8Display.AverageVolume = -85, 20))
             MainWindow.Run(Sub()
-                               CallPrivate("StopSpectrumAnalysis")
+                               Main.btnSpecAnalysisStop.PerformClick()
                                Assert.True(Main.btnSpecAnalysisStart.Enabled)
                                Assert.False(Main.btnSpecAnalysisStop.Enabled)
                                Using page As New Bitmap(850, 1100), g = Graphics.FromImage(page)
@@ -280,6 +278,7 @@ Public Class Tools1Tests
                                End Using
                            End Sub)
         Finally
+            Environment.SetEnvironmentVariable(StandInDevice.LevelsVariable, Nothing)
             Unplug("TS000001")
         End Try
     End Sub

@@ -3,6 +3,9 @@
 // (serial numbers separated by commas; none when unset), each described "USBF".
 // The seam for a gateway stand-in: QueueReceive feeds bytes the program will read,
 // DataWritten reports what the program sends, Written keeps everything it wrote.
+// In its configuration mode the radio module answers the spectrum analyser's dialogue ('C' and a
+// channel, 'S' for the level there) with the levels of DRADETOR_SPECTRUM_LEVELS
+// ("channel:dBm,...", e.g. "8:-85,13:-70"; a channel not named answers no level).
 using System;
 using System.Collections.Generic;
 using System.Linq;
@@ -13,6 +16,7 @@ namespace FTD2XX_NET
     public sealed class StandInDevice
     {
         public const string DevicesVariable = "DRADETOR_FTDI_DEVICES";
+        public const string LevelsVariable = "DRADETOR_SPECTRUM_LEVELS";
 
         private static readonly List<StandInDevice> Known = new List<StandInDevice>();
 
@@ -20,6 +24,8 @@ namespace FTD2XX_NET
         private readonly Queue<byte> _received = new Queue<byte>();
         private readonly List<byte> _written = new List<byte>();
         private EventWaitHandle _rxEvent;
+        private bool _configLineLow, _channelNext;
+        private int _channel;
 
         /// <summary>Bytes the program wrote while the radio module runs its user code (gateway traffic).</summary>
         public event Action<StandInDevice, byte[]> DataWritten;
@@ -129,23 +135,69 @@ namespace FTD2XX_NET
         /// </summary>
         internal void SetBitMode(byte mask, byte mode)
         {
-            if (mode != 0x20 || (mask & 0x08) != 0) return;
+            if (mode != 0x20) return;
+            lock (_lock) _configLineLow = (mask & 0x08) == 0;
+            if (!_configLineLow) return;
             lock (_lock) ConfigMode = true;
             QueueReceive((byte)'>');
         }
 
-        /// <summary>In configuration mode a write that starts with 'X' starts the module's user code; other bytes are configuration.</summary>
+        /// <summary>
+        /// In configuration mode a write that starts with 'X' starts the module's user code (while
+        /// the config line is held low the module comes back in configuration mode); 'C' then a
+        /// channel byte selects the channel, 'S' answers twice the level's |dBm| there; each ends
+        /// with the prompt '>'. Other bytes are configuration.
+        /// </summary>
         internal void Write(byte[] data)
         {
             bool toGateway;
+            var reply = new List<byte>();
             lock (_lock)
             {
                 _written.AddRange(data);
                 toGateway = !ConfigMode;
-                if (ConfigMode && data.Length > 0 && data[0] == (byte)'X') ConfigMode = false;
+                if (ConfigMode && data.Length > 0)
+                {
+                    if (_channelNext)
+                    {
+                        _channel = data[0];
+                        _channelNext = false;
+                        reply.Add((byte)'>');
+                    }
+                    else if (data[0] == (byte)'X')
+                    {
+                        ConfigMode = _configLineLow;
+                        if (ConfigMode) reply.Add((byte)'>');
+                    }
+                    else if (data[0] == (byte)'C')
+                    {
+                        _channelNext = true;
+                        reply.Add((byte)'>');
+                    }
+                    else if (data[0] == (byte)'S')
+                    {
+                        int dbm;
+                        if (Levels().TryGetValue(_channel, out dbm)) reply.Add((byte)Math.Min(255, -2 * dbm));
+                        reply.Add((byte)'>');
+                    }
+                }
             }
+            QueueReceive(reply.ToArray());
             var handler = DataWritten;
             if (toGateway && handler != null) handler(this, data);
+        }
+
+        /// <summary>The levels of DRADETOR_SPECTRUM_LEVELS by channel (read at each measurement).</summary>
+        private static Dictionary<int, int> Levels()
+        {
+            var levels = new Dictionary<int, int>();
+            foreach (string item in (Environment.GetEnvironmentVariable(LevelsVariable) ?? string.Empty).Split(','))
+            {
+                string[] parts = item.Split(':');
+                int channel, dbm;
+                if (parts.Length == 2 && int.TryParse(parts[0], out channel) && int.TryParse(parts[1], out dbm)) levels[channel] = dbm;
+            }
+            return levels;
         }
     }
 }

@@ -35,6 +35,12 @@ namespace GatewaySim
         public byte Dimming = 100;
         public byte TimeToSend;
         public ushort Counter;
+        // The network it was told to move to (module command NEW_ID; 0 when none), which its status
+        // reports, and the network it moved to on UPDATE_NOW (null: the gateway's).
+        public uint NewSid;
+        public byte NewChannel;
+        public uint? Sid;
+        public byte? RfChannel;
 
         public bool InLampTest { get { return DateTime.Now < LampTestUntil; } }
         public bool InBatteryTest { get { return DateTime.Now < BatteryTestUntil; } }
@@ -56,6 +62,8 @@ namespace GatewaySim
             if (Relay1) on.Add("relay 1");
             if (Relay2) on.Add("relay 2");
             if (Silent) on.Add("silent");
+            if (NewSid != 0) on.Add(string.Format("to move to SID {0:X8}, channel {1}", NewSid, NewChannel));
+            if (Sid.HasValue) on.Add(string.Format("on SID {0:X8}, channel {1}", Sid, RfChannel));
             return string.Format("{0:X8} {1}{2}", Address, Kind.ToString().ToLowerInvariant(), on.Count == 0 ? "" : " (" + string.Join(", ", on) + ")");
         }
     }
@@ -169,8 +177,39 @@ namespace GatewaySim
             if (frame.Length >= 11 && frame[7] == 'G' && frame[8] == 'W' && frame[9] == ':') return HandleNodeCommand(frame);
             if (frame.Length >= 11 && frame[7] == 'C' && frame[8] == 'P' && frame[9] == ':') return HandleGatewayCommand(frame);
             if (frame.Length >= 10 && frame[0] == frame.Length && frame[5] == 6 && frame[6] == 3) return HandleUsbGatewayCommand(frame);
+            byte[] custom = CustomCommand(frame);
+            if (custom != null)
+            {
+                Log("custom command: " + BitConverter.ToString(custom));
+                // A command typed as a whole "GW:" or "CP:" frame is carried out.
+                bool isFrame = custom.Length >= 11 && custom[9] == ':' && (custom[7] == 'G' && custom[8] == 'W' || custom[7] == 'C' && custom[8] == 'P');
+                return isFrame ? Handle(custom) : new List<byte[]>();
+            }
             Log("not a GW: or CP: frame, ignored: " + BitConverter.ToString(frame));
             return new List<byte[]>();
+        }
+
+        /// <summary>
+        /// The custom command datagram (FrmMain.SendCustomCommand): four random bytes, then the command
+        /// under AES with the key Encrypt.Hash(UID low byte first, 0000) and the IV Encrypt.Hash(random,
+        /// 0000). Returns the command, or null when the frame is not one for this gateway.
+        /// </summary>
+        private byte[] CustomCommand(byte[] frame)
+        {
+            if (frame.Length < 20 || (frame.Length - 4) % 16 != 0) return null;
+            var netRef = new byte[4];
+            try
+            {
+                using (var aes = System.Security.Cryptography.Aes.Create())
+                using (var decryptor = aes.CreateDecryptor(ProgramCode.Hash(BitConverter.GetBytes(Uid), netRef), ProgramCode.Hash(frame.Take(4).ToArray(), netRef)))
+                {
+                    return decryptor.TransformFinalBlock(frame, 4, frame.Length - 4);
+                }
+            }
+            catch (System.Security.Cryptography.CryptographicException)
+            {
+                return null;
+            }
         }
 
         private static Dictionary<byte, byte> Pairs(byte[] data, int start, int end)
@@ -209,19 +248,33 @@ namespace GatewaySim
             byte cmd = Get(p, 1);
             bool broadcast = address == 0xFFFFFFFF || Get(p, 2) == 170;
             byte timeToSend = Get(p, 3);
+            string moduleCommand = ProgramCode.GenDefName("ModuleCommand", Get(p, 4));
+            uint newSid = (uint)(Get(p, 7) << 24 | Get(p, 8) << 16 | Get(p, 9) << 8 | Get(p, 10));
             byte ioCommand = Get(p, 11);
             lock (_lock)
             {
-                List<Node> targets = broadcast ? _nodes.ToList() : _nodes.Where(n => n.Address == address).ToList();
-                Log(string.Format("GW: {0} to {1}{2}{3}: {4} node(s)", ProgramCode.CommandName(cmd), broadcast ? "all" : address.ToString("X8"),
-                    p.ContainsKey(6) ? string.Format(", new channel {0}, new SID {1:X2}{2:X2}{3:X2}{4:X2}", Get(p, 6), Get(p, 7), Get(p, 8), Get(p, 9), Get(p, 10)) : "",
+                // Address 00000000 reaches every wireless IO.
+                List<Node> targets = broadcast ? _nodes.ToList()
+                    : address == 0 ? _nodes.Where(n => n.Kind == NodeKind.IO).ToList() : _nodes.Where(n => n.Address == address).ToList();
+                Log(string.Format("GW: {0} to {1}{2}{3}{4}: {5} node(s)", ProgramCode.CommandName(cmd), broadcast ? "all" : address.ToString("X8"),
+                    Get(p, 4) != 0 ? ", module command " + (moduleCommand ?? Get(p, 4).ToString()) : "",
+                    p.ContainsKey(6) ? string.Format(", new channel {0}, new SID {1:X8}", Get(p, 6), newSid) : "",
                     ioCommand != 0 ? string.Format(", IO command {0}", ioCommand) : "", targets.Count));
                 foreach (Node node in targets)
                 {
                     node.TimeToSend = timeToSend;
                     Apply(node, ProgramCode.GenDefName("Command", cmd), ioCommand);
+                    MoveNode(node, moduleCommand, Get(p, 6), newSid);
                     if (!node.Silent) replies.Add(NodeStatus(node));
                 }
+                // The gateway's own module takes part in a broadcast network update.
+                if (broadcast && newSid != 0 && (moduleCommand == "_NEW_ID" || moduleCommand == "_UPDATE_NOW"))
+                {
+                    SidToGo = newSid;
+                    RfChannelToGo = Get(p, 6);
+                }
+                if (broadcast && moduleCommand == "_UPDATE_NOW") MoveGateway();
+                if (broadcast && moduleCommand == "_CANCEL_UPDATE") SidToGo = RfChannelToGo = 0;
             }
             return replies;
         }
@@ -267,6 +320,30 @@ namespace GatewaySim
             {
                 node.Relay1 = (ioCommand & 0x02) != 0;
                 node.Relay2 = (ioCommand & 0x04) != 0;
+            }
+        }
+
+        /// <summary>
+        /// The network update of a node: NEW_ID keeps the new channel and SID (its status reports
+        /// them), UPDATE_NOW moves it there, CANCEL_UPDATE forgets them.
+        /// </summary>
+        private void MoveNode(Node node, string moduleCommand, byte channel, uint sid)
+        {
+            if ((moduleCommand == "_NEW_ID" || moduleCommand == "_UPDATE_NOW") && sid != 0)
+            {
+                node.NewSid = sid;
+                node.NewChannel = channel;
+            }
+            if (moduleCommand == "_UPDATE_NOW" && node.NewSid != 0)
+            {
+                node.Sid = node.NewSid;
+                node.RfChannel = node.NewChannel;
+                Log("moved: " + node);
+            }
+            if (moduleCommand == "_UPDATE_NOW" || moduleCommand == "_CANCEL_UPDATE")
+            {
+                node.NewSid = 0;
+                node.NewChannel = 0;
             }
         }
 
@@ -347,20 +424,22 @@ namespace GatewaySim
             {
                 TimeToSend = Get(p, 2);
                 string moduleName = ProgramCode.GenDefName("ModuleCommand", moduleCmd);
+                uint sid = (uint)(Get(p, 4) << 24 | Get(p, 5) << 16 | Get(p, 6) << 8 | Get(p, 7));
+                Log(string.Format("CP: {0}{1}", ProgramCode.GatewayCommandName(cmd),
+                    moduleCmd != 0 ? string.Format(", module command {0}, channel {1}, SID {2:X8}", moduleName ?? moduleCmd.ToString(), Get(p, 3), sid) : ""));
                 switch (moduleName)
                 {
                     case "_UPDATE_NOW":
                     case "_NEW_ID":
                         RfChannelToGo = Get(p, 3);
-                        SidToGo = (uint)(Get(p, 4) << 24 | Get(p, 5) << 16 | Get(p, 6) << 8 | Get(p, 7));
+                        SidToGo = sid;
+                        if (moduleName == "_UPDATE_NOW") MoveGateway();
                         break;
                     case "_CANCEL_UPDATE":
                         RfChannelToGo = 0;
                         SidToGo = 0;
                         break;
                 }
-                Log(string.Format("CP: {0}{1}", ProgramCode.GatewayCommandName(cmd),
-                    moduleCmd != 0 ? string.Format(", module command {0}, channel {1}, SID {2:X8}", moduleName ?? moduleCmd.ToString(), RfChannelToGo, SidToGo) : ""));
             }
             return new List<byte[]> { GatewayStatus() };
         }
@@ -383,14 +462,37 @@ namespace GatewaySim
                 {
                     Log("USB: module configuration " + (frame[9] == 0 ? "locked" : "unlocked"));
                 }
+                else if (frame.Length >= 22 && frame[14] == 0x31)
+                {
+                    // The RSSI tester's layout (MultiFunctionalDevice): protocol mode and device
+                    // type before the SID, which it listens to from now on.
+                    RfChannelToGo = frame[9];
+                    SidToGo = (uint)(frame[21] << 24 | frame[19] << 16 | frame[17] << 8 | frame[15]);
+                    Log(string.Format("USB: RSSI tester set to channel {0}, SID {1:X8}, protocol mode {2}, device type {3}", RfChannelToGo, SidToGo, frame[11], frame[13]));
+                    MoveGateway();
+                }
                 else if (frame.Length >= 18)
                 {
+                    // The gateway's layout (FrmMain.SendCommand2Gateway): the module takes the new
+                    // network at once.
                     RfChannelToGo = frame[9];
                     SidToGo = (uint)(frame[17] << 24 | frame[15] << 16 | frame[13] << 8 | frame[11]);
                     Log(string.Format("USB: module command, channel {0}, SID {1:X8}", RfChannelToGo, SidToGo));
+                    MoveGateway();
                 }
             }
             return new List<byte[]> { GatewayStatus() };
+        }
+
+        /// <summary>The gateway goes to the network it was given (the caller holds the lock).</summary>
+        private void MoveGateway()
+        {
+            if (SidToGo == 0) return;
+            Sid = SidToGo;
+            RfChannel = RfChannelToGo;
+            SidToGo = 0;
+            RfChannelToGo = 0;
+            Log(string.Format("moved to SID {0:X8}, channel {1}", Sid, RfChannel));
         }
 
         /// <summary>Tells which parts of the program that the answers need are not there yet (or do not fit).</summary>
@@ -441,12 +543,12 @@ namespace GatewaySim
         /// RSSI (minus twice the dBm), network level, hop count, message counter, latency, packet
         /// type, detail; then the payload.
         /// </summary>
-        private byte[] Packet(uint uid, int rssi, ushort counter, byte[] payload)
+        private byte[] Packet(uint sid, uint uid, int rssi, ushort counter, byte[] payload)
         {
             var packet = new byte[18 + payload.Length];
             if (packet.Length > 255) throw new InvalidOperationException("packet too long");
             packet[0] = (byte)packet.Length;
-            BitConverter.GetBytes(Sid).CopyTo(packet, 1);
+            BitConverter.GetBytes(sid).CopyTo(packet, 1);
             BitConverter.GetBytes(uid).CopyTo(packet, 5);
             packet[9] = (byte)Math.Min(255, Math.Max(0, -2 * rssi));
             packet[10] = 1;
@@ -477,7 +579,7 @@ namespace GatewaySim
                 payload.Add(length);
                 payload.AddRange(pairs);
                 payload.Add((byte)(length + pairs.Sum(b => b)));
-                return Packet(Uid, -40, ++_counter, payload.ToArray());
+                return Packet(Sid, Uid, -40, ++_counter, payload.ToArray());
             }
         }
 
@@ -491,7 +593,7 @@ namespace GatewaySim
             switch (node.Kind)
             {
                 case NodeKind.Luminaire: LuminairePairs(node, pairs); break;
-                case NodeKind.Extender: ExtenderPairs(pairs); break;
+                case NodeKind.Extender: ExtenderPairs(node, pairs); break;
                 default: IOPairs(node, pairs); break;
             }
             var random = new byte[1];
@@ -503,7 +605,7 @@ namespace GatewaySim
             var payload = new List<byte>(Encoding.ASCII.GetBytes(ProgramCode.NodeStatusPrefix));
             payload.Add(length);
             payload.AddRange(ProgramCode.Encrypt(plain.ToArray()));
-            return Packet(node.Address, node.Rssi, ++node.Counter, payload.ToArray());
+            return Packet(node.Sid ?? Sid, node.Address, node.Rssi, ++node.Counter, payload.ToArray());
         }
 
         private void Add(List<byte> pairs, string enumName, string member, int value)
@@ -530,15 +632,16 @@ namespace GatewaySim
             Add(pairs, F, "MODULE_VERSION", VersionHigh);
             Add(pairs, F, "TIME_TO_SEND", n.TimeToSend);
             Add(pairs, F, "SEND_COUNTER", n.Counter & 0xFF);
-            Add(pairs, F, "SID_3", (int)(Sid >> 24));
-            Add(pairs, F, "SID_2", (int)(Sid >> 16));
-            Add(pairs, F, "SID_1", (int)(Sid >> 8));
-            Add(pairs, F, "SID_0", (int)Sid);
-            Add(pairs, F, "RF_CHANNEL", RfChannel);
+            // The SID and channel fields tell the network the node is to move to (0 when none).
+            Add(pairs, F, "SID_3", (int)(n.NewSid >> 24));
+            Add(pairs, F, "SID_2", (int)(n.NewSid >> 16));
+            Add(pairs, F, "SID_1", (int)(n.NewSid >> 8));
+            Add(pairs, F, "SID_0", (int)n.NewSid);
+            Add(pairs, F, "RF_CHANNEL", n.NewChannel);
             Add(pairs, F, "DIMMING_LEVEL", n.Dimming);
         }
 
-        private void ExtenderPairs(List<byte> pairs)
+        private void ExtenderPairs(Node n, List<byte> pairs)
         {
             const string P = "PID";
             Add(pairs, P, "Extender_Module_Type_And_Flags", (int)NodeKind.Extender);
@@ -546,24 +649,24 @@ namespace GatewaySim
             Add(pairs, P, "Extender_Version_low", VersionLow);
             Add(pairs, P, "Extender_Module_Version", VersionHigh);
             Add(pairs, P, "Extender_TimeToSend", TimeToSend);
-            Add(pairs, P, "Extender_SID3", (int)(Sid >> 24));
-            Add(pairs, P, "Extender_SID2", (int)(Sid >> 16));
-            Add(pairs, P, "Extender_SID1", (int)(Sid >> 8));
-            Add(pairs, P, "Extender_SID0", (int)Sid);
-            Add(pairs, P, "Extender_RFChannel", RfChannel);
+            Add(pairs, P, "Extender_SID3", (int)(n.NewSid >> 24));
+            Add(pairs, P, "Extender_SID2", (int)(n.NewSid >> 16));
+            Add(pairs, P, "Extender_SID1", (int)(n.NewSid >> 8));
+            Add(pairs, P, "Extender_SID0", (int)n.NewSid);
+            Add(pairs, P, "Extender_RFChannel", n.NewChannel);
         }
 
         private void IOPairs(Node n, List<byte> pairs)
         {
             // WirelessIOStatus reads literal numbers: 1 status (bit 0 relay 1, 1 relay 2, 2 input 1,
             // 3 input 2, 4 VCC not OK, 5 DC supply), 10 module version, 11 type and flags, 12 time to
-            // send, 13 send counter, 14-17 SID high byte first, 18 RF channel.
+            // send, 13 send counter, 14-17 SID high byte first, 18 RF channel (of the network to move to).
             int status = (n.Relay1 ? 0x01 : 0) | (n.Relay2 ? 0x02 : 0) | (n.Input1 ? 0x04 : 0) | (n.Input2 ? 0x08 : 0)
                          | (n.VccFault ? 0x10 : 0) | (n.DcSupply ? 0x20 : 0);
             pairs.AddRange(new byte[]
             {
                 1, (byte)status, 10, VersionHigh, 11, (byte)NodeKind.IO, 12, n.TimeToSend, 13, (byte)n.Counter,
-                14, (byte)(Sid >> 24), 15, (byte)(Sid >> 16), 16, (byte)(Sid >> 8), 17, (byte)Sid, 18, RfChannel
+                14, (byte)(n.NewSid >> 24), 15, (byte)(n.NewSid >> 16), 16, (byte)(n.NewSid >> 8), 17, (byte)n.NewSid, 18, n.NewChannel
             });
         }
     }

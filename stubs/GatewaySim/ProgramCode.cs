@@ -103,6 +103,14 @@ namespace GatewaySim
             return output.Take(wire.Length).ToArray();
         }
 
+        /// <summary>The program's Encrypt.Hash (the custom command's key and IV).</summary>
+        public static byte[] Hash(byte[] first, byte[] second)
+        {
+            MethodInfo m = FindType("Encrypt").GetMethod("Hash", BindingFlags.Public | BindingFlags.Static);
+            if (m == null) throw new MissingProgramCodeException("Encrypt.Hash");
+            return (byte[])m.Invoke(null, new object[] { first, second });
+        }
+
         /// <summary>The number of a status field, from the program's enum of that name (e.g. "Ixneria_Status_Fields_Identifiers", "STATUS").</summary>
         public static byte Field(string enumName, string member)
         {

@@ -334,17 +334,18 @@ namespace GatewaySim
                 node.NewSid = sid;
                 node.NewChannel = channel;
             }
-            if (moduleCommand == "_UPDATE_NOW" && node.NewSid != 0)
+            bool moves = moduleCommand == "_UPDATE_NOW" && node.NewSid != 0;
+            if (moves)
             {
                 node.Sid = node.NewSid;
                 node.RfChannel = node.NewChannel;
-                Log("moved: " + node);
             }
             if (moduleCommand == "_UPDATE_NOW" || moduleCommand == "_CANCEL_UPDATE")
             {
                 node.NewSid = 0;
                 node.NewChannel = 0;
             }
+            if (moves) Log("moved: " + node);
         }
 
         /// <summary>

@@ -268,13 +268,7 @@ namespace GatewaySim
                     if (!node.Silent) replies.Add(NodeStatus(node));
                 }
                 // The gateway's own module takes part in a broadcast network update.
-                if (broadcast && newSid != 0 && (moduleCommand == "_NEW_ID" || moduleCommand == "_UPDATE_NOW"))
-                {
-                    SidToGo = newSid;
-                    RfChannelToGo = Get(p, 6);
-                }
-                if (broadcast && moduleCommand == "_UPDATE_NOW") MoveGateway();
-                if (broadcast && moduleCommand == "_CANCEL_UPDATE") SidToGo = RfChannelToGo = 0;
+                if (broadcast) UpdateGatewayNetwork(moduleCommand, Get(p, 6), newSid);
             }
             return replies;
         }
@@ -428,19 +422,7 @@ namespace GatewaySim
                 uint sid = (uint)(Get(p, 4) << 24 | Get(p, 5) << 16 | Get(p, 6) << 8 | Get(p, 7));
                 Log(string.Format("CP: {0}{1}", ProgramCode.GatewayCommandName(cmd),
                     moduleCmd != 0 ? string.Format(", module command {0}, channel {1}, SID {2:X8}", moduleName ?? moduleCmd.ToString(), Get(p, 3), sid) : ""));
-                switch (moduleName)
-                {
-                    case "_UPDATE_NOW":
-                    case "_NEW_ID":
-                        RfChannelToGo = Get(p, 3);
-                        SidToGo = sid;
-                        if (moduleName == "_UPDATE_NOW") MoveGateway();
-                        break;
-                    case "_CANCEL_UPDATE":
-                        RfChannelToGo = 0;
-                        SidToGo = 0;
-                        break;
-                }
+                UpdateGatewayNetwork(moduleName, Get(p, 3), sid);
             }
             return new List<byte[]> { GatewayStatus() };
         }
@@ -483,6 +465,27 @@ namespace GatewaySim
                 }
             }
             return new List<byte[]> { GatewayStatus() };
+        }
+
+        /// <summary>
+        /// The gateway's own network update (the caller holds the lock): NEW_ID and UPDATE_NOW give it
+        /// the network to go to, UPDATE_NOW moves it there, CANCEL_UPDATE forgets it.
+        /// </summary>
+        private void UpdateGatewayNetwork(string moduleCommand, byte channel, uint sid)
+        {
+            switch (moduleCommand)
+            {
+                case "_UPDATE_NOW":
+                case "_NEW_ID":
+                    RfChannelToGo = channel;
+                    SidToGo = sid;
+                    if (moduleCommand == "_UPDATE_NOW") MoveGateway();
+                    break;
+                case "_CANCEL_UPDATE":
+                    RfChannelToGo = 0;
+                    SidToGo = 0;
+                    break;
+            }
         }
 
         /// <summary>The gateway goes to the network it was given (the caller holds the lock).</summary>

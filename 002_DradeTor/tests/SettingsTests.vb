@@ -111,7 +111,7 @@ Public Class SettingsTests
                            settings.Save()
                            settings.Reload()
                            form.tabAllCommands.Tag = Nothing
-                           form.ovlAllCommandsRequestStatus.GetType().GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(form.ovlAllCommandsRequestStatus, {EventArgs.Empty})
+                           ClickOn(form.ovlAllCommandsRequestStatus)
                        End Sub)
         Dim sent = Date.Now
         Assert.False(MainWindow.Run(Function() form.ovlAllCommandsRequestStatus.Enabled))

@@ -258,7 +258,7 @@ Public Class Tools1Tests
             MainWindow.Run(Sub()
                                MasterPanel1.Assign_function_to_ftdi_device("TS000001", GenDef.MF_Device_Function._SPECTRUM_ANALYSER)
                                MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin
-                               Main.ovlOtherOptsSpectrumAnalysis.GetType().GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(Main.ovlOtherOptsSpectrumAnalysis, {EventArgs.Empty})
+                               ClickOn(Main.ovlOtherOptsSpectrumAnalysis)
                                Assert.Equal("TS000001", CStr(Main.cboxSpecAnSelectDevice.SelectedItem))
                                Main.btnSpecAnalysisStart.PerformClick()
                                Assert.False(Main.btnSpecAnalysisStart.Enabled)

@@ -444,6 +444,12 @@ Partial Public Class FrmMain
             AddSystemEvent(GenDef.eventCategoryType.INFO, AppStrings.SystemSourceName, GenDef.eventSource.SOURCE_SYSTEM,
                        GenDef.eventDescription.SYSTEM_STARTED)
 
+            ' Mono answers InvokeRequired = False on another thread for a control whose own handle
+            ' is not made yet (Windows asks its parent), so the network and USB threads below would
+            ' write to the controls of tabs not yet shown themselves. Their handles are made here,
+            ' on the UI thread, so each If InvokeRequired Then Invoke marshals as it does on Windows.
+            CreateHandles(Me)
+
             ScanUsbDevices()
 
             '---------------------------------------Connection frame
@@ -477,6 +483,13 @@ Partial Public Class FrmMain
             LogWriter1.WriteToErrorsLog(AppStrings.SystemSourceName, ex.Message & AppStrings.ItemSeparator & ex.StackTrace)
 
         End Try
+    End Sub
+
+    Private Shared Sub CreateHandles(parent As Control)
+        For Each child As Control In parent.Controls
+            Dim handle = child.Handle
+            CreateHandles(child)
+        Next
     End Sub
 
     Private Sub OnFormClosing(ByVal sender As Object, ByVal e As CancelEventArgs) Handles Me.Closing

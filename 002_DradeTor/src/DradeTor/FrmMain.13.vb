@@ -33,6 +33,7 @@ Partial Public Class FrmMain
             ' persistent status manager.
             EventTextMapper.PersistentStatusManager1.Suspend()
 
+            If wlessLumin.Registered Then RemoveUnregisteredCopies(wlessLumin.Address)
             If targetGateway IsNot Nothing Then
                 targetGateway.WLessLuminairies.Add(wlessLumin)
             End If
@@ -100,6 +101,7 @@ Partial Public Class FrmMain
 
             EventTextMapper.PersistentStatusManager1.Suspend()
 
+            If wlessExtender.Registered Then RemoveUnregisteredCopies(wlessExtender.Address)
             If targetGateway IsNot Nothing Then
                 targetGateway.Extenders.Add(wlessExtender)
             End If
@@ -161,6 +163,7 @@ Partial Public Class FrmMain
 
             EventTextMapper.PersistentStatusManager1.Suspend()
 
+            If wlessIO.Registered Then RemoveUnregisteredCopies(wlessIO.Address)
             If targetGateway IsNot Nothing Then
                 targetGateway.WirelessIOs.Add(wlessIO)
             End If

@@ -95,6 +95,25 @@ Partial Public Class FrmMain
     End Sub
 
     ''' <summary>
+    ''' A registered device added by hand takes the place of the unregistered copies the program
+    ''' made when it heard that address (HandleDetectedDevice): they leave every gateway, their
+    ''' timeout timers stopped. The caller suspends the status manager; the faults view drops
+    ''' their rows on its next refresh.
+    ''' </summary>
+    Private Sub RemoveUnregisteredCopies(address As UInteger)
+        For Each gw As Gateway In MasterPanel1.Gateways
+            For Each nodes As Collections.IList In {gw.WLessLuminairies, gw.Extenders, gw.WirelessIOs}
+                For i As Integer = nodes.Count - 1 To 0 Step -1
+                    If nodes(i).Address = address AndAlso Not nodes(i).Registered Then
+                        nodes(i).tmrIncrementTimeoutCounter.Stop()
+                        nodes.RemoveAt(i)
+                    End If
+                Next
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
     ''' After a file is opened: the summaries, the luminaires grid and the faults view.
     ''' </summary>
     Private Sub RefreshMainView()

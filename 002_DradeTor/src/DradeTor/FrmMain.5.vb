@@ -266,6 +266,8 @@ Partial Public Class FrmMain
                 Process.Start("shutdown.exe", "/r")
             End If
         End If
+        ' The Home battery panel is made with the tablet's first status, so it is there only with a tablet.
+        If Not FlowLayoutPanel1.Controls.ContainsKey(GenDef._ControlName_MainForm_BatteryIndicatorsContainerFlowLayoutPanel) Then AddTabletBatteryPanel()
         UpdateTabletBatteryIndicator(sts)
         ' The internal comm indicator flashes only while its tab is visible.
         If tbcMainTabs.SelectedTab Is tabEvralorTabletInfo Then

@@ -1302,7 +1302,7 @@ Partial Class FrmMain
         Me.FlowLayoutPanel1.Controls.Add(Me.ovlHomeTabletInfo)
         Me.FlowLayoutPanel1.Location = New System.Drawing.Point(8, 284)
         Me.FlowLayoutPanel1.Name = "FlowLayoutPanel1"
-        Me.FlowLayoutPanel1.Size = New System.Drawing.Size(844, 104)
+        Me.FlowLayoutPanel1.Size = New System.Drawing.Size(850, 104)
         Me.FlowLayoutPanel1.TabIndex = 14
         '
         'ovlHomeSwitchUserLevel

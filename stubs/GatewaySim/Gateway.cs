@@ -280,7 +280,8 @@ namespace GatewaySim
             switch (cmd)
             {
                 case "_START_LAMP_TEST":
-                    if (node.Kind == NodeKind.Luminaire) node.LampTestUntil = end;
+                    // The test is not made again until it ends.
+                    if (node.Kind == NodeKind.Luminaire) { node.LampTestUntil = end; node.LampTestMade = false; }
                     break;
                 case "_START_BATTERY_TEST":
                     if (node.Kind == NodeKind.Luminaire) node.BatteryTestUntil = end;

@@ -256,4 +256,44 @@ Public Class DevicesTests
                 End Using
             End Sub)
     End Sub
+
+    <Fact>
+    Public Sub Devices_HeardBeforeTheyAreAdded_TheAddedOnesTakeThePlaceOfTheirCopies()
+        WithGateway(
+            Sub(gw, gateway)
+                Dim sim As New GatewaySim.Gateway(GatewaysTests.NodesFile("00001005 luminaire lamp-fault", "00003005 io")) With {.Uid = &H7F000002UI}
+                Dim atAddress = Function() gw.WLessLuminairies.Where(Function(l) l.Address = &H1005UI).Cast(Of Object)().Concat(gw.WirelessIOs.Where(Function(w) w.Address = &H3005UI)).ToList()
+                GatewaysTests.SendStatusFromGateway(sim)
+                Assert.True(GatewaysTests.WaitFor(Function() atAddress().Count = 2))
+                Assert.Empty(InsertPoint(F.ovlLuminairesAddNew, "LUM01", "00001005", "Stair E"))
+                Assert.Empty(InsertPoint(F.ovlOtherDevsAddExtender, "4IO", "00003005", "Door E"))
+                Dim added = MainWindow.Run(atAddress)
+                Assert.Equal({"Stair E", "Door E"}, added.Select(Function(d) CStr(d.Name)))
+                ' A lamp fault counts once it is reported three times in a row.
+                For i = 1UL To 3UL
+                    GatewaysTests.SendStatusFromGateway(sim)
+                    Assert.True(GatewaysTests.WaitFor(Function() added(0).StatusCounter = i AndAlso added(1).StatusCounter = i))
+                Next
+                Assert.True(MainWindow.Run(Function() added(0).Status.Lamp_Fault))
+                MainWindow.Run(Sub() F.RemoveSelectedLuminaire(added(0)))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ReceivedStatus_IsCountedOnTheUiThread_OnATabNotShownYet()
+        Dim uiThread = MainWindow.Run(Function() Threading.Thread.CurrentThread)
+        Dim writers As New Concurrent.ConcurrentQueue(Of Threading.Thread)
+        Dim note As EventHandler = Sub(sender, e) writers.Enqueue(Threading.Thread.CurrentThread)
+        AddHandler F.txtGoodPacks.TextChanged, note
+        Try
+            WithGateway(
+                Sub(gw, gateway)
+                    GatewaysTests.SendStatusFromGateway(New GatewaySim.Gateway(GatewaysTests.NodesFile()) With {.Uid = &H7F000002UI})
+                    Assert.True(GatewaysTests.WaitFor(Function() writers.Any()))
+                End Sub)
+        Finally
+            RemoveHandler F.txtGoodPacks.TextChanged, note
+        End Try
+        Assert.Equal({uiThread}, writers.Distinct())
+    End Sub
 End Class

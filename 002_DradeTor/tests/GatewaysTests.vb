@@ -64,7 +64,7 @@ Public Class GatewaysTests
     End Sub
 
     ''' <summary>Sends the gateway's status and its nodes' statuses as one datagram from 127.0.0.2 to the program's port 1200.</summary>
-    Private Shared Sub SendStatusFromGateway(sim As GatewaySim.Gateway)
+    Friend Shared Sub SendStatusFromGateway(sim As GatewaySim.Gateway)
         Dim text As New StringBuilder(GatewayIp.PadLeft(17))
         For Each packet In sim.AllStatus()
             For Each b In packet
@@ -77,7 +77,7 @@ Public Class GatewaysTests
         End Using
     End Sub
 
-    Private Shared Function WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 5) As Boolean
+    Friend Shared Function WaitFor(condition As Func(Of Boolean), Optional seconds As Integer = 5) As Boolean
         Dim deadline = Date.Now.AddSeconds(seconds)
         Do
             If MainWindow.Run(condition) Then Return True
@@ -86,7 +86,7 @@ Public Class GatewaysTests
         Return False
     End Function
 
-    Private Shared Function NodesFile(ParamArray lines As String()) As String
+    Friend Shared Function NodesFile(ParamArray lines As String()) As String
         Dim path = IO.Path.GetTempFileName()
         File.WriteAllLines(path, lines)
         Return path

@@ -24,7 +24,7 @@ Public Class TabletTests
     End Sub
 
     <Fact>
-    Public Sub Tablet_StatusFrame_ShowsTheBatteryOnTheTabletTab()
+    Public Sub Tablet_StatusFrame_ShowsTheBatteryOnTheTabletTabAndHome()
         Dim form = MainWindow.Form
         Try
             ' Before any status (a PC without the tablet) the tab opens and reads No.
@@ -42,6 +42,13 @@ Public Class TabletTests
                                                    form.BatteryIndicatorTabletInfo1.Charging.ToString(), form.txtoskTabletInfoFWversion.Text})
             Assert.Equal({"40%", EventTextMapper.yes, EventTextMapper.NoLabel, "40", "True"}, shown.Take(5))
             Assert.Contains("3", shown(5))
+            ' The first status also puts the tablet's battery panel among the Home tiles.
+            Dim home = MainWindow.Run(Function()
+                                          Dim panel = form.FlowLayoutPanel1.Controls(GenDef._ControlName_MainForm_BatteryIndicatorsContainerFlowLayoutPanel)
+                                          Return {panel.Controls(GenDef._ControlName_MainForm_BatteryIndicatorInstance_PercentageLabel).Text,
+                                                  DirectCast(panel.Controls(GenDef._ControlName_MainForm_BatteryIndicatorInstance), BatteryIndicator).BatteryLevel.ToString()}
+                                      End Function)
+            Assert.Equal({"40%", "40"}, home)
             ' Opening the tablet tab shows the level kept from the last status.
             Dim level = MainWindow.Run(Function()
                                            form.tbcMainTabs.SelectedTab = form.tabEvralorTabletInfo

@@ -220,10 +220,9 @@ Namespace DradeTor
         ''' </summary>
         Public Sub ShowToast(_notification As String)
             ' Marshals to the UI thread when called from elsewhere; Invoke waits until the toast
-            ' is shown. The form answers: Mono creates a hidden panel's handle on whichever thread
-            ' shows it first, and never asks the parent as Windows does.
-            If Me.InvokeRequired Then
-                Me.Invoke(New ShowToastDelegate(AddressOf ShowToast), New Object() {_notification})
+            ' is shown.
+            If dbpToastNotification.InvokeRequired Then
+                dbpToastNotification.Invoke(New ShowToastDelegate(AddressOf ShowToast), New Object() {_notification})
             Else
                 ' Hidden first so the size and position change while it is off screen. It is then
                 ' shown and brought in front of the other controls.

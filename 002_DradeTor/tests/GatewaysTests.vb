@@ -146,6 +146,7 @@ Public Class GatewaysTests
                 Function()
                     Dim l = WLessLuminaire.CreateNewLuminaire(gw)
                     l.Address = &H1004UI
+                    l.Model = EventTextMapper.LumModels(0)
                     l.Registered = True
                     gw.WLessLuminairies.Add(l)
                     Return l

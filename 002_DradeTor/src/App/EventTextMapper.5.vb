@@ -358,7 +358,7 @@ Partial Module EventTextMapper
                 ' other Tag throws and aborts the remaining translation through the Catch.
                 For i As Integer = 0 To .DGVpoints.Rows.Count - 1
                     Dim NodeTypeint As Integer = DirectCast(.DGVpoints.Rows(i).Cells(.Col_Type.Index).Tag, Integer)
-                    .DGVpoints.Rows(i).Cells(.Col_Type.Index).Value = GetPointTypeTextDefault(DradeTor.GenDef.PointType.Luminaire)
+                    .DGVpoints.Rows(i).Cells(.Col_Type.Index).Value = GetPointTypeTextDefault(CType(NodeTypeint, DradeTor.GenDef.PointType))
                 Next
 
                 ' Luminaire Details View

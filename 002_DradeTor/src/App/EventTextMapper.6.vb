@@ -255,7 +255,7 @@ Partial Module EventTextMapper
             Case DradeTor.GenDef.eventDescription.LAMP_TEST_RESULT_OK : Return LocalizedStrings.evLampTestResOk
             Case DradeTor.GenDef.eventDescription.LAMP_TEST_RESULT_FAULT : Return LocalizedStrings.evLampTestResFault
             Case DradeTor.GenDef.eventDescription.STOP_TEST_RESULT_OK : Return LocalizedStrings.evStopTestResOk
-            Case DradeTor.GenDef.eventDescription.STOP_TEST_RESULT_FAULT : Return LocalizedStrings.evLampTestResFault
+            Case DradeTor.GenDef.eventDescription.STOP_TEST_RESULT_FAULT : Return LocalizedStrings.evStopTestResFault
             Case DradeTor.GenDef.eventDescription.BROADCASTED_CMD_REQUEST_STATUS : Return LocalizedStrings.evBroadcastedReqStatus
             Case DradeTor.GenDef.eventDescription.BROADCASTED_CMD_START_LAMP_TEST : Return LocalizedStrings.evBroadcastedStartLampTest
             Case DradeTor.GenDef.eventDescription.BROADCASTED_CMD_START_BATTERY_TEST : Return LocalizedStrings.evBroadcastedStartBatteryTest

@@ -190,7 +190,7 @@ Partial Module EventTextMapper
             Case GenDef.eventDescription.STOP_TEST_RESULT_OK
                 Return GreekResources.evStopTestResOk
             Case GenDef.eventDescription.STOP_TEST_RESULT_FAULT
-                Return GreekResources.evLampTestResFault
+                Return GreekResources.evStopTestResFault
             Case GenDef.eventDescription.BROADCASTED_CMD_REQUEST_STATUS
                 Return GreekResources.evBroadcastedReqStatus
             Case GenDef.eventDescription.BROADCASTED_CMD_START_LAMP_TEST

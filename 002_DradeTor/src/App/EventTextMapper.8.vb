@@ -183,7 +183,7 @@ Partial Module EventTextMapper
             Case DradeTor.GenDef.eventDescription.STOP_TEST_RESULT_OK
                 result = NorwegianStrings.evStopTestResOk
             Case DradeTor.GenDef.eventDescription.STOP_TEST_RESULT_FAULT
-                result = NorwegianStrings.evLampTestResFault
+                result = NorwegianStrings.evStopTestResFault
             Case DradeTor.GenDef.eventDescription.BROADCASTED_CMD_REQUEST_STATUS
                 result = NorwegianStrings.evBroadcastedReqStatus
             Case DradeTor.GenDef.eventDescription.BROADCASTED_CMD_START_LAMP_TEST

@@ -486,7 +486,7 @@ Partial Module EventTextMapper
                     Exit For
                 ElseIf tmp.WorkingArea.Contains(formTopRightCorner) = False And tmp.WorkingArea.Contains(formBottomLeftCorner) = False Then
                     WorkingScreen = 0
-                    Exit For
+                    Continue For
                 ElseIf tmp.WorkingArea.Contains(formTopRightCorner) = True And tmp.WorkingArea.Contains(formBottomLeftCorner) = True Then
                     WorkingScreen = 1
                     Exit For

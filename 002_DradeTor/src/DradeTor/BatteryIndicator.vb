@@ -84,8 +84,8 @@ Public Class BatteryIndicator
                     AddThunder()
                 Else
                     RemoveThunder()
-                    ' Re-docking resizes the picture box, and its SizeChanged handler resets the
-                    ' panel to full width and LimeGreen until BatteryLevel is set again.
+                    ' Re-docking resizes the picture box, and its SizeChanged handler rebuilds the
+                    ' panel for the new size at the current level.
                     picboxBatterySchem.Dock = DockStyle.Fill
                 End If
             End If
@@ -109,7 +109,10 @@ Public Class BatteryIndicator
         If Me.Controls.OfType(Of PictureBox).Count > 0 Then
             For i As Integer = Me.Controls.OfType(Of PictureBox).Count - 1 To 0 Step -1
                 If Me.Controls.OfType(Of PictureBox).ElementAt(i).Name = "thunder" Then
-                    Me.Controls.RemoveByKey("thunder")
+                    Dim thunder As PictureBox = Me.Controls.OfType(Of PictureBox).ElementAt(i)
+                    Me.Controls.Remove(thunder)
+                    If thunder.Image IsNot Nothing Then thunder.Image.Dispose()
+                    thunder.Dispose()
                 End If
             Next
 
@@ -151,6 +154,7 @@ Public Class BatteryIndicator
         pnl.BringToFront()
         offset = pnl.Location
         initialSize = pnl.Size
+        BatteryLevel = _batteryLevel
 
     End Sub
     Private Sub BatteryIndicator_Load(sender As Object, e As EventArgs) Handles Me.SizeChanged
@@ -175,6 +179,7 @@ Public Class BatteryIndicator
                 pnl.BackColor = Color.LimeGreen
                 offset = pnl.Location
                 initialSize = pnl.Size
+                BatteryLevel = _batteryLevel
             End If
         End If
 

@@ -15,6 +15,8 @@ Public Class EvralorTabletManager
     ''' request carries.
     ''' </summary>
     Private _next_command As Byte = 10
+    Private ReadOnly _commandLock As New Object
+    Private ReadOnly rxData As New List(Of Byte)
     Public Status As EvralorTabletStatus
     Public Event New_Status_Received(_status As EvralorTabletStatus)
 
@@ -81,11 +83,13 @@ Public Class EvralorTabletManager
     ''' </summary>
     Public Sub Set_Fan_Mode(fan_enabled As Boolean)
 
-        If fan_enabled Then
-            _next_command = 11
-        Else
-            _next_command = 12
-        End If
+        SyncLock _commandLock
+            If fan_enabled Then
+                _next_command = 11
+            Else
+                _next_command = 12
+            End If
+        End SyncLock
 
 
     End Sub
@@ -136,29 +140,40 @@ Public Class EvralorTabletManager
 
         Dim data As New List(Of Byte)
 
-        While com1.BytesToRead > 0
-            Dim currByte As Byte = CByte(com1.ReadByte)
+        ' The status timer also calls this on the UI thread, so the bytes are gathered under a lock,
+        ' let go before the status is raised: its handler Invokes onto the UI thread.
+        SyncLock rxData
+            While com1.BytesToRead > 0
+                Dim currByte As Byte = CByte(com1.ReadByte)
 
-            ' Every &HAA byte starts a new frame wherever it falls, discarding the bytes gathered
-            ' so far.
-            If currByte = &HAA Then
-                data.Clear()
-                data.Add(currByte)
-
-            ElseIf data.Count > 0 Then
-                If data(0) = &HAA Then
-                    data.Add(currByte)
-                Else
-                    data.Clear()
+                If rxData.Count = 8 Then
+                    rxData.Clear()
                 End If
-            Else
-                'do nothing, since when data.Count=0 , then we still have not received a valid header byte.
+
+                ' An &HAA byte starts a new frame only outside a frame. A header whose second byte is
+                ' not &H55 is discarded.
+                If rxData.Count = 1 AndAlso currByte <> &H55 Then
+                    rxData.Clear()
+                End If
+
+                If rxData.Count = 0 Then
+                    If currByte = &HAA Then
+                        rxData.Add(currByte)
+                    End If
+                Else
+                    rxData.Add(currByte)
+                End If
+
+            End While
+
+            ' rxData is kept between events and only what is left after the loop is checked. Earlier
+            ' frames in the same read are dropped.
+            If rxData.Count = 8 Then
+                data.AddRange(rxData)
+                rxData.Clear()
             End If
+        End SyncLock
 
-        End While
-
-        ' data is local and only what is left after the loop is checked. Earlier frames in the
-        ' same read are dropped, and a frame split across two events is lost.
         If data.Count = 8 Then
             If data(0) = &HAA And data(1) = &H55 Then
                 Dim new_status As EvralorTabletStatus = GetValidStatusIfExists(data.ToArray)
@@ -208,30 +223,32 @@ Public Class EvralorTabletManager
     End Sub
 
     Public Sub RequestStatus()
-        If com1.IsOpen Then
-            ' Bytes: 0 and 1 are the header, 2 is the LED/buzzer mode, 3 is the command, 4 to 6
-            ' are zero and 7 is the checksum.
-            Dim send_buffer(7) As Byte
+        SyncLock _commandLock
+            If com1.IsOpen Then
+                ' Bytes: 0 and 1 are the header, 2 is the LED/buzzer mode, 3 is the command, 4 to 6
+                ' are zero and 7 is the checksum.
+                Dim send_buffer(7) As Byte
 
-            send_buffer(0) = &HAA
-            send_buffer(1) = &H55
-            send_buffer(2) = Me._buzzerLedMode
-            send_buffer(3) = Me._next_command
-            send_buffer(4) = 0
-            send_buffer(5) = 0
-            send_buffer(6) = 0
-            send_buffer(7) = CalculateCrc(send_buffer)
+                send_buffer(0) = &HAA
+                send_buffer(1) = &H55
+                send_buffer(2) = Me._buzzerLedMode
+                send_buffer(3) = Me._next_command
+                send_buffer(4) = 0
+                send_buffer(5) = 0
+                send_buffer(6) = 0
+                send_buffer(7) = CalculateCrc(send_buffer)
 
-            com1.Write(send_buffer, 0, send_buffer.Length)
+                com1.Write(send_buffer, 0, send_buffer.Length)
 
-            Dim log As String = String.Empty
-            For Each byte1 In send_buffer
-                log &= byte1.ToString(Constants.HEX_FORMAT)
-            Next
+                Dim log As String = String.Empty
+                For Each byte1 In send_buffer
+                    log &= byte1.ToString(Constants.HEX_FORMAT)
+                Next
 
-            ' Makes fan commands one-shot, so later requests carry 10 again.
-            Me._next_command = 10
-        End If
+                ' Makes fan commands one-shot, so later requests carry 10 again.
+                Me._next_command = 10
+            End If
+        End SyncLock
 
     End Sub
 

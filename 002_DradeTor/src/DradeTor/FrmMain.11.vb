@@ -287,8 +287,8 @@ Partial Public Class FrmMain
 
     Private Sub OnInsertFloorPlanOkClick(sender As Object, e As EventArgs) Handles btnInsertFloorPlanAdd.Click
 
-        ' Any exception below is caught and ends the handler without a message, leaving the insert
-        ' form on screen.
+        ' Any exception below is caught and ends the handler with an error message, leaving the
+        ' insert form on screen.
         Try
             ' A TabPage in the Tag means an existing plan is being edited. Anything else in the
             ' Tag is cleared and a new plan is added.
@@ -324,7 +324,7 @@ Partial Public Class FrmMain
                 ShowFloorPlansTab()
             End If
         Catch ex As Exception
-
+            Windows.Forms.MessageBox.Show(ex.Message, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
     End Sub
@@ -395,7 +395,7 @@ Partial Public Class FrmMain
 
     Private Sub OnLoadBackgroundClick(sender As Object, e As EventArgs) Handles btnInsertFloorPlanLoadBackground.Click
 
-        Dim imageFileOpenDialog As New OpenFileDialog()
+        Using imageFileOpenDialog As New OpenFileDialog()
         imageFileOpenDialog.Filter = msgBackgroundImageFilter
         imageFileOpenDialog.FileName = vbNullString
         Dim DialogReturnValue As DialogResult = imageFileOpenDialog.ShowDialog()
@@ -415,6 +415,7 @@ Partial Public Class FrmMain
                 MessageBox.Show(EventTextMapper.msgFileNotExists, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End If
+        End Using
 
     End Sub
 
@@ -486,14 +487,16 @@ Partial Public Class FrmMain
     Private Sub OnCustomWidthTextChanged(sender As Object, e As EventArgs) Handles txtoskInsertFloorPlanCustomWidth.TextChanged
         If txtoskInsertFloorPlanCustomWidth.Text <> vbNullString Then
             Dim DoDeleteTheChar As Boolean = False
-            ' Walks from the end so that removing a character does not shift the indexes still to
-            ' be visited. Only digits remain, for example "4a.0" becomes "40".
+            ' Removing one character raises TextChanged again, and that nested pass strips the rest,
+            ' so the loop stops after the first removal. Only digits remain, for example "4a.0"
+            ' becomes "40".
             For ichar As Integer = txtoskInsertFloorPlanCustomWidth.Text.Length - 1 To 0 Step -1
                 Dim c As Char = txtoskInsertFloorPlanCustomWidth.Text(ichar)
                 ' decPoint and plusSign are rejected by name as well as by the IsNumeric test.
                 If Not IsNumeric(c) Or c = decPoint Or c = plusSign Then
                     txtoskInsertFloorPlanCustomWidth.Text = txtoskInsertFloorPlanCustomWidth.Text.Remove(ichar, 1)
                     DoDeleteTheChar = True
+                    Exit For
                 End If
             Next
             If DoDeleteTheChar Then
@@ -511,6 +514,7 @@ Partial Public Class FrmMain
                 If Not IsNumeric(c) Or c = decPoint Or c = plusSign Then
                     txtoskInsertFloorPlanCustomHeight.Text = txtoskInsertFloorPlanCustomHeight.Text.Remove(ichar, 1)
                     DoDeleteTheChar = True
+                    Exit For
                 End If
             Next
             If DoDeleteTheChar Then

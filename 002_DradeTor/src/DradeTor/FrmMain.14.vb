@@ -220,7 +220,8 @@ Partial Public Class FrmMain
             Return netInterfaceList
 
         Catch ex As Exception
-
+            ShowToast(ex.Message)
+            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
         End Try
 
         ' Any exception yields Nothing rather than an empty list, so callers must handle both.
@@ -692,13 +693,15 @@ Partial Public Class FrmMain
 
             ' FileMode.Create truncates an existing file, so nothing from an earlier export
             ' remains.
-            Dim fstr As New FileStream(arg_filepath, FileMode.Create, FileAccess.Write)
-            ' Encoding.Default is the system ANSI code page, and characters outside it are
-            ' replaced.
-            Dim str2 As New StreamWriter(fstr, System.Text.Encoding.Default)
-            str2.Write(strBuff.ToString())
-            str2.Close()
-            fstr.Close()
+            Using fstr As New FileStream(arg_filepath, FileMode.Create, FileAccess.Write)
+                ' Encoding.Default is the system ANSI code page, and characters outside it are
+                ' replaced.
+                Using str2 As New StreamWriter(fstr, System.Text.Encoding.Default)
+                    str2.Write(strBuff.ToString())
+                    str2.Close()
+                End Using
+                fstr.Close()
+            End Using
 
             ' Untagged rows are reported by count before the success message, and both messages
             ' are shown.
@@ -742,7 +745,12 @@ Partial Public Class FrmMain
 
         If selectedEvent.UID IsNot Nothing AndAlso AllAlphanumeric(selectedEvent.UID.ToCharArray()) Then
             ' The UID is read as base 16; for example, "1A" gives 26.
-            Dim luminaireAddress As UInteger = Convert.ToUInt32(selectedEvent.UID, 16)
+            Dim luminaireAddress As UInteger
+            Try
+                luminaireAddress = Convert.ToUInt32(selectedEvent.UID, 16)
+            Catch ex As OverflowException
+                Exit Sub
+            End Try
             For Each gtw In MasterPanel1.Gateways
                 Dim lstLums = gtw.WLessLuminairies
                 Dim foundLuminaire = lstLums.Find(Function(x) x.Address = luminaireAddress)

@@ -100,6 +100,13 @@ Partial Public Class FrmMain
         e.Graphics.DrawString(newSchScreen.Name, fnt, br, point)
         ' The image starts 10 px below the measured height of the title.
         e.Graphics.DrawImage(bm2, New Point(30, stringSize.Height + 10))
+        pct.Dispose()
+        bm.Dispose()
+        bm2.Dispose()
+        fnt.Dispose()
+        br.Dispose()
+        newSchScreen.Dispose()
+        If newImage IsNot Nothing Then newImage.Dispose()
 
         ' Resetting the index after the last tab lets the next print job start from the first tab
         ' again.

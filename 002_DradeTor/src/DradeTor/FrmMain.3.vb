@@ -63,7 +63,7 @@ Partial Public Class FrmMain
         Me.lblSystemTestTitle.Text = EventTextMapper.lampTestRunning
         Me.lblSystemTestTxStartTestCounter.Text = EventTextMapper.lblSentStartLampSystemTestText
 
-        ' The pulse timers reset these images from a thread-pool thread, so every write to the two
+        ' The pulse timers also reset these images, so every write to the two
         ' pulse images goes through this semaphore.
         Me.sem_pulse_image_draw.WaitOne()
         Me.picboxSystemTestTxStartTestCmd.Image = RX_pulse_Locked_Off
@@ -603,8 +603,9 @@ Partial Public Class FrmMain
 
         flashImageTimerFaults = New System.Timers.Timer
         flashImageTimerFaults.Interval = 349
+        flashImageTimerFaults.SynchronizingObject = Me
 
-        ' Elapsed fires on a thread-pool thread, not the UI thread.
+        ' Elapsed is raised on the UI thread through the form.
         AddHandler flashImageTimerFaults.Elapsed, Sub(obj As Object, e As EventArgs)
 
                                                       flashImageTimerFaults.Stop()
@@ -639,6 +640,7 @@ Partial Public Class FrmMain
 
         flashImageTimerFaults = New System.Timers.Timer
         flashImageTimerFaults.Interval = 349
+        flashImageTimerFaults.SynchronizingObject = Me
 
         AddHandler flashImageTimerFaults.Elapsed, Sub(obj As Object, e As EventArgs)
 

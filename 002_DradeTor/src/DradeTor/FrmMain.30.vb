@@ -316,6 +316,22 @@ Namespace DradeTor
                                                 ' moves by the same amount, so the spacing between
                                                 ' rounds is kept. For example, 10 pending luminaires
                                                 ' push the next round back by 20 s.
+                                                If StopToken.IsCancellationRequested Then
+
+                                                    Owner.ResetLampTestState()
+
+                                                    Owner.SystemLampTestTaskRunning = False
+
+                                                    Exit Sub
+
+                                                End If
+
+                                                If ProcessStopwatch.ElapsedMilliseconds > Start3MinutesTimeMilliseconds Then
+
+                                                    Exit For
+
+                                                End If
+
                                                 Thread.Sleep(2000)
 
                                                 NextPingTries = NextPingTries + 2000
@@ -471,6 +487,14 @@ Namespace DradeTor
                     Owner.SystemLampTestTaskRunning = False
 
                 Catch ex As Exception
+
+                    EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log("Lamp test process aborted: " + ex.Message)
+
+                    If Not TypeOf ex Is OperationCanceledException Then
+
+                        Owner.AddSystemEvent(eventCategoryType.GENERAL_EVENT, Support.AppStrings.JN(), eventSource.SOURCE_SYSTEM, eventDescription.LAMP_TEST_RESULT_FAULT)
+
+                    End If
 
                     Owner.ResetLampTestState()
 

@@ -439,7 +439,6 @@ Partial Public Class FrmMain
             Else
                 txtoskInsertGatewayDevID.Text = MultiLanguage.InterfaceText.GenericEmptyString
             End If
-            txtoskInsertGatewayDevID.Text = parentGway.Uid.ToString(MultiLanguage.InterfaceText.IntegerNumberFormat)
             lblInsertGatewayTitle.Text = actionText
 
             btnInsertGatewayAddNext.Text = EventTextMapper.setSidRfBtnTitle
@@ -499,7 +498,7 @@ Partial Public Class FrmMain
                 MsgBox(EventTextMapper.msgParentGwayNotFound)
             End If
 
-            cboxindex = cboxInsertPointSelectGateway.Items.IndexOf(parentGway.Name)
+            cboxindex = If(parentGway Is Nothing, -1, cboxInsertPointSelectGateway.Items.IndexOf(parentGway.Name))
 
             If cboxindex < 0 Then
 
@@ -564,7 +563,7 @@ Partial Public Class FrmMain
                 MsgBox(EventTextMapper.msgParentGwayNotFound)
             End If
 
-            cboxindex = cboxInsertPointSelectGateway.Items.IndexOf(parentGway.Name)
+            cboxindex = If(parentGway Is Nothing, -1, cboxInsertPointSelectGateway.Items.IndexOf(parentGway.Name))
 
             If cboxindex < 0 Then
                 MessageBox.Show(EventTextMapper.msgParentGwayNotFound, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -620,7 +619,7 @@ Partial Public Class FrmMain
                 MsgBox(EventTextMapper.msgParentGwayNotFound)
             End If
 
-            cboxindex = cboxInsertPointSelectGateway.Items.IndexOf(parentGway.Name)
+            cboxindex = If(parentGway Is Nothing, -1, cboxInsertPointSelectGateway.Items.IndexOf(parentGway.Name))
 
             If cboxindex < 0 Then
                 MessageBox.Show(EventTextMapper.msgParentGwayNotFound, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -54,6 +54,8 @@ Partial Public Class FrmMain
                                     If lum.Status Is Nothing Then Continue For
                                     If lum.Status.Mains_Fault Then
                                         returnListLums.Add(lum)
+                                    ElseIf lum.Status.ForcedEmergency Then
+                                        returnListLums.Add(lum)
                                     End If
                                 Case LuminaireFilter.NotInTest
                                     If lum.Status IsNot Nothing Then
@@ -170,7 +172,8 @@ Partial Public Class FrmMain
             EvralorTabletManager1.RequestStatus()
 
             tmr.Start()
-        Catch
+        Catch ex As Exception
+            LogWriter1.WriteToErrorsLog(defErrOccurredInTheApp, ex.Message & vbNewLine & ex.StackTrace)
         End Try
     End Sub
     Private Sub AddExitBatteryIndicator()
@@ -343,18 +346,19 @@ Partial Public Class FrmMain
         Dim worker As BackgroundWorker = sender
         ' AutoReset keeps its default of True, so Elapsed fires 60000 ms (one minute) after start
         ' and again every minute until the timer is stopped.
-        tmrShutdownIxneria = New Timers.Timer With {.Interval = 60000}
-        AddHandler tmrShutdownIxneria.Elapsed, AddressOf ExecuteShutdown
+        Dim tmr As New Timers.Timer With {.Interval = 60000}
+        tmrShutdownIxneria = tmr
+        AddHandler tmr.Elapsed, AddressOf ExecuteShutdown
         ' Buzzer mode is set only when buzzer notification is enabled in the settings.
         If MasterPanel1.Settings.NotifySettings.Buzzer_notify Then EvralorTabletManager1.Set_Buzzer_LED_Mode(32, 4)
         EvralorTabletManager1.RequestStatus()
-        tmrShutdownIxneria.Start()
+        tmr.Start()
         ' Cancellation is polled every 500 ms, so a cancel can take up to half a second to stop
         ' the timer and the buzzer.
         Do
             Threading.Thread.Sleep(500)
         Loop While Not worker.CancellationPending
-        tmrShutdownIxneria.Stop()
+        tmr.Stop()
         ' The buzzer is switched off on every cancel, even if it was never switched on because
         ' buzzer notification is off.
         EvralorTabletManager1.Set_Buzzer_LED_Mode(0, 0)

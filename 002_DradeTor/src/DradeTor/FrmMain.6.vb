@@ -429,9 +429,9 @@ Partial Public Class FrmMain
             For Each tC As Control In nextControl.Controls
                 allControlsList.Add(tC)
             Next
-            ' The form's GetNextControl is used here, so the walk follows the form's tab order. It
+            ' The GetNextControl of cg is used here, so the walk stays within cg's tab order. It
             ' ends when no further control exists.
-            nextControl = GetNextControl(nextControl, True)
+            nextControl = cg.GetNextControl(nextControl, True)
         Loop
 
         Return allControlsList

@@ -229,7 +229,7 @@ Namespace DradeTor
                 dbpToastNotification.Visible = False
                 dbpToastNotification.Width = Me.Width
                 lblNotification.Text = _notification
-                dbpToastNotification.Location = New Point(Location.X, Me.Height - dbpToastNotification.Height)
+                dbpToastNotification.Location = New Point(0, Me.ClientSize.Height - dbpToastNotification.Height)
                 dbpToastNotification.Visible = True
                 dbpToastNotification.BringToFront()
             End If

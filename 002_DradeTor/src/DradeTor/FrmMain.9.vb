@@ -209,9 +209,10 @@ Handles btnInsertPointCancel.Click
             If Not ValidateChars.Contains(charOf) Then
 
                 ' Setting Text raises TextChanged again and re-enters this handler. That nested
-                ' pass finds nothing left to strip, so the recursion stops after one level.
+                ' pass strips the rest, so this loop stops after the first removal.
                 Me.txtoskInsertPointAddress.Text = Me.txtoskInsertPointAddress.Text.Remove(i, 1)
                 RemovedAChar = True
+                Exit For
 
             End If
 
@@ -236,7 +237,7 @@ Handles btnInsertPointCancel.Click
         Dim RemovedAChar As Boolean = False
 
         ' Same reverse scan as the address filter. Removing a character re-raises TextChanged, and
-        ' the nested pass finds nothing more to strip.
+        ' the nested pass strips the rest.
         For i As Integer = Me.txtoskInsertGatewaySysID.Text.Length - 1 To 0 Step -1
 
             Dim charOf As Char = Me.txtoskInsertGatewaySysID.Text(i)
@@ -245,6 +246,7 @@ Handles btnInsertPointCancel.Click
 
                 Me.txtoskInsertGatewaySysID.Text = Me.txtoskInsertGatewaySysID.Text.Remove(i, 1)
                 RemovedAChar = True
+                Exit For
 
             End If
 
@@ -267,7 +269,7 @@ Handles btnInsertPointCancel.Click
         Dim RemovedAChar As Boolean = False
 
         ' Same reverse scan as the address filter. Removing a character re-raises TextChanged, and
-        ' the nested pass finds nothing more to strip.
+        ' the nested pass strips the rest.
         For i As Integer = Me.txtoskInsertGatewayDevID.Text.Length - 1 To 0 Step -1
 
             Dim charOf As Char = Me.txtoskInsertGatewayDevID.Text(i)
@@ -276,6 +278,7 @@ Handles btnInsertPointCancel.Click
 
                 Me.txtoskInsertGatewayDevID.Text = Me.txtoskInsertGatewayDevID.Text.Remove(i, 1)
                 RemovedAChar = True
+                Exit For
 
             End If
 

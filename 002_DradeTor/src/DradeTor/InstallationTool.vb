@@ -131,14 +131,16 @@ Namespace DradeTor
     ''' </summary>
     Public Function Get_known_wireless_nodes() As List(Of WLessNode)
         Get_known_wireless_nodes = New List(Of WLessNode)
-        For Each item In wireless_nodes
-            Dim bu As New WLessNode()
-            bu.UID = item.UID
-            bu.NodeType = item.NodeType
-            bu.Registered = item.Registered
-            bu.Name = item.Name
-            Get_known_wireless_nodes.Add(bu)
-        Next
+        SyncLock wireless_nodes
+            For Each item In wireless_nodes
+                Dim bu As New WLessNode()
+                bu.UID = item.UID
+                bu.NodeType = item.NodeType
+                bu.Registered = item.Registered
+                bu.Name = item.Name
+                Get_known_wireless_nodes.Add(bu)
+            Next
+        End SyncLock
     End Function
     ''' <summary>
     ''' Returns a list of wireless nodes (UID only) who have been successfully reconfigured into a new channel/net/sid.
@@ -280,7 +282,9 @@ Namespace DradeTor
                         End Select
                         LogWriter1.ManualNetConfigUpdate_Log("New Wireless Node Found " & newitem.UID.ToString(FrmtProv) & " located on channel: " & newitem.Current_CH.ToString & _
                                                                  " and sid: " & newitem.Current_SID.ToString(FrmtProv))
-                        wireless_nodes.Add(newitem)
+                        SyncLock wireless_nodes
+                            wireless_nodes.Add(newitem)
+                        End SyncLock
                     End If
                 End If
                 ' Every OK packet is removed whether it was a node status or not, so each pass

@@ -90,11 +90,13 @@ Public Class LogWriter
 
         Catch ex As Exception
             ' This test matches UnauthorizedAccessException exactly, not derived types. Any other
-            ' exception, such as one from a Nothing argument, is dropped here without notice and
+            ' exception, such as one from a Nothing argument, is shown by its message and
             ' the entry is lost.
             If (ex.GetType = GetType(UnauthorizedAccessException)) Then
                 Dim errMsg As String = String.Format(My.Resources.StrDblQ_Test_File_Access_Failed_Ensure_you_have_permission_to_create_a_file_on_the_0_1, My.Resources.StrDblQ_I_O_Directory, Application.StartupPath)
                 FrmMain.ShowToast(errMsg)
+            Else
+                FrmMain.ShowToast(ex.Message)
             End If
         End Try
 
@@ -145,6 +147,8 @@ Public Class LogWriter
             If (ex.GetType = GetType(UnauthorizedAccessException)) Then
                 Dim errMsg As String = String.Format(My.Resources.StrDblQ_Test_File_Access_Failed_Ensure_you_have_permission_to_create_a_file_on_the_0_1, My.Resources.StrDblQ_Error_Log, Application.StartupPath)
                 FrmMain.ShowToast(errMsg)
+            Else
+                FrmMain.ShowToast(ex.Message)
             End If
         End Try
 
@@ -193,6 +197,8 @@ Public Class LogWriter
             If (ex.GetType = GetType(UnauthorizedAccessException)) Then
                 Dim errMsg As String = String.Format(My.Resources.StrDblQ_Test_File_Access_Failed_Ensure_you_have_permission_to_create_a_file_on_the_0_1, My.Resources.StrDblQ_Communication_Log, Application.StartupPath)
                 FrmMain.ShowToast(errMsg)
+            Else
+                FrmMain.ShowToast(ex.Message)
             End If
         End Try
 
@@ -240,7 +246,7 @@ Public Class LogWriter
             End If
 
         Catch ex As Exception
-            ' Unlike the plain logs, this method and the events methods also show any other
+            ' Unlike the debug logs, this method and the events methods also show any other
             ' exception's message, so a Nothing commPacket surfaces as a toast.
             If (ex.GetType = GetType(UnauthorizedAccessException)) Then
                 Dim errMsg As String = String.Format(My.Resources.StrDblQ_Test_File_Access_Failed_Ensure_you_have_permission_to_create_a_file_on_the_0_1, My.Resources.StrDblQ_Analytics_Message_Log, Application.StartupPath)

@@ -330,6 +330,7 @@ Public Class LuminaireCommPack
         Catch ex As Exception
             ' Conversion errors such as non-hex text end up here and are shown and logged rather
             ' than rethrown.
+            _PacketIsOk = False
             My.Forms.FrmMain.ShowToast(ex.Message)
             App.EventTextMapper.LogWriter1.WriteToErrorsLog(Support.AppStrings.DefaultText(), ex.Message & Support.AppStrings.LogSeparator() & ex.StackTrace)
         End Try

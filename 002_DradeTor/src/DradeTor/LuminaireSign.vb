@@ -24,6 +24,7 @@ Partial Public Class LuminaireSign
 	Private m_CurrentCursor As Cursor
 	Private m_StayWithinParent As Boolean = True
 	Public m_Locked As Boolean
+	Private m_HookedParent As Control
 
 	Public Luminaire As WLessLuminaire
 
@@ -150,12 +151,8 @@ Partial Public Class LuminaireSign
 			End Select
 
 		ElseIf e.PropertyName = "HighEvents" Then
-			' This branch looks only at the high-events setting and ignores the Status flags.
-			If Luminaire.HasHighEventsToStatusPercentage And EventTextMapper.MasterPanel1.Settings.ReportHighEventsPercentAsFault Then
-				State = LuminaireSignState.Fault
-			Else
-				State = LuminaireSignState.OK
-			End If
+			' This branch re-evaluates the whole state, so the Status flags keep their precedence.
+			UpdateState()
 
 		ElseIf e.PropertyName = "Name" Then
 			lblSignName.Text = Luminaire.Name
@@ -297,10 +294,10 @@ Partial Public Class LuminaireSign
 
 	Private Sub me_HandleDestroyed(sender As Object, e As EventArgs) Handles Me.HandleDestroyed
 		Try
+			RemoveHandler Luminaire.PropertyChanged, AddressOf thepropChanged
 			RemoveHandler Me.Parent.Resize, AddressOf Me_Parent_Resize
 
 			RemoveHandler Me.Parent.SizeChanged, AddressOf Parent_SizeChanged
-			RemoveHandler Luminaire.PropertyChanged, AddressOf thepropChanged
 		Catch ex As NullReferenceException
 			' No error message appears
 		End Try
@@ -376,6 +373,11 @@ Partial Public Class LuminaireSign
 	Private Sub Parent_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ParentChanged
 		' When this control is being set up as a child of the Form, hook the Parent Form's Resize event
 		' so that we can adjust ourself based on changes to our parent.
+		If m_HookedParent IsNot Nothing Then
+			RemoveHandler m_HookedParent.Resize, AddressOf Me_Parent_Resize
+			RemoveHandler m_HookedParent.SizeChanged, AddressOf Parent_SizeChanged
+		End If
+		m_HookedParent = Me.Parent
 		Try
 			AddHandler Me.Parent.Resize, AddressOf Me_Parent_Resize
 
@@ -395,6 +397,7 @@ Partial Public Class LuminaireSign
 		' The Double results are rounded to Integer. For example, a parent 880 wide with a width
 		' ratio of 10 gives a width of 88. The ratios must be set in me_Load before the parent
 		' resizes.
+		If width_aspectRatio = 0 OrElse height_aspectRatio = 0 OrElse loc_X_aspectRatio = 0 OrElse loc_Y_aspectRatio = 0 Then Exit Sub
 		Me.Size = New Size(Me.Parent.Width / width_aspectRatio, Me.Parent.Height / height_aspectRatio)
 		Me.Location = New Point(Me.Parent.Width / loc_X_aspectRatio, Me.Parent.Height / loc_Y_aspectRatio)
 
@@ -500,6 +503,7 @@ Partial Public Class LuminaireSign
 	Private Sub lblSignName_Resize(sender As Object, e As EventArgs) Handles lblSignName.Resize
 		' The font size tracks the control height. For example, a client height of 66 gives 11
 		' points.
+		If Me.ClientSize.Height <= 0 Then Exit Sub
 		lblSignName.Font = New Font("Consolas", CSng(Me.ClientSize.Height / 6))
 	End Sub
 

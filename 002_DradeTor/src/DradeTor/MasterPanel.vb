@@ -61,11 +61,11 @@ Public Class MasterPanel
     ''' are not reflected in it.
     ''' </summary>
     Public Class PanelInfo
-        Private curDate As Date = DateTime.Now
-        Private LumsAll As UInt32
-        Private LumsFault As UInt32
-        Private LumsInEmergency As UInt32
-        Private LumsInTest As UInt32
+        <JsonProperty()> Private curDate As Date = DateTime.Now
+        <JsonProperty()> Private LumsAll As UInt32
+        <JsonProperty()> Private LumsFault As UInt32
+        <JsonProperty()> Private LumsInEmergency As UInt32
+        <JsonProperty()> Private LumsInTest As UInt32
         Public Sub New(p As MasterPanel)
             LumsAll = p.LuminairesCount
             LumsFault = p.AnyFaultLuminairesCount

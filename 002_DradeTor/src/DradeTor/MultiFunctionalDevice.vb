@@ -240,6 +240,8 @@ Namespace DradeTor
         Protected Sub Process_Incoming_Data_Start()
             RX_comms_Worker = New System.ComponentModel.BackgroundWorker
             RX_comms_Worker.WorkerSupportsCancellation = True
+            RX_comms_Worker.WorkerReportsProgress = True
+            AddHandler RX_comms_Worker.ProgressChanged, AddressOf RX_comms_Worker_ProgressChanged
             AddHandler RX_comms_Worker.DoWork, AddressOf RX_comms_Worker_DoWork
             AddHandler RX_comms_Worker.RunWorkerCompleted, AddressOf RX_comms_Worker_RunWorkerCompleted
             RX_comms_Worker.RunWorkerAsync()
@@ -321,13 +323,16 @@ Namespace DradeTor
                 Catch ex As Exception
                     ' A caught error does not end the loop. A read that keeps failing will toast
                     ' and log on every pass.
-                    My.Forms.FrmMain.ShowToast(ex.Message)
+                    UART.ReportProgress(0, ex.Message)
                     LogWriter1.WriteToErrorsLog("process GW comms data - Union variant", ex.Message + vbCrLf + ex.StackTrace)
                 End Try
             End While
             ' Set only after the loop ends, which happens only when cancellation was requested.
             e.Cancel = True
         End Function
+        Private Sub RX_comms_Worker_ProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs)
+            My.Forms.FrmMain.ShowToast(CStr(e.UserState))
+        End Sub
         ''' <summary>
         ''' The worker disposes itself when done. Start must build a new one rather than reuse it.
         ''' </summary>
@@ -750,8 +755,9 @@ Namespace DradeTor
                 LogWriter1.WriteToErrorsLog("New channel", "2 Failed to write to device")
             End If
 
-            ' This wait uses the same start time as the first one. It runs only while fewer than
-            ' about 2 seconds have passed since the 'C' was sent.
+            ' This wait restarts its clock when the channel byte is sent. It runs only while fewer
+            ' than about 2 seconds have passed since then.
+            RetryTime = Now
             While DateDiff(DateInterval.Second, RetryTime, Now) <= 2
                 If FTDI_conn_wrapper_used.GetRxBytesAvailable(BytesRead1) = FTDI.FT_STATUS.FT_OK Then
                     If BytesRead1 > 0 Then

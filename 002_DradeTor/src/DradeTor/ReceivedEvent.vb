@@ -162,7 +162,7 @@ Public Class ReceivedEvent
     ''' </summary>
     Public Function ToString_CSV() As String
         ' V1.0.0.6
-        Return String.Format("{0:G};{1};{2};{3};{4};{5};{6};{7}", _Timestamp, _Category.ToString(), _UID, _Name, _Zone, Gateway, _Source.ToString(), _Description.ToString())
+        Return String.Format("{0:G};{1};{2};{3};{4};{5};{6};{7}", _Timestamp, _Category.ToString(), Replace(_UID, ";", ","), Replace(_Name, ";", ","), Replace(_Zone, ";", ","), Replace(Gateway, ";", ","), _Source.ToString(), _Description.ToString())
         ' V1.0.0.6
     End Function
 

@@ -100,7 +100,6 @@ Public Class SpectrumAnalyser
     ''' </summary>
     Public Sub StopAnalysis()
         scanning_on = False
-        LeaveConfigurationMode()
         swRun_Time.Stop()
         LastRun_Duration = swRun_Time.Elapsed.Duration
         SpectrumAnalyzerWorker.CancelAsync()
@@ -115,6 +114,9 @@ Public Class SpectrumAnalyser
         Dim worker As BackgroundWorker = DirectCast(sender, BackgroundWorker)
         Dim timeNow As DateTime = New DateTime(2000, 1, 1)
 
+        If scanning_on = False Then Exit Function
+
+        Try
         EnterConfigurationMode()
 
         Thread.Sleep(200)
@@ -148,6 +150,10 @@ Public Class SpectrumAnalyser
             Next chan
 
         End While
+        Finally
+            ' Configuration mode is left here, on the worker thread, once no radio call is in progress.
+            LeaveConfigurationMode()
+        End Try
 
     End Function
 

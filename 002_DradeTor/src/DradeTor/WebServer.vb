@@ -185,7 +185,7 @@ Public Class WebServer
         Finally
 
             listener.Close()
-            Console.WriteLine("\nExiting webserver...")
+            Console.WriteLine(Environment.NewLine & "Exiting webserver...")
             RaiseEvent Server_Status_Changed(False)
 
         End Try
@@ -236,10 +236,12 @@ Public Class WebServer
             ' Neither process is awaited, so a reservation may not exist yet when the server
             ' starts.
             User_Admin_Elevation_Permission = Process.Start(PsI_User_Admin_Elevation_Permission)
+            If User_Admin_Elevation_Permission IsNot Nothing Then User_Admin_Elevation_Permission.Dispose()
 
             ' The same start info is reused; only the arguments change for the second reservation.
             PsI_User_Admin_Elevation_Permission.Arguments = netsh_arguments2
             User_Admin_Elevation_Permission = Process.Start(PsI_User_Admin_Elevation_Permission)
+            If User_Admin_Elevation_Permission IsNot Nothing Then User_Admin_Elevation_Permission.Dispose()
 
             Return True
 

@@ -32,6 +32,7 @@ Public Class frmChangeAdminPass
             If Not AllowableChars.Contains(CStr(s)) Then
                 txtoskCurrentPass.Text = txtoskCurrentPass.Text.Remove(i, 1)
                 TracerChanged = True
+                Exit For
             End If
         Next
         'now that text is clean, set the position of the caret (ptr)
@@ -51,6 +52,7 @@ Public Class frmChangeAdminPass
             If Not AllowableChars.Contains(CStr(s)) Then
                 txtoskNewPass.Text = txtoskNewPass.Text.Remove(i, 1)
                 TracerChanged = True
+                Exit For
             End If
         Next
         'now that text is clean, set the position of the caret (ptr)
@@ -70,6 +72,7 @@ Public Class frmChangeAdminPass
             If Not AllowableChars.Contains(CStr(s)) Then
                 txtoskNewPass2.Text = txtoskNewPass2.Text.Remove(i, 1)
                 TracerChanged = True
+                Exit For
             End If
         Next
         'now that text is clean, set the position of the caret (ptr)

@@ -160,6 +160,9 @@ Partial Public Class frmInstallationWizard
 
         If e.Cancelled Then
             LogWriter1.NetConfigUpdate_Log(AppStrings.MX())
+        ElseIf e.Error IsNot Nothing Then
+            LogWriter1.NetConfigUpdate_Log(e.Error.Message)
+            ShowInstallResult(step6TitleFailed)
         Else
             LogWriter1.NetConfigUpdate_Log(AppStrings.ConfigUpdateCompletedLog())
 

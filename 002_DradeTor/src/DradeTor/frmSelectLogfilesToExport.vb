@@ -106,6 +106,7 @@ Public Class frmSelectLogfilesToExport
         lblDriveAvailableSpaceTitle.Text = App.GreekResources.availableSpace
         lblLogsSizeTitle.Text = App.GreekResources.logsSize
         btnExportFilesToUSB.Text = App.GreekResources.exportToUSB
+        msgAvailableSpaceNotEnough = App.GreekResources.msgAvailableSpaceNotEnoughExpAborted
     End Sub
 
     Private Sub setTextFieldContentNorwegian()
@@ -115,6 +116,7 @@ Public Class frmSelectLogfilesToExport
         lblDriveAvailableSpaceTitle.Text = App.NorwegianStrings.availableSpace
         lblLogsSizeTitle.Text = App.NorwegianStrings.logsSize
         btnExportFilesToUSB.Text = App.NorwegianStrings.exportToUSB
+        msgAvailableSpaceNotEnough = App.NorwegianStrings.msgAvailableSpaceNotEnoughExpAborted
     End Sub
 
 
@@ -138,26 +140,28 @@ Public Class frmSelectLogfilesToExport
     End Sub
 
     Private Sub updateCboxUSBDrives()
-        For i As Integer = 0 To usbDrives.Count - 1
-            ' Matches against the same DriveInfo objects that readUSBdrives keeps in usbDrives.
-            Dim drvInList As Boolean = cboxUSBdrives.Items.Contains(usbDrives(i))
-            If drvInList = False Then
-                cboxUSBdrives.Items.Add(usbDrives(i))
-                ' The first drive to appear is selected automatically, which also fills the free
-                ' space label through SelectedIndexChanged.
-                If cboxUSBdrives.Items.Count = 1 Then
-                    cboxUSBdrives.SelectedIndex = 0
+        SyncLock usbDrives
+            For i As Integer = 0 To usbDrives.Count - 1
+                ' Matches against the same DriveInfo objects that readUSBdrives keeps in usbDrives.
+                Dim drvInList As Boolean = cboxUSBdrives.Items.Contains(usbDrives(i))
+                If drvInList = False Then
+                    cboxUSBdrives.Items.Add(usbDrives(i))
+                    ' The first drive to appear is selected automatically, which also fills the free
+                    ' space label through SelectedIndexChanged.
+                    If cboxUSBdrives.Items.Count = 1 Then
+                        cboxUSBdrives.SelectedIndex = 0
+                    End If
                 End If
-            End If
-        Next
+            Next
 
-        ' Walks backwards so RemoveAt does not shift items not yet visited.
-        For i As Integer = cboxUSBdrives.Items.Count - 1 To 0 Step -1
-            Dim inspectedDriveInfo As DriveInfo = TryCast(cboxUSBdrives.Items(i), DriveInfo)
-            If usbDrives.Contains(inspectedDriveInfo) = False Then
-                cboxUSBdrives.Items.RemoveAt(i)
-            End If
-        Next
+            ' Walks backwards so RemoveAt does not shift items not yet visited.
+            For i As Integer = cboxUSBdrives.Items.Count - 1 To 0 Step -1
+                Dim inspectedDriveInfo As DriveInfo = TryCast(cboxUSBdrives.Items(i), DriveInfo)
+                If usbDrives.Contains(inspectedDriveInfo) = False Then
+                    cboxUSBdrives.Items.RemoveAt(i)
+                End If
+            Next
+        End SyncLock
 
         If cboxUSBdrives.SelectedIndex > -1 Then
             Dim selectedDriveInfo As DriveInfo = TryCast(cboxUSBdrives.SelectedItem, DriveInfo)
@@ -176,36 +180,38 @@ Public Class frmSelectLogfilesToExport
     End Sub
 
     Private Sub readUSBdrives()
-        ' The timer starts a new thread every second; this flag makes a call return at once while
+        ' The timer starts a new thread every second; the lock keeps a call from running while
         ' an earlier read is still going.
-        If drivesReadingRunning = False Then
-            drivesReadingRunning = True
-            Dim updatedDrivesList As New List(Of DriveInfo)
-            For Each drive In My.Computer.FileSystem.Drives
-                If drive.DriveType = DriveType.Removable Then
-                    updatedDrivesList.Add(drive)
-                End If
-            Next
-            For Each _drvInfo In updatedDrivesList
-                ' Drives already listed keep their existing DriveInfo object and only new names
-                ' are added, so the objects held by the combo box still match entries in this
-                ' list.
-                Dim foundOnIndex As Integer = usbDrives.FindIndex(Function(x) x.Name = _drvInfo.Name)
-                If foundOnIndex = -1 Then
-                    usbDrives.Add(_drvInfo)
-                End If
-            Next
+        SyncLock usbDrives
+            If drivesReadingRunning = False Then
+                drivesReadingRunning = True
+                Dim updatedDrivesList As New List(Of DriveInfo)
+                For Each drive In My.Computer.FileSystem.Drives
+                    If drive.DriveType = DriveType.Removable Then
+                        updatedDrivesList.Add(drive)
+                    End If
+                Next
+                For Each _drvInfo In updatedDrivesList
+                    ' Drives already listed keep their existing DriveInfo object and only new names
+                    ' are added, so the objects held by the combo box still match entries in this
+                    ' list.
+                    Dim foundOnIndex As Integer = usbDrives.FindIndex(Function(x) x.Name = _drvInfo.Name)
+                    If foundOnIndex = -1 Then
+                        usbDrives.Add(_drvInfo)
+                    End If
+                Next
 
-            ' Walks backwards so RemoveAt does not shift entries not yet visited.
-            For i As Integer = usbDrives.Count - 1 To 0 Step -1
-                Dim foundOnIndex As Integer = updatedDrivesList.FindIndex(Function(x) x.Name = usbDrives(i).Name)
-                If foundOnIndex = -1 Then
-                    usbDrives.RemoveAt(i)
-                End If
-            Next
+                ' Walks backwards so RemoveAt does not shift entries not yet visited.
+                For i As Integer = usbDrives.Count - 1 To 0 Step -1
+                    Dim foundOnIndex As Integer = updatedDrivesList.FindIndex(Function(x) x.Name = usbDrives(i).Name)
+                    If foundOnIndex = -1 Then
+                        usbDrives.RemoveAt(i)
+                    End If
+                Next
 
-            drivesReadingRunning = False
-        End If
+                drivesReadingRunning = False
+            End If
+        End SyncLock
     End Sub
 
     Private Sub cboxUSBdrives_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboxUSBdrives.SelectedIndexChanged
@@ -340,6 +346,8 @@ Public Class frmSelectLogfilesToExport
             AddHandler backgWorker.RunWorkerCompleted, AddressOf backgWorker_RunWorkerCompleted
             If selectedUSBdrive.IsReady Then
                 backgWorker.RunWorkerAsync()
+            Else
+                btnExportFilesToUSB.Enabled = True
             End If
 
         Catch ex As Exception

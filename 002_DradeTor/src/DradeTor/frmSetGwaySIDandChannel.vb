@@ -22,6 +22,7 @@ Public Class frmSetGwaySIDandChannel
     Public Property FinalUpdateSucceded As Boolean
     Private swWholeProcess As New Stopwatch
     Private tmrUpdateProcessBar As New System.Windows.Forms.Timer
+    Private tmrUpdateProcessBarTick As EventHandler
     ''' <summary>
     ''' This is set only by btnClose_Click and is checked in the Closing handler.
     ''' </summary>
@@ -113,6 +114,7 @@ Public Class frmSetGwaySIDandChannel
                 Dim swTimeout As New Stopwatch
                 Dim tmr1 = New System.Windows.Forms.Timer
                 tmr1.Interval = 500
+                AddHandler Me.FormClosed, Sub(s, ev) tmr1.Stop()
                 AddHandler tmr1.Tick, Sub(s, ev)
                                           ' The timer ticks every 500 ms, so the status gets about
                                           ' ten checks before this 5000 ms limit ends the wait.
@@ -244,14 +246,16 @@ Public Class frmSetGwaySIDandChannel
         tmrUpdateProcessBar.Interval = 300
         ' This handler is attached before timeout is assigned below. It still sees the final value
         ' because the lambda captures the variable, not its value at this point.
-        AddHandler tmrUpdateProcessBar.Tick, Sub(s, ev)
+        If tmrUpdateProcessBarTick IsNot Nothing Then RemoveHandler tmrUpdateProcessBar.Tick, tmrUpdateProcessBarTick
+        tmrUpdateProcessBarTick = Sub(s, ev)
                                                  ' The progress value is only set while the elapsed
                                                  ' seconds are within timeout, which keeps the mapped
                                                  ' value inside 0 to 100.
-                                                 If swWholeProcess.Elapsed.Seconds <= timeout Then
-                                                     pbarProcessProgress.Value = EventTextMapper.MapRange(0, timeout, 0, 100, swWholeProcess.Elapsed.Seconds)
+                                                 If swWholeProcess.Elapsed.TotalSeconds <= timeout Then
+                                                     pbarProcessProgress.Value = EventTextMapper.MapRange(0, timeout, 0, 100, CInt(Math.Floor(swWholeProcess.Elapsed.TotalSeconds)))
                                                  End If
                                              End Sub
+        AddHandler tmrUpdateProcessBar.Tick, tmrUpdateProcessBarTick
 
         ' we increment the approximated connection factor and calculate the total timeout.
         If targetGateway.ConnType = GenDef.GatewayConnType.USB Then tf0 = 25 'during offline mode tf0 must be added

@@ -12,8 +12,9 @@ Public Class frmSetSenderEmail
             MessageBox.Show(EventTextMapper.msgEmailNotValid, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
         End If
-        ' Val returns 0 for empty or non-numeric text, so a blank port is rejected here.
-        If Val(txtoskSenderMailServerSmtpPort.Text) < 1 Then
+        ' Empty or non-numeric text does not parse as a whole number, so a blank port is rejected here.
+        Dim port As Integer
+        If Not Integer.TryParse(txtoskSenderMailServerSmtpPort.Text, port) OrElse port < 1 Then
             MessageBox.Show(EventTextMapper.msgInvalidSMTPport, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
         End If
@@ -21,7 +22,7 @@ Public Class frmSetSenderEmail
         EventTextMapper.MasterPanel1.Settings.NotifySettings.SenderMail = Trim(txtoskSenderEmail.Text)
         EventTextMapper.MasterPanel1.Settings.NotifySettings.SenderPass = txtoskSenderPass.Text
         EventTextMapper.MasterPanel1.Settings.NotifySettings.MailServer_Host = txtoskSenderMailServerSmtpHost.Text
-        EventTextMapper.MasterPanel1.Settings.NotifySettings.Mailserver_Port = CInt(txtoskSenderMailServerSmtpPort.Text)
+        EventTextMapper.MasterPanel1.Settings.NotifySettings.Mailserver_Port = port
         ' The caller reads this after the dialog closes; it becomes True only on this path, after
         ' both checks pass.
         ClosedSuccessfully = True

@@ -237,7 +237,7 @@ Partial Module EventTextMapper
                 Return SwedishStrings.evStopTestResOk
 
             Case eventDescription.STOP_TEST_RESULT_FAULT
-                Return SwedishStrings.evLampTestResFault
+                Return SwedishStrings.evStopTestResFault
 
             Case eventDescription.BROADCASTED_CMD_REQUEST_STATUS
                 Return SwedishStrings.evBroadcastedReqStatus

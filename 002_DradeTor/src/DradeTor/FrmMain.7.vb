@@ -510,12 +510,14 @@ Partial Public Class FrmMain
         txtoskInfoTechTelephoneValue.Text = MasterPanel1.TechTelephone
 
         ' The rows are built before the grid is cleared, so the old rows remain if building them
-        ' throws.
+        ' fails.
         Dim NetworkDGVrows As List(Of DataGridViewRow) = GetNetworkInterfaceRows()
-        DGVnetworkInterfaces.Rows.Clear()
-        For Each networkRow As DataGridViewRow In NetworkDGVrows
-            DGVnetworkInterfaces.Rows.Add(networkRow)
-        Next
+        If NetworkDGVrows IsNot Nothing Then
+            DGVnetworkInterfaces.Rows.Clear()
+            For Each networkRow As DataGridViewRow In NetworkDGVrows
+                DGVnetworkInterfaces.Rows.Add(networkRow)
+            Next
+        End If
 
         ' The fixed 547 px is widened by the system scrollbar width so a scrollbar never covers
         ' the columns.

@@ -537,6 +537,8 @@ Partial Public Class FrmMain
         Dim pulse_on_message_timer = New Timers.Timer()
         ' Hook up the Elapsed event for the timer.  
         pulse_on_message_timer.Interval = 349
+        pulse_on_message_timer.AutoReset = False
+        pulse_on_message_timer.SynchronizingObject = Me
         AddHandler pulse_on_message_timer.Elapsed,
             Sub()
                 sem_pulse_image_draw.WaitOne()

@@ -108,6 +108,12 @@ Public Class DevicesTests
                 Assert.Empty(InsertPoint(F.ovlLuminairesAddNew, "LUM01", "00001001", "Stair A"))
                 Assert.Empty(InsertPoint(F.ovlOtherDevsAddExtender, "EXT02", "00002001", ""))
                 Assert.Empty(InsertPoint(F.ovlOtherDevsAddExtender, "4IO", "00003001", ""))
+                ' A pasted address and gateway IDs lose every character that is not hex, however many.
+                MainWindow.Run(Sub()
+                                   F.txtoskInsertPointAddress.Text = "0000 1001 "
+                                   F.txtoskInsertGatewaySysID.Text = "000000 C3 "
+                                   Assert.Equal({"00001001", "000000C3"}, {F.txtoskInsertPointAddress.Text, F.txtoskInsertGatewaySysID.Text})
+                               End Sub)
                 ' Each address is refused once in use: a luminaire's, an extender's and a wireless IO's.
                 For Each taken In {"00001001", "00002001", "00003001"}
                     Assert.Single(InsertPoint(F.ovlOtherDevsAddExtender, "4IO", taken, ""))

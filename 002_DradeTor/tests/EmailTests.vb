@@ -127,7 +127,7 @@ Public Class EmailTests
         Dim n = MainWindow.Run(Function() EventTextMapper.MasterPanel1.Settings.NotifySettings)
         Dim oldSender = n.SenderMail, oldPort = n.Mailserver_Port
         Dim tries As New List(Of Boolean)
-        For Each entry In {({"not-an-email", "8025"}), ({"127.0.0.1", "8025"}), ({"alarms@site.example", ""}), ({" alarms@site.example ", "8025"})}
+        For Each entry In {({"not-an-email", "8025"}), ({"127.0.0.1", "8025"}), ({"alarms@site.example", ""}), ({"alarms@site.example", "25a"}), ({" alarms@site.example ", "8025"})}
             Dim f = MainWindow.Run(Function() New frmSetSenderEmail())
             MainWindow.Run(Sub()
                                f.Show()
@@ -150,7 +150,7 @@ Public Class EmailTests
             tries.Add(f.ClosedSuccessfully)
             MainWindow.Run(Sub() f.Dispose())
         Next
-        Assert.Equal({False, False, False, True, True, False, True}, tries)
+        Assert.Equal({False, False, False, False, True, True, False, True}, tries)
     End Sub
 
     <Fact>

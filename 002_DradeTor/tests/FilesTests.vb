@@ -206,14 +206,14 @@ Public Class FilesTests
                         Main.DGVevents.Rows.Clear()
                         EventsManager1.ClearAllEvents()
                         AddEventRow(GenDef.eventCategoryType.FAULT_EVENT, &H1001UI, "Exit A", "", GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.OPEN_CIRCUIT_FAULT)
-                        AddEventRowText(GenDef.eventCategoryType.INFO, "1002", "Exit B", "", GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.DISCONNECTED_BATTERY_FAULT)
+                        AddEventRowText(GenDef.eventCategoryType.INFO, "1002", "Exit;B", "", GenDef.eventSource.SOURCE_LUMINAIRE, GenDef.eventDescription.DISCONNECTED_BATTERY_FAULT)
                         Assert.Equal(2, Main.DGVevents.Rows.Count)
 
-                        ' The events file beside the project brings the list back.
+                        ' The events file beside the project brings the list back, a name's ";" kept as ",".
                         Main.DGVevents.Rows.Clear()
                         EventsManager1.TryToLoadEventsIxneria3File(file)
                         Assert.Equal(2, Main.DGVevents.Rows.Count)
-                        Assert.Equal("Exit B", DirectCast(Main.DGVevents.Rows(1).Tag, ReceivedEvent).Name)
+                        Assert.Equal("Exit,B", DirectCast(Main.DGVevents.Rows(1).Tag, ReceivedEvent).Name)
 
                         ' A click on a row shows its details.
                         CallPrivate("OnEventCellClick", Main.DGVevents, New DataGridViewCellEventArgs(0, 0))

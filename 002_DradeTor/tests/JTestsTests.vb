@@ -485,7 +485,7 @@ Public Class FloorPlansTests
                                ClickOn(form.ovlFloorPlansAddNewFloor)
                                form.txtoskInsertFloorPlanName.Text = "Roof"
                                form.rbInsertFloorPlanCustomSize.Checked = True
-                               form.txtoskInsertFloorPlanCustomWidth.Text = "500"
+                               form.txtoskInsertFloorPlanCustomWidth.Text = "50 0x" ' pasted: only the digits stay
                                form.txtoskInsertFloorPlanCustomHeight.Text = "300"
                                ClickOn(form.btnInsertFloorPlanAdd)
                            End Sub)
@@ -612,6 +612,17 @@ Public Class FloorPlansTests
             Assert.Equal(New Point(100, 120), MainWindow.Run(Function() signs(0).Location))
             Assert.Empty(MainWindow.Run(available))
             Assert.False(MainWindow.Run(Function() form.chkDrawLuminSign.Checked))
+
+            ' A sign in emergency stays so while its luminaire's high-events flag comes and goes.
+            Dim during = MainWindow.Run(Function()
+                                            lums(0).Status.Mains_Fault = True
+                                            lums(0).HasHighEventsToStatusPercentage = True
+                                            lums(0).HasHighEventsToStatusPercentage = False
+                                            Dim state = signs(0).State
+                                            lums(0).Status.Mains_Fault = False
+                                            Return state
+                                        End Function)
+            Assert.Equal(GenDef.LuminaireSignState.Emergency, during)
 
             ' Zoom +10 % from the plan's own size.
             MainWindow.Run(Sub() ClickOn(form.btnFloorPlansSizePlus10))

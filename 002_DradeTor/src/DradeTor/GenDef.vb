@@ -298,7 +298,7 @@ Public Module GenDef
     Public _AppSetupNameBeginning As String = "eCentre_"
     Public RfChannels_Allowed As Integer() = {2, 3, 4, 5, 8, 9, 10, 11, 13, 15, 17, 18}
 
-    ' ---- Names the callers use (issue 6): keys, formats, addresses and program names ----
+    ' ---- Names the callers use: keys, formats, addresses and program names ----
     Public Const String_Empty As String = ""
     Public Const Hex_String_Prefix As String = ""
     Public Const FORMAT_hex_value As String = "X2"
@@ -382,7 +382,7 @@ Public Module GenDef
     Public Const _ControlName_MainForm_BatteryIndicatorsContainerFlowLayoutPanel As String = "pannTabletParams"
     Public Const _ControlName_MainForm_BatteryIndicatorInstance As String = "TabletConfig_BatteryIndicatorTabletInfo"
     Public Const _ControlName_MainForm_BatteryIndicatorInstance_PercentageLabel As String = "ValueNameLabel"
-    ' ---- end of the issue 6 names ----
+    ' ---- end of those names ----
 
     Public Enum enCel
         Address = 0

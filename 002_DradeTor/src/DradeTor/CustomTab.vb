@@ -75,15 +75,15 @@ Public Class CustomTab
         Dim dist As Integer = 6
         If cond Then
             Using graphic = Me.CreateGraphics
-            ' For a 100x30 button the points are (90,14), (96,10) and (96,18).
-            Dim pt1 As New Point(Width - 4 - dist, CInt(Height / 2 - 1))
-            Dim pt2 As New Point(Width - 4, CInt(Height / 2 - 1 - 4))
-            Dim pt3 As New Point(Width - 4, CInt(Height / 2 - 1 + 4))
-            Dim APoint As Point() = {pt1, pt2, pt3}
-            graphic.FillPolygon(SystemBrushes.Window, APoint)
-            Using redPen As New Pen(Color.Red, 1)
-                graphic.DrawPolygon(redPen, APoint)
-            End Using
+                ' For a 100x30 button the points are (90,14), (96,10) and (96,18).
+                Dim pt1 As New Point(Width - 4 - dist, CInt(Height / 2 - 1))
+                Dim pt2 As New Point(Width - 4, CInt(Height / 2 - 1 - 4))
+                Dim pt3 As New Point(Width - 4, CInt(Height / 2 - 1 + 4))
+                Dim APoint As Point() = {pt1, pt2, pt3}
+                graphic.FillPolygon(SystemBrushes.Window, APoint)
+                Using redPen As New Pen(Color.Red, 1)
+                    graphic.DrawPolygon(redPen, APoint)
+                End Using
             End Using
         Else
             Using g As Graphics = Me.CreateGraphics(), clipRegion As New Region(New Rectangle( _

@@ -396,25 +396,25 @@ Partial Public Class FrmMain
     Private Sub OnLoadBackgroundClick(sender As Object, e As EventArgs) Handles btnInsertFloorPlanLoadBackground.Click
 
         Using imageFileOpenDialog As New OpenFileDialog()
-        imageFileOpenDialog.Filter = msgBackgroundImageFilter
-        imageFileOpenDialog.FileName = vbNullString
-        Dim DialogReturnValue As DialogResult = imageFileOpenDialog.ShowDialog()
-        If DialogReturnValue = DialogResult.OK Then
-            Dim FullPathToNewBackgroundImageFile As String = imageFileOpenDialog.FileName
-            If IO.File.Exists(FullPathToNewBackgroundImageFile) Then
-                newFloorPlanBackground = SafeImageFromFile(FullPathToNewBackgroundImageFile)
-                ' The image Tag keeps only the file name, without its folder.
-                newFloorPlanBackground.Tag = IO.Path.GetFileName(FullPathToNewBackgroundImageFile)
+            imageFileOpenDialog.Filter = msgBackgroundImageFilter
+            imageFileOpenDialog.FileName = vbNullString
+            Dim DialogReturnValue As DialogResult = imageFileOpenDialog.ShowDialog()
+            If DialogReturnValue = DialogResult.OK Then
+                Dim FullPathToNewBackgroundImageFile As String = imageFileOpenDialog.FileName
+                If IO.File.Exists(FullPathToNewBackgroundImageFile) Then
+                    newFloorPlanBackground = SafeImageFromFile(FullPathToNewBackgroundImageFile)
+                    ' The image Tag keeps only the file name, without its folder.
+                    newFloorPlanBackground.Tag = IO.Path.GetFileName(FullPathToNewBackgroundImageFile)
 
-                txtInsertFloorPlanBackgroundFilename.Text = FullPathToNewBackgroundImageFile
-                ' Places the caret near the end so the tail of a long path stays visible.
-                txtInsertFloorPlanBackgroundFilename.SelectionStart = txtInsertFloorPlanBackgroundFilename.Text.Length - 1
-                txtInsertFloorPlanBackgroundFilename.SelectionLength = 0
-                txtInsertFloorPlanBackgroundFilename.ScrollToCaret()
-            Else
-                MessageBox.Show(EventTextMapper.msgFileNotExists, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                    txtInsertFloorPlanBackgroundFilename.Text = FullPathToNewBackgroundImageFile
+                    ' Places the caret near the end so the tail of a long path stays visible.
+                    txtInsertFloorPlanBackgroundFilename.SelectionStart = txtInsertFloorPlanBackgroundFilename.Text.Length - 1
+                    txtInsertFloorPlanBackgroundFilename.SelectionLength = 0
+                    txtInsertFloorPlanBackgroundFilename.ScrollToCaret()
+                Else
+                    MessageBox.Show(EventTextMapper.msgFileNotExists, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Error)
+                End If
             End If
-        End If
         End Using
 
     End Sub

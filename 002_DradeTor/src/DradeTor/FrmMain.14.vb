@@ -698,9 +698,7 @@ Partial Public Class FrmMain
                 ' replaced.
                 Using str2 As New StreamWriter(fstr, System.Text.Encoding.Default)
                     str2.Write(strBuff.ToString())
-                    str2.Close()
                 End Using
-                fstr.Close()
             End Using
 
             ' Untagged rows are reported by count before the success message, and both messages

@@ -117,39 +117,39 @@ Public Class SpectrumAnalyser
         If scanning_on = False Then Exit Function
 
         Try
-        EnterConfigurationMode()
+            EnterConfigurationMode()
 
-        Thread.Sleep(200)
+            Thread.Sleep(200)
 
-        Send_Xcommand()
+            Send_Xcommand()
 
-        Thread.Sleep(200)
+            Thread.Sleep(200)
 
-        ListConfigurationMemory()
+            ListConfigurationMemory()
 
-        Thread.Sleep(200)
+            Thread.Sleep(200)
 
-        While scanning_on 'cancel pending().. //exit loop on cancel. 
-            For Each chan In GenDef.RfChannels_Allowed
-
-                If scanning_on = False Then Exit Function
-
-                Dim channelChanged As Boolean = ChangeRFChannel(chan)
-
-                If scanning_on = False Then Exit Function
-
-                ' An RSSI reading is taken only when the channel change reported success.
-                If channelChanged = True Then
-
-                    Add_Measuream_To_Channel(GetRSSI(), chan)
+            While scanning_on 'cancel pending().. //exit loop on cancel. 
+                For Each chan In GenDef.RfChannels_Allowed
 
                     If scanning_on = False Then Exit Function
 
-                End If
+                    Dim channelChanged As Boolean = ChangeRFChannel(chan)
 
-            Next chan
+                    If scanning_on = False Then Exit Function
 
-        End While
+                    ' An RSSI reading is taken only when the channel change reported success.
+                    If channelChanged = True Then
+
+                        Add_Measuream_To_Channel(GetRSSI(), chan)
+
+                        If scanning_on = False Then Exit Function
+
+                    End If
+
+                Next chan
+
+            End While
         Finally
             ' Configuration mode is left here, on the worker thread, once no radio call is in progress.
             LeaveConfigurationMode()

@@ -30,9 +30,6 @@ namespace FTD2XX_NET
             public const uint FT_EVENT_RXCHAR = 1;
         }
 
-        private const uint PurgeRx = 1;
-        private const uint EventRxChar = 1;
-
         // Read into a local before use: the reader threads may meet a Close from the UI thread.
         private StandInDevice _device;
 
@@ -109,7 +106,7 @@ namespace FTD2XX_NET
         {
             StandInDevice device = _device;
             if (device == null) return FT_STATUS.FT_OTHER_ERROR;
-            if ((purgemask & PurgeRx) != 0) device.ClearReceived();
+            if ((purgemask & FT_PURGE.FT_PURGE_RX) != 0) device.ClearReceived();
             return FT_STATUS.FT_OK;
         }
 
@@ -136,7 +133,7 @@ namespace FTD2XX_NET
         {
             StandInDevice device = _device;
             if (device == null) return FT_STATUS.FT_OTHER_ERROR;
-            device.SetRxEvent((eventmask & EventRxChar) != 0 ? eventhandle : null);
+            device.SetRxEvent((eventmask & FT_EVENTS.FT_EVENT_RXCHAR) != 0 ? eventhandle : null);
             return FT_STATUS.FT_OK;
         }
 

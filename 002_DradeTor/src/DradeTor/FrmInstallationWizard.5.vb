@@ -142,7 +142,7 @@ Partial Public Class frmInstallationWizard
                     ' Infinity instead of throwing. NaN < 0.8 is False and takes the per-node
                     ' branch. Example: 10 nodes with 7 counted gives 0.7, so broadcast again; with
                     ' 8 counted gives 0.8, so ask only the missing nodes.
-                    If NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(NewConfigUpdateSID, NewConfigUpdateChannel) / NewConfigUpdateGW.WlessNodesCount < 0.8 Then
+                    If NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(NewConfigUpdateSID, NewConfigUpdateChannel) / NewConfigUpdateGW.WlessNodesCount < EventTextMapper.NetConfigUpdate_MinPercentageForUnicast Then
 
                         My.Forms.FrmMain.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, AppStrings.KR, AppStrings.Nothing_string, False, GenDef.ModuleCommand._NEW_ID, iCont, NewConfigUpdateChannel, NewConfigUpdateSID, NewConfigUpdateGW.Uid, broadCastModuleUid, 0)
 
@@ -238,7 +238,7 @@ Partial Public Class frmInstallationWizard
                         ' Here the compared fraction is 1 minus the count over WlessNodesCount.
                         ' Example: 10 nodes with 3 counted gives 0.7, so broadcast _CANCEL_UPDATE
                         ' again; with 2 counted gives 0.8, so send per-node requests.
-                        If (1 - (NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(0, 0) / NewConfigUpdateGW.WlessNodesCount)) < 0.8 Then
+                        If (1 - (NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(0, 0) / NewConfigUpdateGW.WlessNodesCount)) < EventTextMapper.NetConfigUpdate_MinPercentageForUnicast Then
 
                             My.Forms.FrmMain.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, AppStrings.KR, AppStrings.Nothing_string, False, GenDef.ModuleCommand._CANCEL_UPDATE, 0, 0, 0, NewConfigUpdateGW.Uid, broadCastModuleUid, 0)
                             EventTextMapper.LogWriter1.NetConfigUpdate_Log(AppStrings.NetConfigUpdate_CancelUpdateRequest)

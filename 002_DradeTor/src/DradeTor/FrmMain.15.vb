@@ -370,8 +370,8 @@ Partial Public Class FrmMain
                             CommandString(7) = &H3
                             ' Reset to defaults overrides the arguments with RF channel 13 and SID
                             ' 1. Any ModuleCMD value not listed here leaves byte 7 at 0.
-                            NewRFChannel = CByte(13)
-                            NewSID = CByte(1)
+                            NewRFChannel = EventTextMapper.DefaultRFChannel
+                            NewSID = EventTextMapper.DefaultSID
                     End Select
                     CommandString(8) = 0
                     CommandString(9) = NewRFChannel

@@ -482,7 +482,7 @@ Partial Public Class FrmMain
 
     Private Sub OnSetDebounceLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetDebounceLimit.Click
         ' Same bounds as the other fault debounce limits of the manufacturer menu.
-        Dim value = LimitInRange(txtoskTimesFaultDebounceLimit, 0, 10, EventTextMapper.msgFaultDebounceMustBeBetween)
+        Dim value = LimitInRange(txtoskTimesFaultDebounceLimit, GenDef._MIN_FAULT_DEBOUNCE, GenDef._MAX_FAULT_DEBOUNCE, EventTextMapper.msgFaultDebounceMustBeBetween)
         If value Is Nothing Then Exit Sub
         EventTextMapper.MasterPanel1.Settings.HOW_MANY_TIMES_FAULT_DEBOUNCE = value.Value
         btnSetDebounceLimit.Enabled = False

@@ -83,7 +83,7 @@ Partial Public Class FrmMain
                     ' test) Or (lamp test And under 80% made). Neither And short-circuits, so both
                     ' ratios are computed every time. The / is floating division, so 79 of 100
                     ' gives 0.79 and takes the broadcast path.
-                    If State.ActiveCommand = GenDef.Command._START_BATTERY_TEST And App.EventTextMapper.MasterPanel1.OnTestLuminairesCount / App.EventTextMapper.MasterPanel1.LuminairesCount < 0.8 Or State.ActiveCommand = GenDef.Command._START_LAMP_TEST And App.EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / App.EventTextMapper.MasterPanel1.LuminairesCount < 0.8 Then
+                    If State.ActiveCommand = GenDef.Command._START_BATTERY_TEST And App.EventTextMapper.MasterPanel1.OnTestLuminairesCount / App.EventTextMapper.MasterPanel1.LuminairesCount < 0.8 Or State.ActiveCommand = GenDef.Command._START_LAMP_TEST And App.EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / App.EventTextMapper.MasterPanel1.LuminairesCount < App.EventTextMapper.LampTestMinPercentageForUnicast Then
                         If State.ActiveCommand = GenDef.Command._START_LAMP_TEST Then
                             State.Owner.SendCommand(State.Owner.ovlAllCommandsStartLampTest, GenDef.Command._START_LAMP_TEST, Support.AppStrings.KR, Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
@@ -222,7 +222,7 @@ Partial Public Class FrmMain
 
                     ' When fewer than 80% of fixtures report a made lamp test, one broadcast stop
                     ' is sent instead of one per fixture.
-                    If App.EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / App.EventTextMapper.MasterPanel1.LuminairesCount < 0.8 Then
+                    If App.EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / App.EventTextMapper.MasterPanel1.LuminairesCount < App.EventTextMapper.LampTestMinPercentageForUnicast Then
                         State.Owner.SendCommand(State.Owner.ovlAllCommandsStopTest, GenDef.Command._STOP_TEST, Support.AppStrings.KR, Support.AppStrings.Jq, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
                         App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCG & elapsedMs.ToString)
@@ -272,7 +272,7 @@ Partial Public Class FrmMain
                 ElseIf elapsedMs >= NextRequestMs Then
 
 
-                    If App.EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / App.EventTextMapper.MasterPanel1.LuminairesCount < 0.8 Then
+                    If App.EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / App.EventTextMapper.MasterPanel1.LuminairesCount < App.EventTextMapper.LampTestMinPercentageForUnicast Then
                         State.Owner.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, Support.AppStrings.KR, Support.AppStrings.Jq, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
                         App.EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(Support.AppStrings.aCF & elapsedMs.ToString)

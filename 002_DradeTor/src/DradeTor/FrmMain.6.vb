@@ -97,7 +97,7 @@ Partial Public Class FrmMain
                             tmpExtender.Registered = True
                             ' Find returns Nothing if no model has this product code. The grid
                             ' cell below reads Model with ?. so the row is still added.
-                            tmpExtender.Model = EventTextMapper.ExtenderModels.Find(Function(gt) gt.Code = "M41RF22A")
+                            tmpExtender.Model = EventTextMapper.ExtenderModels.Find(Function(gt) gt.Code = c_DEFAULT_NEW_EXTENDER)
                             AddExtenderToGateway(cg, tmpExtender, False)
 
                             Dim newRow As New DataGridViewRow()
@@ -161,7 +161,7 @@ Partial Public Class FrmMain
                             tmpWirelessIO.Address = ch
                             tmpWirelessIO.Name = ch.ToString(JustValuesAddressFormat)
                             tmpWirelessIO.Registered = True
-                            tmpWirelessIO.Model = EventTextMapper.WirelessIOModels.Find(Function(wl) wl.Code = "1PNL")
+                            tmpWirelessIO.Model = EventTextMapper.WirelessIOModels.Find(Function(wl) wl.Code = c_DEFAULT_NEW_WIRELESSIO)
                             AddWirelessIOToGateway(cg, tmpWirelessIO, False)
 
                             Dim newRow As New DataGridViewRow()
@@ -292,7 +292,7 @@ Partial Public Class FrmMain
                             tmpExtender.Address = ch
                             tmpExtender.Name = ch.ToString(JustValuesAddressFormat)
                             tmpExtender.Registered = False
-                            tmpExtender.Model = EventTextMapper.ExtenderModels.Find(Function(gt) gt.Code = "M41RF22A")
+                            tmpExtender.Model = EventTextMapper.ExtenderModels.Find(Function(gt) gt.Code = c_DEFAULT_NEW_EXTENDER)
 
                             Dim newDev_ext_model As New ExtenderModel
                             ' The default extender model replaces the fixed one only when a model
@@ -323,7 +323,7 @@ Partial Public Class FrmMain
                             tmpWirelessIO.Address = ch
                             tmpWirelessIO.Name = ch.ToString(JustValuesAddressFormat)
                             tmpWirelessIO.Registered = False
-                            tmpWirelessIO.Model = EventTextMapper.WirelessIOModels.Find(Function(wl) wl.Code = "1PNL")
+                            tmpWirelessIO.Model = EventTextMapper.WirelessIOModels.Find(Function(wl) wl.Code = c_DEFAULT_NEW_WIRELESSIO)
 
                             Dim newDev_ext_model As New WirelessIOModel
                             ' The same rule applies here: the default model wins only if it is

@@ -305,15 +305,15 @@ Public Class frmManufacturerMenu
         End If
 
         ' The limit here is 0 to 1000, and the box allows four characters, so 1000 fits.
-        If valueMaxDevicesPerGateway < 0 Or valueMaxDevicesPerGateway > 1000 Then
+        If valueMaxDevicesPerGateway < GenDef._MIN_DEVICES_PER_GATEWAY_MAX_LIMIT Or valueMaxDevicesPerGateway > GenDef._MAX_DEVICES_PER_GATEWAY_MAX_LIMIT Then
 
-            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), AppStrings.MaxDevicesPerGatewayText(), 0, EventTextMapper._and, 1000))
-            If valueMaxDevicesPerGateway < 0 Then
-                txtoskSettingsMaxDevicesPerGateway.Text = 0
+            MessageBox.Show(String.Format(AppStrings.RangeErrorFormat(), AppStrings.MaxDevicesPerGatewayText(), GenDef._MIN_DEVICES_PER_GATEWAY_MAX_LIMIT, EventTextMapper._and, GenDef._MAX_DEVICES_PER_GATEWAY_MAX_LIMIT))
+            If valueMaxDevicesPerGateway < GenDef._MIN_DEVICES_PER_GATEWAY_MAX_LIMIT Then
+                txtoskSettingsMaxDevicesPerGateway.Text = GenDef._MIN_DEVICES_PER_GATEWAY_MAX_LIMIT
                 Exit Sub
             End If
-            If valueMaxDevicesPerGateway > 1000 Then
-                txtoskSettingsMaxDevicesPerGateway.Text = 1000
+            If valueMaxDevicesPerGateway > GenDef._MAX_DEVICES_PER_GATEWAY_MAX_LIMIT Then
+                txtoskSettingsMaxDevicesPerGateway.Text = GenDef._MAX_DEVICES_PER_GATEWAY_MAX_LIMIT
                 Exit Sub
             End If
 

@@ -8,7 +8,7 @@ Public Class Settings
     <JsonConfigAttrib()>
     Public Property ReportLowRssiAsFault As Boolean = False
     <JsonConfigAttrib()>
-    Public Property LowRssiLimit As Integer = -92
+    Public Property LowRssiLimit As Integer = GenDef._DEFAULT_RSSI_LEVEL_LIMIT_TO_REPORT
     <JsonConfigAttrib()>
     Public Property ReportHighEventsPercentAsFault As Boolean = False
     <JsonConfigAttrib()>
@@ -33,15 +33,15 @@ Public Class Settings
     Public Property NotifySettings As New NotificationSettings
 
     <JsonConfigAttrib()>
-    Public Property HOW_MANY_TIMES_BATTERY_CUTOFF_DEBOUNCE As Integer = 0
+    Public Property HOW_MANY_TIMES_BATTERY_CUTOFF_DEBOUNCE As Integer = GenDef._DEFAULT_BATTERY_CUTOFF_DEBOUNCE
     <JsonConfigAttrib()>
-    Public Property HOW_MANY_TIMES_FAULT_DEBOUNCE As Integer = 3
+    Public Property HOW_MANY_TIMES_FAULT_DEBOUNCE As Integer = GenDef._DEFAULT_FAULT_DEBOUNCE
     <JsonConfigAttrib()>
-    Public Property HOW_MANY_TIMES_EMERGENCY_DEBOUNCE As Integer = 0
+    Public Property HOW_MANY_TIMES_EMERGENCY_DEBOUNCE As Integer = GenDef._DEFAULT_EMERGENCY_DEBOUNCE
     <JsonConfigAttrib()>
-    Public Property HOW_MANY_TIMES_TEST_DEBOUNCE As Integer = 0
+    Public Property HOW_MANY_TIMES_TEST_DEBOUNCE As Integer = GenDef._DEFAULT_TEST_DEBOUNCE
     <JsonConfigAttrib()>
-    Public Property TIMEOUT_COUNTER_LIMIT As Integer = 10800
+    Public Property TIMEOUT_COUNTER_LIMIT As Integer = GenDef._DEFAULT_TIMEOUT_COUNTER_LIMIT
     ''' <summary>
     ''' The only property in this class without JsonConfigAttrib.
     ''' </summary>

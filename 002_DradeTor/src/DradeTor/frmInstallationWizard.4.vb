@@ -206,7 +206,7 @@ Partial Public Class frmInstallationWizard
                     ' The ratio decides between one gateway broadcast and per-node resends. With
                     ' 100 nodes and the indexer at 30, the ratio is 0.30 < 0.80, so the broadcast
                     ' is repeated. At 90 it is 0.90, and only the listed nodes are addressed.
-                    If (NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(NewConfigUpdateSID, NewConfigUpdateChannel) / NewConfigUpdateGW.WlessNodesCount < 0.80) Then
+                    If (NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(NewConfigUpdateSID, NewConfigUpdateChannel) / NewConfigUpdateGW.WlessNodesCount < EventTextMapper.NetConfigUpdate_MinPercentageForUnicast) Then
                         My.Forms.FrmMain.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, Convert.ToInt64(GenDef.GatewayAddress).ToString("X8"),
                                        Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), False, GenDef.ModuleCommand._NEW_ID, NewID_Flag, CByte(NewConfigUpdateChannel), NewConfigUpdateSID, &H0UI, &H0UI, 0)
                         LogWriter1.NetConfigUpdate_Log("[CONFIG UPDATE]  Sendcommand() execeuted, gateway timeout")
@@ -347,7 +347,7 @@ Partial Public Class frmInstallationWizard
                     ' Example: with 100 nodes and the indexer at 50, 1 - 0.5 = 0.5 < 0.8, so the
                     ' broadcast is repeated. At 10 the value is 0.9, and only the nodes returned
                     ' below get a CANCEL_UPDATE each.
-                    If (1.0 - NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(0UI, 0UI) / NewConfigUpdateGW.WlessNodesCount) < 0.8 Then
+                    If (1.0 - NewConfigUpdateGW.NetConfigUpdateScheduled_WlessNodesCount(0UI, 0UI) / NewConfigUpdateGW.WlessNodesCount) < EventTextMapper.NetConfigUpdate_MinPercentageForUnicast Then
 
                         My.Forms.FrmMain.SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, Convert.ToInt64(GenDef.GatewayAddress).ToString("X8"),
                        Convert.ToInt64(GenDef.ModuleAddress).ToString("X8"), False, GenDef.ModuleCommand._CANCEL_UPDATE, CByte(False), CByte(False), &H0UI, &H0UI, &H0UI, 0)

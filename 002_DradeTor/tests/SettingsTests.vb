@@ -33,12 +33,12 @@ Public Class SettingsTests
                                          form.btnSetDebounceLimit.PerformClick()
                                          form.txtoskTimeoutCounterLimit.Text = " 7200 "
                                          form.btnSetTimeoutCounterLimit.PerformClick()
-                                         form.txtoskSettingsLowRssiLimit.Text = "-85"
+                                         form.txtoskSettingsLowRssiLimit.Text = "-91"
                                          form.btnSettingsLowRssiLimitSet.PerformClick()
                                      End Sub))
             Assert.Equal(If(old(0) = 5, 6, 5), s.HOW_MANY_TIMES_FAULT_DEBOUNCE)
             Assert.Equal(7200, s.TIMEOUT_COUNTER_LIMIT)
-            Assert.Equal(-85, s.LowRssiLimit)
+            Assert.Equal(-91, s.LowRssiLimit)
             Assert.False(MainWindow.Run(Function() form.btnSetTimeoutCounterLimit.Enabled))
 
             OnSettingsTab(form.tabSettingsTests,
@@ -81,8 +81,8 @@ Public Class SettingsTests
             Sub()
                 MainWindow.Run(Sub()
                                    form.txtoskTimesFaultDebounceLimit.Text = "11"
-                                   form.txtoskTimeoutCounterLimit.Text = "59"
-                                   form.txtoskSettingsLowRssiLimit.Text = "-121"
+                                   form.txtoskTimeoutCounterLimit.Text = "619"
+                                   form.txtoskSettingsLowRssiLimit.Text = "-95"
                                End Sub)
                 answered.AddRange(MainWindow.RunAnswering(Sub() form.btnSetDebounceLimit.PerformClick()))
                 answered.AddRange(MainWindow.RunAnswering(Sub() form.btnSetTimeoutCounterLimit.PerformClick()))

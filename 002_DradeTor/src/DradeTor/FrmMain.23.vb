@@ -489,15 +489,14 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub OnSetTimeoutCounterLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSetTimeoutCounterLimit.Click
-        ' The devices count one a second, so the limit runs from a minute to a day.
-        Dim value = LimitInRange(txtoskTimeoutCounterLimit, 60, 86400, EventTextMapper.msgTimeoutCounterLimitMustBeBetween)
+        Dim value = LimitInRange(txtoskTimeoutCounterLimit, GenDef._MIN_TIMEOUT_COUNTER_LIMIT, GenDef._MAX_TIMEOUT_COUNTER_LIMIT, EventTextMapper.msgTimeoutCounterLimitMustBeBetween)
         If value Is Nothing Then Exit Sub
         EventTextMapper.MasterPanel1.Settings.TIMEOUT_COUNTER_LIMIT = value.Value
         btnSetTimeoutCounterLimit.Enabled = False
     End Sub
 
     Private Sub OnSetLowRssiLimitClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnSettingsLowRssiLimitSet.Click
-        Dim value = LimitInRange(txtoskSettingsLowRssiLimit, -120, 0, EventTextMapper.msgRssiLevelLimitMustBeBetween)
+        Dim value = LimitInRange(txtoskSettingsLowRssiLimit, GenDef._MIN_RSSI_LEVEL_LIMIT_TO_REPORT, GenDef._MAX_RSSI_LEVEL_LIMIT_TO_REPORT, EventTextMapper.msgRssiLevelLimitMustBeBetween)
         If value Is Nothing Then Exit Sub
         EventTextMapper.MasterPanel1.Settings.LowRssiLimit = value.Value
         btnSettingsLowRssiLimitSet.Enabled = False

@@ -19,15 +19,14 @@ namespace ClassLibC
             // empty string.
             if(!string.IsNullOrEmpty( processContainsName ))
             {
-                string partialName = processContainsName;
                 Process[] list = Process.GetProcesses();
                 foreach ( Process proc in list )
                 {
-                    string procName =  proc.ProcessName.ToString().Trim();
+                    string procName = proc.ProcessName.Trim();
 
                     // Case-sensitive substring match, so "note" finds "notepad" but "Note" does
                     // not.
-                    if (procName.Contains( partialName ) )
+                    if (procName.Contains( processContainsName ) )
                     {
                         isOpened = true;
                         break;
@@ -45,7 +44,6 @@ namespace ClassLibC
             Process[] procList = Process.GetProcessesByName(pocessName);
             foreach ( Process proc in procList )
             {
-                string procName =  proc.ProcessName;
                 bResult = true;
                 break;
             }

@@ -544,7 +544,7 @@ Partial Module EventTextMapper
             Dim SortedPages As List(Of TabPage) = controlTabsControl.TabPages.Cast(Of TabPage)().ToList()
             SortedPages.Sort(New TabPageComparer())
 
-            For Each tp As TabPage In DirectCast(controlTabsControl.TabPages, IEnumerable)
+            For Each tp As TabPage In controlTabsControl.TabPages
                 ' Pages carry g_sKey_SORTING_TAB_TAG while they are cleared and added again.
                 tp.Tag = GenDef.g_sKey_SORTING_TAB_TAG
             Next
@@ -552,7 +552,7 @@ Partial Module EventTextMapper
             controlTabsControl.TabPages.Clear()
             controlTabsControl.TabPages.AddRange(SortedPages.ToArray())
 
-            For Each tp As TabPage In DirectCast(controlTabsControl.TabPages, IEnumerable)
+            For Each tp As TabPage In controlTabsControl.TabPages
                 ' This clears every page's Tag, including the screen ID stored by
                 ' AddSchemeScreenTab.
                 tp.Tag = Nothing

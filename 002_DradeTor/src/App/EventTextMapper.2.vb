@@ -22,7 +22,7 @@ Partial Module EventTextMapper
 
             ' The flag picture is swapped directly, so it does not depend on any of the text
             ' comparisons that follow.
-            FrmMain.picboxLanguageSettingFlag.BackgroundImage = CType(LocalizedImages.Great_Britain_38, Image)
+            FrmMain.picboxLanguageSettingFlag.BackgroundImage = LocalizedImages.Great_Britain_38
 
             ' These module-level fields are read whenever a message box, toast or caption is
             ' built. Only texts built after this assignment switch language; anything already on

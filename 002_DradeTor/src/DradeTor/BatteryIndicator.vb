@@ -133,7 +133,7 @@ Public Class BatteryIndicator
     Public Shared Function ConvertRange(originalStart As Double, originalEnd As Double, _
                                  newStart As Double, newEnd As Double, value As Double) As Integer
 
-        Dim scale As Double = CType((newEnd - newStart), Double) / (originalEnd - originalStart)
+        Dim scale As Double = (newEnd - newStart) / (originalEnd - originalStart)
         Return CInt((newStart + ((value - originalStart) * scale)))
     End Function
 

@@ -240,11 +240,6 @@ Public Class EvralorTabletManager
 
                 com1.Write(send_buffer, 0, send_buffer.Length)
 
-                Dim log As String = String.Empty
-                For Each byte1 In send_buffer
-                    log &= byte1.ToString(Constants.HEX_FORMAT)
-                Next
-
                 ' Makes fan commands one-shot, so later requests carry 10 again.
                 Me._next_command = 10
             End If

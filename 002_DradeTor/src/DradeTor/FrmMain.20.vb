@@ -181,7 +181,7 @@ Partial Public Class FrmMain
                 LogWriter1.WriteToErrorsLog(My.Resources.subDEVICE_Scanthrough, My.Resources.error35)
                 Return
             End If
-            For i As Integer = 0 To CType(ftdiDeviceList.Length - 1, Integer)
+            For i As Integer = 0 To ftdiDeviceList.Length - 1
                 If ftdiDeviceList(i).Description = My.Resources.USB_Gateway_Model_Name Or ftdiDeviceList(i).Description = GenDef.USB_Gateway_Model_Name Then
                     If ftdiDeviceList(i).Flags <> 1 Then
 

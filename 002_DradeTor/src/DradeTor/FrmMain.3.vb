@@ -369,7 +369,7 @@ Partial Public Class FrmMain
                         ' broadcast to all gateways. At 80% or more, only luminaires still missing
                         ' are addressed; for example, 40 of 50 gives 0.8 and takes the
                         ' per-luminaire path.
-                        Dim _test_status_percentage As Double = CType(EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / EventTextMapper.MasterPanel1.LuminairesCount, Double)
+                        Dim _test_status_percentage As Double = EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / EventTextMapper.MasterPanel1.LuminairesCount
                         If _test_status_percentage < EventTextMapper.LampTestMinPercentageForUnicast Then
 
                             SendCommand(Nothing, GenDef.Command._START_LAMP_TEST, AllGatewaysModule, AllModules, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)

@@ -19,9 +19,9 @@ Namespace DradeTor
 
                     StatusPollTimer.Stop()
 
-                    State.Owner.ovlSystemTestAllStatusRXcount.Value = CStr(0)
+                    State.Owner.ovlSystemTestAllStatusRXcount.Value = "0"
 
-                    State.Owner.ovlSystemTestUIDsSentStatusCount.Value = CStr(0)
+                    State.Owner.ovlSystemTestUIDsSentStatusCount.Value = "0"
 
                     Return
 

@@ -183,7 +183,7 @@ Namespace DradeTor
                                        GenDef.eventDescription.SYSTEM_STOPPED)
                         ' The stop is logged first, then the pipe server is told to cancel, and
                         ' only then is the restart process started with the current language.
-                        CType(My.Application._server, NamedPipeWrapper4.Server(Of String, String)).PushMessage(RC_GenTexts.__cancel)
+                        My.Application._server.PushMessage(RC_GenTexts.__cancel)
                         System.Diagnostics.Process.Start(RC_GenTexts.__restart, npLanguage)
                     End If
                 End If

@@ -123,9 +123,9 @@ Namespace DradeTor
 
                     ForcedEmergencyTimer.Dispose()
 
-                    Owner.ovlSystemTestAllStatusRXcount.Value = CStr(0)
+                    Owner.ovlSystemTestAllStatusRXcount.Value = "0"
 
-                    Owner.ovlSystemTestUIDsSentStatusCount.Value = CStr(0)
+                    Owner.ovlSystemTestUIDsSentStatusCount.Value = "0"
 
                     Return
 

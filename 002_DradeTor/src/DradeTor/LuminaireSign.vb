@@ -202,7 +202,7 @@ Partial Public Class LuminaireSign
 				If Not myTabControl Is Nothing Then
 					For Each tp As TabPage In myTabControl.TabPages
 
-						Dim myscreen = CType(tp, TabPage).Controls.OfType(Of SchemeScreen).First
+						Dim myscreen = tp.Controls.OfType(Of SchemeScreen).First
 						If Not myscreen Is Nothing Then
 
 							myscreen.SelectedLuminaireSign = Nothing

@@ -843,7 +843,7 @@ Public Class MasterPanel
         Dim fault_list As List(Of Fault) = frmMain.Get_Latest_AnyDeviceWithFault_List()
         result_builder.AppendLine(LocalizedStrings.faultsTitle)
         For Each FaultCode In fault_list
-            result_builder.AppendLine(CType(FaultCode, Fault).ToString)
+            result_builder.AppendLine(FaultCode.ToString)
         Next
         Return result_builder.ToString
     End Function

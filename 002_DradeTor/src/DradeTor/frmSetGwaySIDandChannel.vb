@@ -252,7 +252,7 @@ Public Class frmSetGwaySIDandChannel
                                                  ' seconds are within timeout, which keeps the mapped
                                                  ' value inside 0 to 100.
                                                  If swWholeProcess.Elapsed.TotalSeconds <= timeout Then
-                                                     pbarProcessProgress.Value = EventTextMapper.MapRange(0, timeout, 0, 100, CInt(Math.Floor(swWholeProcess.Elapsed.TotalSeconds)))
+                                                     pbarProcessProgress.Value = EventTextMapper.MapRange(0, timeout, 0, 100, Math.Floor(swWholeProcess.Elapsed.TotalSeconds))
                                                  End If
                                              End Sub
         AddHandler tmrUpdateProcessBar.Tick, tmrUpdateProcessBarTick

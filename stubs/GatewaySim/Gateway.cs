@@ -500,7 +500,7 @@ namespace GatewaySim
             Log(string.Format("moved to SID {0:X8}, channel {1}", Sid, RfChannel));
         }
 
-        /// <summary>Tells which parts of the program that the answers need are not there yet (or do not fit).</summary>
+        /// <summary>Tells which parts of the program that the answers need are missing (or do not fit).</summary>
         public static List<string> CheckProgramCode()
         {
             var warnings = new List<string>();
@@ -528,7 +528,7 @@ namespace GatewaySim
             return warnings;
         }
 
-        /// <summary>Runs one answering step; a failure (such as a part of the program not there yet) is logged and answers nothing.</summary>
+        /// <summary>Runs one answering step; a failure (such as a part of the program that is missing) is logged and answers nothing.</summary>
         public List<byte[]> Try(Func<List<byte[]>> answer)
         {
             try

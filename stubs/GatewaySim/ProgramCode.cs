@@ -3,7 +3,7 @@
 // of GenDef, CTU_Encrypt and the status field numbers (Ixneria_Status_Fields_Identifiers for
 // luminaires, PID.Extender_* for extenders). They are looked up by name in the program's assembly
 // (DradeTor, loaded in the same process or found beside it) when first needed, so this library
-// builds without the program, and uses each part as soon as it has landed in the program. Types are
+// builds without the program and finds each part at run time. Types are
 // looked for in the program's assembly first, then in the other assemblies loaded in the process.
 using System;
 using System.Globalization;
@@ -145,7 +145,7 @@ namespace GatewaySim
     public class MissingProgramCodeException : Exception
     {
         public MissingProgramCodeException(string name)
-            : base(name + " is not in the program's build yet (build 002_DradeTor/src/App.vbproj once it has landed)")
+            : base(name + " is not in the program's build (build 002_DradeTor/src/App.vbproj)")
         {
         }
     }

@@ -14,8 +14,6 @@
 //       flags: bit 0 standby (clear = in emergency), 1 battery connected, 2 charging, 3 cut-off,
 //       4 button 2 pressed, 5 button 1 pressed; battery voltage = volts + hundredths / 100
 //       (the program shows 5.50 V as 0 % and 6.25 V as 100 %).
-// The program starts a frame again at every AA byte, so no byte after the header may be AA: byte 6
-// (which the program ignores) is set to 1 when the sum would be AA.
 using System;
 using System.Collections.Generic;
 using System.Globalization;
@@ -108,7 +106,6 @@ namespace TabletStandIn
                         return true;
                     case "firmware":
                         _firmware = ParseInt(value, 0, 255, "firmware");
-                        if (_firmware == 0xAA) throw new FormatException("firmware: 170 (AA) would start a new frame in the program");
                         index++;
                         return true;
                     case "charging": _charging = true; return true;
@@ -226,11 +223,6 @@ namespace TabletStandIn
                 frame[5] = (byte)_firmware;
                 frame[6] = 0;
                 frame[7] = Sum(frame);
-                if (frame[7] == 0xAA)
-                {
-                    frame[6] = 1;
-                    frame[7] = Sum(frame);
-                }
             }
             lock (WriteLock)
             {

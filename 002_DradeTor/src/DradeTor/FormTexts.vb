@@ -34,10 +34,11 @@ Public Module FormTexts
     Public ReadOnly SWEDISH As String = Support.AppStrings.LanguageOption4()
     Public ReadOnly GV_Language_English As String = ENGLISH
     Public ReadOnly LANGUAGE_ENGLISH As String = ENGLISH
-    ' Languages the program does not offer: codes Settings.Language never holds.
-    Public Const GV_Language_Traditional_Chinese As String = "zh-TW"
-    Public Const GV_Language_Simplified_Chinese As String = "zh-CN"
-    Public Const GV_Language_Korean As String = "ko"
+    ' The per-form keys of frmSetGwaySIDandChannel: each is the language whose texts its branch
+    ' loads.
+    Public ReadOnly GV_Language_Traditional_Chinese As String = GREEK
+    Public ReadOnly GV_Language_Simplified_Chinese As String = NORWEGIAN
+    Public ReadOnly GV_Language_Korean As String = SWEDISH
     ' The per-form keys of frmWifi and frmWifiEnterPass: each is the language whose texts its
     ' branch loads.
     Public ReadOnly LANGUAGE_FRENCH As String = GREEK

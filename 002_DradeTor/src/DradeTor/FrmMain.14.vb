@@ -20,13 +20,13 @@ Partial Public Class FrmMain
 
         Try
             Dim openFileDialog1 As New OpenFileDialog
-            openFileDialog1.FileName = rs.s0026
+            openFileDialog1.FileName = rs.NoFileName
             openFileDialog1.Filter = GenDef._AppConfigFilesFilter
             Dim result = openFileDialog1.ShowDialog()
             If result = DialogResult.OK Then
                 Dim isValid As Boolean = ValidateConfigFile(openFileDialog1.FileName)
                 If Not isValid Then
-                    MsgBox(rs.s0027)
+                    MsgBox(rs.FileNotLoadedMessage)
                 Else
                     ' Reapplies the window mode from the loaded settings before the views are
                     ' refreshed.
@@ -56,9 +56,9 @@ Partial Public Class FrmMain
                         'Clear the list of all events
                         EventsManager1.ClearAllEvents()
                         'Log "clear" event
-                        Me.AddSystemEvent(GenDef.eventCategoryType.INFO, rs.s0000, GenDef.eventSource.SOURCE_SYSTEM, GenDef.eventDescription.EVENTS_CLEARED)
+                        Me.AddSystemEvent(GenDef.eventCategoryType.INFO, rs.NoText, GenDef.eventSource.SOURCE_SYSTEM, GenDef.eventDescription.EVENTS_CLEARED)
                         btnAckn.PerformClick()
-                        txtLastNotification.Text = rs.s0026
+                        txtLastNotification.Text = rs.NoFileName
                         txtLastNotification.Tag = Nothing
                         picboxLastNotification.Tag = Nothing
 
@@ -76,7 +76,7 @@ Partial Public Class FrmMain
             ' Load errors are shown and logged, and the form stays as it was before the failing
             ' step.
             ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(rs.NoText, ex.Message & vbCrLf & ex.StackTrace)
         End Try
 
     End Sub
@@ -99,7 +99,7 @@ Partial Public Class FrmMain
 
         Catch ex As Exception
             ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(rs.NoText, ex.Message & vbCrLf & ex.StackTrace)
         End Try
 
     End Sub
@@ -124,7 +124,7 @@ Partial Public Class FrmMain
 
         Catch ex As Exception
             ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(rs.NoText, ex.Message & vbCrLf & ex.StackTrace)
         End Try
 
     End Sub
@@ -172,27 +172,27 @@ Partial Public Class FrmMain
                 If NetworkInterface.GetIsNetworkAvailable() Then
 
                     ' Option Compare Text makes this comparison case-insensitive.
-                    If netInterface.NetworkInterfaceType.ToString() <> rs.s0028 Then
+                    If netInterface.NetworkInterfaceType.ToString() <> rs.LoopbackInterfaceType Then
 
                         If netInterface.NetworkInterfaceType = System.Net.NetworkInformation.NetworkInterfaceType.Wireless80211 OrElse netInterface.NetworkInterfaceType = System.Net.NetworkInformation.NetworkInterfaceType.Ethernet Then
                             For Each ip As UnicastIPAddressInformation In netInterface.GetIPProperties().UnicastAddresses
                                 If ip.Address.AddressFamily = AddressFamily.InterNetwork Then
 
-                                    ' Addresses whose first octet equals rs.s0029 are skipped,
+                                    ' Addresses whose first octet equals rs.LinkLocalFirstOctet are skipped,
                                     ' compared case-insensitively as text.
-                                    If ip.Address.ToString().Split(CChar("."))(0) <> rs.s0029 Then
+                                    If ip.Address.ToString().Split(CChar("."))(0) <> rs.LinkLocalFirstOctet Then
 
                                         netInterfaceType = netInterface.NetworkInterfaceType.ToString()
 
                                         netInterfaceMacAddress = netInterface.GetPhysicalAddress().ToString
                                         Dim cnt As Integer = 0
-                                        ' Inserts the separator rs.s0020 after every two
+                                        ' Inserts the separator rs.MacAddressSeparator after every two
                                         ' characters, shifting each insert by the number already
                                         ' made. For example, a 12-character address gets inserts
                                         ' at 2, 5, 8, 11 and 14, giving six pairs with no leading
                                         ' or trailing separator. An empty address skips the loop.
                                         For i = 2 To netInterfaceMacAddress.Length - 1 - 1 Step 2
-                                            netInterfaceMacAddress = netInterfaceMacAddress.Insert(i + cnt, rs.s0020)
+                                            netInterfaceMacAddress = netInterfaceMacAddress.Insert(i + cnt, rs.MacAddressSeparator)
                                             cnt += 1
                                         Next
 
@@ -221,7 +221,7 @@ Partial Public Class FrmMain
 
         Catch ex As Exception
             ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(rs.NoText, ex.Message & vbCrLf & ex.StackTrace)
         End Try
 
         ' Any exception yields Nothing rather than an empty list, so callers must handle both.
@@ -234,7 +234,7 @@ Partial Public Class FrmMain
 
         Catch ex As Exception
             ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(rs.NoText, ex.Message & vbCrLf & ex.StackTrace)
         End Try
     End Sub
 
@@ -264,23 +264,23 @@ Partial Public Class FrmMain
     End Sub
 
     Private Sub ClearEventDetails()
-        lblEventDetailsDescription.Text = rs.s0000
+        lblEventDetailsDescription.Text = rs.NoText
         picboxEventDetails.Image = Nothing
-        lblEventDetailsTime.Text = rs.s0000
+        lblEventDetailsTime.Text = rs.NoText
         DGVeventDetails.Rows.Clear()
         ' ShowEventDetails2 writes Rows(0) to Rows(4), Cells(1), so these five rows must exist
         ' before details are shown.
         DGVeventDetails.Rows.Add(5)
         DGVeventDetails.Rows(0).Cells(0).Value = evtDetailsAddress
-        DGVeventDetails.Rows(0).Cells(1).Value = rs.s0000
+        DGVeventDetails.Rows(0).Cells(1).Value = rs.NoText
         DGVeventDetails.Rows(1).Cells(0).Value = evtDetailsName
-        DGVeventDetails.Rows(1).Cells(1).Value = rs.s0000
+        DGVeventDetails.Rows(1).Cells(1).Value = rs.NoText
         DGVeventDetails.Rows(2).Cells(0).Value = evtDetailsSource
-        DGVeventDetails.Rows(2).Cells(1).Value = rs.s0000
+        DGVeventDetails.Rows(2).Cells(1).Value = rs.NoText
         DGVeventDetails.Rows(3).Cells(0).Value = evtDetailsGateway
-        DGVeventDetails.Rows(3).Cells(1).Value = rs.s0000
+        DGVeventDetails.Rows(3).Cells(1).Value = rs.NoText
         DGVeventDetails.Rows(4).Cells(0).Value = evtDetailsZone
-        DGVeventDetails.Rows(4).Cells(1).Value = rs.s0000
+        DGVeventDetails.Rows(4).Cells(1).Value = rs.NoText
     End Sub
 
     Private Sub AddLuminaireEvent(newEventCategory As GenDef.eventCategoryType, newEventLuminaire As WLessLuminaire, newEventSource As GenDef.eventSource, newEventDescription As GenDef.eventDescription)
@@ -294,10 +294,10 @@ Partial Public Class FrmMain
             Exit Sub
         End If
 
-        Dim newEventGateway As String = rs.s0000
+        Dim newEventGateway As String = rs.NoText
 
         ' If several gateways hold this address, the last one wins. If none does, the gateway
-        ' stays rs.s0000.
+        ' stays rs.NoText.
         For Each gtw In MasterPanel1.Gateways
             Dim lstLums = gtw.WLessLuminairies
             If lstLums.FindIndex(Function(x)
@@ -508,7 +508,7 @@ Partial Public Class FrmMain
 
         Dim newEventObj = New ReceivedEvent(newEventCategory,
                                             newEventSource, newEventDescription,
-                                            rs.s0000, newEventName, rs.s0000, rs.s0000)
+                                            rs.NoText, newEventName, rs.NoText, rs.NoText)
 
         Dim newRow As New DataGridViewRow()
         newRow.CreateCells(Me.DGVevents)
@@ -548,7 +548,7 @@ Partial Public Class FrmMain
 
         Dim newEventObj = New ReceivedEvent(newEventCategory,
                                             newEventSource, newEventDescription,
-                                            newEventId, newEventName, rs.s0000, rs.s0000)
+                                            newEventId, newEventName, rs.NoText, rs.NoText)
 
         Dim newRow As New DataGridViewRow()
         newRow.CreateCells(Me.DGVevents)
@@ -582,7 +582,7 @@ Partial Public Class FrmMain
 
         Catch ex As Exception
             ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(rs.NoText, ex.Message & vbCrLf & ex.StackTrace)
         End Try
     End Sub
 
@@ -629,11 +629,11 @@ Partial Public Class FrmMain
         EventsManager1.ClearAllEvents()
         ' EVENTS_CLEARED is INFO, so logging it after the clear becomes the first row without
         ' raising a new alarm.
-        Me.AddSystemEvent(GenDef.eventCategoryType.INFO, rs.s0000, GenDef.eventSource.SOURCE_SYSTEM, GenDef.eventDescription.EVENTS_CLEARED)
+        Me.AddSystemEvent(GenDef.eventCategoryType.INFO, rs.NoText, GenDef.eventSource.SOURCE_SYSTEM, GenDef.eventDescription.EVENTS_CLEARED)
         ' Button.PerformClick raises Click only when the button can be selected, so a disabled
         ' acknowledge button does nothing here.
         btnAckn.PerformClick()
-        txtLastNotification.Text = rs.s0026
+        txtLastNotification.Text = rs.NoFileName
         txtLastNotification.Tag = Nothing
         picboxLastNotification.Tag = Nothing
 
@@ -643,9 +643,9 @@ Partial Public Class FrmMain
 
         Dim sfd As New SaveFileDialog
         sfd.AddExtension = True
-        sfd.DefaultExt = rs.s0033
-        sfd.FileName = rs.s0026
-        sfd.Filter = rs.s0034
+        sfd.DefaultExt = rs.TextFileExtension
+        sfd.FileName = rs.NoFileName
+        sfd.Filter = rs.TextFileFilter
         'save current events data to a file
         If sfd.ShowDialog() = DialogResult.OK Then
             Me.Cursor = Cursors.WaitCursor
@@ -712,7 +712,7 @@ Partial Public Class FrmMain
 
         Catch ex As Exception
             ShowToast(ex.Message)
-            LogWriter1.WriteToErrorsLog(rs.s0000, ex.Message & vbCrLf & ex.StackTrace)
+            LogWriter1.WriteToErrorsLog(rs.NoText, ex.Message & vbCrLf & ex.StackTrace)
         End Try
 
 

@@ -59,15 +59,15 @@ Public NotInheritable Class MultiLanguage
 End Class
 
 Public NotInheritable Class rs
-    Public Const s0000 As String = ""
-    Public Const s0020 As String = ":"
-    Public Const s0026 As String = ""
-    Public Const s0027 As String = "The selected file could not be loaded."
+    Public Const NoText As String = ""
+    Public Const MacAddressSeparator As String = ":"
+    Public Const NoFileName As String = ""
+    Public Const FileNotLoadedMessage As String = "The selected file could not be loaded."
     ' Interfaces of this type and addresses with this first octet (link-local) are not listed.
-    Public Const s0028 As String = "Loopback"
-    Public Const s0029 As String = "169"
-    Public Const s0033 As String = "txt"
-    Public Const s0034 As String = "Text files (*.txt)|*.txt"
+    Public Const LoopbackInterfaceType As String = "Loopback"
+    Public Const LinkLocalFirstOctet As String = "169"
+    Public Const TextFileExtension As String = "txt"
+    Public Const TextFileFilter As String = "Text files (*.txt)|*.txt"
 End Class
 
 Public NotInheritable Class Config

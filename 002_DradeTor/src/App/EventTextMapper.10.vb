@@ -34,7 +34,7 @@ Partial Module EventTextMapper
     ''' Each per-language function below returns the enum's own name for any value not listed, so a
     ''' new enum member shows up untranslated rather than throwing.
     ''' </summary>
-    Private Function DayIntervalValue(ThisEnum As GenDef.FunctionTestDayInterval)
+    Private Function DayIntervalLabelEnglish(ThisEnum As GenDef.FunctionTestDayInterval)
         Select Case ThisEnum
             Case GenDef.FunctionTestDayInterval.EveryDay : Return LocalizedStrings.everyDay
             Case GenDef.FunctionTestDayInterval.EveryOtherDay : Return LocalizedStrings.everyOtherDay
@@ -53,7 +53,7 @@ Partial Module EventTextMapper
         Return ThisEnum.ToString
     End Function
 
-    Private Function DayIntervalLabelSecondary(ThisEnum As GenDef.FunctionTestDayInterval) As String
+    Private Function DayIntervalLabelGreek(ThisEnum As GenDef.FunctionTestDayInterval) As String
         Select Case ThisEnum
             Case GenDef.FunctionTestDayInterval.EveryDay : Return GreekResources.everyDay
             Case GenDef.FunctionTestDayInterval.EveryOtherDay : Return GreekResources.everyOtherDay
@@ -72,7 +72,7 @@ Partial Module EventTextMapper
         Return ThisEnum.ToString
     End Function
 
-    Private Function DayIntervalLabelTertiary(ThisEnum As GenDef.FunctionTestDayInterval) As String
+    Private Function DayIntervalLabelNorwegian(ThisEnum As GenDef.FunctionTestDayInterval) As String
         Select Case ThisEnum
             Case GenDef.FunctionTestDayInterval.EveryDay : Return NorwegianStrings.everyDay
             Case GenDef.FunctionTestDayInterval.EveryOtherDay : Return NorwegianStrings.everyOtherDay
@@ -91,7 +91,7 @@ Partial Module EventTextMapper
         Return ThisEnum.ToString
     End Function
 
-    Private Function DayIntervalLabelQuaternary(ThisEnum As GenDef.FunctionTestDayInterval) As String
+    Private Function DayIntervalLabelSwedish(ThisEnum As GenDef.FunctionTestDayInterval) As String
         Select Case ThisEnum
             Case GenDef.FunctionTestDayInterval.EveryDay : Return SwedishStrings.everyDay
             Case GenDef.FunctionTestDayInterval.EveryOtherDay : Return SwedishStrings.everyOtherDay
@@ -117,17 +117,17 @@ Partial Module EventTextMapper
     ''' </summary>
     Public Function LocalizedDayInterval(ThisEnum As GenDef.FunctionTestDayInterval, ToWhom As String) As String
         Select Case ToWhom
-            Case GenDef.UiLang.UiLang.TelmerioLang : Return DayIntervalValue(ThisEnum)
-            Case GenDef.UiLang.UiLang.TelmerioEng : Return DayIntervalLabelSecondary(ThisEnum)
-            Case GenDef.UiLang.UiLang.FIRE1 : Return DayIntervalLabelTertiary(ThisEnum)
-            Case GenDef.UiLang.UiLang.FIRE2 : Return DayIntervalLabelQuaternary(ThisEnum)
+            Case GenDef.UiLang.UiLang.TelmerioLang : Return DayIntervalLabelEnglish(ThisEnum)
+            Case GenDef.UiLang.UiLang.TelmerioEng : Return DayIntervalLabelGreek(ThisEnum)
+            Case GenDef.UiLang.UiLang.FIRE1 : Return DayIntervalLabelNorwegian(ThisEnum)
+            Case GenDef.UiLang.UiLang.FIRE2 : Return DayIntervalLabelSwedish(ThisEnum)
             Case Else
                 Return String.Format(ProjectSettings.ErrorInAlarmName, ToWhom)
         End Select
     End Function
 
 
-    Private Function ReportIntervalValue(ThisEnum As GenDef.ScheduledReportInterval) As String
+    Private Function ReportIntervalLabelEnglish(ThisEnum As GenDef.ScheduledReportInterval) As String
         Select Case ThisEnum
             Case GenDef.ScheduledReportInterval.Weekly : Return LocalizedStrings.weekly
             Case GenDef.ScheduledReportInterval.TwiceAmonth : Return LocalizedStrings.twiceAmonth
@@ -137,7 +137,7 @@ Partial Module EventTextMapper
         Return ThisEnum.ToString
     End Function
 
-    Private Function ReportIntervalLabelSecondary(ThisEnum As GenDef.ScheduledReportInterval) As String
+    Private Function ReportIntervalLabelGreek(ThisEnum As GenDef.ScheduledReportInterval) As String
         Select Case ThisEnum
             Case GenDef.ScheduledReportInterval.Weekly : Return GreekResources.weekly
             Case GenDef.ScheduledReportInterval.TwiceAmonth : Return GreekResources.twiceAmonth
@@ -147,7 +147,7 @@ Partial Module EventTextMapper
         Return ThisEnum.ToString
     End Function
 
-    Private Function ReportIntervalLabelTertiary(ThisEnum As GenDef.ScheduledReportInterval) As String
+    Private Function ReportIntervalLabelNorwegian(ThisEnum As GenDef.ScheduledReportInterval) As String
         Select Case ThisEnum
             Case GenDef.ScheduledReportInterval.Weekly : Return NorwegianStrings.weekly
             Case GenDef.ScheduledReportInterval.TwiceAmonth : Return NorwegianStrings.twiceAmonth
@@ -157,7 +157,7 @@ Partial Module EventTextMapper
         Return ThisEnum.ToString
     End Function
 
-    Private Function ReportIntervalLabelQuaternary(ThisEnum As GenDef.ScheduledReportInterval) As String
+    Private Function ReportIntervalLabelSwedish(ThisEnum As GenDef.ScheduledReportInterval) As String
         Select Case ThisEnum
             Case GenDef.ScheduledReportInterval.Weekly : Return SwedishStrings.weekly
             Case GenDef.ScheduledReportInterval.TwiceAmonth : Return SwedishStrings.twiceAmonth
@@ -174,10 +174,10 @@ Partial Module EventTextMapper
     ''' </summary>
     Public Function LocalizedReportInterval(ThisEnum As GenDef.ScheduledReportInterval, ToWhom As String) As String
         Select Case ToWhom
-            Case GenDef.UiLang.UiLang.TelmerioLang : Return ReportIntervalValue(ThisEnum)
-            Case GenDef.UiLang.UiLang.TelmerioEng : Return ReportIntervalLabelSecondary(ThisEnum)
-            Case GenDef.UiLang.UiLang.FIRE1 : Return ReportIntervalLabelTertiary(ThisEnum)
-            Case GenDef.UiLang.UiLang.FIRE2 : Return ReportIntervalLabelQuaternary(ThisEnum)
+            Case GenDef.UiLang.UiLang.TelmerioLang : Return ReportIntervalLabelEnglish(ThisEnum)
+            Case GenDef.UiLang.UiLang.TelmerioEng : Return ReportIntervalLabelGreek(ThisEnum)
+            Case GenDef.UiLang.UiLang.FIRE1 : Return ReportIntervalLabelNorwegian(ThisEnum)
+            Case GenDef.UiLang.UiLang.FIRE2 : Return ReportIntervalLabelSwedish(ThisEnum)
             Case Else
                 Return String.Format(ProjectSettings.ErrorInScheduleName, ToWhom)
         End Select

@@ -14,7 +14,7 @@ Partial Module EventTextMapper
     ''' reassignment above its comparison makes the match fail and leaves the label in the old
     ''' language.
     ''' </summary>
-    Public Sub ApplyLanguage()
+    Public Sub ApplyEnglishTexts()
         Try
             ' The language setting is stored first, so it is already changed even if relabeling
             ' throws later and the Catch below ends the method early.
@@ -323,7 +323,7 @@ Partial Module EventTextMapper
                     ' CType to an enum does not check that the value is defined. An integer
                     ' outside PointType is passed on to the text function as it stands.
                     pointTypeEnumValue = CType(founded, PointType)
-                    .DGVpoints.Rows(row).Cells(.Col_Type.Index).Value = GetPointTypeTextPrimary(pointTypeEnumValue)
+                    .DGVpoints.Rows(row).Cells(.Col_Type.Index).Value = GetPointTypeTextEnglish(pointTypeEnumValue)
                 Next
 
                 .btnLumDetailsGoBack.Text = LocalizedStrings.back
@@ -392,19 +392,19 @@ Partial Module EventTextMapper
                 ' the conversion.
                 pointCategoryValue = DirectCast(FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventCategory.Index).Tag, Integer)
                 pointCategoryEnumValue = CType(pointCategoryValue, eventCategoryType)
-                FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventCategory.Index).Value = GetCategoryTextPrimary(pointCategoryEnumValue)
+                FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventCategory.Index).Value = GetCategoryTextEnglish(pointCategoryEnumValue)
 
                 Dim pointSourceValue As Integer
                 Dim pointSourceEnumValue As eventSource
                 pointSourceValue = DirectCast(FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventSource.Index).Tag, Integer)
                 pointSourceEnumValue = CType(pointSourceValue, eventSource)
-                FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventSource.Index).Value = GetEventSourceText(pointSourceEnumValue)
+                FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventSource.Index).Value = GetSourceTextEnglish(pointSourceEnumValue)
 
                 Dim pointDescriptionValue As Integer
                 Dim pointDescriptionEnumValue As eventDescription
                 pointDescriptionValue = DirectCast(FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventDescription.Index).Tag, Integer)
                 pointDescriptionEnumValue = CType(pointDescriptionValue, eventDescription)
-                FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventDescription.Index).Value = GetEventDescriptionText(pointDescriptionEnumValue)
+                FrmMain.DGVevents.Rows(row).Cells(FrmMain.Col_EventDescription.Index).Value = GetEventDescriptionEnglish(pointDescriptionEnumValue)
             Next
 
             With FrmMain
@@ -532,7 +532,7 @@ Partial Module EventTextMapper
                     founded = DirectCast(.DGVgateways.Rows(rx).Cells(.Col_GatewayConnStatus.Index).Tag, GatewayStatus)
                     ' The value is already a GatewayStatus, so this cast leaves it unchanged.
                     cellValue = DirectCast(founded, GatewayStatus)
-                    .DGVgateways.Rows(rx).Cells(.Col_GatewayConnStatus.Index).Value = GetGatewayStatusTextPrimary(cellValue)
+                    .DGVgateways.Rows(rx).Cells(.Col_GatewayConnStatus.Index).Value = GetGatewayStatusTextEnglish(cellValue)
                 Next rx
 
 
@@ -701,13 +701,13 @@ Partial Module EventTextMapper
 
                     founded2 = DirectCast(.dgvAllFaults.Rows(z).Cells(.Col_FaultsSource.Index).Tag, Integer)
                     ' Neither CType to an enum here checks that the code is defined. Unknown codes
-                    ' reach GetEventSourceText and GetEventDescriptionText as they stand.
+                    ' reach GetSourceTextEnglish and GetEventDescriptionEnglish as they stand.
                     cellValue2 = CType(founded2, eventSource)
-                    .dgvAllFaults.Rows(z).Cells(.Col_FaultsSource.Index).Value = GetEventSourceText(cellValue2)
+                    .dgvAllFaults.Rows(z).Cells(.Col_FaultsSource.Index).Value = GetSourceTextEnglish(cellValue2)
 
                     founded3 = DirectCast(.dgvAllFaults.Rows(z).Cells(.Col_FaultsDescription.Index).Tag, Integer)
                     cellValue3 = CType(founded3, eventDescription)
-                    .dgvAllFaults.Rows(z).Cells(.Col_FaultsDescription.Index).Value = GetEventDescriptionText(cellValue3)
+                    .dgvAllFaults.Rows(z).Cells(.Col_FaultsDescription.Index).Value = GetEventDescriptionEnglish(cellValue3)
 
                 Next z
 

@@ -10,7 +10,7 @@ Partial Module EventTextMapper
     ''' rewrites the text of existing grid rows from the codes stored in their cells. Calling it
     ''' again while already in Greek does the same assignments and leaves the same texts.
     ''' </summary>
-    Public Sub ApplyLocalizedTexts()
+    Public Sub ApplyGreekTexts()
         ' Any exception skips every step after the one that threw. The language setting, flag and
         ' texts assigned so far stay changed, and the rest keep their previous language. The error
         ' is shown and logged but not rethrown, so callers never see it.
@@ -319,7 +319,7 @@ Partial Module EventTextMapper
                     ' Tag is an Object and is converted to the enum by an implicit narrowing
                     ' conversion.
                     Dim pointtype As GenDef.PointType = .DGVpoints.Rows(rowIndex).Cells(.Col_Type.Index).Tag
-                    .DGVpoints.Rows(rowIndex).Cells(.Col_Type.Index).Value = GetPointTypeTextSecondary(pointtype)
+                    .DGVpoints.Rows(rowIndex).Cells(.Col_Type.Index).Value = GetPointTypeTextGreek(pointtype)
                 Next
 
                 ' Luminaire Details Tab
@@ -388,11 +388,11 @@ Partial Module EventTextMapper
             ' without being reloaded. The date and name columns are not touched.
             For rowIndexx = 0 To My.Forms.FrmMain.DGVevents.Rows.Count - 1
                 Dim CategoryCode As GenDef.eventCategoryType = My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventCategory.Index).Tag
-                My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventCategory.Index).Value = GetCategoryTextSecondary(CategoryCode)
+                My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventCategory.Index).Value = GetCategoryTextGreek(CategoryCode)
                 Dim eventSource As GenDef.eventSource = My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventSource.Index).Tag
-                My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventSource.Index).Value = GetPrimarySourceText(eventSource)
+                My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventSource.Index).Value = GetSourceTextGreek(eventSource)
                 Dim eventType As GenDef.eventDescription = My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventDescription.Index).Tag
-                My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventDescription.Index).Value = GetEventText2(eventType)
+                My.Forms.FrmMain.DGVevents.Rows(rowIndexx).Cells(My.Forms.FrmMain.Col_EventDescription.Index).Value = GetEventDescriptionGreek(eventType)
             Next rowIndexx
 
             'Insert Point Tab
@@ -521,7 +521,7 @@ Partial Module EventTextMapper
                     ' Tag holding any other boxed type. Such an exception ends the whole sub
                     ' through the Catch, and every later section stays in the previous language.
                     Dim gway As GenDef.GatewayStatus = DirectCast(.DGVgateways.Rows(rowIndex).Cells(.Col_GatewayConnStatus.Index).Tag, GenDef.GatewayStatus)
-                    .DGVgateways.Rows(rowIndex).Cells(.Col_GatewayConnStatus.Index).Value = GetGatewayStatusTextSecondary(gway)
+                    .DGVgateways.Rows(rowIndex).Cells(.Col_GatewayConnStatus.Index).Value = GetGatewayStatusTextGreek(gway)
                 Next
 
                 'Insert Gateway Tab
@@ -700,9 +700,9 @@ Partial Module EventTextMapper
                 'Translate all the rows
                 For rowIndex As Integer = 0 To .dgvAllFaults.Rows.Count - 1
                     Dim fault As GenDef.eventSource = .dgvAllFaults.Rows(rowIndex).Cells(.Col_FaultsSource.Index).Tag
-                    .dgvAllFaults.Rows(rowIndex).Cells(.Col_FaultsSource.Index).Value = GetPrimarySourceText(fault)
+                    .dgvAllFaults.Rows(rowIndex).Cells(.Col_FaultsSource.Index).Value = GetSourceTextGreek(fault)
                     Dim faultDesc As GenDef.eventDescription = .dgvAllFaults.Rows(rowIndex).Cells(.Col_FaultsDescription.Index).Tag
-                    .dgvAllFaults.Rows(rowIndex).Cells(.Col_FaultsDescription.Index).Value = GetEventText2(faultDesc)
+                    .dgvAllFaults.Rows(rowIndex).Cells(.Col_FaultsDescription.Index).Value = GetEventDescriptionGreek(faultDesc)
                 Next rowIndex
             End With
 

@@ -14,7 +14,7 @@ Partial Module EventTextMapper
     ''' therefore stay after the comparison that reads it. If moved earlier, the old text is gone
     ''' and those labels keep the previous language.
     ''' </summary>
-    Public Sub LoadLocalizedText()
+    Public Sub ApplyNorwegianTexts()
 
 
         ' Any exception ends the whole switch at that point. Texts assigned before the failure are
@@ -382,7 +382,7 @@ Partial Module EventTextMapper
                     ' enum's zero value and shows that value's text. A Tag that cannot be
                     ' converted throws and ends the whole method in the Catch.
                     type = .DGVpoints.Rows(i).Cells(.Col_Type.Index).Tag
-                    .DGVpoints.Rows(i).Cells(.Col_Type.Index).Value = GetPointTypeTextTertiary(type)
+                    .DGVpoints.Rows(i).Cells(.Col_Type.Index).Value = GetPointTypeTextNorwegian(type)
                 Next
 
                 .btnLumDetailsGoBack.Text = NorwegianStrings.back
@@ -465,13 +465,13 @@ Partial Module EventTextMapper
                     Dim eventDesc As eventDescription
 
                     eventCategory = .DGVevents.Rows(i).Cells(.Col_EventCategory.Index).Tag
-                    .DGVevents.Rows(i).Cells(.Col_EventCategory.Index).Value = GetCategoryTextTertiary(eventCategory)
+                    .DGVevents.Rows(i).Cells(.Col_EventCategory.Index).Value = GetCategoryTextNorwegian(eventCategory)
 
                     eventSrc = .DGVevents.Rows(i).Cells(.Col_EventSource.Index).Tag
-                    .DGVevents.Rows(i).Cells(.Col_EventSource.Index).Value = GetSecondarySourceText(eventSrc)
+                    .DGVevents.Rows(i).Cells(.Col_EventSource.Index).Value = GetSourceTextNorwegian(eventSrc)
 
                     eventDesc = .DGVevents.Rows(i).Cells(.Col_EventDescription.Index).Tag
-                    .DGVevents.Rows(i).Cells(.Col_EventDescription.Index).Value = GetEventText(eventDesc)
+                    .DGVevents.Rows(i).Cells(.Col_EventDescription.Index).Value = GetEventDescriptionNorwegian(eventDesc)
 
                 Next
 
@@ -637,7 +637,7 @@ Partial Module EventTextMapper
                     ' The connection-status cell's Tag holds a GatewayStatus, and its Value is
                     ' rebuilt from it the same way as the point types above.
                     connectionStatus = .DGVgateways.Rows(i).Cells(.Col_GatewayConnStatus.Index).Tag
-                    .DGVgateways.Rows(i).Cells(.Col_GatewayConnStatus.Index).Value = GetGatewayStatusTextTertiary(connectionStatus)
+                    .DGVgateways.Rows(i).Cells(.Col_GatewayConnStatus.Index).Value = GetGatewayStatusTextNorwegian(connectionStatus)
                 Next
 
 
@@ -832,10 +832,10 @@ Partial Module EventTextMapper
                     ' The source and description cells are rebuilt from their Tags, as in the
                     ' events grid. A Tag that does not convert throws and ends the method.
                     eventSrc = .dgvAllFaults.Rows(i).Cells(.Col_FaultsSource.Index).Tag
-                    .dgvAllFaults.Rows(i).Cells(.Col_FaultsSource.Index).Value = GetSecondarySourceText(eventSrc)
+                    .dgvAllFaults.Rows(i).Cells(.Col_FaultsSource.Index).Value = GetSourceTextNorwegian(eventSrc)
 
                     eventDesc = .dgvAllFaults.Rows(i).Cells(.Col_FaultsDescription.Index).Tag
-                    .dgvAllFaults.Rows(i).Cells(.Col_FaultsDescription.Index).Value = GetEventText(eventDesc)
+                    .dgvAllFaults.Rows(i).Cells(.Col_FaultsDescription.Index).Value = GetEventDescriptionNorwegian(eventDesc)
 
                 Next
 

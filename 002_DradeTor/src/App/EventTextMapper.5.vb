@@ -12,7 +12,7 @@ Partial Module EventTextMapper
     ''' the text of rows already in the grids. Texts that can be in one of two states are matched
     ''' against the previous language's fields before those fields are overwritten.
     ''' </summary>
-    Public Sub ApplyLocalizedTexts2()
+    Public Sub ApplySwedishTexts()
         ' Any exception jumps to the Catch and skips every step after the failing line. The screen
         ' is then left partly in the old language and partly in Swedish, and nothing is rolled
         ' back.
@@ -358,7 +358,7 @@ Partial Module EventTextMapper
                 ' other Tag throws and aborts the remaining translation through the Catch.
                 For i As Integer = 0 To .DGVpoints.Rows.Count - 1
                     Dim NodeTypeint As Integer = DirectCast(.DGVpoints.Rows(i).Cells(.Col_Type.Index).Tag, Integer)
-                    .DGVpoints.Rows(i).Cells(.Col_Type.Index).Value = GetPointTypeTextDefault(CType(NodeTypeint, DradeTor.GenDef.PointType))
+                    .DGVpoints.Rows(i).Cells(.Col_Type.Index).Value = GetPointTypeTextSwedish(CType(NodeTypeint, DradeTor.GenDef.PointType))
                 Next
 
                 ' Luminaire Details View
@@ -430,13 +430,13 @@ Partial Module EventTextMapper
             ' type throws and ends the method through the Catch.
             For i As Integer = 0 To My.Forms.FrmMain.DGVevents.Rows.Count - 1
                 Dim EventCategoryTypeInt As DradeTor.GenDef.eventCategoryType = DirectCast(My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventCategory.Index).Tag, DradeTor.GenDef.eventCategoryType)
-                My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventCategory.Index).Value = GetCategoryTextDefault(EventCategoryTypeInt)
+                My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventCategory.Index).Value = GetCategoryTextSwedish(EventCategoryTypeInt)
 
                 Dim EventSourceInt As DradeTor.GenDef.eventSource = DirectCast(My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventSource.Index).Tag, DradeTor.GenDef.eventSource)
-                My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventSource.Index).Value = GetSecondaryEventSourceText(EventSourceInt)
+                My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventSource.Index).Value = GetSourceTextSwedish(EventSourceInt)
 
                 Dim EventDescriptionTypeInt As DradeTor.GenDef.eventDescription = DirectCast(My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventDescription.Index).Tag, DradeTor.GenDef.eventDescription)
-                My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventDescription.Index).Value = GetEventDescription(EventDescriptionTypeInt)
+                My.Forms.FrmMain.DGVevents.Rows(i).Cells(My.Forms.FrmMain.Col_EventDescription.Index).Value = GetEventDescriptionSwedish(EventDescriptionTypeInt)
             Next
 
 
@@ -557,7 +557,7 @@ Partial Module EventTextMapper
                 ' translation.
                 For i As Integer = 0 To .DGVgateways.Rows.Count - 1
                     Dim GwayStatusInt As DradeTor.GenDef.GatewayStatus = DirectCast(.DGVgateways.Rows(i).Cells(.Col_GatewayConnStatus.Index).Tag, DradeTor.GenDef.GatewayStatus)
-                    .DGVgateways.Rows(i).Cells(.Col_GatewayConnStatus.Index).Value = GetGatewayStatusTextDefault(GwayStatusInt)
+                    .DGVgateways.Rows(i).Cells(.Col_GatewayConnStatus.Index).Value = GetGatewayStatusTextSwedish(GwayStatusInt)
                 Next ' Gateways view
 
                 ' Insert Gateway View
@@ -711,10 +711,10 @@ Partial Module EventTextMapper
                 ' same way as in the events grid above.
                 For i As Integer = 0 To .dgvAllFaults.Rows.Count - 1
                     Dim EventSourceInt As DradeTor.GenDef.eventSource = DirectCast(.dgvAllFaults.Rows(i).Cells(.Col_FaultsSource.Index).Tag, DradeTor.GenDef.eventSource)
-                    .dgvAllFaults.Rows(i).Cells(.Col_FaultsSource.Index).Value = GetSecondaryEventSourceText(EventSourceInt)
+                    .dgvAllFaults.Rows(i).Cells(.Col_FaultsSource.Index).Value = GetSourceTextSwedish(EventSourceInt)
 
                     Dim EventDescriptionTypeInt As DradeTor.GenDef.eventDescription = DirectCast(.dgvAllFaults.Rows(i).Cells(.Col_FaultsDescription.Index).Tag, DradeTor.GenDef.eventDescription)
-                    .dgvAllFaults.Rows(i).Cells(.Col_FaultsDescription.Index).Value = GetEventDescription(EventDescriptionTypeInt)
+                    .dgvAllFaults.Rows(i).Cells(.Col_FaultsDescription.Index).Value = GetEventDescriptionSwedish(EventDescriptionTypeInt)
                 Next
 
                 ' Point Types View

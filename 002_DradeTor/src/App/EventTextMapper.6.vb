@@ -7,7 +7,7 @@ Partial Module EventTextMapper
     ''' equals PrimaryLanguageCode. The four source tables must list the same eventSource members,
     ''' or one language falls back to raw names where the others show text.
     ''' </summary>
-    Private Function GetPrimarySourceText(ByVal source As DradeTor.GenDef.eventSource) As String
+    Private Function GetSourceTextGreek(ByVal source As DradeTor.GenDef.eventSource) As String
         Select Case source
             Case DradeTor.GenDef.eventSource.SOURCE_NO : Return GreekResources.srcNo
             Case DradeTor.GenDef.eventSource.SOURCE_BATTERY : Return GreekResources.srcBattery
@@ -43,10 +43,9 @@ Partial Module EventTextMapper
         End Select
     End Function
     ''' <summary>
-    ''' Source names from LocalizedStrings. Despite the name, GetSourceTextForCulture picks this
-    ''' table for SecondaryLanguageCode, not for a primary language.
+    ''' Source names from LocalizedStrings, used for SecondaryLanguageCode (English).
     ''' </summary>
-    Private Function GetEventSourceText(ByVal source As DradeTor.GenDef.eventSource) As String
+    Private Function GetSourceTextEnglish(ByVal source As DradeTor.GenDef.eventSource) As String
         Select Case source
             Case DradeTor.GenDef.eventSource.SOURCE_NO : Return LocalizedStrings.srcNo
             Case DradeTor.GenDef.eventSource.SOURCE_BATTERY : Return LocalizedStrings.srcBattery
@@ -78,7 +77,7 @@ Partial Module EventTextMapper
     ''' Source names from NorwegianStrings, used for TertiaryLanguageCode. Keep its member list in
     ''' step with the other three tables.
     ''' </summary>
-    Private Function GetSecondarySourceText(ByVal source As DradeTor.GenDef.eventSource) As String
+    Private Function GetSourceTextNorwegian(ByVal source As DradeTor.GenDef.eventSource) As String
         Select Case source
             Case DradeTor.GenDef.eventSource.SOURCE_NO : Return NorwegianStrings.srcNo
             Case DradeTor.GenDef.eventSource.SOURCE_BATTERY : Return NorwegianStrings.srcBattery
@@ -110,7 +109,7 @@ Partial Module EventTextMapper
     ''' Source names from SwedishStrings, used for QuaternaryLanguageCode. Keep its member list in
     ''' step with the other three tables.
     ''' </summary>
-    Private Function GetSecondaryEventSourceText(ByVal source As DradeTor.GenDef.eventSource) As String
+    Private Function GetSourceTextSwedish(ByVal source As DradeTor.GenDef.eventSource) As String
         Select Case source
             Case DradeTor.GenDef.eventSource.SOURCE_NO : Return SwedishStrings.srcNo
             Case DradeTor.GenDef.eventSource.SOURCE_BATTERY : Return SwedishStrings.srcBattery
@@ -147,14 +146,11 @@ Partial Module EventTextMapper
         ' two of them ever return the same code, the earlier Case wins and the later table is
         ' never reached.
         Select Case languageCode
-            ' Pairs are as they stand: Secondary uses LocalizedStrings, Primary uses
-            ' GreekResources, Tertiary uses NorwegianStrings, and Quaternary uses SwedishStrings.
-            ' Reordering these Case lines does not change the pairing; editing the called function
-            ' does.
-            Case Support.AppStrings.SecondaryLanguageCode() : Return GetEventSourceText(source)
-            Case Support.AppStrings.PrimaryLanguageCode() : Return GetPrimarySourceText(source)
-            Case Support.AppStrings.TertiaryLanguageCode() : Return GetSecondarySourceText(source)
-            Case Support.AppStrings.QuaternaryLanguageCode() : Return GetSecondaryEventSourceText(source)
+            ' SecondaryLanguageCode is English and PrimaryLanguageCode is Greek.
+            Case Support.AppStrings.SecondaryLanguageCode() : Return GetSourceTextEnglish(source)
+            Case Support.AppStrings.PrimaryLanguageCode() : Return GetSourceTextGreek(source)
+            Case Support.AppStrings.TertiaryLanguageCode() : Return GetSourceTextNorwegian(source)
+            Case Support.AppStrings.QuaternaryLanguageCode() : Return GetSourceTextSwedish(source)
             Case Else
                 ' The caller gets the message text here, not an exception or an empty string, so
                 ' the result cannot be used to detect an unsupported language. String.Format
@@ -167,7 +163,7 @@ Partial Module EventTextMapper
     ''' parameter or per-language table. Any caller that wants the chosen language for descriptions
     ''' gets only what LocalizedStrings currently resolves to.
     ''' </summary>
-    Private Function GetEventDescriptionText(ByVal description As DradeTor.GenDef.eventDescription) As String
+    Private Function GetEventDescriptionEnglish(ByVal description As DradeTor.GenDef.eventDescription) As String
         ' Each member maps to exactly one string. If two enum members share a numeric value, only
         ' the first Case listed for that value is ever taken.
         Select Case description

@@ -15,7 +15,7 @@ Partial Module EventTextMapper
     ''' Private, so it can only be called from inside the EventTextMapper module, including its
     ''' other Partial files.
     ''' </summary>
-    Private Function GetEventText2(ev As GenDef.eventDescription) As String
+    Private Function GetEventDescriptionGreek(ev As GenDef.eventDescription) As String
 
 
         ' Cases are checked top to bottom and the first match wins. If two enum members ever share

@@ -6,7 +6,7 @@ Partial Module EventTextMapper
     ''' hold at call time. The function is Private, so only code inside the EventTextMapper module,
     ''' including its other partial parts, can call it.
     ''' </summary>
-    Private Function GetEventText(ByVal description As DradeTor.GenDef.eventDescription) As String
+    Private Function GetEventDescriptionNorwegian(ByVal description As DradeTor.GenDef.eventDescription) As String
         ' Every branch of the Select, including Case Else, assigns this, so it is never left
         ' unassigned when the function returns.
         Dim result As String

@@ -13,7 +13,7 @@ Partial Module EventTextMapper
     ''' A code with no Case here falls back to the enum member name, so a newly added
     ''' eventDescription member shows as its identifier until a Case is written for it.
     ''' </summary>
-    Private Function GetEventDescription(ByVal evType As eventDescription) As String
+    Private Function GetEventDescriptionSwedish(ByVal evType As eventDescription) As String
 
         Select Case evType
             Case eventDescription.NO_FAULT
@@ -347,13 +347,13 @@ Partial Module EventTextMapper
     Public Function GetEventDescriptionByLanguage(ByVal evType As eventDescription, ByVal lang As String) As String
         Select Case lang
             Case AppStrings.LD()
-                Return GetEventDescriptionText(evType)
+                Return GetEventDescriptionEnglish(evType)
             Case AppStrings.LanguageOption2()
-                Return GetEventText2(evType)
+                Return GetEventDescriptionGreek(evType)
             Case AppStrings.LE()
-                Return GetEventText(evType)
+                Return GetEventDescriptionNorwegian(evType)
             Case AppStrings.LanguageOption4()
-                Return GetEventDescription(evType)
+                Return GetEventDescriptionSwedish(evType)
             Case Else
                 ' An unrecognised language returns a formatted message instead of throwing, so
                 ' callers always get a String back. lang fills placeholder {0}. If the format
@@ -371,7 +371,7 @@ Partial Module EventTextMapper
     ''' functions must list the same categories, because a category missing from one of them shows
     ''' as its enum name in that language only.
     ''' </summary>
-    Private Function GetCategoryTextPrimary(ByVal evType As eventCategoryType)
+    Private Function GetCategoryTextEnglish(ByVal evType As eventCategoryType)
         Select Case evType
             Case eventCategoryType.NO_EVENT
                 Return LocalizedStrings.catNo
@@ -400,10 +400,10 @@ Partial Module EventTextMapper
         End Select
     End Function
     ''' <summary>
-    ''' Same Object return and the same category list as GetCategoryTextPrimary. Any category added
+    ''' Same Object return and the same category list as GetCategoryTextEnglish. Any category added
     ''' there must also be added here.
     ''' </summary>
-    Private Function GetCategoryTextSecondary(ByVal evType As eventCategoryType)
+    Private Function GetCategoryTextGreek(ByVal evType As eventCategoryType)
         Select Case evType
             Case eventCategoryType.NO_EVENT
                 Return GreekResources.catNo
@@ -430,10 +430,10 @@ Partial Module EventTextMapper
         End Select
     End Function
     ''' <summary>
-    ''' Same Object return and the same category list as GetCategoryTextPrimary. Any category added
+    ''' Same Object return and the same category list as GetCategoryTextEnglish. Any category added
     ''' there must also be added here.
     ''' </summary>
-    Private Function GetCategoryTextTertiary(ByVal evType As eventCategoryType)
+    Private Function GetCategoryTextNorwegian(ByVal evType As eventCategoryType)
         Select Case evType
             Case eventCategoryType.NO_EVENT
                 Return NorwegianStrings.catNo
@@ -460,10 +460,10 @@ Partial Module EventTextMapper
         End Select
     End Function
     ''' <summary>
-    ''' Same Object return and the same category list as GetCategoryTextPrimary. Any category added
+    ''' Same Object return and the same category list as GetCategoryTextEnglish. Any category added
     ''' there must also be added here.
     ''' </summary>
-    Private Function GetCategoryTextDefault(ByVal evType As eventCategoryType)
+    Private Function GetCategoryTextSwedish(ByVal evType As eventCategoryType)
         Select Case evType
             Case eventCategoryType.NO_EVENT
                 Return SwedishStrings.catNo
@@ -498,13 +498,13 @@ Partial Module EventTextMapper
     Public Function GetCategoryTextByLanguage(ByVal evType As eventCategoryType, ByVal lang As String) As String
         Select Case lang
             Case AppStrings.LD()
-                Return GetCategoryTextPrimary(evType)
+                Return GetCategoryTextEnglish(evType)
             Case AppStrings.LanguageOption2()
-                Return GetCategoryTextSecondary(evType)
+                Return GetCategoryTextGreek(evType)
             Case AppStrings.LE()
-                Return GetCategoryTextTertiary(evType)
+                Return GetCategoryTextNorwegian(evType)
             Case AppStrings.LanguageOption4()
-                Return GetCategoryTextDefault(evType)
+                Return GetCategoryTextSwedish(evType)
             ' lang fills placeholder {0} of this format string. A higher index in the format
             ' string would make String.Format throw FormatException.
             Case Else
@@ -519,7 +519,7 @@ Partial Module EventTextMapper
     ''' including one that matches no member, shows as the enum name or number. This function
     ''' returns Object because it has no As clause.
     ''' </summary>
-    Private Function GetGatewayStatusTextPrimary(ByVal evType As GatewayStatus)
+    Private Function GetGatewayStatusTextEnglish(ByVal evType As GatewayStatus)
         Select Case evType
             Case GatewayStatus.Connection_Ok
                 Return LocalizedStrings.connectionOk
@@ -529,7 +529,7 @@ Partial Module EventTextMapper
                 Return evType.ToString
         End Select
     End Function
-    Private Function GetGatewayStatusTextSecondary(ByVal evType As GatewayStatus)
+    Private Function GetGatewayStatusTextGreek(ByVal evType As GatewayStatus)
         Select Case evType
             Case GatewayStatus.Connection_Ok
                 Return GreekResources.connectionOk
@@ -539,7 +539,7 @@ Partial Module EventTextMapper
                 Return evType.ToString
         End Select
     End Function
-    Private Function GetGatewayStatusTextTertiary(ByVal evType As GatewayStatus)
+    Private Function GetGatewayStatusTextNorwegian(ByVal evType As GatewayStatus)
         Select Case evType
             Case GatewayStatus.Connection_Ok
                 Return NorwegianStrings.connectionOk
@@ -549,7 +549,7 @@ Partial Module EventTextMapper
                 Return evType.ToString
         End Select
     End Function
-    Private Function GetGatewayStatusTextDefault(ByVal evType As GatewayStatus)
+    Private Function GetGatewayStatusTextSwedish(ByVal evType As GatewayStatus)
         Select Case evType
             Case GatewayStatus.Connection_Ok
                 Return SwedishStrings.connectionOk
@@ -567,13 +567,13 @@ Partial Module EventTextMapper
     Public Function GetGatewayStatusTextByLanguage(ByVal evType As GatewayStatus, ByVal lang As String) As String
         Select Case lang
             Case AppStrings.LD()
-                Return GetGatewayStatusTextPrimary(evType)
+                Return GetGatewayStatusTextEnglish(evType)
             Case AppStrings.LanguageOption2()
-                Return GetGatewayStatusTextSecondary(evType)
+                Return GetGatewayStatusTextGreek(evType)
             Case AppStrings.LE()
-                Return GetGatewayStatusTextTertiary(evType)
+                Return GetGatewayStatusTextNorwegian(evType)
             Case AppStrings.LanguageOption4()
-                Return GetGatewayStatusTextDefault(evType)
+                Return GetGatewayStatusTextSwedish(evType)
             Case Else
                 ' lang fills placeholder {0}. A higher index in the format string would make
                 ' String.Format throw FormatException.
@@ -588,7 +588,7 @@ Partial Module EventTextMapper
     ''' enum name, or as its number if no member matches. Adding a point type needs a Case in all
     ''' four of these functions to be translated in every language.
     ''' </summary>
-    Private Function GetPointTypeTextPrimary(ByVal evType As PointType)
+    Private Function GetPointTypeTextEnglish(ByVal evType As PointType)
         Select Case evType
             Case PointType.Luminaire
                 Return LocalizedStrings.luminairePointType
@@ -600,7 +600,7 @@ Partial Module EventTextMapper
                 Return evType.ToString
         End Select
     End Function
-    Private Function GetPointTypeTextSecondary(ByVal evType As PointType)
+    Private Function GetPointTypeTextGreek(ByVal evType As PointType)
         Select Case evType
             Case PointType.Luminaire
                 Return GreekResources.luminairePointType
@@ -612,7 +612,7 @@ Partial Module EventTextMapper
                 Return evType.ToString
         End Select
     End Function
-    Private Function GetPointTypeTextTertiary(ByVal evType As PointType)
+    Private Function GetPointTypeTextNorwegian(ByVal evType As PointType)
         Select Case evType
             Case PointType.Luminaire
                 Return NorwegianStrings.luminairePointType
@@ -624,7 +624,7 @@ Partial Module EventTextMapper
                 Return evType.ToString
         End Select
     End Function
-    Private Function GetPointTypeTextDefault(ByVal evType As PointType)
+    Private Function GetPointTypeTextSwedish(ByVal evType As PointType)
         Select Case evType
             Case PointType.Luminaire
                 Return SwedishStrings.luminairePointType
@@ -644,13 +644,13 @@ Partial Module EventTextMapper
     Public Function GetPointTypeTextByLanguage(ByVal evType As PointType, ByVal lang As String) As String
         Select Case lang
             Case AppStrings.LD()
-                Return GetPointTypeTextPrimary(evType)
+                Return GetPointTypeTextEnglish(evType)
             Case AppStrings.LanguageOption2()
-                Return GetPointTypeTextSecondary(evType)
+                Return GetPointTypeTextGreek(evType)
             Case AppStrings.LE()
-                Return GetPointTypeTextTertiary(evType)
+                Return GetPointTypeTextNorwegian(evType)
             Case AppStrings.LanguageOption4()
-                Return GetPointTypeTextDefault(evType)
+                Return GetPointTypeTextSwedish(evType)
             Case Else
                 ' lang fills placeholder {0}. A higher index in the format string would make
                 ' String.Format throw FormatException.

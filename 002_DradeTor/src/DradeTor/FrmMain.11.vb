@@ -239,19 +239,19 @@ Partial Public Class FrmMain
 #Region "Code for Insert New FLOOR PLAN tab page"
 
     Private Sub OnMainButtonOneClick(sender As Object, e As EventArgs) Handles ovlGreekLang.Click
-        EventTextMapper.ApplyLocalizedTexts()
+        EventTextMapper.ApplyGreekTexts()
     End Sub
 
     Private Sub OnMainButtonTwoClick(sender As Object, e As EventArgs) Handles ovlEnglishLang.Click
-        EventTextMapper.ApplyLanguage()
+        EventTextMapper.ApplyEnglishTexts()
     End Sub
 
     Private Sub OnMainButtonThreeClick(sender As Object, e As EventArgs) Handles ovlNorwegianLang.Click
-        EventTextMapper.LoadLocalizedText()
+        EventTextMapper.ApplyNorwegianTexts()
     End Sub
 
     Private Sub OnMainButtonFourClick(sender As Object, e As EventArgs) Handles ovlSwedishLang.Click
-        EventTextMapper.ApplyLocalizedTexts2()
+        EventTextMapper.ApplySwedishTexts()
     End Sub
 
     Private Sub ResetInsertFloorPlanForm()

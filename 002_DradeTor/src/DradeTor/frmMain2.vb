@@ -364,18 +364,18 @@ Partial Public Class FrmMain
             Select Case SettingsModule.Settings.Language
 
                 Case AppStrings.LanguageOption1
-                    ApplyLanguage()
+                    ApplyEnglishTexts()
 
                 Case AppStrings.LanguageOption2
-                    ApplyLocalizedTexts()
+                    ApplyGreekTexts()
 
                 Case AppStrings.LanguageOption3
-                    LoadLocalizedText()
+                    ApplyNorwegianTexts()
 
                 Case AppStrings.LanguageOption4
-                    ApplyLocalizedTexts2()
+                    ApplySwedishTexts()
                 Case Else
-                    ApplyLanguage()
+                    ApplyEnglishTexts()
 
             End Select
 

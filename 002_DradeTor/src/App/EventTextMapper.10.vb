@@ -118,9 +118,9 @@ Partial Module EventTextMapper
     Public Function LocalizedDayInterval(ThisEnum As GenDef.FunctionTestDayInterval, ToWhom As String) As String
         Select Case ToWhom
             Case GenDef.UiLang.UiLang.TelmerioLang : Return DayIntervalLabelEnglish(ThisEnum)
-            Case GenDef.UiLang.UiLang.TelmerioEng : Return DayIntervalLabelGreek(ThisEnum)
-            Case GenDef.UiLang.UiLang.FIRE1 : Return DayIntervalLabelNorwegian(ThisEnum)
-            Case GenDef.UiLang.UiLang.FIRE2 : Return DayIntervalLabelSwedish(ThisEnum)
+            Case GenDef.UiLang.UiLang.TelmerioGreek : Return DayIntervalLabelGreek(ThisEnum)
+            Case GenDef.UiLang.UiLang.Norwegian : Return DayIntervalLabelNorwegian(ThisEnum)
+            Case GenDef.UiLang.UiLang.Swedish : Return DayIntervalLabelSwedish(ThisEnum)
             Case Else
                 Return String.Format(ProjectSettings.ErrorInAlarmName, ToWhom)
         End Select
@@ -175,9 +175,9 @@ Partial Module EventTextMapper
     Public Function LocalizedReportInterval(ThisEnum As GenDef.ScheduledReportInterval, ToWhom As String) As String
         Select Case ToWhom
             Case GenDef.UiLang.UiLang.TelmerioLang : Return ReportIntervalLabelEnglish(ThisEnum)
-            Case GenDef.UiLang.UiLang.TelmerioEng : Return ReportIntervalLabelGreek(ThisEnum)
-            Case GenDef.UiLang.UiLang.FIRE1 : Return ReportIntervalLabelNorwegian(ThisEnum)
-            Case GenDef.UiLang.UiLang.FIRE2 : Return ReportIntervalLabelSwedish(ThisEnum)
+            Case GenDef.UiLang.UiLang.TelmerioGreek : Return ReportIntervalLabelGreek(ThisEnum)
+            Case GenDef.UiLang.UiLang.Norwegian : Return ReportIntervalLabelNorwegian(ThisEnum)
+            Case GenDef.UiLang.UiLang.Swedish : Return ReportIntervalLabelSwedish(ThisEnum)
             Case Else
                 Return String.Format(ProjectSettings.ErrorInScheduleName, ToWhom)
         End Select

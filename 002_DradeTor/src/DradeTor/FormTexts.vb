@@ -32,20 +32,6 @@ Public Module FormTexts
     Public ReadOnly GREEK As String = Support.AppStrings.LanguageOption2()
     Public ReadOnly NORWEGIAN As String = Support.AppStrings.LanguageOption3()
     Public ReadOnly SWEDISH As String = Support.AppStrings.LanguageOption4()
-    Public ReadOnly GV_Language_English As String = ENGLISH
-    Public ReadOnly LANGUAGE_ENGLISH As String = ENGLISH
-    ' The per-form keys of frmSetGwaySIDandChannel: each is the language whose texts its branch
-    ' loads.
-    Public ReadOnly GV_Language_Traditional_Chinese As String = GREEK
-    Public ReadOnly GV_Language_Simplified_Chinese As String = NORWEGIAN
-    Public ReadOnly GV_Language_Korean As String = SWEDISH
-    ' The per-form keys of frmWifi and frmWifiEnterPass: each is the language whose texts its
-    ' branch loads.
-    Public ReadOnly LANGUAGE_FRENCH As String = GREEK
-    Public ReadOnly LANGUAGE_GERMAN As String = NORWEGIAN
-    Public ReadOnly ln_TW As String = ENGLISH
-    Public ReadOnly ln_HK As String = GREEK
-    Public ReadOnly ln_CN As String = NORWEGIAN
 
     ' ---- placeholders and name prefixes of the insert forms ----
     Public Const defaultUnregDevName As String = ""
@@ -156,9 +142,9 @@ End Module
 
 ''' <summary>The keys of the IP settings form: each is the language whose texts its branch loads.</summary>
 Public NotInheritable Class Language
-    Public Shared ReadOnly German As String = Support.AppStrings.LanguageOption1()
-    Public Shared ReadOnly English As String = Support.AppStrings.LanguageOption2()
-    Public Shared ReadOnly Spanish As String = Support.AppStrings.LanguageOption3()
+    Public Shared ReadOnly English As String = Support.AppStrings.LanguageOption1()
+    Public Shared ReadOnly Greek As String = Support.AppStrings.LanguageOption2()
+    Public Shared ReadOnly Norwegian As String = Support.AppStrings.LanguageOption3()
 End Class
 
 Public NotInheritable Class msg

@@ -316,13 +316,13 @@ Public Module GenDef
     Public Class UiLang
         Public Class UiLang
             Public Shared ReadOnly TelmerioLang As String = Support.AppStrings.LanguageOption1()
-            Public Shared ReadOnly TelmerioEng As String = Support.AppStrings.LanguageOption2()
-            Public Shared ReadOnly FIRE1 As String = Support.AppStrings.LanguageOption3()
-            Public Shared ReadOnly FIRE2 As String = Support.AppStrings.LanguageOption4()
+            Public Shared ReadOnly TelmerioGreek As String = Support.AppStrings.LanguageOption2()
+            Public Shared ReadOnly Norwegian As String = Support.AppStrings.LanguageOption3()
+            Public Shared ReadOnly Swedish As String = Support.AppStrings.LanguageOption4()
         End Class
     End Class
     Public ReadOnly g_sKey_ENGLISH As String = UiLang.UiLang.TelmerioLang
-    Public ReadOnly g_sKey_GREEK As String = UiLang.UiLang.TelmerioEng
+    Public ReadOnly g_sKey_GREEK As String = UiLang.UiLang.TelmerioGreek
 
     Public Const g_sKey_ERROR As String = "Error"
     Public Const g_sKey_vbcrlf As String = vbCrLf

@@ -60,17 +60,17 @@ Public Class frmSetGwaySIDandChannel
 
         'dealing with local languages
         Select Case SettingsModule.Settings.Language
-            Case GV_Language_English
+            Case ENGLISH
                 applyLanguage_English()
 
-            Case GV_Language_Traditional_Chinese
-                applyLanguage_ChineseTR()
+            Case GREEK
+                applyLanguage_Greek()
 
-            Case GV_Language_Simplified_Chinese
-                applyLanguage_ChineseCN()
+            Case NORWEGIAN
+                applyLanguage_Norwegian()
 
-            Case GV_Language_Korean
-                applyLanguage_Korean()
+            Case SWEDISH
+                applyLanguage_Swedish()
         End Select
 
     End Sub
@@ -482,7 +482,7 @@ Public Class frmSetGwaySIDandChannel
 
     End Sub
 
-    Private Sub applyLanguage_ChineseTR()
+    Private Sub applyLanguage_Greek()
 
         lblSetSidRFTitle.Text = GreekResources.setSidRfTitle
 
@@ -506,7 +506,7 @@ Public Class frmSetGwaySIDandChannel
 
     End Sub
 
-    Private Sub applyLanguage_ChineseCN()
+    Private Sub applyLanguage_Norwegian()
 
         lblSetSidRFTitle.Text = NorwegianStrings.setSidRfTitle
 
@@ -531,7 +531,7 @@ Public Class frmSetGwaySIDandChannel
 
     End Sub
 
-    Private Sub applyLanguage_Korean()
+    Private Sub applyLanguage_Swedish()
 
         lblSetSidRFTitle.Text = SwedishStrings.setSidRfTitle
 

@@ -6,7 +6,7 @@ Public Class frmSetIP
 
 
     ''' <summary>
-    ''' A given title is overwritten in Load when the language is German, English or Spanish.
+    ''' A given title is overwritten in Load when the language is English, Greek or Norwegian.
     ''' </summary>
     Sub New(Optional formTitle As String = Nothing)
 
@@ -70,12 +70,12 @@ Public Class frmSetIP
 
     Private Sub frmSetIP_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Select Case SettingsModule.Settings.Language
-            Case Language.German
-                Load_German()
             Case Language.English
                 Load_English()
-            Case Language.Spanish
-                Load_Spanish()
+            Case Language.Greek
+                Load_Greek()
+            Case Language.Norwegian
+                Load_Norwegian()
         End Select
 
 
@@ -85,15 +85,15 @@ Public Class frmSetIP
 
     End Sub
 
-    Private Sub Load_German()
+    Private Sub Load_English()
         Me.lblFormTitle.Text = LocalizedStrings.frmSetIPTitle
         Me.btnGo.Text = LocalizedStrings.navigate
     End Sub
-    Private Sub Load_English()
+    Private Sub Load_Greek()
         Me.lblFormTitle.Text = GreekResources.frmSetIPTitle
         Me.btnGo.Text = GreekResources.navigate
     End Sub
-    Private Sub Load_Spanish()
+    Private Sub Load_Norwegian()
         Me.lblFormTitle.Text = NorwegianStrings.frmSetIPTitle
         Me.btnGo.Text = NorwegianStrings.navigate
     End Sub

@@ -17,14 +17,14 @@ Public Class frmWifi
         ' Any other language leaves the designer texts shown and the connect, disconnect and
         ' message fields unset.
         Select Case SettingsModule.Settings.Language
-            Case LANGUAGE_ENGLISH
+            Case ENGLISH
                 EngFrmWifi()
                 Exit Select
-            Case LANGUAGE_FRENCH
-                FrenchFrmWifi()
+            Case GREEK
+                GreekFrmWifi()
                 Exit Select
-            Case LANGUAGE_GERMAN
-                GermanFrmWifi()
+            Case NORWEGIAN
+                NorwegianFrmWifi()
                 Exit Select
         End Select
         ' Fill the list only after the language texts are set, because formatButtons copies
@@ -46,7 +46,7 @@ Public Class frmWifi
         wifiConnectedFail = LocalizedStrings.wifiConnectedFail
 
     End Sub
-    Private Sub FrenchFrmWifi()
+    Private Sub GreekFrmWifi()
         lblAccessPointsTitle.Text = GreekResources.accessPointsTitle
         btnRefreshWifiNetworks.Text = GreekResources.refresh
         btnConnDisconn.Text = GreekResources.connect
@@ -60,7 +60,7 @@ Public Class frmWifi
         wifiConnectedOk = GreekResources.wifiConnectedOk
         wifiConnectedFail = GreekResources.wifiConnectedFail
     End Sub
-    Private Sub GermanFrmWifi()
+    Private Sub NorwegianFrmWifi()
         lblAccessPointsTitle.Text = NorwegianStrings.accessPointsTitle
         btnRefreshWifiNetworks.Text = NorwegianStrings.refresh
         btnConnDisconn.Text = NorwegianStrings.connect

@@ -60,26 +60,26 @@ Public Class frmWifiEnterPass
     ''' </summary>
     Private Sub frmWifiEnterPass_Load(sender As Object, e As EventArgs) Handles Me.Load
         Select Case Global.App.SettingsModule.Settings.Language
-            Case ln_TW
-                Load_TW()
-            Case ln_HK
-                Load_HK()
-            Case ln_CN
-                Load_CN()
+            Case ENGLISH
+                Load_English()
+            Case GREEK
+                Load_Greek()
+            Case NORWEGIAN
+                Load_Norwegian()
         End Select
     End Sub
 
-    Private Sub Load_TW()
+    Private Sub Load_English()
         lblWifiPassTitle.Text = Global.App.LocalizedStrings.password
         btnConnect.Text = Global.App.LocalizedStrings.connect
     End Sub
 
-    Private Sub Load_HK()
+    Private Sub Load_Greek()
         lblWifiPassTitle.Text = Global.App.GreekResources.password
         btnConnect.Text = Global.App.GreekResources.connect
     End Sub
 
-    Private Sub Load_CN()
+    Private Sub Load_Norwegian()
         lblWifiPassTitle.Text = Global.App.NorwegianStrings.password
         btnConnect.Text = Global.App.NorwegianStrings.connect
     End Sub

@@ -249,7 +249,7 @@ Partial Module EventTextMapper
         Return True
     End Function
 
-    Public Sub LaunchExternalTool(ByVal s As String, ByVal PID As Integer)
+    Public Sub KillProcessTree(ByVal s As String, ByVal PID As Integer)
 
         Dim app As New Process()
         Dim startInfo As New ProcessStartInfo()
@@ -289,13 +289,13 @@ Partial Module EventTextMapper
     Public Function ParseButtonSize(Data As RadioButton) As Size
         Try
 
-            ' The height text stops one character before the separator, so the text needs one
-            ' extra character (such as a space) ahead of it. The width is everything after the
+            ' The width text stops one character before the separator, so the text needs one
+            ' extra character (such as a space) ahead of it. The height is everything after the
             ' separator.
-            Dim height As Integer = CInt(Data.Text.Substring(0, Data.Text.IndexOf(ProjectSettings.StringSizeSeperationSign) - 1))
-            Dim width As Integer = CInt(Data.Text.Substring(Data.Text.IndexOf(ProjectSettings.StringSizeSeperationSign) + 1))
+            Dim width As Integer = CInt(Data.Text.Substring(0, Data.Text.IndexOf(ProjectSettings.StringSizeSeperationSign) - 1))
+            Dim height As Integer = CInt(Data.Text.Substring(Data.Text.IndexOf(ProjectSettings.StringSizeSeperationSign) + 1))
 
-            Return New Size(height, width)
+            Return New Size(width, height)
 
         Catch ex As Exception
 
@@ -505,16 +505,16 @@ Partial Module EventTextMapper
         Return (source IsNot Nothing AndAlso search IsNot Nothing AndAlso Not (source.IndexOf(search, coMP) < 0))
     End Function
 
-    Public Function AllAlphanumeric(ByVal chArr As Char()) As Boolean
+    Public Function IsAllHexDigits(ByVal chArr As Char()) As Boolean
         Dim IsOk As Boolean
 
         For Each ch As Char In chArr
 
-            IsOk = (ch >= ProjectSettings.hexavalueAlphaStart AndAlso
+            IsOk = (ch >= ProjectSettings.hexavalueAlphaStart_Cap AndAlso
                     ch <= ProjectSettings.hexavalueAlphaEnd_Cap) Or
+                (ch >= ProjectSettings.hexavalueAlphaStart_small AndAlso
+                    ch <= ProjectSettings.hexavalueAlphaEnd_small) Or
                 (ch >= ProjectSettings.hexavalueDigitStart AndAlso
-                    ch <= ProjectSettings.hexavalueAlphaEnd_smallSign) Or
-                (ch >= ProjectSettings.hexavalueAlphaStart_Cap AndAlso
                     ch <= ProjectSettings.hexavalueDigitEnd)
 
             If Not IsOk Then
@@ -529,7 +529,7 @@ Partial Module EventTextMapper
 
     End Function
 
-    Public Function MatchesConfiguredRegex(text As String) As Boolean
+    Public Function IsValidEmailAddress(text As String) As Boolean
         ' The e-mail forms check an address with it. Nothing text throws.
         Dim regex As New Regex(ProjectSettings.regexStringEmail)
         Dim match As Match = regex.Match(text)

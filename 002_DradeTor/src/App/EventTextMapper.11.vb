@@ -406,14 +406,14 @@ Partial Module EventTextMapper
 
             ' Walking backwards because each call removes its page from TabPages.
             For i = .tbcFloorPlans.TabPages.Count - 1 To 0 Step -1
-                StopTabIconBlinking(.tbcFloorPlans.TabPages(i))
+                RemoveFloorPlanTab(.tbcFloorPlans.TabPages(i))
             Next
 
         End With
 
     End Sub
 
-    Public Sub StopTabIconBlinking(ByVal page As TabPage)
+    Public Sub RemoveFloorPlanTab(ByVal page As TabPage)
         With FrmMain
             ' First throws if the page holds no SchemeScreen, so every floor-plan tab must contain
             ' one. Blink timers are stopped before the page is removed.
@@ -488,7 +488,7 @@ Partial Module EventTextMapper
         End If
 
         Dim SID_InHex_Trimmed As String = SID.Trim()
-        If (Not AllAlphanumeric((SID_InHex_Trimmed.ToCharArray)) Or (Not Len(SID_InHex_Trimmed) = 8)) Then
+        If (Not IsAllHexDigits((SID_InHex_Trimmed.ToCharArray)) Or (Not Len(SID_InHex_Trimmed) = 8)) Then
             MessageBox.Show(msgSIDmustBe8digitHex)
             Return False
         ElseIf (Convert.ToUInt32(SID_InHex_Trimmed, 16) <= 0) Then
@@ -522,7 +522,7 @@ Partial Module EventTextMapper
         End If
 
         Dim SID_InHex_Trimmed As String = SID.Trim()
-        If (Not AllAlphanumeric((SID_InHex_Trimmed.ToCharArray)) Or (Not Len(SID_InHex_Trimmed) = 8)) Then
+        If (Not IsAllHexDigits((SID_InHex_Trimmed.ToCharArray)) Or (Not Len(SID_InHex_Trimmed) = 8)) Then
             MessageBox.Show(msgSIDmustBe8digitHex)
             Return False
         ElseIf (Convert.ToUInt32(SID_InHex_Trimmed, 16) <= 0) Then

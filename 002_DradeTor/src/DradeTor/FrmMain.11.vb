@@ -55,7 +55,7 @@ Partial Public Class FrmMain
         If tbcFloorPlans.SelectedIndex >= 0 Then
             ' Acts only on Yes. No and Cancel both leave the plan unchanged here.
             If Windows.Forms.MessageBox.Show(EventTextMapper.msgRUsureDeleteFloorPlan & tbcFloorPlans.SelectedTab.Text & ThickNDot, EventTextMapper.titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
-                EventTextMapper.StopTabIconBlinking(tbcFloorPlans.SelectedTab)
+                EventTextMapper.RemoveFloorPlanTab(tbcFloorPlans.SelectedTab)
             End If
         End If
     End Sub

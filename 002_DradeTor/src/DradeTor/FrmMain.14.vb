@@ -741,7 +741,7 @@ Partial Public Class FrmMain
         ' Hidden first so the button state never carries over from the previously shown event.
         btnEventDetailsShowInFloorPlan.Visible = False
 
-        If selectedEvent.UID IsNot Nothing AndAlso AllAlphanumeric(selectedEvent.UID.ToCharArray()) Then
+        If selectedEvent.UID IsNot Nothing AndAlso IsAllHexDigits(selectedEvent.UID.ToCharArray()) Then
             ' The UID is read as base 16; for example, "1A" gives 26.
             Dim luminaireAddress As UInteger
             Try

@@ -351,7 +351,7 @@ Partial Public Class FrmMain
 
                     ' If the leading two characters fail this check, parsing stops and the rest of
                     ' the message is counted as one incomplete packet.
-                    If EventTextMapper.AllAlphanumeric(unParsedMessage.Substring(0, 2).ToCharArray()) Then
+                    If EventTextMapper.IsAllHexDigits(unParsedMessage.Substring(0, 2).ToCharArray()) Then
 
                         ' A non-hex character that passes the check makes this conversion throw.
                         ' The catch below logs it and still returns the packets parsed so far.

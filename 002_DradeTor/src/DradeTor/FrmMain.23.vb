@@ -139,10 +139,7 @@ Partial Public Class FrmMain
                     If nameText.Length > 20 Then
                         nameText = nameText.Substring(0, 20)
                     End If
-                    If EventTextMapper.AllAlphanumeric(CType(addressText, Char())) And addressText.Length = 8 Then
-                        ' A character that passes the alphanumeric test but is not hex, such as G,
-                        ' makes ToUInt32 throw. The whole import then ends in the catch below with
-                        ' nothing renamed.
+                    If EventTextMapper.IsAllHexDigits(CType(addressText, Char())) And addressText.Length = 8 Then
                         Dim address As UInteger = Convert.ToUInt32(addressText, 16)
                         For Each gw As Gateway In EventTextMapper.MasterPanel1.Gateways
                             If gw.Registered Then

@@ -159,7 +159,7 @@ Partial Public Class FrmMain
     Private Sub ShowReceivedEventLuminaire(sender As Object, e As EventArgs) Handles btnEventDetailsShowInFloorPlan.Click
 
         Dim ev As ReceivedEvent = TryCast(tabEventDetails.Tag, ReceivedEvent)
-        If ev IsNot Nothing AndAlso AllAlphanumeric(ev.UID) Then
+        If ev IsNot Nothing AndAlso IsAllHexDigits(ev.UID) Then
             ' The UID is read as hexadecimal, e.g. "1A2B" gives 6699.
             Dim LumAddress As UInteger = Convert.ToUInt32(ev.UID, 16)
             SelectLuminaireByAddress(LumAddress)

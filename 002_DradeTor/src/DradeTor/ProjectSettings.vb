@@ -21,11 +21,11 @@ Public NotInheritable Class ProjectSettings
     Public Const ErrorInScheduleName As String = "Unknown language: {0}"
     Public Const ErrorOutOfTruncateBitRange As String = "The number of bits must be between 0 and 8."
     ' The three ranges of hex digits: A-F, a-f and 0-9.
-    Public Const hexavalueAlphaStart As Char = "A"c
+    Public Const hexavalueAlphaStart_Cap As Char = "A"c
     Public Const hexavalueAlphaEnd_Cap As Char = "F"c
-    Public Const hexavalueDigitStart As Char = "a"c
-    Public Const hexavalueAlphaEnd_smallSign As Char = "f"c
-    Public Const hexavalueAlphaStart_Cap As Char = "0"c
+    Public Const hexavalueAlphaStart_small As Char = "a"c
+    Public Const hexavalueAlphaEnd_small As Char = "f"c
+    Public Const hexavalueDigitStart As Char = "0"c
     Public Const hexavalueDigitEnd As Char = "9"c
 End Class
 End Namespace

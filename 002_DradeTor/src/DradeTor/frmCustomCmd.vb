@@ -18,7 +18,7 @@ Public Class frmCustomCmd
         ElseIf strCommand.Length Mod 2 <> 0 Then
             MessageBox.Show(Global.App.EventTextMapper.msgCommandTextLengthNotEven)
             Exit Sub
-        ElseIf Not Global.App.EventTextMapper.AllAlphanumeric(strCommand.ToCharArray()) Then
+        ElseIf Not Global.App.EventTextMapper.IsAllHexDigits(strCommand.ToCharArray()) Then
             MessageBox.Show(Global.App.EventTextMapper.msgCommandTextIsNotHex)
             Exit Sub
         Else

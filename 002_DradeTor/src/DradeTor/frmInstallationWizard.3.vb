@@ -61,7 +61,7 @@ Partial Public Class frmInstallationWizard
         End If
         Dim new_sid_hex As String = txtoskInstallWizardSID.Text.Trim
         ' After trimming, the SID must be exactly 8 characters long.
-        If Not AllAlphanumeric(CType(new_sid_hex, Char())) Or Not (new_sid_hex.Length = 8) Then
+        If Not IsAllHexDigits(CType(new_sid_hex, Char())) Or Not (new_sid_hex.Length = 8) Then
             MessageBox.Show(msgSIDmustBe8digitHex)
             Exit Sub
         End If

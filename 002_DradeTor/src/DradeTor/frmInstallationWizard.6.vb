@@ -131,7 +131,7 @@ Partial Public Class frmInstallationWizard
     End Sub
 
     ''' <summary>
-    ''' Enables Step 4 Continue only for a system ID of exactly eight alphanumeric characters that
+    ''' Enables Step 4 Continue only for a system ID of exactly eight hex digits that
     ''' converts to a non-zero value. It runs on every edit and channel change, so the button always
     ''' matches the current input.
     ''' </summary>
@@ -139,7 +139,7 @@ Partial Public Class frmInstallationWizard
         Dim txt As String = txtoskInstallWizardSID.Text.Trim
         ' The text is trimmed first, so surrounding spaces neither count toward the eight
         ' characters nor block the button. Any other length disables Continue at once.
-        If (Not App.EventTextMapper.AllAlphanumeric(txt.ToCharArray)) Or Not txt.Length = 8 Then
+        If (Not App.EventTextMapper.IsAllHexDigits(txt.ToCharArray)) Or Not txt.Length = 8 Then
             btnStep4Continue.Enabled = False
             Exit Sub
         Else

@@ -179,7 +179,7 @@ Public Class frmSetGwaySIDandChannel
 
         ' Exactly 8 characters are required. Eight hex digits always fit a UInt32; the largest is
         ' FFFFFFFF = 4294967295, and "0000001A" gives 26.
-        If Not EventTextMapper.AllAlphanumeric(CType(sb, Char())) Or Not (sb.Length = 8) Then
+        If Not EventTextMapper.IsAllHexDigits(CType(sb, Char())) Or Not (sb.Length = 8) Then
             MessageBox.Show(EventTextMapper.msgSIDmustBe8digitHex)
             Exit Sub
         End If

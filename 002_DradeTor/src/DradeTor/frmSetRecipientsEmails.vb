@@ -8,7 +8,7 @@ Public Class frmSetRecipientsEmails
 
         ' The trimmed text is checked and the same trimmed text stored, so the result is exactly
         ' what matched.
-        If Not EventTextMapper.MatchesConfiguredRegex(Trim(txtoskRecipientEmail.Text)) Then
+        If Not EventTextMapper.IsValidEmailAddress(Trim(txtoskRecipientEmail.Text)) Then
             MessageBox.Show(EventTextMapper.msgEmailNotValid, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
         Else
             Me.NewRecipientMail = Trim(txtoskRecipientEmail.Text)

@@ -8,7 +8,7 @@ Public Class frmSetSenderEmail
     Private Sub SaveAndClose(ByVal sender As Object, ByVal e As EventArgs) Handles btnSenderEmailSettingSave.Click
         ' The address is trimmed before checking and storing; the password and host are stored
         ' exactly as typed.
-        If Not EventTextMapper.MatchesConfiguredRegex(Trim(txtoskSenderEmail.Text)) Then
+        If Not EventTextMapper.IsValidEmailAddress(Trim(txtoskSenderEmail.Text)) Then
             MessageBox.Show(EventTextMapper.msgEmailNotValid, EventTextMapper.titleError, MessageBoxButtons.OK, MessageBoxIcon.Warning)
             Return
         End If

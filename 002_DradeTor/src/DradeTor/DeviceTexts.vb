@@ -63,8 +63,6 @@ Public Module DeviceTexts
     Public Const CODE_RSSI_TESTER As String = "RSSI"
     Public Const sMODEL_CODE_RSSI_TESTER As String = CODE_RSSI_TESTER
     Public Const sMODEL_CODE_RSSI_TESTER_1 As String = CODE_RSSI_TESTER
-    ' The RSSI tester sends its requests with the default time-to-send.
-    Public Const RSSI_TESTER_MODULE_ID As String = "3030"
     ' The hex format of node UIDs and SIDs in the installation tool.
     Public Const FrmtProv As String = "X8"
 

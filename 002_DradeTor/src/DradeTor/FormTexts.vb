@@ -10,22 +10,14 @@ Public Module FormTexts
     Public Const JustValuesAddressFormat As String = "X8"
     Public Const GatewayAddressHexStringFormat As String = "X8"
     Public Const HexadecimalStringFormat As String = "X8"
-    Public Const hexformatByte As String = "X8"
-    Public Const hex_numbas As String = "X8"
-    Public Const dec_Pid_Tag As String = "X8"
-    Public Const GV_Language_Format_Decimal_0_digits As String = "X8"
     Public Const scrEmptyString As String = ""
 
     ' ---- SendCommand arguments: the broadcast address and the time-to-send ----
     Public ReadOnly AllGatewaysModule As String = Support.AppStrings.KR()
     Public ReadOnly strAllDevices As String = AllGatewaysModule
-    Public ReadOnly AllModules As String = Support.AppStrings.Jq()
-    Public ReadOnly SetAllModulesAddress As String = AllModules
-    Public ReadOnly CultureWithNumGroupSeparator As String = AllModules
-    ' The arguments of RC_GenTexts.__restart.
-    Public Const npLanguage As String = GenDef._TaskManArguments
-    ' SendCommand2Gateway's default time-to-send.
-    Public Const GV_Language_NA As String = "3030"
+    Public ReadOnly DefaultTimeToSend As String = Support.AppStrings.Jq()
+    ' SendCommand2Gateway's default time-to-send; the RSSI tester sends with it too.
+    Public Const DefaultGatewayTimeToSend As String = "3030"
 
     ' ---- language codes of Settings.Language ----
     Public ReadOnly ENGLISH As String = Support.AppStrings.LanguageOption1()
@@ -49,7 +41,7 @@ Public Module FormTexts
     Public Const EMPTY_STRING As String = ""
     Public Const decPoint As Char = "."c
     Public Const plusSign As Char = "+"c
-    Public Const ThickNDot As String = "?"
+    Public Const QuestionMark As String = "?"
     Public Const strfrmtmsgbox As String = "{0} {1} ({2})?"
     Public Const strOk As String = "OkPicBox"
     Public Const toskInstallationToolScanStarted As String = "ScanStarted"

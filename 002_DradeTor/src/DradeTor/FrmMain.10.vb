@@ -435,7 +435,7 @@ Partial Public Class FrmMain
         Dim lumin As WLessLuminaire = TryCast(DGVLumDetails.Tag, WLessLuminaire)
         If lumin IsNot Nothing Then
             SendCommand(btnLumDetailsRequestStatusCmd,
-                        GenDef.Command._REQUEST_STATUS, lumin.Address.ToString(Address_format), SetAllModulesAddress,
+                        GenDef.Command._REQUEST_STATUS, lumin.Address.ToString(Address_format), DefaultTimeToSend,
                         True, GenDef.ModuleCommand._DO_NOTHING,
                         0, 0, 0UI, 0UI, 0UI, 0)
         End If

@@ -54,7 +54,7 @@ Partial Public Class FrmMain
     Private Sub OnDeleteFloorPlanClick(sender As Object, e As EventArgs) Handles ovlFloorPlansDeleteFloor.Click
         If tbcFloorPlans.SelectedIndex >= 0 Then
             ' Acts only on Yes. No and Cancel both leave the plan unchanged here.
-            If Windows.Forms.MessageBox.Show(EventTextMapper.msgRUsureDeleteFloorPlan & tbcFloorPlans.SelectedTab.Text & ThickNDot, EventTextMapper.titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
+            If Windows.Forms.MessageBox.Show(EventTextMapper.msgRUsureDeleteFloorPlan & tbcFloorPlans.SelectedTab.Text & QuestionMark, EventTextMapper.titleConfirmNeeded, MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) = Windows.Forms.DialogResult.Yes Then
                 EventTextMapper.RemoveFloorPlanTab(tbcFloorPlans.SelectedTab)
             End If
         End If

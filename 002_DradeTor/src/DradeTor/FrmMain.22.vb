@@ -357,7 +357,7 @@ Partial Public Class FrmMain
                 ' window.
                 .Interval = 60000
                 AddHandler tmrAutoDetectionTotalTimeout.Tick, Sub(s As Object, events As EventArgs)
-                                                                  SendCommand(ovlOtherOptsAutoDetection, Command._REQUEST_STATUS, strAllDevices, CultureWithNumGroupSeparator, False, ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
+                                                                  SendCommand(ovlOtherOptsAutoDetection, Command._REQUEST_STATUS, strAllDevices, DefaultTimeToSend, False, ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
 
                                                                   tmrAutoDetectionTotalTimeoutCounter += 1
                                                                   tmrAutoDetectionTotalTimeout.Start()
@@ -369,7 +369,7 @@ Partial Public Class FrmMain
             ' three minutes count from the initial send.
             tmrAutoDetectionTimeout.Start()
 
-            SendCommand(ovlOtherOptsAutoDetection, Command._REQUEST_STATUS, strAllDevices, CultureWithNumGroupSeparator, False, ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
+            SendCommand(ovlOtherOptsAutoDetection, Command._REQUEST_STATUS, strAllDevices, DefaultTimeToSend, False, ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 0, 0)
             tmrAutoDetectionTotalTimeoutCounter += 1
 
             tmrAutoDetectionTotalTimeout.Start()

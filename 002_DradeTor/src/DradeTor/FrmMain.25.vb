@@ -476,7 +476,7 @@ Partial Public Class FrmMain
                 ' UIDs are compared as hex text in the same format used when rows are added, and
                 ' case is ignored. A node is added only if it is missing from both grids, so nodes
                 ' already moved to the target list do not come back.
-                If _uid = _wless.UID.ToString(hex_numbas) Then
+                If _uid = _wless.UID.ToString(GenDef.FORMAT_hex_no4bytes) Then
                     _found = True
                     Exit For
                 End If
@@ -484,7 +484,7 @@ Partial Public Class FrmMain
             If _found = False Then
                 For i = dgvListManualNetConfigUpdate_to.Rows.Count - 1 To 0 Step -1
                     _uid = dgvListManualNetConfigUpdate_to.Rows.Item(i).Cells(Col_ManualNetConfigToUid.Index()).Value.ToString()
-                    If _uid = _wless.UID.ToString(hex_numbas) Then
+                    If _uid = _wless.UID.ToString(GenDef.FORMAT_hex_no4bytes) Then
                         _found = True
                         Exit For
                     End If
@@ -494,7 +494,7 @@ Partial Public Class FrmMain
                 Dim _row As New DataGridViewRow
                 _row.CreateCells(dgvListManualNetConfigUpdate_from)
                 _row.Height = dgvListManualNetConfigUpdate_from.RowTemplate.Height
-                _row.Cells(Col_ManualNetConfigFromUid.Index()).Value = _wless.UID.ToString(hex_numbas)
+                _row.Cells(Col_ManualNetConfigFromUid.Index()).Value = _wless.UID.ToString(GenDef.FORMAT_hex_no4bytes)
                 _row.Cells(Col_ManualNetConfigFromNodeType.Index()).Value = EventTextMapper.GetPointTypeTextByLanguage(_wless.NodeType, SettingsModule.Settings.Language)
                 dgvListManualNetConfigUpdate_from.Rows.Add(_row)
             End If

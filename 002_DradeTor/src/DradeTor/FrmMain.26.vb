@@ -447,7 +447,7 @@ Partial Public Class FrmMain
     Private Sub OnLaunchSecondToolClick(sender As Object, e As EventArgs) Handles btnSettingsNetSettings.Click
         Try
             Dim myprocess As New Process With
-                {.StartInfo = New ProcessStartInfo With {.FileName = GenDef._WindowsControlPanel_megafinder}}
+                {.StartInfo = New ProcessStartInfo With {.FileName = GenDef._WindowsNetworkConnectionsPanel}}
             myprocess.Start()
             myprocess.WaitForExit()
         Catch ex As Exception
@@ -458,7 +458,7 @@ Partial Public Class FrmMain
     Private Sub OnLaunchToolWithArgsClick(sender As Object, e As EventArgs) Handles btnSettingsScreensaverSettings.Click
         Try
             Dim myprocess As New Process With {.StartInfo = New ProcessStartInfo With {.FileName =
-                                                                GenDef._WindowsLibraryRunDLL_LiteUI, .Arguments =
+                                                                GenDef._WindowsRunDll32, .Arguments =
                                                                 GenDef._WindowsLibraryRunDLL_Arguments}}
             myprocess.Start()
             myprocess.WaitForExit()

@@ -246,11 +246,11 @@ Partial Public Class FrmMain
 
             If current_command = GenDef.Command._START_LAMP_TEST Then
 
-                SendCommand(Me.ovlAllCommandsStartLampTest, GenDef.Command._START_LAMP_TEST, AllGatewaysModule, AllModules, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
+                SendCommand(Me.ovlAllCommandsStartLampTest, GenDef.Command._START_LAMP_TEST, AllGatewaysModule, DefaultTimeToSend, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
                 EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(My.Resources.Msg_SystemTest_StartLamptest_Sent)
             ElseIf current_command = GenDef.Command._START_BATTERY_TEST Then
 
-                SendCommand(Me.ovlAllCommandsStartBatTest, GenDef.Command._START_BATTERY_TEST, AllGatewaysModule, AllModules, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
+                SendCommand(Me.ovlAllCommandsStartBatTest, GenDef.Command._START_BATTERY_TEST, AllGatewaysModule, DefaultTimeToSend, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
                 EventTextMapper.LogWriter1.SystemTestProcessUpdate_Log(My.Resources.Msg_SystemTest_StartBatTest_Sent)
             End If
 
@@ -372,7 +372,7 @@ Partial Public Class FrmMain
                         Dim _test_status_percentage As Double = EventTextMapper.MasterPanel1.LampTestMadeLuminairesCount / EventTextMapper.MasterPanel1.LuminairesCount
                         If _test_status_percentage < EventTextMapper.LampTestMinPercentageForUnicast Then
 
-                            SendCommand(Nothing, GenDef.Command._START_LAMP_TEST, AllGatewaysModule, AllModules, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
+                            SendCommand(Nothing, GenDef.Command._START_LAMP_TEST, AllGatewaysModule, DefaultTimeToSend, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
 
                             number_of_calls_to_start += 1
                             give_up_all_devices_faulty_test += 1
@@ -400,7 +400,7 @@ Partial Public Class FrmMain
                                             ' least N seconds. These sends do not advance the
                                             ' give-up counter.
                                             Threading.Thread.Sleep(1000)
-                                            SendCommand(Nothing, GenDef.Command._START_LAMP_TEST, lum_iterate.Address.ToString(HexadecimalStringFormat), AllModules, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
+                                            SendCommand(Nothing, GenDef.Command._START_LAMP_TEST, lum_iterate.Address.ToString(HexadecimalStringFormat), DefaultTimeToSend, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
 
                                             number_of_calls_to_start += 1
 
@@ -417,7 +417,7 @@ Partial Public Class FrmMain
                         End If
 
                     Case GenDef.Command._REQUEST_STATUS.ToString
-                        SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, AllGatewaysModule, AllModules, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
+                        SendCommand(Nothing, GenDef.Command._REQUEST_STATUS, AllGatewaysModule, DefaultTimeToSend, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
 
 
                         ' Status requests are counted in the start counter too. The displayed
@@ -474,7 +474,7 @@ Partial Public Class FrmMain
             End If
 
             If testCurrentDuration.ElapsedMilliseconds > stat_cleared_for_tstart_retrans_next_action_time Then
-                SendCommand(Nothing, GenDef.Command._STOP_TEST, AllGatewaysModule, AllModules, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
+                SendCommand(Nothing, GenDef.Command._STOP_TEST, AllGatewaysModule, DefaultTimeToSend, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
 
                 StartStopPulseTimerSafe()
 
@@ -515,7 +515,7 @@ Partial Public Class FrmMain
 
 
         'Flash last test downlink
-        SendCommand(Nothing, GenDef.Command._STOP_TEST, AllGatewaysModule, AllModules, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
+        SendCommand(Nothing, GenDef.Command._STOP_TEST, AllGatewaysModule, DefaultTimeToSend, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0UI, 0UI, 0UI, 0)
 
         StartStopPulseTimerSafe()
 

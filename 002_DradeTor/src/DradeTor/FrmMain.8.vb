@@ -170,7 +170,7 @@ Namespace DradeTor
         ''' </summary>
         Private Sub OnFormClosing(sender As Object, e As EventArgs) Handles picboxExit.Click
             ' Runs on the exit picture click. While the tablet manager is active, the window is
-            ' left through ConfirmAndExit or the restart process, not through Me.Close.
+            ' left through ConfirmAndExit or the task-manager start, not through Me.Close.
             If EvralorTabletManager1.IsActive Then
                 If IsSameConfig(LastSaved_Config, Generate_Config_StringToSave()) Then
                     'Files don't differ, terminate
@@ -182,9 +182,9 @@ Namespace DradeTor
                         AddSystemEvent(GenDef.eventCategoryType.INFO, RC_GenTexts.text_NotAvailable, GenDef.eventSource.SOURCE_SYSTEM,
                                        GenDef.eventDescription.SYSTEM_STOPPED)
                         ' The stop is logged first, then the pipe server is told to cancel, and
-                        ' only then is the restart process started with the current language.
+                        ' only then is the task manager started, as ConfirmAndExit does.
                         My.Application._server.PushMessage(RC_GenTexts.__cancel)
-                        System.Diagnostics.Process.Start(RC_GenTexts.__restart, npLanguage)
+                        System.Diagnostics.Process.Start(GenDef._TaskManFileName, GenDef._TaskManArguments)
                     End If
                 End If
             Else

@@ -372,8 +372,8 @@ Public Module GenDef
     ' Windows tools started from the settings tab, and the task manager left to the user when
     ' the program stops on the tablet.
     Public Const _WindowsDateTimePanel As String = "timedate.cpl"
-    Public Const _WindowsControlPanel_megafinder As String = "ncpa.cpl"
-    Public Const _WindowsLibraryRunDLL_LiteUI As String = "rundll32.exe"
+    Public Const _WindowsNetworkConnectionsPanel As String = "ncpa.cpl"
+    Public Const _WindowsRunDll32 As String = "rundll32.exe"
     Public Const _WindowsLibraryRunDLL_Arguments As String = "shell32.dll,Control_RunDLL desk.cpl,,1"
     Public Const _TaskManFileName As String = "taskmgr.exe"
     Public Const _TaskManArguments As String = ""

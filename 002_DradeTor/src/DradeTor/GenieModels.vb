@@ -265,7 +265,7 @@ Public Class Extender
             Dim dgvr As New DataGridViewRow
             dgvr.CreateCells(FrmMain.dgvOtherDevices)
             dgvr.Cells(.Col_OtherDevs_Name.Index).Value = Name
-            dgvr.Cells(.Col_OtherDevs_UID.Index).Value = Address.ToString(dec_Pid_Tag)
+            dgvr.Cells(.Col_OtherDevs_UID.Index).Value = Address.ToString(GenDef.FORMAT_hex_no4bytes)
             dgvr.Cells(.Col_OtherDevs_Type.Index).Value = stPid_ExtenderDevType
             dgvr.Cells(.Col_OtherDevs_Gateway.Index).Value = ParentGateway_Name
 
@@ -591,7 +591,7 @@ Public Class Fault
         dgvr.CreateCells(FrmMain.dgvAllFaults)
 
         ' A Uid of 0 is shown as NoStringValue, not as a number.
-        dgvr.Cells(0).Value = If(Uid > 0, Uid.ToString(dec_Pid_Tag), NoStringValue)
+        dgvr.Cells(0).Value = If(Uid > 0, Uid.ToString(GenDef.FORMAT_hex_no4bytes), NoStringValue)
         dgvr.Cells(1).Value = Name
 
         ' Cells are addressed by position, so the column order of dgvAllFaults must stay UID,
@@ -630,7 +630,7 @@ Public Class Fault
     Public Overrides Function ToString() As String
 
         Return String.Format("UID:{0}, Name:{1}, Source:{2}, Desc:{3}, Parent:{4}",
-                             Uid.ToString(dec_Pid_Tag), Name, GetSourceTextForCulture(Source, SettingsModule.Settings.Language), GetEventDescriptionByLanguage(Description, SettingsModule.Settings.Language), ParentGateway)
+                             Uid.ToString(GenDef.FORMAT_hex_no4bytes), Name, GetSourceTextForCulture(Source, SettingsModule.Settings.Language), GetEventDescriptionByLanguage(Description, SettingsModule.Settings.Language), ParentGateway)
 
     End Function
 

@@ -956,7 +956,7 @@ Public Class MasterPanel
             For i = 0 To Gateways.Count - 1
                 Dim row As DataRow = data_table.NewRow()
                 row.SetField(Of String)(nameColumn, Gateways(i).Name)
-                row.SetField(Of String)(Sid_Column, Gateways(i).Sid.ToString(hexformatByte))
+                row.SetField(Of String)(Sid_Column, Gateways(i).Sid.ToString(GenDef.FORMAT_hex_no4bytes))
                 row.SetField(Of UInt32)(Rf_Ch_Column, Gateways(i).RFChannel)
                 row.SetField(Of UInt32)(Luminaires_Count_Column, Gateways(i).WLessLuminairies.Count)
                 data_table.Rows.Add(row)
@@ -1014,7 +1014,7 @@ Public Class MasterPanel
                 For j = 0 To Gateways(i).WLessLuminairies.Count - 1
                     Dim row As DataRow = data_table.NewRow()
                     row.SetField(Of String)(nameColumn, Gateways(i).WLessLuminairies(j).Name)
-                    row.SetField(Of String)(AddressColumn, Gateways(i).WLessLuminairies(j).Address.ToString(hexformatByte))
+                    row.SetField(Of String)(AddressColumn, Gateways(i).WLessLuminairies(j).Address.ToString(GenDef.FORMAT_hex_no4bytes))
                     If Gateways(i).WLessLuminairies(j).Status IsNot Nothing Then
                         row.SetField(Of String)(IsMainFaultColumn, EventTextMapper.BoolToYesNo(Gateways(i).WLessLuminairies(j).Status?.Mains_Fault))
                         row.SetField(Of String)(IsInTestColumn, EventTextMapper.BoolToYesNo(Gateways(i).WLessLuminairies(j).Status?.Battery_Test_Running Or Gateways(i).WLessLuminairies(j).Status?.Lamp_Test_Running))
@@ -1059,14 +1059,14 @@ Public Class MasterPanel
                 For j = 0 To Gateways(i).Extenders.Count - 1
                     Dim row As DataRow = data_table.NewRow()
                     row.SetField(Of String)(nameColumn, Gateways(i).Extenders(j).Name)
-                    row.SetField(Of String)(AddressColumn, Gateways(i).Extenders(j).Address.ToString(hexformatByte))
+                    row.SetField(Of String)(AddressColumn, Gateways(i).Extenders(j).Address.ToString(GenDef.FORMAT_hex_no4bytes))
                     row.SetField(Of String)(IsInEmergencyFaultColumn, EmergencyNotAvailableHeader)
                     data_table.Rows.Add(row)
                 Next
                 For j = 0 To Gateways(i).WirelessIOs.Count - 1
                     Dim row As DataRow = data_table.NewRow()
                     row.SetField(Of String)(nameColumn, Gateways(i).WirelessIOs(j).Name)
-                    row.SetField(Of String)(AddressColumn, Gateways(i).WirelessIOs(j).Address.ToString(hexformatByte))
+                    row.SetField(Of String)(AddressColumn, Gateways(i).WirelessIOs(j).Address.ToString(GenDef.FORMAT_hex_no4bytes))
                     row.SetField(Of String)(IsInEmergencyFaultColumn, EmergencyHeader)
                     data_table.Rows.Add(row)
                 Next

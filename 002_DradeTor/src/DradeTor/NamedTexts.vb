@@ -26,9 +26,8 @@ Public NotInheritable Class RC_GenTexts
     Public Const text_Extender_en As String = "Extender"
     ' The type text Main.Gateway.Modules writes in the same column.
     Public Const text_WirelessIO As String = "RC1181"
-    ' The unsaved-changes exit matches ConfirmAndExit: tell the loader, then start the task manager.
+    ' What the unsaved-changes exit tells the loader before it starts the task manager.
     Public Shared ReadOnly __cancel As String = Support.AppStrings.ExitMessage()
-    Public Shared ReadOnly __restart As String = GenDef._TaskManFileName
 End Class
 
 Public NotInheritable Class Utils
@@ -42,7 +41,7 @@ Public NotInheritable Class MultiLanguage
         Public Shared ReadOnly SysTestPicBoxName As String = Utils.testOverlayName
         Public Shared ReadOnly SysTestCountDownFormat As String = Utils.ShortHour
         Public Shared ReadOnly CommTypeMulticast As String = FormTexts.AllGatewaysModule
-        Public Shared ReadOnly CommDestNonAddressed As String = FormTexts.AllModules
+        Public Shared ReadOnly CommDestNonAddressed As String = FormTexts.DefaultTimeToSend
         Public Const IntegerNumberFormat As String = "X8"
         Public Const GenericEmptyString As String = ""
         Public Const FormTextGatewayIPConnected As String = "{0} {1} - IP {2} - SID {3} - channel {4}"

@@ -129,17 +129,17 @@ Public Class RssiTester
 
         Dim worker As BackgroundWorker = DirectCast(backgroundWorker, BackgroundWorker)
 
-        Me.SendCommand2USBGatewayModule(GatewayCommand._REQUEST_STATUS, RSSI_TESTER_MODULE_ID, True,
+        Me.SendCommand2USBGatewayModule(GatewayCommand._REQUEST_STATUS, DefaultGatewayTimeToSend, True,
                                             False,
                                             ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 1)
         Threading.Thread.Sleep(2000)
 
-        Me.SendCommand2USBGatewayModule(GatewayCommand._REQUEST_STATUS, RSSI_TESTER_MODULE_ID, False,
+        Me.SendCommand2USBGatewayModule(GatewayCommand._REQUEST_STATUS, DefaultGatewayTimeToSend, False,
                                         True,
                                         ModuleCommand._UPDATE_NOW, 0, CByte(Me.Selected_Channel), Me.Selected_SID, 0, 2)
         Threading.Thread.Sleep(2000)
 
-        Me.SendCommand2USBGatewayModule(GatewayCommand._REQUEST_STATUS, RSSI_TESTER_MODULE_ID, True,
+        Me.SendCommand2USBGatewayModule(GatewayCommand._REQUEST_STATUS, DefaultGatewayTimeToSend, True,
                                             True,
                                             ModuleCommand._DO_NOTHING, 0, 0, 0, 0, 1)
 

@@ -81,7 +81,7 @@ Public Class frmSetGwaySIDandChannel
             .CreateCells(dgvTargetGway)
             .Height = dgvTargetGway.RowTemplate.Height
             .Cells(Col_TargetGwayName.Index).Value = targetGateway.Name
-            .Cells(Col_TargetGwayUID.Index).Value = targetGateway.UID.ToString(GV_Language_Format_Decimal_0_digits)
+            .Cells(Col_TargetGwayUID.Index).Value = targetGateway.UID.ToString(GenDef.FORMAT_hex_no4bytes)
             .Cells(Col_TargetGwayConnType.Index).Value = targetGateway.Model.ConnectionType
 
             ' Only USB and IP fill this cell; any other connection type leaves it empty.
@@ -94,11 +94,11 @@ Public Class frmSetGwaySIDandChannel
             ' Zero in either value is read as "status not yet received". Both must be nonzero
             ' before the row is added and the inputs are enabled.
             If (targetGateway.Get_RT_status_Current_SID <> 0) And (targetGateway.Get_RT_status_Current_RFChannel <> 0) Then
-                .Cells(Col_TargetGwayCurrSID.Index).Value = targetGateway.Get_RT_status_Current_SID.ToString(GV_Language_Format_Decimal_0_digits)
+                .Cells(Col_TargetGwayCurrSID.Index).Value = targetGateway.Get_RT_status_Current_SID.ToString(GenDef.FORMAT_hex_no4bytes)
                 .Cells(Col_TargetGwayCurrRFChannel.Index).Value = targetGateway.Get_RT_status_Current_RFChannel
                 dgvTargetGway.Rows.Add(newRow)
 
-                txtoskNewSID.Text = targetGateway.Get_RT_status_Current_SID.ToString(GV_Language_Format_Decimal_0_digits)
+                txtoskNewSID.Text = targetGateway.Get_RT_status_Current_SID.ToString(GenDef.FORMAT_hex_no4bytes)
                 txtoskNewSID.Enabled = True
                 cboxNewRfChannel.Enabled = True
                 btnUpdateNow.Enabled = True
@@ -109,7 +109,7 @@ Public Class frmSetGwaySIDandChannel
                 '02X. Pushes RF channel value into the cbox
                 '03X. Enables GUI objects to set the new SID and channel
                 picboxGatewayLoading.Visible = True
-                FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, GV_Language_NA, False, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
+                FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, DefaultGatewayTimeToSend, False, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
 
                 Dim swTimeout As New Stopwatch
                 Dim tmr1 = New System.Windows.Forms.Timer
@@ -132,12 +132,12 @@ Public Class frmSetGwaySIDandChannel
                                                   swTimeout.Stop()
                                                   picboxGatewayLoading.Visible = False
 
-                                                  txtoskNewSID.Text = targetGateway.Get_RT_status_Current_SID.ToString(GV_Language_Format_Decimal_0_digits)
+                                                  txtoskNewSID.Text = targetGateway.Get_RT_status_Current_SID.ToString(GenDef.FORMAT_hex_no4bytes)
                                                   txtoskNewSID.Enabled = True
                                                   cboxNewRfChannel.Enabled = True
                                                   btnUpdateNow.Enabled = True
 
-                                                  .Cells(Col_TargetGwayCurrSID.Index).Value = targetGateway.Get_RT_status_Current_SID.ToString(GV_Language_Format_Decimal_0_digits)
+                                                  .Cells(Col_TargetGwayCurrSID.Index).Value = targetGateway.Get_RT_status_Current_SID.ToString(GenDef.FORMAT_hex_no4bytes)
                                                   .Cells(Col_TargetGwayCurrRFChannel.Index).Value = targetGateway.Get_RT_status_Current_RFChannel
                                                   ' The row built above is only added once status
                                                   ' arrives. Until then the grid stays empty and the
@@ -294,7 +294,7 @@ Public Class frmSetGwaySIDandChannel
                                                               '-----------------------------------------------------------------
                                                               'CALL TO CANCELLATION CONTOLLED FUNCTION ...
                                                               If targetGateway.ConnType = GenDef.GatewayConnType.USB Then
-                                                                  FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, GV_Language_NA, True, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
+                                                                  FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, DefaultGatewayTimeToSend, True, False, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
                                                                   ' On USB only, the task waits tf0 seconds (25 s)
                                                                   ' after the status request before sending the
                                                                   ' update.
@@ -302,7 +302,7 @@ Public Class frmSetGwaySIDandChannel
                                                               End If
 
                                                               ' gateway sends new sid/rfchannel command to target to be updated.
-                                                              FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, GV_Language_NA, False, True, GenDef.ModuleCommand._UPDATE_NOW, 0, newRFchannel, newSID, 0)
+                                                              FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, DefaultGatewayTimeToSend, False, True, GenDef.ModuleCommand._UPDATE_NOW, 0, newRFchannel, newSID, 0)
 
                                                               ' This gives the target tf1 seconds (5 s) to apply
                                                               ' the new values before status is requested again.
@@ -311,11 +311,11 @@ Public Class frmSetGwaySIDandChannel
                                                               ' bee sent and so target changed its own settings to the new ones. Otherwise, gway will be 
                                                               ' stuck waiting for status command (sensemoduleStatus) from target.
                                                               If targetGateway.ConnType = GenDef.GatewayConnType.USB Then
-                                                                  FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, GV_Language_NA,
+                                                                  FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, DefaultGatewayTimeToSend,
                                                                           True, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
                                                               End If
 
-                                                              FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, GV_Language_NA,
+                                                              FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, DefaultGatewayTimeToSend,
                                                                           False, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
 
 
@@ -335,7 +335,7 @@ Public Class frmSetGwaySIDandChannel
                                                                   End If
                                                                   '------------------------------------------------------------------------------------
 
-                                                                  FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, GV_Language_NA,
+                                                                  FrmMain.SendCommand2Gateway(Nothing, GenDef.GatewayCommand._REQUEST_STATUS, targetGateway, False, DefaultGatewayTimeToSend,
                                                                               False, True, GenDef.ModuleCommand._DO_NOTHING, 0, 0, 0, 0)
 
                                                                   '_____CHECKS CANCELLATION OF TIMEOUTS ______
@@ -399,7 +399,7 @@ Public Class frmSetGwaySIDandChannel
 
             If _success Then
                 '-----CHANGES GRID VIEW -------------------------
-                dgvTargetGway.Rows(0).Cells(Col_TargetGwayCurrSID.Index).Value = targetGateway.Get_RT_status_Current_SID.ToString(GV_Language_Format_Decimal_0_digits)
+                dgvTargetGway.Rows(0).Cells(Col_TargetGwayCurrSID.Index).Value = targetGateway.Get_RT_status_Current_SID.ToString(GenDef.FORMAT_hex_no4bytes)
                 dgvTargetGway.Rows(0).Cells(Col_TargetGwayCurrRFChannel.Index).Value = targetGateway.Get_RT_status_Current_RFChannel
                 '------------------------------------------------
 

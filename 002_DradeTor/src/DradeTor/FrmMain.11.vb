@@ -293,9 +293,9 @@ Partial Public Class FrmMain
             ' A TabPage in the Tag means an existing plan is being edited. Anything else in the
             ' Tag is cleared and a new plan is added.
             If tabInsertFloorPlan.Tag IsNot Nothing Then
-                Dim activeFloterPlanTabPage As TabPage = TryCast(tabInsertFloorPlan.Tag, TabPage)
-                If activeFloterPlanTabPage IsNot Nothing Then
-                    UpdateFloorPlan(activeFloterPlanTabPage)
+                Dim activeFloorPlanTabPage As TabPage = TryCast(tabInsertFloorPlan.Tag, TabPage)
+                If activeFloorPlanTabPage IsNot Nothing Then
+                    UpdateFloorPlan(activeFloorPlanTabPage)
                     Return
                 End If
                 tabInsertFloorPlan.Tag = Nothing
@@ -329,9 +329,9 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub UpdateFloorPlan(ByVal activeFloterPlanTabPage As TabPage)
+    Private Sub UpdateFloorPlan(ByVal activeFloorPlanTabPage As TabPage)
 
-        Dim ActiveScreen As SchemeScreen = activeFloterPlanTabPage.Controls.OfType(Of SchemeScreen).First()
+        Dim ActiveScreen As SchemeScreen = activeFloorPlanTabPage.Controls.OfType(Of SchemeScreen).First()
         If ActiveScreen Is Nothing Then
             MessageBox.Show(msgModifyFloorPlanNameError)
         End If
@@ -355,7 +355,7 @@ Partial Public Class FrmMain
             ActiveScreen.Name = newFloorPlanName
             tabInsertFloorPlan.Tag = Nothing
             ' The tab caption follows the trimmed name stored on the screen.
-            activeFloterPlanTabPage.Text = ActiveScreen.Name
+            activeFloorPlanTabPage.Text = ActiveScreen.Name
 
             ShowFloorPlansTab()
         End If

@@ -43,8 +43,8 @@ Partial Public Class FrmMain
         Try
             If sts IsNot Nothing Then
                 Dim receiveBytes As [Byte]() = Me.udpClient.EndReceive(ar, sts.RemoteEndPoint)
-                Dim lst1 = MasterPanel1.Gateways.FindIndex(Function(carapito As Gateway)
-                                                               Return carapito.DeviceSerialNumber = sts.RemoteEndPoint.Address.ToString.PadLeft(15, " ")
+                Dim lst1 = MasterPanel1.Gateways.FindIndex(Function(gw As Gateway)
+                                                               Return gw.DeviceSerialNumber = sts.RemoteEndPoint.Address.ToString.PadLeft(15, " ")
                                                            End Function)
                 Dim cadena1() As Char = decodeByteArray(receiveBytes)
 
@@ -639,8 +639,8 @@ Partial Public Class FrmMain
 
                                     received_message_string = received_message_string.PadLeft(16 + received_message_string.Length, " ")
 
-                                    Dim lst2 = MasterPanel1.Gateways.FindIndex(Function(carapito As Gateway)
-                                                                                   Return carapito.DeviceSerialNumber = dev_sn.PadLeft(15, " ")
+                                    Dim lst2 = MasterPanel1.Gateways.FindIndex(Function(gw As Gateway)
+                                                                                   Return gw.DeviceSerialNumber = dev_sn.PadLeft(15, " ")
                                                                                End Function)
                                     If (lst2 > -1) Then
                                         MasterPanel1.Gateways.Item(lst2).TimeoutCounter = 0
@@ -804,8 +804,8 @@ Not_enough_chars_yet:
                         Dim received_message_string_em2600 = My.Resources.subError & received_message_string
                         received_message_string_em2600 = received_message_string_em2600.PadLeft(16 + received_message_string_em2600.Length, " ")
 
-                        Dim lst2 = MasterPanel1.Gateways.FindIndex(Function(carapito As Gateway)
-                                                                       Return carapito.DeviceSerialNumber = "^q" & dev_sn
+                        Dim lst2 = MasterPanel1.Gateways.FindIndex(Function(gw As Gateway)
+                                                                       Return gw.DeviceSerialNumber = "^q" & dev_sn
                                                                    End Function)
                         If (lst2 > -1) Then
                             MasterPanel1.Gateways.Item(lst2).TimeoutCounter = 0

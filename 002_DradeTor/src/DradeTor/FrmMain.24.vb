@@ -238,8 +238,8 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub ApplyFloorPlanZoom(ByRef sscr As SchemeScreen, plusObsmwm As Integer)
-        Dim cprcnt As Integer = GetCurrentFloorPlanSizePercent(sscr) + plusObsmwm
+    Private Sub ApplyFloorPlanZoom(ByRef sscr As SchemeScreen, percentStep As Integer)
+        Dim cprcnt As Integer = GetCurrentFloorPlanSizePercent(sscr) + percentStep
         ' A step that would leave the 10 to 200 percent range is dropped without changing the
         ' size; it is not clamped to the limit.
         If cprcnt < 10 Or cprcnt > 200 Then Exit Sub

@@ -37,8 +37,8 @@ Partial Public Class FrmMain
         Return False
     End Function
     Public Function CurrentIxneriaIsOlderVersion(ixneriaSetupFilePath As String) As Boolean
-        Dim telaverinIxneriaStickInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(ixneriaSetupFilePath)
-        Dim ixneriaVerInStick As New Version(telaverinIxneriaStickInfo.ProductVersion)
+        Dim ixneriaStickVersionInfo As FileVersionInfo = FileVersionInfo.GetVersionInfo(ixneriaSetupFilePath)
+        Dim ixneriaVerInStick As New Version(ixneriaStickVersionInfo.ProductVersion)
         If My.Application.Info.Version < ixneriaVerInStick Then
             Return True
         Else

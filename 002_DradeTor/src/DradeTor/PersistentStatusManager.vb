@@ -28,7 +28,7 @@ Public Class PersistentStatusManager
     ''' Guards the suspension count. A tick holds it for the whole save, so Suspend waits until a
     ''' save in progress ends.
     ''' </summary>
-    Private sem_kaikas As New Semaphore(1, 1)
+    Private sem_suspendCount As New Semaphore(1, 1)
     ''' <summary>
     ''' 60000 ms is one minute.
     ''' </summary>
@@ -50,13 +50,13 @@ Public Class PersistentStatusManager
 
 #Region "EventHandlers"
     Private Sub PersistentStatusTimer_Elapsed(sender As Object, e As ElapsedEventArgs)
-        sem_kaikas.WaitOne()
+        sem_suspendCount.WaitOne()
         If (saving_is_Suspended > 0) Then
-            sem_kaikas.Release()
+            sem_suspendCount.Release()
             Return
         End If
         Update_Persistent_Status_File_IfNeeded()
-        sem_kaikas.Release()
+        sem_suspendCount.Release()
     End Sub
 #End Region
 
@@ -376,22 +376,22 @@ Public Class PersistentStatusManager
     ''' </summary>
     Public Sub Suspend()
         Dim a As Integer
-        sem_kaikas.WaitOne()
+        sem_suspendCount.WaitOne()
 
         a = saving_is_Suspended
         saving_is_Suspended = saving_is_Suspended + 1
 
-        sem_kaikas.Release()
+        sem_suspendCount.Release()
     End Sub
 
     Public Sub Release()
         Dim a As Integer
-        sem_kaikas.WaitOne()
+        sem_suspendCount.WaitOne()
 
         saving_is_Suspended = saving_is_Suspended - 1
         a = saving_is_Suspended
 
-        sem_kaikas.Release()
+        sem_suspendCount.Release()
     End Sub
 
 #End Region

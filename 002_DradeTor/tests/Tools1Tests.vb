@@ -342,7 +342,7 @@ Public Class Tools1Tests
                                Using page As New Bitmap(400, 100), g = Graphics.FromImage(page)
                                    Dim e As New DataGridViewRowPostPaintEventArgs(gateways, g, New Rectangle(0, 0, 400, 100), New Rectangle(0, 0, 400, 22), 0,
                                                                                   DataGridViewElementStates.Visible, "", gateways.DefaultCellStyle, True, True)
-                                   CallWizard(wizard, "OnFailedDevicesRowPostPaint", gateways, e)
+                                   CallWizard(wizard, "OnGwaysListRowPostPaint", gateways, e)
                                End Using
                                Assert.True(gateways.RowHeadersWidth >= 25)
                                Assert.Equal(4, wizard.dgvInstallWizardFailedDevices.RowHeadersWidth)

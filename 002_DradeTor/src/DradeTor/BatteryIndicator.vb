@@ -143,7 +143,7 @@ Public Class BatteryIndicator
     ''' Creates the fill panel and records its offset and full size, which BatteryLevel uses as its
     ''' scale.
     ''' </summary>
-    Private Sub GoodBackgroundColor_Changed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub BatteryIndicator_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim pnl = New Panel
         pnl.Size = New Size(CInt(picboxBatterySchem.Size.Width / WidthRatio), _
                             CInt(picboxBatterySchem.Size.Height / HeightRatio))
@@ -157,7 +157,7 @@ Public Class BatteryIndicator
         BatteryLevel = _batteryLevel
 
     End Sub
-    Private Sub BatteryIndicator_Load(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub BatteryIndicator_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
 
     End Sub
 
@@ -167,7 +167,7 @@ Public Class BatteryIndicator
     ''' Rebuilds the panel geometry from the new picture box size, keeping offset and initialSize in
     ''' step.
     ''' </summary>
-    Private Sub BatteryIndicator_SizeChanged(sender As System.Object, e As System.EventArgs) Handles picboxBatterySchem.SizeChanged
+    Private Sub picboxBatterySchem_SizeChanged(sender As System.Object, e As System.EventArgs) Handles picboxBatterySchem.SizeChanged
         If Me.Controls.OfType(Of Panel).Count > 0 Then
             Dim pnl = Me.Controls.OfType(Of Panel).First
 

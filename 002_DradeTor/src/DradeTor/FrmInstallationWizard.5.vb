@@ -455,7 +455,7 @@ Partial Public Class frmInstallationWizard
 
     End Sub
 
-    Private Sub OnStep3ContinueClick(sender As Object, e As EventArgs) Handles btnDevicesReScan.Click
+    Private Sub OnDevicesReScanClick(sender As Object, e As EventArgs) Handles btnDevicesReScan.Click
         ' TryCast gives Nothing both when the Tag is empty and when it holds a non-Gateway value.
         ' Either case shows the message and starts no scan.
         Dim gw As Gateway = TryCast(tabStep3.Tag, Gateway)

@@ -170,7 +170,7 @@ Partial Public Class FrmMain
 
 #Region "TAB LUMINAIRE DETAILS"
 
-    Private Sub OnRefreshClick(sender As Object, e As EventArgs) Handles btnLumDetailsGoBack.Click
+    Private Sub OnLumDetailsGoBackClick(sender As Object, e As EventArgs) Handles btnLumDetailsGoBack.Click
         ShowLuminairesListTab()
     End Sub
 
@@ -418,7 +418,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnLumDetailsActivated(sender As Object, e As EventArgs) Handles btnLumDetailsMoreCommands.Click
+    Private Sub OnLumDetailsMoreCommandsClick(sender As Object, e As EventArgs) Handles btnLumDetailsMoreCommands.Click
         Dim lumin As WLessLuminaire = TryCast(DGVLumDetails.Tag, WLessLuminaire)
         If lumin IsNot Nothing Then
             ShowAllCommandsTab(lumin)
@@ -441,7 +441,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnShowInFloorPlanClick(sender As Object, e As EventArgs) Handles btnLumDetailsEdit.Click
+    Private Sub OnLumDetailsEditClick(sender As Object, e As EventArgs) Handles btnLumDetailsEdit.Click
         Dim lumin As WLessLuminaire = TryCast(DGVLumDetails.Tag, WLessLuminaire)
         If lumin Is Nothing Then
             MessageBox.Show(msgLuminaireNotSetFailure)

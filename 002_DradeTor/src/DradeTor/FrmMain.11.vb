@@ -47,7 +47,7 @@ Partial Public Class FrmMain
 
 #Region "          Floor Plans Settings"
 
-    Private Sub ClearSelectedFloorPlan(sender As Object, e As EventArgs) Handles ovlFloorPlansAddNewFloor.Click
+    Private Sub OnAddNewFloorPlanClick(sender As Object, e As EventArgs) Handles ovlFloorPlansAddNewFloor.Click
         ShowInsertFloorPlanTab(Nothing)
     End Sub
 
@@ -238,19 +238,19 @@ Partial Public Class FrmMain
 
 #Region "Code for Insert New FLOOR PLAN tab page"
 
-    Private Sub OnMainButtonOneClick(sender As Object, e As EventArgs) Handles ovlGreekLang.Click
+    Private Sub OnGreekLangClick(sender As Object, e As EventArgs) Handles ovlGreekLang.Click
         EventTextMapper.ApplyGreekTexts()
     End Sub
 
-    Private Sub OnMainButtonTwoClick(sender As Object, e As EventArgs) Handles ovlEnglishLang.Click
+    Private Sub OnEnglishLangClick(sender As Object, e As EventArgs) Handles ovlEnglishLang.Click
         EventTextMapper.ApplyEnglishTexts()
     End Sub
 
-    Private Sub OnMainButtonThreeClick(sender As Object, e As EventArgs) Handles ovlNorwegianLang.Click
+    Private Sub OnNorwegianLangClick(sender As Object, e As EventArgs) Handles ovlNorwegianLang.Click
         EventTextMapper.ApplyNorwegianTexts()
     End Sub
 
-    Private Sub OnMainButtonFourClick(sender As Object, e As EventArgs) Handles ovlSwedishLang.Click
+    Private Sub OnSwedishLangClick(sender As Object, e As EventArgs) Handles ovlSwedishLang.Click
         EventTextMapper.ApplySwedishTexts()
     End Sub
 
@@ -277,11 +277,11 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Going back reuses the cancel button, so both paths leave the form the same way.
     ''' </summary>
-    Private Sub OnInsertFloorPlanCancelClick(sender As Object, e As EventArgs) Handles btnInsertFloorPlanGoBack.Click
+    Private Sub OnInsertFloorPlanGoBackClick(sender As Object, e As EventArgs) Handles btnInsertFloorPlanGoBack.Click
         btnInsertFloorPlanCancel.PerformClick()
     End Sub
 
-    Private Sub OnInsertFloorPlanClosed(sender As Object, e As EventArgs) Handles btnInsertFloorPlanCancel.Click
+    Private Sub OnInsertFloorPlanCancelClick(sender As Object, e As EventArgs) Handles btnInsertFloorPlanCancel.Click
         ShowFloorPlansTab()
     End Sub
 
@@ -523,11 +523,11 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnEnableDrawModeClick(sender As Object, e As EventArgs) Handles btnInsertPointAddNext.Click
+    Private Sub OnInsertPointAddNextClick(sender As Object, e As EventArgs) Handles btnInsertPointAddNext.Click
         ApplyInsertPoint(True)
     End Sub
 
-    Private Sub OnDisableDrawModeClick(sender As Object, e As EventArgs) Handles btnInsertPointAddFinish.Click
+    Private Sub OnInsertPointAddFinishClick(sender As Object, e As EventArgs) Handles btnInsertPointAddFinish.Click
         ApplyInsertPoint(False)
     End Sub
 

@@ -251,7 +251,7 @@ Partial Public Class FrmMain
     End Sub
 
     'Go back to DataGrid View of Gateways...
-    Private Sub OnInsertGatewayCancelClick(sender As Object, e As EventArgs) Handles btnInsertGatewayGoBack.Click
+    Private Sub OnInsertGatewayGoBackClick(sender As Object, e As EventArgs) Handles btnInsertGatewayGoBack.Click
         ' Go Back reuses the Cancel button's handler, so both leave the wizard the same way.
         Me.btnInsertGatewayCancel.PerformClick()
     End Sub
@@ -605,7 +605,7 @@ Partial Public Class FrmMain
     End Sub
 
     'Returns user back to DataGrid View of Gateways...[Gateways Tab]
-    Private Sub OnGatewayListRefreshClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsertGatewayCancel.Click
+    Private Sub OnInsertGatewayCancelClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnInsertGatewayCancel.Click
 
         'Empty row Tag so...
         Me.DGVgateways.Tag = Nothing

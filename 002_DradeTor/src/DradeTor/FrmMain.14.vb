@@ -133,7 +133,7 @@ Partial Public Class FrmMain
         ShowHomeTab()
     End Sub
 
-    Private Sub OnResetClick(sender As Object, e As EventArgs) Handles btnInfoGoBack.Click
+    Private Sub OnInfoGoBackClick(sender As Object, e As EventArgs) Handles btnInfoGoBack.Click
         ShowHomeTab()
     End Sub
 
@@ -238,7 +238,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub OnRefreshNetworkClick(sender As Object, e As EventArgs) Handles btnPointTypesGoBack.Click
+    Private Sub OnPointTypesGoBackClick(sender As Object, e As EventArgs) Handles btnPointTypesGoBack.Click
         ShowOtherOptionsTab()
     End Sub
 
@@ -762,7 +762,7 @@ Partial Public Class FrmMain
 
     End Sub
 
-    Private Sub OnDetailsRefreshClick(sender As Object, e As EventArgs) Handles btnEventDetailsGoBack.Click 'ALLARME EVENTO TORNA INDIETRO
+    Private Sub OnEventDetailsGoBackClick(sender As Object, e As EventArgs) Handles btnEventDetailsGoBack.Click 'ALLARME EVENTO TORNA INDIETRO
         ShowEventsTab()
     End Sub
 
@@ -782,7 +782,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnAllCommandsClick(sender As Object, e As EventArgs) Handles btnAllCommandsGoBack.Click
+    Private Sub OnAllCommandsGoBackClick(sender As Object, e As EventArgs) Handles btnAllCommandsGoBack.Click
 
         ' The Tag decides the back target: with no luminaire set, go home; otherwise return to
         ' that luminaire's details.

@@ -135,7 +135,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Empty handler, so toggling chkAdminLoginRevealPass has no effect from this class.
     ''' </summary>
-    Private Sub DoNothing() Handles chkAdminLoginRevealPass.CheckedChanged
+    Private Sub OnAdminLoginRevealPassCheckedChanged() Handles chkAdminLoginRevealPass.CheckedChanged
 
     End Sub
 
@@ -240,11 +240,11 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Empty handler, so the tick of tmrShowRemainingTimeForRefresh does nothing in this class.
     ''' </summary>
-    Private Sub NoOpClick(sender As Object, e As EventArgs) Handles tmrShowRemainingTimeForRefresh.Tick
+    Private Sub OnShowRemainingTimeForRefreshTick(sender As Object, e As EventArgs) Handles tmrShowRemainingTimeForRefresh.Tick
 
     End Sub
 
-    Private Sub RefreshClick(sender As Object, e As EventArgs) Handles tmrConnDelay.Tick
+    Private Sub OnConnDelayTick(sender As Object, e As EventArgs) Handles tmrConnDelay.Tick
 
         ' The timer is not stopped here, so the USB scan repeats on every tmrConnDelay tick until
         ' something else stops it.

@@ -322,7 +322,7 @@ Partial Public Class FrmMain
     End Sub
 
 
-    Private Sub OnRefreshRequested(sender As Object, e As System.EventArgs) Handles ovlHomeAllFaults.Click
+    Private Sub OnHomeAllFaultsClick(sender As Object, e As System.EventArgs) Handles ovlHomeAllFaults.Click
         ShowAllFaultsTab()
     End Sub
 
@@ -537,7 +537,7 @@ Partial Public Class FrmMain
 
     End Function
 
-    Private Sub OnStatusRefreshed(sender As Object, e As EventArgs) Handles btnAllFaultsGoBack.Click
+    Private Sub OnAllFaultsGoBackClick(sender As Object, e As EventArgs) Handles btnAllFaultsGoBack.Click
         ' Comments: Go Away
         ShowHomeTab()
     End Sub
@@ -554,7 +554,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub OnClearSelectedLuminaire(sender As Object, e As EventArgs) Handles btnSystemTestGoBack.Click
+    Private Sub OnSystemTestGoBackClick(sender As Object, e As EventArgs) Handles btnSystemTestGoBack.Click
         ShowAllCommandsTab(Nothing)
     End Sub
 

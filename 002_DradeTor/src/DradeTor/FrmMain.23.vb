@@ -376,11 +376,11 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnRefreshRequested2(ByVal sender As Object, ByVal e As EventArgs) Handles ovlHomeGatewaysSum.Click
+    Private Sub OnHomeGatewaysSumClick(ByVal sender As Object, ByVal e As EventArgs) Handles ovlHomeGatewaysSum.Click
         ShowGatewaysTab()
     End Sub
 
-    Private Sub OnRefreshRequestedFromMenu(ByVal sender As Object, ByVal e As EventArgs) Handles ovlHomeGatewaysAllFaults.Click
+    Private Sub OnHomeGatewaysAllFaultsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ovlHomeGatewaysAllFaults.Click
         ShowGatewaysTab()
     End Sub
 
@@ -412,19 +412,19 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnActionRequested(ByVal sender As Object, ByVal e As EventArgs) Handles picboxLanguageSettingFlag.Click
+    Private Sub OnLanguageSettingFlagClick(ByVal sender As Object, ByVal e As EventArgs) Handles picboxLanguageSettingFlag.Click
         ShowLanguagesTab()
     End Sub
 
-    Private Sub OnDeviceActionRequested(ByVal sender As Object, ByVal e As EventArgs) Handles btnOtherOptionsGoBack.Click
+    Private Sub OnOtherOptionsGoBackClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnOtherOptionsGoBack.Click
         ShowHomeTab()
     End Sub
 
-    Private Sub OnSecondaryActionRequested(ByVal sender As Object, ByVal e As EventArgs) Handles ovlOtherOptsPrintReport.Click
+    Private Sub OnPrintReportClick(ByVal sender As Object, ByVal e As EventArgs) Handles ovlOtherOptsPrintReport.Click
         ShowHtmlPrintPreview()
     End Sub
 
-    Private Sub OnTertiaryActionRequested(ByVal sender As Object, ByVal e As EventArgs) Handles btnShowOtherDevices.Click
+    Private Sub OnShowOtherDevicesClick(ByVal sender As Object, ByVal e As EventArgs) Handles btnShowOtherDevices.Click
         ShowOtherDevicesTab()
     End Sub
 
@@ -503,7 +503,7 @@ Partial Public Class FrmMain
         EventTextMapper.MasterPanel1.Settings.ReportLowRssiAsFault = chkSettingsLowRssiAsFault.Checked
     End Sub
 
-    Private Sub OnRefreshDeviceListRequested(ByVal sender As Object, ByVal e As EventArgs) Handles ovlHomeOtherOptions.Click
+    Private Sub OnHomeOtherOptionsClick(ByVal sender As Object, ByVal e As EventArgs) Handles ovlHomeOtherOptions.Click
         ShowOtherOptionsTab()
     End Sub
 

@@ -151,7 +151,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub FloorPlanTabSelectionChanged(sender As Object, e As EventArgs) Handles ovlFloorPlansEditFloor.Click
+    Private Sub OnEditFloorPlanClick(sender As Object, e As EventArgs) Handles ovlFloorPlansEditFloor.Click
         If tbcFloorPlans.TabPages.Count > 0 Then
             ShowInsertFloorPlanTab(tbcFloorPlans.SelectedTab)
         End If
@@ -507,7 +507,7 @@ Partial Public Class FrmMain
     ''' Each tick stops a running scan when its tab is no longer shown, unless a stop is already in
     ''' progress, and then refreshes the node list.
     ''' </summary>
-    Private Sub ManualNetConfigTabChanged(sender As Object, e As EventArgs) Handles tmr_Insttool_UpdateAvailable.Tick
+    Private Sub OnInsttoolUpdateAvailableTick(sender As Object, e As EventArgs) Handles tmr_Insttool_UpdateAvailable.Tick
         If tbcMainTabs.SelectedTab IsNot tabWlessNetConfig Then
             If btnManualNetConfigUpdateProcessScan.Tag IsNot Nothing Then
                 If Not manualInstallationIsStopping Then

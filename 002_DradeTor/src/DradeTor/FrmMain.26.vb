@@ -51,15 +51,15 @@ Partial Public Class FrmMain
         EmailSender1.AddMailToBuffer(MasterPanel1.Generate_General_Report_Content())
     End Sub
 
-    Private Sub OnTimerTickRefresh(sender As Object, e As EventArgs) Handles btnManualNetConfigUpdateProcessGoBack.Click
+    Private Sub OnManualNetConfigGoBackClick(sender As Object, e As EventArgs) Handles btnManualNetConfigUpdateProcessGoBack.Click
         ShowOtherOptionsTab()
     End Sub
 
-    Private Sub OnRefreshButtonClick(sender As Object, e As EventArgs) Handles btnDevFuncSelectGoBack.Click
+    Private Sub OnDevFuncSelectGoBackClick(sender As Object, e As EventArgs) Handles btnDevFuncSelectGoBack.Click
         ShowOtherOptionsTab()
     End Sub
 
-    Private Sub OnRefreshMenuClick(sender As Object, e As EventArgs) Handles btnRssiTesterGoBack.Click
+    Private Sub OnRssiTesterGoBackClick(sender As Object, e As EventArgs) Handles btnRssiTesterGoBack.Click
         ShowOtherOptionsTab()
     End Sub
 
@@ -93,7 +93,7 @@ Partial Public Class FrmMain
                              MessageBoxIcon.Information)
     End Sub
 
-    Private Sub OnFileSaveCheckClick(sender As Object, e As EventArgs) Handles tmrCheckSaved.Tick
+    Private Sub OnCheckSavedTick(sender As Object, e As EventArgs) Handles tmrCheckSaved.Tick
         CheckIfFileIsSaved()
     End Sub
 
@@ -155,18 +155,18 @@ Partial Public Class FrmMain
     End Sub
 
 
-    Private Sub UpdateEmergencyLumsOverview(sender As Object, e As EventArgs) Handles ovlHomeLumsInEmergency.Click
+    Private Sub OnLumsInEmergencyClick(sender As Object, e As EventArgs) Handles ovlHomeLumsInEmergency.Click
         ShowLuminairesListTab()
         ResetFilterLabelColors(ovlLuminairesLumsInEmergency)
         FilterLuminairesBySearch(LuminaireFilter.InEmergency, GenDef.String_Empty)
     End Sub
 
 
-    Private Sub OnSpecAnRefreshClick(sender As Object, e As EventArgs) Handles ovlHomeOtherDevicesSum.Click
+    Private Sub OnHomeOtherDevicesSumClick(sender As Object, e As EventArgs) Handles ovlHomeOtherDevicesSum.Click
         ShowOtherDevicesTab()
     End Sub
 
-    Private Sub OnSpecAnReloadClick(sender As Object, e As EventArgs) Handles ovlHomeOtherDevicesAllFaults.Click
+    Private Sub OnHomeOtherDevicesAllFaultsClick(sender As Object, e As EventArgs) Handles ovlHomeOtherDevicesAllFaults.Click
         ShowOtherDevicesTab()
     End Sub
 
@@ -320,7 +320,7 @@ Partial Public Class FrmMain
         e.HasMorePages = False
     End Sub
 
-    Private Sub OnRefreshTabShown(sender As Object, e As EventArgs) Handles btnSpectrumAnalyzerGoBack.Click
+    Private Sub OnSpectrumAnalyzerGoBackClick(sender As Object, e As EventArgs) Handles btnSpectrumAnalyzerGoBack.Click
         ShowOtherOptionsTab()
     End Sub
 
@@ -433,7 +433,7 @@ Partial Public Class FrmMain
         End If
     End Sub
 
-    Private Sub OnLaunchFirstToolClick(sender As Object, e As EventArgs) Handles btnSettingsDateTimeSettings.Click
+    Private Sub OnDateTimeSettingsClick(sender As Object, e As EventArgs) Handles btnSettingsDateTimeSettings.Click
         Try
             Dim myprocess As New Process With
                 {.StartInfo = New ProcessStartInfo With {.FileName = GenDef._WindowsDateTimePanel}}
@@ -444,7 +444,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub OnLaunchSecondToolClick(sender As Object, e As EventArgs) Handles btnSettingsNetSettings.Click
+    Private Sub OnNetSettingsClick(sender As Object, e As EventArgs) Handles btnSettingsNetSettings.Click
         Try
             Dim myprocess As New Process With
                 {.StartInfo = New ProcessStartInfo With {.FileName = GenDef._WindowsNetworkConnectionsPanel}}
@@ -455,7 +455,7 @@ Partial Public Class FrmMain
         End Try
     End Sub
 
-    Private Sub OnLaunchToolWithArgsClick(sender As Object, e As EventArgs) Handles btnSettingsScreensaverSettings.Click
+    Private Sub OnScreensaverSettingsClick(sender As Object, e As EventArgs) Handles btnSettingsScreensaverSettings.Click
         Try
             Dim myprocess As New Process With {.StartInfo = New ProcessStartInfo With {.FileName =
                                                                 GenDef._WindowsRunDll32, .Arguments =
@@ -527,11 +527,11 @@ Partial Public Class FrmMain
         cboxOlyTabletLedMode.SelectedIndex = 0
     End Sub
 
-    Private Sub OnTabletInfoRefresh(sender As Object, e As EventArgs) Handles ovlHomeTabletInfo.Click
+    Private Sub OnHomeTabletInfoClick(sender As Object, e As EventArgs) Handles ovlHomeTabletInfo.Click
         ShowEvralorTabletInfoTab()
     End Sub
 
-    Private Sub OnExportClick(sender As Object, e As EventArgs) Handles btnTabletInfoGoBack.Click
+    Private Sub OnTabletInfoGoBackClick(sender As Object, e As EventArgs) Handles btnTabletInfoGoBack.Click
         ShowHomeTab()
     End Sub
 

@@ -102,7 +102,7 @@ Partial Public Class FrmMain
     ''' Logo clicks count only while the settings tab is selected. The third such click shows the
     ''' manufacturer menu. The count is never reset here, so the menu stays visible from then on.
     ''' </summary>
-    Private Sub OnSettingsTabSelected(sender As Object, e As EventArgs) Handles picboxAppLogo.Click
+    Private Sub OnAppLogoClick(sender As Object, e As EventArgs) Handles picboxAppLogo.Click
         If tbcMainTabs.SelectedTab.Equals(tabSettings) Then
             _unlockClickCount += 1
             If _unlockClickCount > 2 Then
@@ -204,7 +204,7 @@ Partial Public Class FrmMain
     ''' <summary>
     ''' Runs on the timer tick, not on a button click.
     ''' </summary>
-    Private Sub OnPingGatewaysClick(sender As Object, e As EventArgs) Handles tmrPingEthGways.Tick
+    Private Sub OnPingEthGatewaysTick(sender As Object, e As EventArgs) Handles tmrPingEthGways.Tick
         PingAllIpGateways()
     End Sub
 #End Region

@@ -130,7 +130,7 @@ Namespace DradeTor
         ''' <summary>
         ''' Shows the home view
         ''' </summary>
-        Private Sub OnActionButtonOneClick(sender As Object, e As EventArgs) Handles btnShowHomeView.Click
+        Private Sub OnShowHomeViewClick(sender As Object, e As EventArgs) Handles btnShowHomeView.Click
             ShowHomeTab()
         End Sub
 
@@ -138,14 +138,14 @@ Namespace DradeTor
         ''' <summary>
         '''     Shows the luminaires view
         ''' </summary>
-        Private Sub OnActionButtonOnePerformed(sender As Object, e As EventArgs) Handles btnShowLuminairesView.Click
+        Private Sub OnShowLuminairesViewClick(sender As Object, e As EventArgs) Handles btnShowLuminairesView.Click
             ShowLuminairesListTab()
         End Sub
 
         ''' <summary>
         '''     Shows the floor plans view
         ''' </summary>
-        Private Sub OnActionButtonTwoClick(sender As Object, e As EventArgs) Handles btnShowFloorPlansView.Click
+        Private Sub OnShowFloorPlansViewClick(sender As Object, e As EventArgs) Handles btnShowFloorPlansView.Click
             ShowFloorPlansTab()
         End Sub
 
@@ -153,7 +153,7 @@ Namespace DradeTor
         ''' <summary>
         '''     Shows the settings view
         ''' </summary>
-        Private Sub OnActionButtonTwoPerformed(sender As Object, e As EventArgs) Handles btnShowSettings.Click
+        Private Sub OnShowSettingsClick(sender As Object, e As EventArgs) Handles btnShowSettings.Click
             ShowSettingsTab()
         End Sub
 
@@ -168,7 +168,7 @@ Namespace DradeTor
         ''' <summary>
         '''     Close the window
         ''' </summary>
-        Private Sub OnFormClosing(sender As Object, e As EventArgs) Handles picboxExit.Click
+        Private Sub OnExitPictureClick(sender As Object, e As EventArgs) Handles picboxExit.Click
             ' Runs on the exit picture click. While the tablet manager is active, the window is
             ' left through ConfirmAndExit or the task-manager start, not through Me.Close.
             If EvralorTabletManager1.IsActive Then
@@ -196,22 +196,22 @@ Namespace DradeTor
         ''' <summary>
         '''     Shows the gateways view
         ''' </summary>
-        Private Sub OnActionButtonFourClick(sender As Object, e As EventArgs) Handles btnShowGatewaysView.Click
+        Private Sub OnShowGatewaysViewClick(sender As Object, e As EventArgs) Handles btnShowGatewaysView.Click
             ShowGatewaysTab()
         End Sub
 
         ''' <summary>
         '''     Shows the event's default view
         ''' </summary>
-        Private Sub OnActionButtonFourPerformed(sender As Object, e As EventArgs) Handles btnShowEvents.Click
+        Private Sub OnShowEventsClick(sender As Object, e As EventArgs) Handles btnShowEvents.Click
             ShowEventsTab()
         End Sub
 
-        Private Sub OnRefreshOverviewClick(sender As Object, e As EventArgs) Handles lblUserLevel.Click
+        Private Sub OnUserLevelLabelClick(sender As Object, e As EventArgs) Handles lblUserLevel.Click
             ApplyUserLevelAccess()
         End Sub
 
-        Private Sub OnRefreshOverviewPerformed(sender As Object, e As EventArgs) Handles picboxUserLevel.Click
+        Private Sub OnUserLevelPictureClick(sender As Object, e As EventArgs) Handles picboxUserLevel.Click
             ApplyUserLevelAccess()
         End Sub
 
@@ -370,23 +370,23 @@ Namespace DradeTor
             FilterLuminairesBySearch(LuminaireFilter.OnTest, RC_GenTexts.text_NotAvailable)
         End Sub
 
-        Private Sub OnShowOverviewClick(sender As Object, e As EventArgs) Handles ovlHomeShowFileActionsTab.Click
+        Private Sub OnHomeShowFileActionsTabClick(sender As Object, e As EventArgs) Handles ovlHomeShowFileActionsTab.Click
             ShowFileTab()
         End Sub
 
-        Private Sub OnExitMenuClick(sender As Object, e As EventArgs) Handles ovlOtherOptsAddPoint.Click
+        Private Sub OnAddPointClick(sender As Object, e As EventArgs) Handles ovlOtherOptsAddPoint.Click
             ShowInsertPointTypeTab()
         End Sub
 
-        Private Sub OnUserLevelRefreshClick(sender As Object, e As EventArgs) Handles ovlHomeSwitchUserLevel.Click
+        Private Sub OnSwitchUserLevelClick(sender As Object, e As EventArgs) Handles ovlHomeSwitchUserLevel.Click
             ApplyUserLevelAccess()
         End Sub
 
-        Private Sub OnClearGatewayClick(sender As Object, e As EventArgs) Handles ovlGatewaysAddNew.Click
+        Private Sub OnGatewaysAddNewClick(sender As Object, e As EventArgs) Handles ovlGatewaysAddNew.Click
             ShowInsertGatewayTab(Nothing)
         End Sub
 
-        Private Sub OnClearLuminaireClick(sender As Object, e As EventArgs) Handles _
+        Private Sub OnHomeBroadcastCommandsClick(sender As Object, e As EventArgs) Handles _
             ovlHomeBroadcastCommands.Click
             ShowAllCommandsTab(Nothing)
         End Sub
@@ -573,7 +573,7 @@ Namespace DradeTor
         ''' <summary>
         '''     Shows the info view
         ''' </summary>
-        Private Sub OnShowInsertPointClick(sender As Object, e As EventArgs) Handles ovlHomeInfo.Click
+        Private Sub OnHomeInfoClick(sender As Object, e As EventArgs) Handles ovlHomeInfo.Click
             ShowInfoTab()
         End Sub
 
@@ -581,7 +581,7 @@ Namespace DradeTor
         ''' <summary>
         ''' Cancels the point insertion and goes back
         ''' </summary>
-        Private Sub OnInsertPointCancelClick(sender As Object, e As EventArgs) Handles btnInsertPointGoBack.Click
+        Private Sub OnInsertPointGoBackClick(sender As Object, e As EventArgs) Handles btnInsertPointGoBack.Click
             ' PerformClick raises the cancel button's Click only while that button can be selected
             ' (visible and enabled). Going back therefore shares the cancel handler's logic.
             btnInsertPointCancel.PerformClick()

@@ -169,7 +169,7 @@ Handles cboxInsertPointSelectModel.SelectedIndexChanged
 
 #Region " Points - Canceling the Insert/Edit Process"
 
-    Private Sub OnInsertPointCancelClick2(sender As Object, e As EventArgs) _
+    Private Sub OnInsertPointCancelClick(sender As Object, e As EventArgs) _
 Handles btnInsertPointCancel.Click
 
         ' The tab to select comes from the cancel button's Tag.

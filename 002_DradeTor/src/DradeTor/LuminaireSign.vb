@@ -370,7 +370,7 @@ Partial Public Class LuminaireSign
 	''' <summary>
 	''' Raised with a Nothing parent as well; the catch covers that case.
 	''' </summary>
-	Private Sub Parent_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ParentChanged
+	Private Sub Me_ParentChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.ParentChanged
 		' When this control is being set up as a child of the Form, hook the Parent Form's Resize event
 		' so that we can adjust ourself based on changes to our parent.
 		If m_HookedParent IsNot Nothing Then

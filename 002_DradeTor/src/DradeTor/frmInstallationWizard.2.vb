@@ -196,7 +196,7 @@ Partial Public Class frmInstallationWizard
         Next
     End Sub
 
-    Private Sub OnFailedDevicesRowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles dgvInstallWizardGwaysList.RowPostPaint
+    Private Sub OnGwaysListRowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles dgvInstallWizardGwaysList.RowPostPaint
         Try
             PaintRowHeaderNumber(dgvInstallWizardGwaysList, e)
         Catch ex As Exception
@@ -218,7 +218,7 @@ Partial Public Class frmInstallationWizard
         End Try
     End Sub
 
-    Private Sub OnRegisteredDevicesRowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles dgvInstallWizardFailedDevices.RowPostPaint
+    Private Sub OnFailedDevicesRowPostPaint(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewRowPostPaintEventArgs) Handles dgvInstallWizardFailedDevices.RowPostPaint
         Try
             PaintRowHeaderNumber(dgvInstallWizardFailedDevices, e)
         Catch ex As Exception

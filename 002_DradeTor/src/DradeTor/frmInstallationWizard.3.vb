@@ -127,7 +127,7 @@ Partial Public Class frmInstallationWizard
         StartWlessNetworkConfigChangeProcess_NEW(tagGateway, new_channel, netmaster_sid, netmaster_nid)
 
     End Sub
-    Private Sub OnCancelClick(sender As Object, e As EventArgs) Handles btnFinishInstallWizard.Click
+    Private Sub OnFinishClick(sender As Object, e As EventArgs) Handles btnFinishInstallWizard.Click
         ' Set before Close so the close can be told apart as coming from the finish button.
         closedNormally = True
         Me.Close()

@@ -92,21 +92,21 @@ Partial Public Class frmInstallationWizard
 #Region "Event Handlers"
 
     'Increase the Header text display on a Installer wizard PICTURES: FAILED, FOUND and FINAL REPORT 
-    Private Sub OnFoundDevicesDataBound(sender As Object, e As EventArgs) Handles dgvInstallWizardFoundDevices.HandleCreated
+    Private Sub OnFoundDevicesHandleCreated(sender As Object, e As EventArgs) Handles dgvInstallWizardFoundDevices.HandleCreated
         ' The grid's handle exists by this point, so header height can size to fit the header text
         ' that is assigned after creation.
         dgvInstallWizardFoundDevices.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
     End Sub
 
     'Increase the Header text display on a Installer wizard PICTURES: FAILED, FOUND and FINAL REPORT 
-    Private Sub OnFailedDevicesDataBound(sender As Object, e As EventArgs) Handles dgvInstallWizardFailedDevices.HandleCreated
+    Private Sub OnFailedDevicesHandleCreated(sender As Object, e As EventArgs) Handles dgvInstallWizardFailedDevices.HandleCreated
         ' Same as the found devices grid, so failed device headers are not clipped.
         dgvInstallWizardFailedDevices.ColumnHeadersHeightSizeMode = DataGridViewColumnHeadersHeightSizeMode.AutoSize
     End Sub
 
     'Prevent the user from closing the Form manually,
     'when not all the processes are completed and the right Forms have been shown to the user
-    Private Sub AppRuntime(sender As Object, e As System.ComponentModel.CancelEventArgs) _
+    Private Sub OnWizardClosing(sender As Object, e As System.ComponentModel.CancelEventArgs) _
                                               Handles Me.Closing
         ' closedNormally starts as False, so every close request is cancelled until the wizard
         ' sets it to True.
@@ -126,7 +126,7 @@ Partial Public Class frmInstallationWizard
     ''' A channel change reruns the same system ID check, so the Continue state is refreshed
     ''' whenever either Step 4 input changes.
     ''' </summary>
-    Private Sub OnSidTextChangedHandler(sender As Object, e As EventArgs) Handles cboxInstallWizardRfChannel.SelectedIndexChanged
+    Private Sub OnRfChannelSelectedIndexChanged(sender As Object, e As EventArgs) Handles cboxInstallWizardRfChannel.SelectedIndexChanged
         UpdateContinueButtonState()
     End Sub
 

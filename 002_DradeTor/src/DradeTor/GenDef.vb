@@ -378,7 +378,7 @@ Public Module GenDef
     Public Const _TaskManFileName As String = "taskmgr.exe"
     Public Const _TaskManArguments As String = ""
 
-    ' Names FrmMain.5 gives the tablet battery controls.
+    ' Names FrmMain.TabletStatusAndShutdown gives the tablet battery controls.
     Public Const _ControlName_MainForm_BatteryIndicatorsContainerFlowLayoutPanel As String = "pannTabletParams"
     Public Const _ControlName_MainForm_BatteryIndicatorInstance As String = "TabletConfig_BatteryIndicatorTabletInfo"
     Public Const _ControlName_MainForm_BatteryIndicatorInstance_PercentageLabel As String = "ValueNameLabel"

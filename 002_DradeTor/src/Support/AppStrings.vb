@@ -6183,7 +6183,7 @@ Namespace Support
             Return "no_network_40"
         End Function
 
-        ' Log texts as the older twin (frmInstallationWizard.4) writes them.
+        ' Log texts as the older twin (frmInstallationWizard.OlderNetConfigWorker) writes them.
         Public Function NodeStatus_Address() As String
             Return "[CONFIG UPDATE] Lum:"
         End Function

@@ -145,7 +145,7 @@ namespace GatewaySim
     public class MissingProgramCodeException : Exception
     {
         public MissingProgramCodeException(string name)
-            : base(name + " is not in the program's build (build 002_DradeTor/src/App.vbproj)")
+            : base(name + " is not in the program's build (build DradeTor/src/App.vbproj)")
         {
         }
     }

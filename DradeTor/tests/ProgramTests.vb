@@ -226,8 +226,8 @@ Public Class ProgramTests
                     Assert.Equal(expected(2), EventTextMapper.GetEventDescriptionByLanguage(GenDef.eventDescription.SYSTEM_STOPPED, code))
                     Assert.Equal(expected(3), EventTextMapper.GetGatewayStatusTextByLanguage(GenDef.GatewayStatus.Connection_Lost, code))
                     Assert.Equal(expected(4), EventTextMapper.GetEventDescriptionByLanguage(GenDef.eventDescription.STOP_TEST_RESULT_FAULT, code))
-                    ' The SID and channel form opens in the language too.
-                    Dim sidForm As New frmSetGwaySIDandChannel(New Gateway() With {.Model = EventTextMapper.GatewayModels(0)})
+                    ' The SID and channel form opens in the language too (the gateway's status known, so none is asked).
+                    Dim sidForm As New frmSetGwaySIDandChannel(New Gateway() With {.Model = EventTextMapper.GatewayModels(0), .Status = New GatewayRTStatus("000000C3", "0E", "00")})
                     sidForm.Show()
                     Assert.Equal(expected(5), sidForm.lblSetSidRFTitle.Text)
                     sidForm.Close()

@@ -7,7 +7,6 @@ Imports System.Threading
 Namespace DradeTor
 Public Class frmSelectLogfilesToExport
     Private usbDrives As New List(Of DriveInfo)
-    Private drivesReadingRunning As Boolean = False
     Private selectedFilesSizeSum As Long
     Private filesToCopy As New List(Of String)
     Private selectedUSBdrive As DriveInfo
@@ -180,38 +179,36 @@ Public Class frmSelectLogfilesToExport
     End Sub
 
     Private Sub readUSBdrives()
-        ' The timer starts a new thread every second; the lock keeps a call from running while
-        ' an earlier read is still going.
-        SyncLock usbDrives
-            If drivesReadingRunning = False Then
-                drivesReadingRunning = True
-                Dim updatedDrivesList As New List(Of DriveInfo)
-                For Each drive In My.Computer.FileSystem.Drives
-                    If drive.DriveType = DriveType.Removable Then
-                        updatedDrivesList.Add(drive)
-                    End If
-                Next
-                For Each _drvInfo In updatedDrivesList
-                    ' Drives already listed keep their existing DriveInfo object and only new names
-                    ' are added, so the objects held by the combo box still match entries in this
-                    ' list.
-                    Dim foundOnIndex As Integer = usbDrives.FindIndex(Function(x) x.Name = _drvInfo.Name)
-                    If foundOnIndex = -1 Then
-                        usbDrives.Add(_drvInfo)
-                    End If
-                Next
+        ' The timer starts a new thread every second; a call returns at once while an earlier read,
+        ' or the combo box update, holds the list.
+        If Not Monitor.TryEnter(usbDrives) Then Return
+        Try
+            Dim updatedDrivesList As New List(Of DriveInfo)
+            For Each drive In My.Computer.FileSystem.Drives
+                If drive.DriveType = DriveType.Removable Then
+                    updatedDrivesList.Add(drive)
+                End If
+            Next
+            For Each _drvInfo In updatedDrivesList
+                ' Drives already listed keep their existing DriveInfo object and only new names
+                ' are added, so the objects held by the combo box still match entries in this
+                ' list.
+                Dim foundOnIndex As Integer = usbDrives.FindIndex(Function(x) x.Name = _drvInfo.Name)
+                If foundOnIndex = -1 Then
+                    usbDrives.Add(_drvInfo)
+                End If
+            Next
 
-                ' Walks backwards so RemoveAt does not shift entries not yet visited.
-                For i As Integer = usbDrives.Count - 1 To 0 Step -1
-                    Dim foundOnIndex As Integer = updatedDrivesList.FindIndex(Function(x) x.Name = usbDrives(i).Name)
-                    If foundOnIndex = -1 Then
-                        usbDrives.RemoveAt(i)
-                    End If
-                Next
-
-                drivesReadingRunning = False
-            End If
-        End SyncLock
+            ' Walks backwards so RemoveAt does not shift entries not yet visited.
+            For i As Integer = usbDrives.Count - 1 To 0 Step -1
+                Dim foundOnIndex As Integer = updatedDrivesList.FindIndex(Function(x) x.Name = usbDrives(i).Name)
+                If foundOnIndex = -1 Then
+                    usbDrives.RemoveAt(i)
+                End If
+            Next
+        Finally
+            Monitor.Exit(usbDrives)
+        End Try
     End Sub
 
     Private Sub cboxUSBdrives_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboxUSBdrives.SelectedIndexChanged

@@ -138,6 +138,36 @@ Public Class Tools1Tests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' A USB gateway refused for its name (already used) leaves its device free, so the add under
+    ''' another name takes the device and its port.
+    ''' </summary>
+    <Fact>
+    Public Sub UsbGateway_RefusedForItsName_LeavesItsDeviceForTheNextAdd()
+        Plug("TM000003")
+        Dim addUsbGateway = Function(name As String) MainWindow.RunAnswering(
+            Sub()
+                MasterPanel1.UserLevel = MasterPanel.UserLevels.Admin
+                ClickOn(Main.ovlGatewaysAddNew)
+                Main.cboxInsertGatewaySelectGateway.SelectedItem = GenDef.USB_Gateway_Model_Name
+                Main.txtoskInsertGatewayName.Text = name
+                Main.txtoskInsertGatewayFTSerialNumber.Text = "TM000003"
+                Main.btnInsertGatewayAddFinish.PerformClick()
+            End Sub)
+        Try
+            MainWindow.Run(Sub() AddGateway("Taken", True))
+            Assert.Equal({EventTextMapper.titleError}, addUsbGateway("Taken"))
+            Assert.True(MainWindow.Run(Function() MasterPanel1.Connected_MultiFunction_Devices.Exists(Function(d) d.FTDI_Serial = "TM000003")))
+            Assert.Empty(addUsbGateway("Cellar"))
+            Dim gw = MainWindow.Run(Function() MasterPanel1.Gateways.Find(Function(g) g.FTDI_Serial = "TM000003"))
+            Assert.Equal("Cellar", gw.Name)
+            Assert.NotNull(gw.FTDI_conn_wrapper_used)
+        Finally
+            Unplug("TM000003")
+            MainWindow.Run(Sub() RemoveAllGateways())
+        End Try
+    End Sub
+
     <Fact>
     Public Sub MultiFunctionDevices_FunctionDescriptions_ReadBackAndAnUnknownOneIsUnassigned()
         Dim device As New MultiFunctionalDevice()

@@ -340,12 +340,13 @@ Partial Public Class FrmMain
 
         Else
 
-            Dim portFtdiGateway As MasterPanel.usb_device_conn_info_compatibility
-            ' The USB device with this serial gets the gateway function before the Gateway object
-            ' exists. Its port details are copied onto the gateway only if CreateGateway succeeds.
-            portFtdiGateway = EventTextMapper.MasterPanel1.Assign_function_to_ftdi_device(gwaySN, GenDef.MF_Device_Function._GATEWAY)
+            Dim portFtdiGateway As MasterPanel.usb_device_conn_info_compatibility = Nothing
             Dim gw_inserted As Gateway = CreateGateway(gwayName:=gwayName, gwayConnType:=GenDef.GatewayConnType.FTDI, gwaySN:=gwaySN, modelCode:=GenDef.USB_Gateway_Model_Name, successCheckDuplicateAmongAll:=True, addToCfgFlag:=byClickingArrowButton, checkForDhcpState:=False, devID:=0)
             If gw_inserted IsNot Nothing Then
+                ' The USB device with this serial gets the gateway function only once CreateGateway
+                ' has succeeded, so a refused gateway leaves the device free. Its port details are
+                ' copied onto the gateway.
+                portFtdiGateway = EventTextMapper.MasterPanel1.Assign_function_to_ftdi_device(gwaySN, GenDef.MF_Device_Function._GATEWAY)
                 ' A USB gateway is marked connected as soon as it is created, without waiting for
                 ' any traffic.
                 gw_inserted.Connected = True
@@ -356,7 +357,7 @@ Partial Public Class FrmMain
             ' The wrapper goes into the first empty FTDIwrapper slot only. If no slot is empty it
             ' is not stored. A slot at index 2 or higher stores the wrapper but gets no event or
             ' reader worker.
-            If portFtdiGateway.FTDI_conn_wrapper_used IsNot Nothing Then
+            If gw_inserted IsNot Nothing AndAlso portFtdiGateway.FTDI_conn_wrapper_used IsNot Nothing Then
                 For i As Integer = 0 To FTDIwrapper.Length - 1
 
                     If FTDIwrapper(i) Is Nothing Then

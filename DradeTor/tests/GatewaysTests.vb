@@ -165,6 +165,7 @@ Public Class GatewaysTests
         Assert.Single(AddGateway(Nothing, "GwBad", GatewayIp, "1"))
         Assert.Single(AddGateway("IPGW", "GwBad", "127.0.0", "1"))
         Assert.Single(AddGateway("IPGW", "GwBad", GatewayIp, ""))
+        Assert.Single(AddGateway("IPGW", "GwBad", GatewayIp, "123456789"))
         Assert.Single(AddGateway("USBF", "GwBad", "GW1", ""))
         Assert.Single(AddGateway("IPGW", "", GatewayIp, "1"))
         Assert.Equal(before, MainWindow.Run(Function() EventTextMapper.MasterPanel1.Gateways.Count))

@@ -317,10 +317,9 @@ Partial Public Class FrmMain
                 ' An empty device ID becomes 0, which CreateGateway rejects for IP gateways.
                 devIdUInt = 0
             Else
-                ' The device ID is read as hexadecimal. For example "1A2B" gives 6699. A non-hex
-                ' entry throws FormatException, and more than eight hex digits throw
-                ' OverflowException.
-                devIdUInt = Convert.ToUInt32(txtoskInsertGatewayDevID.Text, 16)
+                ' The device ID is read as hexadecimal. For example "1A2B" gives 6699. An entry
+                ' that is not hex, or has more than eight hex digits, gives 0 like an empty one.
+                UInt32.TryParse(txtoskInsertGatewayDevID.Text, Globalization.NumberStyles.HexNumber, Nothing, devIdUInt)
             End If
         End If
 

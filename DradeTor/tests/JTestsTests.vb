@@ -173,6 +173,64 @@ Public Class SystemTestsTests
     End Sub
 
     ''' <summary>
+    ''' A battery test started by hand lists each luminaire whose status arrives while it runs,
+    ''' addresses with the top bit set (80001001) as well.
+    ''' </summary>
+    <Fact>
+    Public Sub BatteryTestByHand_ListsEachLuminaireThatSendsItsStatus()
+        Dim form = MainWindow.Form
+        Dim listed = Function() form.lbSystemTestUIDsSentStatus.Items.Cast(Of String)().ToArray()
+        Dim sendStatus = Sub(node As String) GatewaysTests.SendStatusFromGateway(New GatewaySim.Gateway(GatewaysTests.NodesFile(node & " luminaire")) With {.Uid = &H7F000002UI})
+        MainWindow.Run(Sub()
+                           Dim gw = AddGateway("BatteryGw", True)
+                           AddLuminaire(gw, &H80001001UI, True).Model = EventTextMapper.LumModels(0)
+                           AddLuminaire(gw, &H1002UI, True).Model = EventTextMapper.LumModels(0)
+                           form.tabAllCommands.Tag = Nothing
+                       End Sub)
+        Try
+            Assert.Empty(MainWindow.RunAnswering(Sub() ClickOn(form.ovlAllCommandsStartBatTest)))
+            sendStatus("80001001")
+            Assert.True(WaitFor(Function() listed().SequenceEqual({"80001001"})))
+            sendStatus("00001002")
+            Assert.True(WaitFor(Function() listed().SequenceEqual({"80001001", "00001002"})))
+        Finally
+            MainWindow.Run(Sub()
+                               CType(GetType(FrmMain).GetProperty("SystemBatteryTestTaskCancellationToken", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(form), CancellationTokenSource).Cancel()
+                               RemoveAllGateways()
+                           End Sub)
+            Assert.True(WaitFor(Function() form.tabSystemTest.Tag Is Nothing))
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' A scheduled battery test records its result on the last retry deadline before its end: the
+    ''' deadlines fall every 30 s from the first, and the run ends on one of them (the schedule's
+    ''' first deadline is at 60 s and its end at 420 s; here 0.5 s and 30.5 s).
+    ''' </summary>
+    <Fact>
+    Public Sub ScheduledBatteryTest_RecordsItsResultBeforeItsEnd()
+        Dim form = MainWindow.Form
+        Dim poll As New System.Windows.Forms.Timer With {.Interval = 100}
+        Dim lastEvent = Function() CType(form.DGVevents.Rows(form.DGVevents.Rows.Count - 1).Tag, ReceivedEvent).Description
+        MainWindow.Run(Sub()
+                           AddLuminaire(AddGateway("ScheduleBatGw", True), &H1301UI, True)
+                           Dim ctx As New FrmMain.LampTestTimerContext(Nothing) With {
+                               .ElapsedTimer = Stopwatch.StartNew(), .TestDurationMs = 30500, .CountdownStart = New Date(2000, 1, 1, 0, 7, 0), .FaultDeadlineMs = 500, .NextRequestMs = 15500,
+                               .PollTimer = poll, .State = New FrmMain.ScheduledTestState(Nothing) With {.ActiveCommand = GenDef.Command._START_BATTERY_TEST, .Owner = form}}
+                           AddHandler poll.Tick, AddressOf ctx.HandleTick
+                           poll.Start()
+                       End Sub)
+        Try
+            Assert.True(WaitFor(Function() lastEvent() = GenDef.eventDescription.BATTERY_TEST_RESULT_FAULT, 3))
+        Finally
+            MainWindow.Run(Sub()
+                               poll.Stop()
+                               RemoveAllGateways()
+                           End Sub)
+        End Try
+    End Sub
+
+    ''' <summary>
     ''' At a retry deadline of a battery test the start goes again: broadcast while fewer than 80 %
     ''' of the luminaires are in test, else to each luminaire not yet in test, at its own address.
     ''' </summary>
@@ -623,6 +681,7 @@ Public Class FloorPlansTests
                                             Return state
                                         End Function)
             Assert.Equal(GenDef.LuminaireSignState.Emergency, during)
+
 
             ' Zoom +10 % from the plan's own size.
             MainWindow.Run(Sub() ClickOn(form.btnFloorPlansSizePlus10))

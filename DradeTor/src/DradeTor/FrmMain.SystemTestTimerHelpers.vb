@@ -148,10 +148,11 @@ Partial Public Class FrmMain
                         End If
 
                     ElseIf State.ActiveCommand = GenDef.Command._START_BATTERY_TEST Then
-                        ' The battery result is recorded 20 s before the run ends, which is why
-                        ' the final stop at the top of this method raises no battery event. With a
-                        ' duration of 3600000 the result is taken at 3580000.
-                        If elapsedMs >= TestDurationMs - 20000 Then
+                        ' The battery result is recorded on the deadline 30 s before the run ends
+                        ' (deadlines come every 30 s, and the run ends on one), which is why the
+                        ' final stop at the top of this method raises no battery event. With a
+                        ' duration of 420000 the result is taken at 390000.
+                        If elapsedMs >= TestDurationMs - 30000 Then
 
                             If App.EventTextMapper.MasterPanel1.LuminairesCount = App.EventTextMapper.MasterPanel1.OnTestLuminairesCount Then
                                 State.Owner.AddSystemEvent(GenDef.eventCategoryType.GENERAL_EVENT, Support.AppStrings.JN, GenDef.eventSource.SOURCE_SYSTEM, GenDef.eventDescription.BATTERY_TEST_RESULT_OK)
@@ -405,7 +406,7 @@ Partial Public Class FrmMain
                 For i As Integer = State.Owner.lbSystemTestUIDsSentStatus.Items.Count - 1 To 0 Step -1
                     ' Items are added as ToString(JP) text and read back here as base 16, so JP
                     ' must produce base-16 text for the two passes to match.
-                    If App.EventTextMapper.UIDs_that_sent_status_on_systemBatteryTest.Contains(CUInt(Convert.ToInt32(CStr(State.Owner.lbSystemTestUIDsSentStatus.Items(i)), 16))) = False Then
+                    If App.EventTextMapper.UIDs_that_sent_status_on_systemBatteryTest.Contains(Convert.ToUInt32(CStr(State.Owner.lbSystemTestUIDsSentStatus.Items(i)), 16)) = False Then
                         State.Owner.lbSystemTestUIDsSentStatus.Items.RemoveAt(i)
                     End If
                 Next

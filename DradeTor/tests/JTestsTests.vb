@@ -682,6 +682,18 @@ Public Class FloorPlansTests
                                         End Function)
             Assert.Equal(GenDef.LuminaireSignState.Emergency, during)
 
+            ' With high events reported as a fault, a status with no flag set leaves the sign in fault.
+            Dim afterStatus = MainWindow.Run(Function()
+                                                 Dim saved = panel.Settings.ReportHighEventsPercentAsFault
+                                                 panel.Settings.ReportHighEventsPercentAsFault = True
+                                                 lums(0).HasHighEventsToStatusPercentage = True
+                                                 lums(0).Status.Lamp_Fault = False
+                                                 Dim state = signs(0).State
+                                                 lums(0).HasHighEventsToStatusPercentage = False
+                                                 panel.Settings.ReportHighEventsPercentAsFault = saved
+                                                 Return state
+                                             End Function)
+            Assert.Equal(GenDef.LuminaireSignState.Fault, afterStatus)
 
             ' Zoom +10 % from the plan's own size.
             MainWindow.Run(Sub() ClickOn(form.btnFloorPlansSizePlus10))

@@ -130,8 +130,9 @@ Partial Public Class LuminaireSign
 	Public Sub thepropChanged(sender As Object, e As PropertyChangedEventArgs)
 
 		If e.PropertyName = "Status" Then
-			' Precedence is mains failure, then any fault flag, then a running test, then OK. Or
-			' is not short-circuiting, so every flag is read.
+			' Precedence is mains failure, then any fault flag, then a running test, then high
+			' events reported as a fault, then OK. Or is not short-circuiting, so every flag is
+			' read.
 			Select Case Luminaire.Status.Mains_Fault
 				Case True
 					State = LuminaireSignState.Emergency
@@ -145,7 +146,11 @@ Partial Public Class LuminaireSign
 								Case True
 									State = LuminaireSignState.Test
 								Case Else
-									State = LuminaireSignState.OK
+									If Luminaire.HasHighEventsToStatusPercentage And EventTextMapper.MasterPanel1.Settings.ReportHighEventsPercentAsFault Then
+										State = LuminaireSignState.Fault
+									Else
+										State = LuminaireSignState.OK
+									End If
 							End Select
 					End Select
 			End Select
@@ -161,8 +166,8 @@ Partial Public Class LuminaireSign
 	End Sub
 
 	''' <summary>
-	''' Same precedence as thepropChanged, with the high-events check applied last, only when no
-	''' status flag is set.
+	''' Same precedence as thepropChanged: the high-events check applies last, only when no status
+	''' flag is set.
 	''' </summary>
 	Sub UpdateState()
 		Select Case Luminaire.Status.Mains_Fault

@@ -53,6 +53,7 @@ Public Class SettingsTests
 
             Dim techInfo = MainWindow.Run(Function()
                                               form.tbcMainTabs.SelectedTab = form.tabInfo
+                                              Assert.Equal("v" & GetType(FrmMain).Assembly.GetName().Version.ToString(), form.lblInfoSoftwareVersionValue.Text)
                                               form.txtoskInfoTechInfoValue.Text = " Service desk, floor 2 "
                                               form.btnInfoTechInfoSet.PerformClick()
                                               form.tbcMainTabs.SelectedTab = form.tabHome

@@ -263,7 +263,7 @@ Partial Module EventTextMapper
     End Sub
 
     Public Function BuildAppVersionString() As String
-        Return Support.AppStrings.VersionPrefix() & My.Application.Info.Version.Major & Support.AppStrings.ni() & My.Application.Info.Version.Minor & My.Application.Info.Version.Build & Support.AppStrings.ni() & My.Application.Info.Version.Revision
+        Return Support.AppStrings.VersionPrefix() & My.Application.Info.Version.Major & Support.AppStrings.ni() & My.Application.Info.Version.Minor & Support.AppStrings.ni() & My.Application.Info.Version.Build & Support.AppStrings.ni() & My.Application.Info.Version.Revision
     End Function
 
 #Region "File Handling "

@@ -591,7 +591,7 @@ Partial Public Class FrmMain
     Public Function GetNewIxneriaPathFromUSB(ByRef ixneriaSetupFilePath As String, ByRef removableDrivesSearched As UInteger) As Boolean
         Cursor = Cursors.WaitCursor
         For Each Drive As IO.DriveInfo In My.Computer.FileSystem.Drives
-            If Drive.DriveType = IO.DriveType.Removable Then
+            If Drive.DriveType = IO.DriveType.Removable AndAlso Drive.IsReady Then
                 Dim files = Drive.RootDirectory.GetFiles()
                 For Each file As IO.FileInfo In files
                     If IO.Path.GetFileName(file.Name).StartsWith(GenDef._AppSetupNameBeginning) Then

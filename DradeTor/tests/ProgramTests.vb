@@ -212,10 +212,10 @@ Public Class ProgramTests
         Dim code = {Support.AppStrings.LanguageOption1(), Support.AppStrings.LanguageOption2(),
                     Support.AppStrings.LanguageOption3(), Support.AppStrings.LanguageOption4()}(language - 1)
         Dim expected = MainWindow.Run(Function() New String()() {
-            New String() {LocalizedStrings.home, LocalizedStrings.selectPointType, LocalizedStrings.evSystemStopped, LocalizedStrings.connectionLost, LocalizedStrings.evStopTestResFault, LocalizedStrings.setSidRfTitle},
-            New String() {GreekResources.home, GreekResources.selectPointType, GreekResources.evSystemStopped, GreekResources.connectionLost, GreekResources.evStopTestResFault, GreekResources.setSidRfTitle},
-            New String() {NorwegianStrings.home, NorwegianStrings.selectPointType, NorwegianStrings.evSystemStopped, NorwegianStrings.connectionLost, NorwegianStrings.evStopTestResFault, NorwegianStrings.setSidRfTitle},
-            New String() {SwedishStrings.home, SwedishStrings.selectPointType, SwedishStrings.evSystemStopped, SwedishStrings.connectionLost, SwedishStrings.evStopTestResFault, SwedishStrings.setSidRfTitle}}(language - 1))
+            New String() {LocalizedStrings.home, LocalizedStrings.selectPointType, LocalizedStrings.evSystemStopped, LocalizedStrings.connectionLost, LocalizedStrings.evStopTestResFault, LocalizedStrings.setSidRfTitle, LocalizedStrings.evLumsReset},
+            New String() {GreekResources.home, GreekResources.selectPointType, GreekResources.evSystemStopped, GreekResources.connectionLost, GreekResources.evStopTestResFault, GreekResources.setSidRfTitle, GreekResources.evLumsReset},
+            New String() {NorwegianStrings.home, NorwegianStrings.selectPointType, NorwegianStrings.evSystemStopped, NorwegianStrings.connectionLost, NorwegianStrings.evStopTestResFault, NorwegianStrings.setSidRfTitle, NorwegianStrings.evLumsReset},
+            New String() {SwedishStrings.home, SwedishStrings.selectPointType, SwedishStrings.evSystemStopped, SwedishStrings.connectionLost, SwedishStrings.evStopTestResFault, SwedishStrings.setSidRfTitle, SwedishStrings.evLumsReset}}(language - 1))
         Try
             MainWindow.Run(Sub() Click(tiles(language - 1)))
             MainWindow.Run(
@@ -226,6 +226,7 @@ Public Class ProgramTests
                     Assert.Equal(expected(2), EventTextMapper.GetEventDescriptionByLanguage(GenDef.eventDescription.SYSTEM_STOPPED, code))
                     Assert.Equal(expected(3), EventTextMapper.GetGatewayStatusTextByLanguage(GenDef.GatewayStatus.Connection_Lost, code))
                     Assert.Equal(expected(4), EventTextMapper.GetEventDescriptionByLanguage(GenDef.eventDescription.STOP_TEST_RESULT_FAULT, code))
+                    Assert.Equal(expected(6), EventTextMapper.GetEventDescriptionByLanguage(GenDef.eventDescription.LUMINAIRES_RESET, code))
                     ' The SID and channel form opens in the language too (the gateway's status known, so none is asked).
                     Dim sidForm As New frmSetGwaySIDandChannel(New Gateway() With {.Model = EventTextMapper.GatewayModels(0), .Status = New GatewayRTStatus("000000C3", "0E", "00")})
                     sidForm.Show()

@@ -244,7 +244,7 @@ Partial Module EventTextMapper
             Case DradeTor.GenDef.eventDescription.LUMINAIRES_STATUS_RESET : Return LocalizedStrings.evLumStatusReset
             Case DradeTor.GenDef.eventDescription.NEW_FILE_STARTED : Return LocalizedStrings.evNewFileCreated
             Case DradeTor.GenDef.eventDescription.BROADCASTED_CMD : Return LocalizedStrings.evBroadcastedCmd
-            Case DradeTor.GenDef.eventDescription.LUMINAIRES_RESET : Return LocalizedStrings.evCapacityTest
+            Case DradeTor.GenDef.eventDescription.LUMINAIRES_RESET : Return LocalizedStrings.evLumsReset
             Case DradeTor.GenDef.eventDescription.LOW_RSSI : Return LocalizedStrings.evLowRssi
             Case DradeTor.GenDef.eventDescription.HIGH_EVENTS_PERCENTAGE : Return LocalizedStrings.evHighEventsPercentage
             Case DradeTor.GenDef.eventDescription.COMMUNICATION_TIMEOUT : Return LocalizedStrings.evCommTimeout

@@ -176,7 +176,7 @@ Partial Module EventTextMapper
             Case GenDef.eventDescription.BROADCASTED_CMD
                 Return GreekResources.evBroadcastedCmd
             Case GenDef.eventDescription.LUMINAIRES_RESET
-                Return GreekResources.evCapacityTest
+                Return GreekResources.evLumsReset
             Case GenDef.eventDescription.LOW_RSSI
                 Return GreekResources.evLowRssi
             Case GenDef.eventDescription.HIGH_EVENTS_PERCENTAGE

@@ -169,7 +169,7 @@ Partial Module EventTextMapper
             Case DradeTor.GenDef.eventDescription.BROADCASTED_CMD
                 result = NorwegianStrings.evBroadcastedCmd
             Case DradeTor.GenDef.eventDescription.LUMINAIRES_RESET
-                result = NorwegianStrings.evCapacityTest
+                result = NorwegianStrings.evLumsReset
             Case DradeTor.GenDef.eventDescription.LOW_RSSI
                 result = NorwegianStrings.evLowRssi
             Case DradeTor.GenDef.eventDescription.HIGH_EVENTS_PERCENTAGE

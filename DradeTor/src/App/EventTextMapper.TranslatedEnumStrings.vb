@@ -216,7 +216,7 @@ Partial Module EventTextMapper
                 Return SwedishStrings.evBroadcastedCmd
 
             Case eventDescription.LUMINAIRES_RESET
-                Return SwedishStrings.evCapacityTest
+                Return SwedishStrings.evLumsReset
 
             Case eventDescription.LOW_RSSI
                 Return SwedishStrings.evLowRssi

@@ -1392,6 +1392,12 @@ Namespace App
             End Get
         End Property
 
+        Friend Shared ReadOnly Property evLumsReset() As String
+            Get
+                Return ResourceManager.GetString(Support.AppStrings.EvLumsResetKey(), resourceCulture)
+            End Get
+        End Property
+
         Friend Shared ReadOnly Property evLumStatusReset() As String
             Get
                 Return ResourceManager.GetString(Support.AppStrings.EvLumStatusResetKey(), resourceCulture)

@@ -1389,6 +1389,12 @@ Friend Class SwedishStrings
         End Get
     End Property
 
+    Friend Shared ReadOnly Property evLumsReset() As String
+        Get
+            Return ResourceManager.GetString(Support.AppStrings.EvLumsResetKey(), resourceCulture)
+        End Get
+    End Property
+
     Friend Shared ReadOnly Property evLumStatusReset() As String
         Get
             Return ResourceManager.GetString(Support.AppStrings.KeyEvLumStatusReset(), resourceCulture)

@@ -130,30 +130,7 @@ Partial Public Class LuminaireSign
 	Public Sub thepropChanged(sender As Object, e As PropertyChangedEventArgs)
 
 		If e.PropertyName = "Status" Then
-			' Precedence is mains failure, then any fault flag, then a running test, then high
-			' events reported as a fault, then OK. Or is not short-circuiting, so every flag is
-			' read.
-			Select Case Luminaire.Status.Mains_Fault
-				Case True
-					State = LuminaireSignState.Emergency
-				Case Else
-
-					Select Case Luminaire.Status.Battery_Capacity_Fault Or Luminaire.Status.BATTERY_FAULT Or Luminaire.Status.Charger_Fault Or Luminaire.Status.Lamp_Fault Or Luminaire.Status.SPI_Comm_Error Or Luminaire.Status.BATTERY_CUT_OFF_STATUS
-						Case True
-							State = LuminaireSignState.Fault
-						Case Else
-							Select Case Luminaire.Status.Battery_Test_Running Or Luminaire.Status.Lamp_Test_Running
-								Case True
-									State = LuminaireSignState.Test
-								Case Else
-									If Luminaire.HasHighEventsToStatusPercentage And EventTextMapper.MasterPanel1.Settings.ReportHighEventsPercentAsFault Then
-										State = LuminaireSignState.Fault
-									Else
-										State = LuminaireSignState.OK
-									End If
-							End Select
-					End Select
-			End Select
+			UpdateState()
 
 		ElseIf e.PropertyName = "HighEvents" Then
 			' This branch re-evaluates the whole state, so the Status flags keep their precedence.
@@ -166,8 +143,8 @@ Partial Public Class LuminaireSign
 	End Sub
 
 	''' <summary>
-	''' Same precedence as thepropChanged: the high-events check applies last, only when no status
-	''' flag is set.
+	''' Precedence is mains failure, then any fault flag, then a running test, then high events
+	''' reported as a fault, then OK. Or is not short-circuiting, so every flag is read.
 	''' </summary>
 	Sub UpdateState()
 		Select Case Luminaire.Status.Mains_Fault

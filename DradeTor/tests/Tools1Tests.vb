@@ -140,10 +140,11 @@ Public Class Tools1Tests
 
     ''' <summary>
     ''' A USB gateway refused for its name (already used) leaves its device free, so the add under
-    ''' another name takes the device and its port.
+    ''' another name takes the device and its port; an edit to an IP model refused for its IP leaves
+    ''' the gateway on its port.
     ''' </summary>
     <Fact>
-    Public Sub UsbGateway_RefusedForItsName_LeavesItsDeviceForTheNextAdd()
+    Public Sub UsbGateway_RefusedAddOrEdit_LeavesItsDeviceAndPort()
         Plug("TM000003")
         Dim addUsbGateway = Function(name As String) MainWindow.RunAnswering(
             Sub()
@@ -162,6 +163,15 @@ Public Class Tools1Tests
             Dim gw = MainWindow.Run(Function() MasterPanel1.Gateways.Find(Function(g) g.FTDI_Serial = "TM000003"))
             Assert.Equal("Cellar", gw.Name)
             Assert.NotNull(gw.FTDI_conn_wrapper_used)
+            Assert.Single(MainWindow.RunAnswering(Sub()
+                                                      Main.DGVgateways.ClearSelection()
+                                                      Main.DGVgateways.Rows.Cast(Of DataGridViewRow)().First(Function(r) r.Tag Is gw).Selected = True
+                                                      ClickOn(Main.ovlGatewaysEditSelected)
+                                                      Main.cboxInsertGatewaySelectGateway.SelectedItem = "IPGW"
+                                                      Main.txtoskInsertGatewayIP.Text = ""
+                                                      Main.btnInsertGatewayAddFinish.PerformClick()
+                                                  End Sub))
+            Assert.True(MainWindow.Run(Function() gw.Connected AndAlso gw.FTDI_conn_wrapper_used IsNot Nothing))
         Finally
             Unplug("TM000003")
             MainWindow.Run(Sub() RemoveAllGateways())

@@ -499,12 +499,6 @@ Partial Public Class FrmMain
 
             End If
         Else
-            ' The USB port is freed before the IP is validated, so it is released even when a
-            ' later check returns.
-            If modifiedGateway.ConnType = GenDef.GatewayConnType.FTDI Then
-                'Free USB port used if the just changed gateway connection medium from FTDI to IP
-                Me.DisconnectPortDevice(modifiedGateway.FTDI_port_used)
-            End If
             enteredValue = txtoskInsertGatewayIP.Text.Trim
             If (enteredValue Is Nothing) Or (enteredValue = NoIpWasGiven) Then
                 MessageBox.Show(EventTextMapper.msgEnterIp)
@@ -538,6 +532,12 @@ Partial Public Class FrmMain
 
                 End If
 
+                ' The USB port is freed only once the IP has passed its checks, so a refused edit
+                ' leaves the gateway on its port.
+                If modifiedGateway.ConnType = GenDef.GatewayConnType.FTDI Then
+                    'Free USB port used if the just changed gateway connection medium from FTDI to IP
+                    Me.DisconnectPortDevice(modifiedGateway.FTDI_port_used)
+                End If
                 ' The trimmed entry is stored, not the parsed form that the duplicate check used.
                 thisGwayIP = tmp_IP_filtered
                 thisFTDI_SN = Nothing

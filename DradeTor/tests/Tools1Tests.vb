@@ -254,6 +254,17 @@ Public Class Tools1Tests
             ' The node takes the new network (NEW_ID), reports it, and is told to move there twice (UPDATE_NOW, 4 s apart).
             Assert.True(WaitFor(Function() tool.ZeroManualNodeUpdatesArePending(), 20))
             Assert.Equal({&HA001UI}, MainWindow.Run(Function() tool.Get_successfully_configured_wireless_nodes().Select(Function(n) n.UID).ToArray()))
+            ' The tool is unplugged during the scan: the next move is refused, the scan's refresh goes
+            ' on without the tool, and leaving the tab ends the scan.
+            MainWindow.Run(Sub() MasterPanel1.FTDI_Device_Disconnected(tool.FTDI_port_used)?.Close())
+            Assert.Single(MainWindow.RunAnswering(Sub()
+                                                      SelectRow(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index, "0000A002")
+                                                      Main.btnManualNetConfigUpdateProcessUpdateSelected.PerformClick()
+                                                  End Sub))
+            Thread.Sleep(2500)
+            Dim leave = Main.BeginInvoke(New Action(Sub() Main.tbcMainTabs.SelectedTab = Main.tabHome))
+            Assert.True(leave.AsyncWaitHandle.WaitOne(5000), "the window stopped answering")
+            Assert.True(WaitFor(Function() Main.btnManualNetConfigUpdateProcessScan.Tag Is Nothing, 10))
         Finally
             MainWindow.Run(Sub()
                                MasterPanel1.CurrentInstallationTool?.Installation_Tool_Node_NetConfigUpdate_Process_End()

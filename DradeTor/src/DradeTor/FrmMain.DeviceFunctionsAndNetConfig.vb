@@ -466,6 +466,9 @@ Partial Public Class FrmMain
         Dim _uid As String
         Dim _found As Boolean
 
+        ' The move handler clears the tool when it was unplugged during a scan; the scan then
+        ' lists no more nodes, and leaving the tab ends it.
+        If EventTextMapper.MasterPanel1.CurrentInstallationTool Is Nothing Then Exit Sub
         sem_InstallationTool_refresh.WaitOne()
 
         _list_nodes = EventTextMapper.MasterPanel1.CurrentInstallationTool.Get_known_wireless_nodes

@@ -15,7 +15,7 @@ Public Class GatewayPageTests
         Dim pending = MainWindow.Form.BeginInvoke(code)
         Do Until pending.IsCompleted
             Thread.Sleep(100)
-            For Each dialog In Application.OpenForms.Cast(Of Form)().ToList()
+            For Each dialog In MainWindow.OpenForms()
                 Dim d = dialog
                 If d Is MainWindow.Form Then Continue For
                 Try

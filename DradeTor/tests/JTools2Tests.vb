@@ -241,7 +241,7 @@ Public Class PrintingTests
         Dim preview As Form = Nothing
         For attempt = 1 To 50
             Threading.Thread.Sleep(100)
-            preview = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot MainWindow.Form AndAlso CStr(f.Invoke(Function() f.Text)) = title)
+            preview = MainWindow.OpenForms().FirstOrDefault(Function(f) f IsNot MainWindow.Form AndAlso CStr(f.Invoke(Function() f.Text)) = title)
             If preview IsNot Nothing Then Exit For
         Next
         Assert.NotNull(preview)

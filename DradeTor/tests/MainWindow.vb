@@ -45,6 +45,11 @@ Public NotInheritable Class MainWindow
         Form.Invoke(code)
     End Sub
 
+    ''' <summary>The open windows, read on the UI thread: the list changes there and is not safe to read from another.</summary>
+    Public Shared Function OpenForms() As List(Of Form)
+        Return Run(Function() Application.OpenForms.Cast(Of Form)().ToList())
+    End Function
+
     ''' <summary>
     ''' Runs the code on the UI thread and answers each modal dialog it opens (message boxes too)
     ''' with the given result; returns the captions of the dialogs answered.
@@ -54,7 +59,7 @@ Public NotInheritable Class MainWindow
         Dim pending = Form.BeginInvoke(code)
         Do Until pending.IsCompleted
             Thread.Sleep(100)
-            For Each dialog In Application.OpenForms.Cast(Of Form)().ToList()
+            For Each dialog In MainWindow.OpenForms()
                 If dialog Is _form Then Continue For
                 Dim d = dialog
                 Try

@@ -360,7 +360,7 @@ Public Class ProgramTests
     Private Shared Function WaitForOpen(Of T As Form)() As T
         Dim deadline = Date.Now.AddSeconds(5)
         Do While Date.Now < deadline
-            Dim found = Application.OpenForms.OfType(Of T)().FirstOrDefault()
+            Dim found = MainWindow.OpenForms().OfType(Of T)().FirstOrDefault()
             If found IsNot Nothing AndAlso CBool(found.Invoke(Function() found.Visible)) Then Return found
             Thread.Sleep(100)
         Loop
@@ -372,7 +372,7 @@ Public Class ProgramTests
         Dim deadline = Date.Now.AddSeconds(5)
         Do While Date.Now < deadline
             Thread.Sleep(100)
-            For Each box In Application.OpenForms.Cast(Of Form)().ToList()
+            For Each box In MainWindow.OpenForms()
                 If box Is MainWindow.Form OrElse box Is dialog Then Continue For
                 Dim b = box
                 If CBool(b.Invoke(Function() b.Visible AndAlso b.Modal)) Then

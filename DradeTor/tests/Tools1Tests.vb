@@ -205,7 +205,7 @@ Public Class Tools1Tests
             Dim deadline = Date.Now.AddSeconds(5)
             Do While box Is Nothing AndAlso Date.Now < deadline
                 Thread.Sleep(100)
-                box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f IsNot Main AndAlso CBool(f.Invoke(Function() f.Visible AndAlso f.Modal)))
+                box = MainWindow.OpenForms().FirstOrDefault(Function(f) f IsNot Main AndAlso CBool(f.Invoke(Function() f.Visible AndAlso f.Modal)))
             Loop
             Assert.NotNull(box)
             Thread.Sleep(1500)

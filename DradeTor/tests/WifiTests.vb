@@ -18,7 +18,7 @@ Public Class WifiTests
             Dim pending = MainWindow.Form.BeginInvoke(code)
             Do Until pending.IsCompleted
                 Thread.Sleep(100)
-                For Each dialog In Application.OpenForms.Cast(Of Form)().ToList()
+                For Each dialog In MainWindow.OpenForms()
                     Dim d = dialog
                     Try
                         If TypeOf d Is frmWifiEnterPass Then

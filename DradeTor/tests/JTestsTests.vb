@@ -189,6 +189,8 @@ Public Class SystemTestsTests
                        End Sub)
         Try
             Assert.Empty(MainWindow.RunAnswering(Sub() ClickOn(form.ovlAllCommandsStartBatTest)))
+            ' Statuses count from the moment the test's task runs.
+            Assert.True(WaitFor(Function() CBool(CallForm("get_SystemBatteryTestTaskRunning"))))
             sendStatus("80001001")
             Assert.True(WaitFor(Function() listed().SequenceEqual({"80001001"})))
             sendStatus("00001002")

@@ -257,6 +257,7 @@ Public Class Tools1Tests
             ' The tool is unplugged during the scan: the next move is refused, the scan's refresh goes
             ' on without the tool, and leaving the tab ends the scan.
             MainWindow.Run(Sub() MasterPanel1.FTDI_Device_Disconnected(tool.FTDI_port_used)?.Close())
+            Environment.SetEnvironmentVariable("DRADETOR_FTDI_DEVICES", Nothing)
             Assert.Single(MainWindow.RunAnswering(Sub()
                                                       SelectRow(Main.dgvListManualNetConfigUpdate_from, Main.Col_ManualNetConfigFromUid.Index, "0000A002")
                                                       Main.btnManualNetConfigUpdateProcessUpdateSelected.PerformClick()

@@ -59,7 +59,7 @@ Public NotInheritable Class MainWindow
         Dim pending = Form.BeginInvoke(code)
         Do Until pending.IsCompleted
             Thread.Sleep(100)
-            For Each dialog In MainWindow.OpenForms()
+            For Each dialog In OpenForms()
                 If dialog Is _form Then Continue For
                 Dim d = dialog
                 Try

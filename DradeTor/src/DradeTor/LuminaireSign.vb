@@ -129,11 +129,8 @@ Partial Public Class LuminaireSign
 
 	Public Sub thepropChanged(sender As Object, e As PropertyChangedEventArgs)
 
-		If e.PropertyName = "Status" Then
-			UpdateState()
-
-		ElseIf e.PropertyName = "HighEvents" Then
-			' This branch re-evaluates the whole state, so the Status flags keep their precedence.
+		If e.PropertyName = "Status" OrElse e.PropertyName = "HighEvents" Then
+			' Either change re-evaluates the whole state, so the Status flags keep their precedence.
 			UpdateState()
 
 		ElseIf e.PropertyName = "Name" Then
